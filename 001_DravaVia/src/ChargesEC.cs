@@ -1,0 +1,2492 @@
+using Microsoft.VisualBasic;
+using Microsoft.VisualBasic.CompilerServices;
+using System;
+using System.Collections.Generic;
+using System.ComponentModel;
+using System.Diagnostics;
+using System.Linq;
+using System.Runtime.CompilerServices;
+using System.Windows.Forms;
+
+namespace DravaVia
+{
+    [DesignerGenerated()]
+    public partial class ChargesEC : Form
+    {
+
+        /// <summary>
+        /// Holds a weak reference to every ChargesEC created, so the list never keeps a closed
+        /// dialog alive. Entries whose form has been collected are only purged when the list is
+        /// full.
+        /// </summary>
+        private static List<WeakReference> __ENCList = new List<WeakReference>();
+
+        /// <summary>
+        /// Records a new instance. The lock makes concurrent constructions safe, since the list is
+        /// static and shared by every dialog.
+        /// </summary>
+        [DebuggerNonUserCode()]
+        private static void __ENCAddToList(object value)
+        {
+            lock (__ENCList)
+            {
+                // Compaction runs only when the next Add would grow the list. Below capacity, dead
+                // references are left in place.
+                if (__ENCList.Count == __ENCList.Capacity)
+                {
+                    // index is the next free slot. Live references are slid down over dead ones in
+                    // their original order.
+                    int index = 0;
+                    // It's necessary to use a loop instead of extending List(of T) because WeakReference doesn't implement IEquatable(of T)
+                    var loopTo = __ENCList.Count - 1;
+                    for (int i = 0; i <= loopTo; i++)
+                    {
+                        // i always lies within the list, so this never yields the default null.
+                        var Reference = __ENCList.ElementAtOrDefault(i);
+                        if (Reference.IsAlive)
+                        {
+                            // A reference already in its final slot is not copied onto itself.
+                            if ((i != index))
+                                __ENCList[index] = __ENCList[i];
+                            index += 1;
+                        }
+                    }
+
+                    // Drops the stale tail left after the live entries were moved to the front. If
+                    // every reference is alive, nothing is removed.
+                    __ENCList.RemoveRange(index, __ENCList.Count - index);
+                    // Shrinks capacity to the live count, so the next full-list check triggers
+                    // once the list grows again. When nothing was purged, the Add below forces the
+                    // list to grow instead.
+                    __ENCList.Capacity = __ENCList.Count;
+                }
+
+                // GetObjectValue keeps the reference on the instance itself, even if a value type
+                // is passed in.
+                __ENCList.Add(new WeakReference(RuntimeHelpers.GetObjectValue(value)));
+            }
+        }
+
+
+
+        #region Fields
+        private string qdo;              // N° de la quadruplette de positionnement
+        private string AideDO2;
+        private string Terrain;
+        private double Alti;
+        /// <summary>
+        /// Set from the wind calculation. q and Qpz are separate fields and nothing here ties one
+        /// to the other.
+        /// </summary>
+        private double q;                // Pression dynamique de pointe
+        private double Sk0;               // surface travaillant à la flexion sur le pignon
+        private double Sk;               // surface status de flexion utilisable pour les moments
+        private double Sad;              // surface de l'acrotère
+        private double DeltaS1;          // allège de porte ou fenetre
+        private double DeltaS2;          // allège de porte ou fenetre expression
+        private double Vb0;              // vent avant réduction des surfaces ef des hauteurs
+        /// <summary>
+        /// Vb0 keeps the unreduced value, so the reduction can be redone from it without losing the
+        /// input.
+        /// </summary>
+        private double Vb;               // vent après réduction
+        private double CrZ;              // coefficient de réduction en fonction de la hauteur
+        private double CoZ;              // coefficient d'orographie constant = 1
+        private double Qb;
+        private double Rho;              // densité de l'air = 1.225
+        private double Qpz;              // pression dynamque
+        private double Z;
+        private double Cez;              // coefficient d'exposition pour la hauteur
+        private double VbDom;            // vent des Domaines avec coef orographie
+        /// <summary>
+        /// CezProvi is a working copy, so Cez2 can be rebuilt from it.
+        /// </summary>
+        private double Cez2;             // Coef d'exposition augmenté ou réduit par Cr , Z
+        private double CezProvi;
+
+        /// <summary>
+        /// These pixel positions are set by handlers and are only meaningful after a click on a
+        /// handle.
+        /// </summary>
+        private int XpixOB2;     // position en X de l'objet lors du click handle
+        private int YpixOB2;     // position en Y de l'objet lors du click handle
+        private int PobLX2;      // position en X de l'objet lors du click handle
+        private int PobLY2;      // position en Y de l'objet lors du click handle
+        private int XpixOB3;     // position en X de l'objet lors du click handle
+        private double hEC;
+        private double dEC;
+        private double bEC;
+        private double HsurD;
+        private double eB2H;
+        private double Zo;
+        private double Zmin;
+        private double Cpe10D;
+        private double Cpe10E;
+        private double Zcal;
+        private double Kr;
+        private double mu1G;              // Coef de masque horizontal à gauche
+        private double mu1D;              // Coef de masque horizontal à droite
+        private double mu2N;              // Coef de masque vertical au-dessous
+        private double mu2A;              // Coef de masque vertical au-dessus
+        private double AgVG;              // Angle de gauche vue de face depuis la rive du toit
+        private double AgVD;              // Angle de droite vue de face depuis la rive du toit
+        private double AgN;               // Angle graphe vue de face depuis le niveau du sol
+        private double Hacro;
+        private double Lacro;
+        private double AntiGliss;
+        private double NoueCentre;       // Distance entre le gout et le dernier pan en toiture
+        private double DebToit;          // Distance entre la rive et le premier pan sur un pan de toiture
+        private double SeToit;           // Distance entre la rive et le dernier pan sur un pan de toiture
+        #endregion
+
+
+
+        #region Constructors
+        /// <summary>
+        /// Activated is hooked before InitializeComponent, so it is in place before any control
+        /// exists. It does not fire until the form is shown.
+        /// </summary>
+        public ChargesEC()
+        {
+            Activated += ChargesEC_activate;
+            // The instance is registered before its controls are built, so it is tracked even if
+            // InitializeComponent throws.
+            __ENCAddToList(this);
+            // InitializeComponent assigns each control through the properties below, and that
+            // assignment is what attaches the event handlers.
+            InitializeComponent();
+        }
+        #endregion
+
+
+        #region Dispose
+
+        //Form overrides dispose to clean up the component list.
+        protected override void Dispose(bool disposing)
+        {
+            // Managed components are released only on an explicit Dispose. Finalizer calls
+            // (disposing false) skip them.
+            if (disposing)
+            {
+                // components stays null when no container-owned component was created, hence the
+                // check.
+                if (components is object)
+                {
+                    components.Dispose();
+                }
+            }
+
+            // Always called, so the base Form releases its window handle and child controls in
+            // both paths.
+            base.Dispose(disposing);
+        }
+
+        #endregion
+        #region InitializeComponent
+
+        private System.Windows.Forms.Button _Button7;
+
+        internal virtual System.Windows.Forms.Button Button7
+        {
+            get
+            {
+                return _Button7;
+            }
+
+            // Synchronized locks on the form instance, so two threads cannot swap the button and
+            // leave a handler on both the old and the new control.
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                // The same handler is removed from the outgoing button and added to the incoming
+                // one. This keeps exactly one subscription per control when the property is
+                // reassigned.
+                EventHandler handler = Button7_Click;
+                // A null outgoing or incoming value is allowed. In that case no handler is touched
+                // on that side.
+                if (_Button7 is object)
+                {
+                    _Button7.Click -= handler;
+                }
+
+                // The field is replaced between unhook and hook. Reversing this order would detach
+                // the handler from the new control instead of the old one.
+                _Button7 = value;
+                if (_Button7 is object)
+                {
+                    _Button7.Click += handler;
+                }
+            }
+        }
+
+        private System.Windows.Forms.Button _Button9;
+
+        internal virtual System.Windows.Forms.Button Button9
+        {
+            get
+            {
+                return _Button9;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                EventHandler handler = Button9_Click;
+                if (_Button9 is object)
+                {
+                    _Button9.Click -= handler;
+                }
+
+                _Button9 = value;
+                if (_Button9 is object)
+                {
+                    _Button9.Click += handler;
+                }
+            }
+        }
+
+        private System.Windows.Forms.Button _Button11;
+
+        internal virtual System.Windows.Forms.Button Button11
+        {
+            get
+            {
+                return _Button11;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                EventHandler handler = Button11_Click;
+                if (_Button11 is object)
+                {
+                    _Button11.Click -= handler;
+                }
+
+                _Button11 = value;
+                if (_Button11 is object)
+                {
+                    _Button11.Click += handler;
+                }
+            }
+        }
+
+        private System.Windows.Forms.Button _Button6;
+
+        internal virtual System.Windows.Forms.Button Button6
+        {
+            get
+            {
+                return _Button6;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                EventHandler handler = Button6_Click;
+                if (_Button6 is object)
+                {
+                    _Button6.Click -= handler;
+                }
+
+                _Button6 = value;
+                if (_Button6 is object)
+                {
+                    _Button6.Click += handler;
+                }
+            }
+        }
+
+        private System.Windows.Forms.Label _Label15;
+
+        internal virtual System.Windows.Forms.Label Label15
+        {
+            get
+            {
+                return _Label15;
+            }
+
+            // Labels raise no handled events, so the setter only stores the reference.
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                _Label15 = value;
+            }
+        }
+
+        private System.Windows.Forms.NumericUpDown _NumericUpDown16;
+
+        internal virtual System.Windows.Forms.NumericUpDown NumericUpDown16
+        {
+            get
+            {
+                return _NumericUpDown16;
+            }
+
+            // This spin box has no handler attached. Its value is read directly when needed.
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                _NumericUpDown16 = value;
+            }
+        }
+
+        private System.Windows.Forms.Label _Label14;
+
+        internal virtual System.Windows.Forms.Label Label14
+        {
+            get
+            {
+                return _Label14;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                _Label14 = value;
+            }
+        }
+
+        private System.Windows.Forms.PictureBox _PictureBox1;
+
+        internal virtual System.Windows.Forms.PictureBox PictureBox1
+        {
+            [DebuggerNonUserCode()]
+            get
+            {
+                return _PictureBox1;
+            }
+
+            // These attributes make the debugger step over this accessor.
+            [MethodImpl(MethodImplOptions.Synchronized), DebuggerNonUserCode()]
+            set
+            {
+                _PictureBox1 = value;
+            }
+        }
+        /// <summary>
+        /// Container for non-control components. Dispose releases it when it is not null.
+        /// </summary>
+        private System.ComponentModel.IContainer components;
+
+        private System.Windows.Forms.Button _Button3;
+
+        internal virtual System.Windows.Forms.Button Button3
+        {
+            get
+            {
+                return _Button3;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                EventHandler handler = Button3_Click;
+                if (_Button3 is object)
+                {
+                    _Button3.Click -= handler;
+                }
+
+                _Button3 = value;
+                if (_Button3 is object)
+                {
+                    _Button3.Click += handler;
+                }
+            }
+        }
+
+        private System.Windows.Forms.GroupBox _GroupBox2;
+
+        internal virtual System.Windows.Forms.GroupBox GroupBox2
+        {
+            get
+            {
+                return _GroupBox2;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                _GroupBox2 = value;
+            }
+        }
+
+        private System.Windows.Forms.Label _Label9;
+
+        internal virtual System.Windows.Forms.Label Label9
+        {
+            get
+            {
+                return _Label9;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                _Label9 = value;
+            }
+        }
+
+        private System.Windows.Forms.NumericUpDown _NumericUpDown5;
+
+        internal virtual System.Windows.Forms.NumericUpDown NumericUpDown5
+        {
+            get
+            {
+                return _NumericUpDown5;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                // Only KeyPress is hooked here. Value changes on this spin box trigger no
+                // recalculation through this property.
+                KeyPressEventHandler handler = NumericUpDown5_KeyPress;
+                if (_NumericUpDown5 is object)
+                {
+                    _NumericUpDown5.KeyPress -= handler;
+                }
+
+                _NumericUpDown5 = value;
+                if (_NumericUpDown5 is object)
+                {
+                    _NumericUpDown5.KeyPress += handler;
+                }
+            }
+        }
+
+        private System.Windows.Forms.Label _Label10;
+
+        internal virtual System.Windows.Forms.Label Label10
+        {
+            get
+            {
+                return _Label10;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                _Label10 = value;
+            }
+        }
+
+        private System.Windows.Forms.TextBox _TextBox3;
+
+        internal virtual System.Windows.Forms.TextBox TextBox3
+        {
+            get
+            {
+                return _TextBox3;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                // KeyPress is hooked so typed characters reach TextBox3_KeyPress before they enter
+                // the box.
+                KeyPressEventHandler handler = TextBox3_KeyPress;
+                if (_TextBox3 is object)
+                {
+                    _TextBox3.KeyPress -= handler;
+                }
+
+                _TextBox3 = value;
+                if (_TextBox3 is object)
+                {
+                    _TextBox3.KeyPress += handler;
+                }
+            }
+        }
+
+        private System.Windows.Forms.GroupBox _GroupBox1;
+
+        internal virtual System.Windows.Forms.GroupBox GroupBox1
+        {
+            get
+            {
+                return _GroupBox1;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                _GroupBox1 = value;
+            }
+        }
+
+        private System.Windows.Forms.Label _Label6;
+
+        internal virtual System.Windows.Forms.Label Label6
+        {
+            get
+            {
+                return _Label6;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                _Label6 = value;
+            }
+        }
+
+        private System.Windows.Forms.NumericUpDown _NumericUpDown4;
+
+        internal virtual System.Windows.Forms.NumericUpDown NumericUpDown4
+        {
+            get
+            {
+                return _NumericUpDown4;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                KeyPressEventHandler handler = NumericUpDown4_KeyPress;
+                if (_NumericUpDown4 is object)
+                {
+                    _NumericUpDown4.KeyPress -= handler;
+                }
+
+                _NumericUpDown4 = value;
+                if (_NumericUpDown4 is object)
+                {
+                    _NumericUpDown4.KeyPress += handler;
+                }
+            }
+        }
+
+        private System.Windows.Forms.Label _Label7;
+
+        internal virtual System.Windows.Forms.Label Label7
+        {
+            get
+            {
+                return _Label7;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                _Label7 = value;
+            }
+        }
+
+        private System.Windows.Forms.TextBox _TextBox2;
+
+        internal virtual System.Windows.Forms.TextBox TextBox2
+        {
+            get
+            {
+                return _TextBox2;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                KeyPressEventHandler handler = TextBox2_KeyPress;
+                if (_TextBox2 is object)
+                {
+                    _TextBox2.KeyPress -= handler;
+                }
+
+                _TextBox2 = value;
+                if (_TextBox2 is object)
+                {
+                    _TextBox2.KeyPress += handler;
+                }
+            }
+        }
+
+        private System.Windows.Forms.Label _Label17;
+
+        internal virtual System.Windows.Forms.Label Label17
+        {
+            get
+            {
+                return _Label17;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                _Label17 = value;
+            }
+        }
+
+        private System.Windows.Forms.Button _Button8;
+
+        internal virtual System.Windows.Forms.Button Button8
+        {
+            get
+            {
+                return _Button8;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                EventHandler handler = Button8_Click;
+                if (_Button8 is object)
+                {
+                    _Button8.Click -= handler;
+                }
+
+                _Button8 = value;
+                if (_Button8 is object)
+                {
+                    _Button8.Click += handler;
+                }
+            }
+        }
+
+        private System.Windows.Forms.Label _Label13;
+
+        internal virtual System.Windows.Forms.Label Label13
+        {
+            get
+            {
+                return _Label13;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                _Label13 = value;
+            }
+        }
+
+        private System.Windows.Forms.NumericUpDown _NumericUpDown6;
+
+        internal virtual System.Windows.Forms.NumericUpDown NumericUpDown6
+        {
+            get
+            {
+                return _NumericUpDown6;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                // This spin box wires two handlers. Both must be unhooked and rehooked together,
+                // or reassignment would leave one attached to the old control.
+                EventHandler handler = NumericUpDown6_ValueChanged;
+                KeyPressEventHandler keyPressEventHandler = NumericUpDown6_KeyPress;
+                if (_NumericUpDown6 is object)
+                {
+                    // Unhooking a delegate that was never added has no effect, so the first
+                    // assignment is safe.
+                    _NumericUpDown6.ValueChanged -= handler;
+                    _NumericUpDown6.KeyPress -= keyPressEventHandler;
+                }
+
+                _NumericUpDown6 = value;
+                if (_NumericUpDown6 is object)
+                {
+                    _NumericUpDown6.ValueChanged += handler;
+                    _NumericUpDown6.KeyPress += keyPressEventHandler;
+                }
+            }
+        }
+
+        private System.Windows.Forms.Label _Label12;
+
+        internal virtual System.Windows.Forms.Label Label12
+        {
+            get
+            {
+                return _Label12;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                _Label12 = value;
+            }
+        }
+
+        private System.Windows.Forms.Label _Label69;
+
+        internal virtual System.Windows.Forms.Label Label69
+        {
+            get
+            {
+                return _Label69;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                _Label69 = value;
+            }
+        }
+
+        private System.Windows.Forms.Label _Label70;
+
+        internal virtual System.Windows.Forms.Label Label70
+        {
+            get
+            {
+                return _Label70;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                _Label70 = value;
+            }
+        }
+
+        private System.Windows.Forms.Button _Button10;
+
+        internal virtual System.Windows.Forms.Button Button10
+        {
+            get
+            {
+                return _Button10;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                EventHandler handler = Button10_Click;
+                if (_Button10 is object)
+                {
+                    _Button10.Click -= handler;
+                }
+
+                _Button10 = value;
+                if (_Button10 is object)
+                {
+                    _Button10.Click += handler;
+                }
+            }
+        }
+
+        private System.Windows.Forms.Label _Label71;
+
+        internal virtual System.Windows.Forms.Label Label71
+        {
+            get
+            {
+                return _Label71;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                _Label71 = value;
+            }
+        }
+
+        private System.Windows.Forms.GroupBox _GroupBox5;
+
+        internal virtual System.Windows.Forms.GroupBox GroupBox5
+        {
+            get
+            {
+                return _GroupBox5;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                _GroupBox5 = value;
+            }
+        }
+
+        private System.Windows.Forms.Label _Label1;
+
+        internal virtual System.Windows.Forms.Label Label1
+        {
+            get
+            {
+                return _Label1;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                _Label1 = value;
+            }
+        }
+
+        private System.Windows.Forms.NumericUpDown _NumericUpDown1;
+
+        internal virtual System.Windows.Forms.NumericUpDown NumericUpDown1
+        {
+            get
+            {
+                return _NumericUpDown1;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                // Only ValueChanged is wired. Edits reach NumericUpDown1_ValueChanged however the
+                // value is set, including from code.
+                EventHandler handler = NumericUpDown1_ValueChanged;
+                if (_NumericUpDown1 is object)
+                {
+                    _NumericUpDown1.ValueChanged -= handler;
+                }
+
+                _NumericUpDown1 = value;
+                if (_NumericUpDown1 is object)
+                {
+                    _NumericUpDown1.ValueChanged += handler;
+                }
+            }
+        }
+
+        private System.Windows.Forms.Label _Label2;
+
+        internal virtual System.Windows.Forms.Label Label2
+        {
+            get
+            {
+                return _Label2;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                _Label2 = value;
+            }
+        }
+
+        private System.Windows.Forms.TextBox _TextBox1;
+
+        internal virtual System.Windows.Forms.TextBox TextBox1
+        {
+            get
+            {
+                return _TextBox1;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                KeyPressEventHandler handler = TextBox1_KeyPress;
+                if (_TextBox1 is object)
+                {
+                    _TextBox1.KeyPress -= handler;
+                }
+
+                _TextBox1 = value;
+                if (_TextBox1 is object)
+                {
+                    _TextBox1.KeyPress += handler;
+                }
+            }
+        }
+
+        private System.Windows.Forms.GroupBox _GroupBox6;
+
+        internal virtual System.Windows.Forms.GroupBox GroupBox6
+        {
+            get
+            {
+                return _GroupBox6;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                _GroupBox6 = value;
+            }
+        }
+
+        private System.Windows.Forms.GroupBox _GroupBox7;
+
+        internal virtual System.Windows.Forms.GroupBox GroupBox7
+        {
+            get
+            {
+                return _GroupBox7;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                _GroupBox7 = value;
+            }
+        }
+
+        private System.Windows.Forms.GroupBox _GroupBox8;
+
+        internal virtual System.Windows.Forms.GroupBox GroupBox8
+        {
+            get
+            {
+                return _GroupBox8;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                _GroupBox8 = value;
+            }
+        }
+
+        private System.Windows.Forms.Button _Button1;
+
+        internal virtual System.Windows.Forms.Button Button1
+        {
+            get
+            {
+                return _Button1;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                EventHandler handler = Button1_Click;
+                if (_Button1 is object)
+                {
+                    _Button1.Click -= handler;
+                }
+
+                _Button1 = value;
+                if (_Button1 is object)
+                {
+                    _Button1.Click += handler;
+                }
+            }
+        }
+
+        private System.Windows.Forms.Button _Button2;
+
+        internal virtual System.Windows.Forms.Button Button2
+        {
+            get
+            {
+                return _Button2;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                EventHandler handler = Button2_Click;
+                if (_Button2 is object)
+                {
+                    _Button2.Click -= handler;
+                }
+
+                _Button2 = value;
+                if (_Button2 is object)
+                {
+                    _Button2.Click += handler;
+                }
+            }
+        }
+
+        private System.Windows.Forms.GroupBox _GroupBox9;
+
+        internal virtual System.Windows.Forms.GroupBox GroupBox9
+        {
+            get
+            {
+                return _GroupBox9;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                _GroupBox9 = value;
+            }
+        }
+
+        private System.Windows.Forms.Label _Label3;
+
+        internal virtual System.Windows.Forms.Label Label3
+        {
+            get
+            {
+                return _Label3;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                _Label3 = value;
+            }
+        }
+
+        private System.Windows.Forms.NumericUpDown _NumericUpDown2;
+
+        internal virtual System.Windows.Forms.NumericUpDown NumericUpDown2
+        {
+            get
+            {
+                return _NumericUpDown2;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                KeyPressEventHandler handler = NumericUpDown2_KeyPress;
+                if (_NumericUpDown2 is object)
+                {
+                    _NumericUpDown2.KeyPress -= handler;
+                }
+
+                _NumericUpDown2 = value;
+                if (_NumericUpDown2 is object)
+                {
+                    _NumericUpDown2.KeyPress += handler;
+                }
+            }
+        }
+
+        private System.Windows.Forms.Label _Label4;
+
+        internal virtual System.Windows.Forms.Label Label4
+        {
+            get
+            {
+                return _Label4;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                _Label4 = value;
+            }
+        }
+
+        private System.Windows.Forms.NumericUpDown _NumericUpDown3;
+
+        internal virtual System.Windows.Forms.NumericUpDown NumericUpDown3
+        {
+            get
+            {
+                return _NumericUpDown3;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                EventHandler handler = NumericUpDown3_ValueChanged;
+                if (_NumericUpDown3 is object)
+                {
+                    _NumericUpDown3.ValueChanged -= handler;
+                }
+
+                _NumericUpDown3 = value;
+                if (_NumericUpDown3 is object)
+                {
+                    _NumericUpDown3.ValueChanged += handler;
+                }
+            }
+        }
+
+        private System.Windows.Forms.GroupBox _GroupBox10;
+
+        internal virtual System.Windows.Forms.GroupBox GroupBox10
+        {
+            get
+            {
+                return _GroupBox10;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                _GroupBox10 = value;
+            }
+        }
+
+        private System.Windows.Forms.Label _Label8;
+
+        internal virtual System.Windows.Forms.Label Label8
+        {
+            get
+            {
+                return _Label8;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                _Label8 = value;
+            }
+        }
+
+        private System.Windows.Forms.NumericUpDown _NumericUpDown10;
+
+        internal virtual System.Windows.Forms.NumericUpDown NumericUpDown10
+        {
+            get
+            {
+                return _NumericUpDown10;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                // Same paired wiring as NumericUpDown6: ValueChanged and KeyPress move together to
+                // the new control.
+                EventHandler handler = NumericUpDown10_ValueChanged;
+                KeyPressEventHandler keyPressEventHandler = NumericUpDown10_KeyPress;
+                if (_NumericUpDown10 is object)
+                {
+                    _NumericUpDown10.ValueChanged -= handler;
+                    _NumericUpDown10.KeyPress -= keyPressEventHandler;
+                }
+
+                _NumericUpDown10 = value;
+                if (_NumericUpDown10 is object)
+                {
+                    _NumericUpDown10.ValueChanged += handler;
+                    _NumericUpDown10.KeyPress += keyPressEventHandler;
+                }
+            }
+        }
+
+        private System.Windows.Forms.TextBox _TextBox4;
+
+        internal virtual System.Windows.Forms.TextBox TextBox4
+        {
+            get
+            {
+                return _TextBox4;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                KeyPressEventHandler handler = TextBox4_KeyPress;
+                if (_TextBox4 is object)
+                {
+                    _TextBox4.KeyPress -= handler;
+                }
+
+                _TextBox4 = value;
+                if (_TextBox4 is object)
+                {
+                    _TextBox4.KeyPress += handler;
+                }
+            }
+        }
+
+        private System.Windows.Forms.Label _Label5;
+
+        internal virtual System.Windows.Forms.Label Label5
+        {
+            get
+            {
+                return _Label5;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                _Label5 = value;
+            }
+        }
+
+        private System.Windows.Forms.Label _Label11;
+
+        internal virtual System.Windows.Forms.Label Label11
+        {
+            get
+            {
+                return _Label11;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                _Label11 = value;
+            }
+        }
+
+        private System.Windows.Forms.TextBox _TextBox5;
+
+        internal virtual System.Windows.Forms.TextBox TextBox5
+        {
+            get
+            {
+                return _TextBox5;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                // No handler is attached, so this text box is display or read-only input as far as
+                // these properties go.
+                _TextBox5 = value;
+            }
+        }
+
+        private System.Windows.Forms.Label _Label18;
+
+        internal virtual System.Windows.Forms.Label Label18
+        {
+            get
+            {
+                return _Label18;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                _Label18 = value;
+            }
+        }
+
+        private System.Windows.Forms.TextBox _TextBox6;
+
+        internal virtual System.Windows.Forms.TextBox TextBox6
+        {
+            get
+            {
+                return _TextBox6;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                _TextBox6 = value;
+            }
+        }
+
+        private System.Windows.Forms.Label _Label20;
+
+        internal virtual System.Windows.Forms.Label Label20
+        {
+            get
+            {
+                return _Label20;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                _Label20 = value;
+            }
+        }
+
+        private System.Windows.Forms.Label _Label23;
+
+        internal virtual System.Windows.Forms.Label Label23
+        {
+            get
+            {
+                return _Label23;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                _Label23 = value;
+            }
+        }
+
+        private System.Windows.Forms.Label _Label24;
+
+        internal virtual System.Windows.Forms.Label Label24
+        {
+            get
+            {
+                return _Label24;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                _Label24 = value;
+            }
+        }
+
+        private System.Windows.Forms.Label _Label25;
+
+        internal virtual System.Windows.Forms.Label Label25
+        {
+            get
+            {
+                return _Label25;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                _Label25 = value;
+            }
+        }
+
+        private System.Windows.Forms.Label _Label19;
+
+        internal virtual System.Windows.Forms.Label Label19
+        {
+            get
+            {
+                return _Label19;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                _Label19 = value;
+            }
+        }
+
+        private System.Windows.Forms.NumericUpDown _NumericUpDown7;
+
+        internal virtual System.Windows.Forms.NumericUpDown NumericUpDown7
+        {
+            get
+            {
+                return _NumericUpDown7;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                EventHandler handler = NumericUpDown7_ValueChanged;
+                if (_NumericUpDown7 is object)
+                {
+                    _NumericUpDown7.ValueChanged -= handler;
+                }
+
+                _NumericUpDown7 = value;
+                if (_NumericUpDown7 is object)
+                {
+                    _NumericUpDown7.ValueChanged += handler;
+                }
+            }
+        }
+
+        private System.Windows.Forms.TextBox _TextBox10;
+
+        internal virtual System.Windows.Forms.TextBox TextBox10
+        {
+            get
+            {
+                return _TextBox10;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                _TextBox10 = value;
+            }
+        }
+
+        private System.Windows.Forms.Label _Label21;
+
+        internal virtual System.Windows.Forms.Label Label21
+        {
+            get
+            {
+                return _Label21;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                _Label21 = value;
+            }
+        }
+
+        private System.Windows.Forms.TextBox _TextBox11;
+
+        internal virtual System.Windows.Forms.TextBox TextBox11
+        {
+            get
+            {
+                return _TextBox11;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                _TextBox11 = value;
+            }
+        }
+
+        private System.Windows.Forms.Label _Label22;
+
+        internal virtual System.Windows.Forms.Label Label22
+        {
+            get
+            {
+                return _Label22;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                _Label22 = value;
+            }
+        }
+
+        private System.Windows.Forms.Label _Label26;
+
+        internal virtual System.Windows.Forms.Label Label26
+        {
+            get
+            {
+                return _Label26;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                _Label26 = value;
+            }
+        }
+
+        private System.Windows.Forms.PictureBox _PictureBox68;
+
+        internal virtual System.Windows.Forms.PictureBox PictureBox68
+        {
+            get
+            {
+                return _PictureBox68;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                _PictureBox68 = value;
+            }
+        }
+
+        private System.Windows.Forms.NumericUpDown _NumericUpDown8;
+
+        internal virtual System.Windows.Forms.NumericUpDown NumericUpDown8
+        {
+            get
+            {
+                return _NumericUpDown8;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                KeyPressEventHandler handler = NumericUpDown8_KeyPress;
+                if (_NumericUpDown8 is object)
+                {
+                    _NumericUpDown8.KeyPress -= handler;
+                }
+
+                _NumericUpDown8 = value;
+                if (_NumericUpDown8 is object)
+                {
+                    _NumericUpDown8.KeyPress += handler;
+                }
+            }
+        }
+
+        private System.Windows.Forms.Label _Label28;
+
+        internal virtual System.Windows.Forms.Label Label28
+        {
+            get
+            {
+                return _Label28;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                _Label28 = value;
+            }
+        }
+
+        private System.Windows.Forms.Label _Label29;
+
+        internal virtual System.Windows.Forms.Label Label29
+        {
+            get
+            {
+                return _Label29;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                _Label29 = value;
+            }
+        }
+
+        private System.Windows.Forms.NumericUpDown _NumericUpDown9;
+
+        internal virtual System.Windows.Forms.NumericUpDown NumericUpDown9
+        {
+            get
+            {
+                return _NumericUpDown9;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                EventHandler handler = NumericUpDown9_ValueChanged;
+                if (_NumericUpDown9 is object)
+                {
+                    _NumericUpDown9.ValueChanged -= handler;
+                }
+
+                _NumericUpDown9 = value;
+                if (_NumericUpDown9 is object)
+                {
+                    _NumericUpDown9.ValueChanged += handler;
+                }
+            }
+        }
+
+        private System.Windows.Forms.Label _Label30;
+
+        internal virtual System.Windows.Forms.Label Label30
+        {
+            get
+            {
+                return _Label30;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                _Label30 = value;
+            }
+        }
+
+        private System.Windows.Forms.NumericUpDown _NumericUpDown11;
+
+        internal virtual System.Windows.Forms.NumericUpDown NumericUpDown11
+        {
+            get
+            {
+                return _NumericUpDown11;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                EventHandler handler = NumericUpDown11_ValueChanged;
+                if (_NumericUpDown11 is object)
+                {
+                    _NumericUpDown11.ValueChanged -= handler;
+                }
+
+                _NumericUpDown11 = value;
+                if (_NumericUpDown11 is object)
+                {
+                    _NumericUpDown11.ValueChanged += handler;
+                }
+            }
+        }
+
+        private System.Windows.Forms.GroupBox _GroupBox4;
+
+        internal virtual System.Windows.Forms.GroupBox GroupBox4
+        {
+            get
+            {
+                return _GroupBox4;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                _GroupBox4 = value;
+            }
+        }
+
+        private System.Windows.Forms.Label _Label31;
+
+        internal virtual System.Windows.Forms.Label Label31
+        {
+            get
+            {
+                return _Label31;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                _Label31 = value;
+            }
+        }
+
+        private System.Windows.Forms.TextBox _TextBox12;
+
+        internal virtual System.Windows.Forms.TextBox TextBox12
+        {
+            get
+            {
+                return _TextBox12;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                _TextBox12 = value;
+            }
+        }
+
+        private System.Windows.Forms.Label _Label32;
+
+        internal virtual System.Windows.Forms.Label Label32
+        {
+            get
+            {
+                return _Label32;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                _Label32 = value;
+            }
+        }
+
+        private System.Windows.Forms.TextBox _TextBox13;
+
+        internal virtual System.Windows.Forms.TextBox TextBox13
+        {
+            get
+            {
+                return _TextBox13;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                _TextBox13 = value;
+            }
+        }
+
+        private System.Windows.Forms.Label _Label274;
+
+        internal virtual System.Windows.Forms.Label Label274
+        {
+            get
+            {
+                return _Label274;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                _Label274 = value;
+            }
+        }
+
+        private System.Windows.Forms.Button _Button437;
+
+        internal virtual System.Windows.Forms.Button Button437
+        {
+            get
+            {
+                return _Button437;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                EventHandler handler = Button437_Click;
+                if (_Button437 is object)
+                {
+                    _Button437.Click -= handler;
+                }
+
+                _Button437 = value;
+                if (_Button437 is object)
+                {
+                    _Button437.Click += handler;
+                }
+            }
+        }
+
+        private System.Windows.Forms.Button _Button436;
+
+        internal virtual System.Windows.Forms.Button Button436
+        {
+            get
+            {
+                return _Button436;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                EventHandler handler = Button436_Click;
+                if (_Button436 is object)
+                {
+                    _Button436.Click -= handler;
+                }
+
+                _Button436 = value;
+                if (_Button436 is object)
+                {
+                    _Button436.Click += handler;
+                }
+            }
+        }
+
+        private System.Windows.Forms.Button _Button435;
+
+        internal virtual System.Windows.Forms.Button Button435
+        {
+            get
+            {
+                return _Button435;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                EventHandler handler = Button435_Click;
+                if (_Button435 is object)
+                {
+                    _Button435.Click -= handler;
+                }
+
+                _Button435 = value;
+                if (_Button435 is object)
+                {
+                    _Button435.Click += handler;
+                }
+            }
+        }
+
+        private System.Windows.Forms.Button _Button434;
+
+        internal virtual System.Windows.Forms.Button Button434
+        {
+            get
+            {
+                return _Button434;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                EventHandler handler = Button434_Click;
+                if (_Button434 is object)
+                {
+                    _Button434.Click -= handler;
+                }
+
+                _Button434 = value;
+                if (_Button434 is object)
+                {
+                    _Button434.Click += handler;
+                }
+            }
+        }
+
+        private System.Windows.Forms.Button _Button433;
+
+        internal virtual System.Windows.Forms.Button Button433
+        {
+            get
+            {
+                return _Button433;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                EventHandler handler = Button433_Click;
+                if (_Button433 is object)
+                {
+                    _Button433.Click -= handler;
+                }
+
+                _Button433 = value;
+                if (_Button433 is object)
+                {
+                    _Button433.Click += handler;
+                }
+            }
+        }
+
+        private System.Windows.Forms.GroupBox _GroupBox3;
+
+        internal virtual System.Windows.Forms.GroupBox GroupBox3
+        {
+            get
+            {
+                return _GroupBox3;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                _GroupBox3 = value;
+            }
+        }
+
+        private System.Windows.Forms.TextBox _TextBox14;
+
+        internal virtual System.Windows.Forms.TextBox TextBox14
+        {
+            get
+            {
+                return _TextBox14;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                _TextBox14 = value;
+            }
+        }
+
+        private System.Windows.Forms.Label _Label27;
+
+        internal virtual System.Windows.Forms.Label Label27
+        {
+            get
+            {
+                return _Label27;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                _Label27 = value;
+            }
+        }
+
+        private System.Windows.Forms.Label _Label33;
+
+        internal virtual System.Windows.Forms.Label Label33
+        {
+            get
+            {
+                return _Label33;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                _Label33 = value;
+            }
+        }
+
+        private System.Windows.Forms.TextBox _TextBox15;
+
+        internal virtual System.Windows.Forms.TextBox TextBox15
+        {
+            get
+            {
+                return _TextBox15;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                _TextBox15 = value;
+            }
+        }
+
+        private System.Windows.Forms.GroupBox _GroupBox11;
+
+        internal virtual System.Windows.Forms.GroupBox GroupBox11
+        {
+            get
+            {
+                return _GroupBox11;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                _GroupBox11 = value;
+            }
+        }
+
+        private System.Windows.Forms.Label _Label34;
+
+        internal virtual System.Windows.Forms.Label Label34
+        {
+            get
+            {
+                return _Label34;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                _Label34 = value;
+            }
+        }
+
+        private System.Windows.Forms.NumericUpDown _NumericUpDown12;
+
+        internal virtual System.Windows.Forms.NumericUpDown NumericUpDown12
+        {
+            get
+            {
+                return _NumericUpDown12;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                EventHandler handler = NumericUpDown12_ValueChanged;
+                // Paired ValueChanged and KeyPress wiring. Keep the two lines in each block in
+                // step when editing.
+                KeyPressEventHandler keyPressEventHandler = NumericUpDown12_KeyPress;
+                if (_NumericUpDown12 is object)
+                {
+                    _NumericUpDown12.ValueChanged -= handler;
+                    _NumericUpDown12.KeyPress -= keyPressEventHandler;
+                }
+
+                _NumericUpDown12 = value;
+                if (_NumericUpDown12 is object)
+                {
+                    _NumericUpDown12.ValueChanged += handler;
+                    _NumericUpDown12.KeyPress += keyPressEventHandler;
+                }
+            }
+        }
+
+        private System.Windows.Forms.Label _Label35;
+
+        internal virtual System.Windows.Forms.Label Label35
+        {
+            get
+            {
+                return _Label35;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                _Label35 = value;
+            }
+        }
+
+        private System.Windows.Forms.TextBox _TextBox16;
+
+        internal virtual System.Windows.Forms.TextBox TextBox16
+        {
+            get
+            {
+                return _TextBox16;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                KeyPressEventHandler handler = TextBox16_KeyPress;
+                if (_TextBox16 is object)
+                {
+                    _TextBox16.KeyPress -= handler;
+                }
+
+                _TextBox16 = value;
+                if (_TextBox16 is object)
+                {
+                    _TextBox16.KeyPress += handler;
+                }
+            }
+        }
+
+        private System.Windows.Forms.Label _Label37;
+
+        internal virtual System.Windows.Forms.Label Label37
+        {
+            get
+            {
+                return _Label37;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                _Label37 = value;
+            }
+        }
+
+        private System.Windows.Forms.TextBox _TextBox18;
+
+        internal virtual System.Windows.Forms.TextBox TextBox18
+        {
+            get
+            {
+                return _TextBox18;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                KeyPressEventHandler handler = TextBox18_KeyPress;
+                if (_TextBox18 is object)
+                {
+                    _TextBox18.KeyPress -= handler;
+                }
+
+                _TextBox18 = value;
+                if (_TextBox18 is object)
+                {
+                    _TextBox18.KeyPress += handler;
+                }
+            }
+        }
+
+        private System.Windows.Forms.Label _Label38;
+
+        internal virtual System.Windows.Forms.Label Label38
+        {
+            get
+            {
+                return _Label38;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                _Label38 = value;
+            }
+        }
+
+        private System.Windows.Forms.TextBox _TextBox19;
+
+        internal virtual System.Windows.Forms.TextBox TextBox19
+        {
+            get
+            {
+                return _TextBox19;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                KeyPressEventHandler handler = TextBox19_KeyPress;
+                if (_TextBox19 is object)
+                {
+                    _TextBox19.KeyPress -= handler;
+                }
+
+                _TextBox19 = value;
+                if (_TextBox19 is object)
+                {
+                    _TextBox19.KeyPress += handler;
+                }
+            }
+        }
+
+        private System.Windows.Forms.Label _Label39;
+
+        internal virtual System.Windows.Forms.Label Label39
+        {
+            get
+            {
+                return _Label39;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                _Label39 = value;
+            }
+        }
+
+        private System.Windows.Forms.NumericUpDown _NumericUpDown13;
+
+        internal virtual System.Windows.Forms.NumericUpDown NumericUpDown13
+        {
+            get
+            {
+                return _NumericUpDown13;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                EventHandler handler = NumericUpDown13_ValueChanged;
+                if (_NumericUpDown13 is object)
+                {
+                    _NumericUpDown13.ValueChanged -= handler;
+                }
+
+                _NumericUpDown13 = value;
+                if (_NumericUpDown13 is object)
+                {
+                    _NumericUpDown13.ValueChanged += handler;
+                }
+            }
+        }
+
+        private System.Windows.Forms.Label _Label36;
+
+        internal virtual System.Windows.Forms.Label Label36
+        {
+            get
+            {
+                return _Label36;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                _Label36 = value;
+            }
+        }
+
+        private System.Windows.Forms.NumericUpDown _NumericUpDown14;
+
+        internal virtual System.Windows.Forms.NumericUpDown NumericUpDown14
+        {
+            get
+            {
+                return _NumericUpDown14;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                EventHandler handler = NumericUpDown14_ValueChanged;
+                // Paired ValueChanged and KeyPress wiring, matching NumericUpDown6, 10 and 12.
+                KeyPressEventHandler keyPressEventHandler = NumericUpDown14_KeyPress;
+                if (_NumericUpDown14 is object)
+                {
+                    _NumericUpDown14.ValueChanged -= handler;
+                    _NumericUpDown14.KeyPress -= keyPressEventHandler;
+                }
+
+                _NumericUpDown14 = value;
+                if (_NumericUpDown14 is object)
+                {
+                    _NumericUpDown14.ValueChanged += handler;
+                    _NumericUpDown14.KeyPress += keyPressEventHandler;
+                }
+            }
+        }
+
+        private System.Windows.Forms.Label _Label40;
+
+        internal virtual System.Windows.Forms.Label Label40
+        {
+            get
+            {
+                return _Label40;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                _Label40 = value;
+            }
+        }
+
+        private System.Windows.Forms.TextBox _TextBox17;
+
+        internal virtual System.Windows.Forms.TextBox TextBox17
+        {
+            get
+            {
+                return _TextBox17;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                _TextBox17 = value;
+            }
+        }
+
+        private System.Windows.Forms.Label _Label41;
+
+        internal virtual System.Windows.Forms.Label Label41
+        {
+            get
+            {
+                return _Label41;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                _Label41 = value;
+            }
+        }
+
+        private System.Windows.Forms.TextBox _TextBox20;
+
+        internal virtual System.Windows.Forms.TextBox TextBox20
+        {
+            get
+            {
+                return _TextBox20;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                KeyPressEventHandler handler = TextBox20_KeyPress;
+                if (_TextBox20 is object)
+                {
+                    _TextBox20.KeyPress -= handler;
+                }
+
+                _TextBox20 = value;
+                if (_TextBox20 is object)
+                {
+                    _TextBox20.KeyPress += handler;
+                }
+            }
+        }
+
+        private System.Windows.Forms.CheckBox _CheckBox1;
+
+        internal virtual System.Windows.Forms.CheckBox CheckBox1
+        {
+            get
+            {
+                return _CheckBox1;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                // CheckedChanged fires on every toggle, including one made from code. Setting
+                // Checked inside the handler re-enters it.
+                EventHandler handler = CheckBox1_CheckedChanged;
+                if (_CheckBox1 is object)
+                {
+                    _CheckBox1.CheckedChanged -= handler;
+                }
+
+                _CheckBox1 = value;
+                if (_CheckBox1 is object)
+                {
+                    _CheckBox1.CheckedChanged += handler;
+                }
+            }
+        }
+
+        private System.Windows.Forms.Label _Label42;
+
+        internal virtual System.Windows.Forms.Label Label42
+        {
+            get
+            {
+                return _Label42;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                _Label42 = value;
+            }
+        }
+
+        private System.Windows.Forms.CheckBox _CheckBox2;
+
+        internal virtual System.Windows.Forms.CheckBox CheckBox2
+        {
+            get
+            {
+                return _CheckBox2;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                // Same CheckedChanged wiring as CheckBox1, with its own handler.
+                EventHandler handler = CheckBox2_CheckedChanged;
+                if (_CheckBox2 is object)
+                {
+                    _CheckBox2.CheckedChanged -= handler;
+                }
+
+                _CheckBox2 = value;
+                if (_CheckBox2 is object)
+                {
+                    _CheckBox2.CheckedChanged += handler;
+                }
+            }
+        }
+
+        private System.Windows.Forms.NumericUpDown _NumericUpDown15;
+
+        internal virtual System.Windows.Forms.NumericUpDown NumericUpDown15
+        {
+            get
+            {
+                return _NumericUpDown15;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                EventHandler handler = NumericUpDown15_ValueChanged;
+                if (_NumericUpDown15 is object)
+                {
+                    _NumericUpDown15.ValueChanged -= handler;
+                }
+
+                _NumericUpDown15 = value;
+                if (_NumericUpDown15 is object)
+                {
+                    _NumericUpDown15.ValueChanged += handler;
+                }
+            }
+        }
+
+        private System.Windows.Forms.CheckBox _CheckBox3;
+
+        internal virtual System.Windows.Forms.CheckBox CheckBox3
+        {
+            get
+            {
+                return _CheckBox3;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                // Same CheckedChanged wiring as CheckBox1, with its own handler.
+                EventHandler handler = CheckBox3_CheckedChanged;
+                if (_CheckBox3 is object)
+                {
+                    _CheckBox3.CheckedChanged -= handler;
+                }
+
+                _CheckBox3 = value;
+                if (_CheckBox3 is object)
+                {
+                    _CheckBox3.CheckedChanged += handler;
+                }
+            }
+        }
+
+        private System.Windows.Forms.Label _Label43;
+
+        internal virtual System.Windows.Forms.Label Label43
+        {
+            get
+            {
+                return _Label43;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                _Label43 = value;
+            }
+        }
+
+        private System.Windows.Forms.Button _Button431;
+
+        internal virtual System.Windows.Forms.Button Button431
+        {
+            get
+            {
+                return _Button431;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                EventHandler handler = Button431_Click;
+                if (_Button431 is object)
+                {
+                    _Button431.Click -= handler;
+                }
+
+                _Button431 = value;
+                if (_Button431 is object)
+                {
+                    _Button431.Click += handler;
+                }
+            }
+        }
+
+        private System.Windows.Forms.Button _Button4;
+
+        internal virtual System.Windows.Forms.Button Button4
+        {
+            get
+            {
+                return _Button4;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                EventHandler handler = Button4_Click;
+                if (_Button4 is object)
+                {
+                    _Button4.Click -= handler;
+                }
+
+                _Button4 = value;
+                if (_Button4 is object)
+                {
+                    _Button4.Click += handler;
+                }
+            }
+        }
+
+        private System.Windows.Forms.Label _Label44;
+
+        internal virtual System.Windows.Forms.Label Label44
+        {
+            get
+            {
+                return _Label44;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                _Label44 = value;
+            }
+        }
+
+        private System.Windows.Forms.Label _Label45;
+
+        internal virtual System.Windows.Forms.Label Label45
+        {
+            get
+            {
+                return _Label45;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                _Label45 = value;
+            }
+        }
+
+        private System.Windows.Forms.Button _Button5;
+
+        internal virtual System.Windows.Forms.Button Button5
+        {
+            get
+            {
+                return _Button5;
+            }
+
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            set
+            {
+                EventHandler handler = Button5_Click;
+                if (_Button5 is object)
+                {
+                    _Button5.Click -= handler;
+                }
+
+                _Button5 = value;
+                if (_Button5 is object)
+                {
+                    _Button5.Click += handler;
+                }
+            }
+        }
+        #endregion
+    }
+}
