@@ -740,410 +740,63 @@ namespace DravaVia
 
         private System.Windows.Forms.Button _Button10;
 
-        internal virtual System.Windows.Forms.Button Button10
-        {
-            get
-            {
-                return _Button10;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                EventHandler handler = Button10_Click;
-                if (_Button10 is object)
-                {
-                    _Button10.Click -= handler;
-                }
-
-                _Button10 = value;
-                if (_Button10 is object)
-                {
-                    _Button10.Click += handler;
-                }
-            }
-        }
 
         private System.Windows.Forms.Label _Label71;
 
-        internal virtual System.Windows.Forms.Label Label71
-        {
-            get
-            {
-                return _Label71;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                _Label71 = value;
-            }
-        }
 
         private System.Windows.Forms.GroupBox _GroupBox5;
 
-        internal virtual System.Windows.Forms.GroupBox GroupBox5
-        {
-            get
-            {
-                return _GroupBox5;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                _GroupBox5 = value;
-            }
-        }
 
         private System.Windows.Forms.Label _Label1;
 
-        internal virtual System.Windows.Forms.Label Label1
-        {
-            get
-            {
-                return _Label1;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                _Label1 = value;
-            }
-        }
 
         private System.Windows.Forms.NumericUpDown _NumericUpDown1;
 
-        internal virtual System.Windows.Forms.NumericUpDown NumericUpDown1
-        {
-            get
-            {
-                return _NumericUpDown1;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                // Only ValueChanged is wired. Edits reach NumericUpDown1_ValueChanged however the
-                // value is set, including from code.
-                EventHandler handler = NumericUpDown1_ValueChanged;
-                if (_NumericUpDown1 is object)
-                {
-                    _NumericUpDown1.ValueChanged -= handler;
-                }
-
-                _NumericUpDown1 = value;
-                if (_NumericUpDown1 is object)
-                {
-                    _NumericUpDown1.ValueChanged += handler;
-                }
-            }
-        }
 
         private System.Windows.Forms.Label _Label2;
 
-        internal virtual System.Windows.Forms.Label Label2
-        {
-            get
-            {
-                return _Label2;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                _Label2 = value;
-            }
-        }
 
         private System.Windows.Forms.TextBox _TextBox1;
 
-        internal virtual System.Windows.Forms.TextBox TextBox1
-        {
-            get
-            {
-                return _TextBox1;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                KeyPressEventHandler handler = TextBox1_KeyPress;
-                if (_TextBox1 is object)
-                {
-                    _TextBox1.KeyPress -= handler;
-                }
-
-                _TextBox1 = value;
-                if (_TextBox1 is object)
-                {
-                    _TextBox1.KeyPress += handler;
-                }
-            }
-        }
 
         private System.Windows.Forms.GroupBox _GroupBox6;
 
-        internal virtual System.Windows.Forms.GroupBox GroupBox6
-        {
-            get
-            {
-                return _GroupBox6;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                _GroupBox6 = value;
-            }
-        }
 
         private System.Windows.Forms.GroupBox _GroupBox7;
 
-        internal virtual System.Windows.Forms.GroupBox GroupBox7
-        {
-            get
-            {
-                return _GroupBox7;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                _GroupBox7 = value;
-            }
-        }
 
         private System.Windows.Forms.GroupBox _GroupBox8;
 
-        internal virtual System.Windows.Forms.GroupBox GroupBox8
-        {
-            get
-            {
-                return _GroupBox8;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                _GroupBox8 = value;
-            }
-        }
 
         private System.Windows.Forms.Button _Button1;
 
-        internal virtual System.Windows.Forms.Button Button1
-        {
-            get
-            {
-                return _Button1;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                EventHandler handler = Button1_Click;
-                if (_Button1 is object)
-                {
-                    _Button1.Click -= handler;
-                }
-
-                _Button1 = value;
-                if (_Button1 is object)
-                {
-                    _Button1.Click += handler;
-                }
-            }
-        }
 
         private System.Windows.Forms.Button _Button2;
 
-        internal virtual System.Windows.Forms.Button Button2
-        {
-            get
-            {
-                return _Button2;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                EventHandler handler = Button2_Click;
-                if (_Button2 is object)
-                {
-                    _Button2.Click -= handler;
-                }
-
-                _Button2 = value;
-                if (_Button2 is object)
-                {
-                    _Button2.Click += handler;
-                }
-            }
-        }
 
         private System.Windows.Forms.GroupBox _GroupBox9;
 
-        internal virtual System.Windows.Forms.GroupBox GroupBox9
-        {
-            get
-            {
-                return _GroupBox9;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                _GroupBox9 = value;
-            }
-        }
 
         private System.Windows.Forms.Label _Label3;
 
-        internal virtual System.Windows.Forms.Label Label3
-        {
-            get
-            {
-                return _Label3;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                _Label3 = value;
-            }
-        }
 
         private System.Windows.Forms.NumericUpDown _NumericUpDown2;
 
-        internal virtual System.Windows.Forms.NumericUpDown NumericUpDown2
-        {
-            get
-            {
-                return _NumericUpDown2;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                KeyPressEventHandler handler = NumericUpDown2_KeyPress;
-                if (_NumericUpDown2 is object)
-                {
-                    _NumericUpDown2.KeyPress -= handler;
-                }
-
-                _NumericUpDown2 = value;
-                if (_NumericUpDown2 is object)
-                {
-                    _NumericUpDown2.KeyPress += handler;
-                }
-            }
-        }
 
         private System.Windows.Forms.Label _Label4;
 
-        internal virtual System.Windows.Forms.Label Label4
-        {
-            get
-            {
-                return _Label4;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                _Label4 = value;
-            }
-        }
 
         private System.Windows.Forms.NumericUpDown _NumericUpDown3;
 
-        internal virtual System.Windows.Forms.NumericUpDown NumericUpDown3
-        {
-            get
-            {
-                return _NumericUpDown3;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                EventHandler handler = NumericUpDown3_ValueChanged;
-                if (_NumericUpDown3 is object)
-                {
-                    _NumericUpDown3.ValueChanged -= handler;
-                }
-
-                _NumericUpDown3 = value;
-                if (_NumericUpDown3 is object)
-                {
-                    _NumericUpDown3.ValueChanged += handler;
-                }
-            }
-        }
 
         private System.Windows.Forms.GroupBox _GroupBox10;
 
-        internal virtual System.Windows.Forms.GroupBox GroupBox10
-        {
-            get
-            {
-                return _GroupBox10;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                _GroupBox10 = value;
-            }
-        }
 
         private System.Windows.Forms.Label _Label8;
 
-        internal virtual System.Windows.Forms.Label Label8
-        {
-            get
-            {
-                return _Label8;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                _Label8 = value;
-            }
-        }
 
         private System.Windows.Forms.NumericUpDown _NumericUpDown10;
 
-        internal virtual System.Windows.Forms.NumericUpDown NumericUpDown10
-        {
-            get
-            {
-                return _NumericUpDown10;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                // Same paired wiring as NumericUpDown6: ValueChanged and KeyPress move together to
-                // the new control.
-                EventHandler handler = NumericUpDown10_ValueChanged;
-                KeyPressEventHandler keyPressEventHandler = NumericUpDown10_KeyPress;
-                if (_NumericUpDown10 is object)
-                {
-                    _NumericUpDown10.ValueChanged -= handler;
-                    _NumericUpDown10.KeyPress -= keyPressEventHandler;
-                }
-
-                _NumericUpDown10 = value;
-                if (_NumericUpDown10 is object)
-                {
-                    _NumericUpDown10.ValueChanged += handler;
-                    _NumericUpDown10.KeyPress += keyPressEventHandler;
-                }
-            }
-        }
 
         private System.Windows.Forms.TextBox _TextBox4;
 
@@ -1173,798 +826,132 @@ namespace DravaVia
 
         private System.Windows.Forms.Label _Label5;
 
-        internal virtual System.Windows.Forms.Label Label5
-        {
-            get
-            {
-                return _Label5;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                _Label5 = value;
-            }
-        }
 
         private System.Windows.Forms.Label _Label11;
 
-        internal virtual System.Windows.Forms.Label Label11
-        {
-            get
-            {
-                return _Label11;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                _Label11 = value;
-            }
-        }
 
         private System.Windows.Forms.TextBox _TextBox5;
 
-        internal virtual System.Windows.Forms.TextBox TextBox5
-        {
-            get
-            {
-                return _TextBox5;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                // No handler is attached, so this text box is display or read-only input as far as
-                // these properties go.
-                _TextBox5 = value;
-            }
-        }
 
         private System.Windows.Forms.Label _Label18;
 
-        internal virtual System.Windows.Forms.Label Label18
-        {
-            get
-            {
-                return _Label18;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                _Label18 = value;
-            }
-        }
 
         private System.Windows.Forms.TextBox _TextBox6;
 
-        internal virtual System.Windows.Forms.TextBox TextBox6
-        {
-            get
-            {
-                return _TextBox6;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                _TextBox6 = value;
-            }
-        }
 
         private System.Windows.Forms.Label _Label20;
 
-        internal virtual System.Windows.Forms.Label Label20
-        {
-            get
-            {
-                return _Label20;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                _Label20 = value;
-            }
-        }
 
         private System.Windows.Forms.Label _Label23;
 
-        internal virtual System.Windows.Forms.Label Label23
-        {
-            get
-            {
-                return _Label23;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                _Label23 = value;
-            }
-        }
 
         private System.Windows.Forms.Label _Label24;
 
-        internal virtual System.Windows.Forms.Label Label24
-        {
-            get
-            {
-                return _Label24;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                _Label24 = value;
-            }
-        }
 
         private System.Windows.Forms.Label _Label25;
 
-        internal virtual System.Windows.Forms.Label Label25
-        {
-            get
-            {
-                return _Label25;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                _Label25 = value;
-            }
-        }
 
         private System.Windows.Forms.Label _Label19;
 
-        internal virtual System.Windows.Forms.Label Label19
-        {
-            get
-            {
-                return _Label19;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                _Label19 = value;
-            }
-        }
 
         private System.Windows.Forms.NumericUpDown _NumericUpDown7;
 
-        internal virtual System.Windows.Forms.NumericUpDown NumericUpDown7
-        {
-            get
-            {
-                return _NumericUpDown7;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                EventHandler handler = NumericUpDown7_ValueChanged;
-                if (_NumericUpDown7 is object)
-                {
-                    _NumericUpDown7.ValueChanged -= handler;
-                }
-
-                _NumericUpDown7 = value;
-                if (_NumericUpDown7 is object)
-                {
-                    _NumericUpDown7.ValueChanged += handler;
-                }
-            }
-        }
 
         private System.Windows.Forms.TextBox _TextBox10;
 
-        internal virtual System.Windows.Forms.TextBox TextBox10
-        {
-            get
-            {
-                return _TextBox10;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                _TextBox10 = value;
-            }
-        }
 
         private System.Windows.Forms.Label _Label21;
 
-        internal virtual System.Windows.Forms.Label Label21
-        {
-            get
-            {
-                return _Label21;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                _Label21 = value;
-            }
-        }
 
         private System.Windows.Forms.TextBox _TextBox11;
 
-        internal virtual System.Windows.Forms.TextBox TextBox11
-        {
-            get
-            {
-                return _TextBox11;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                _TextBox11 = value;
-            }
-        }
 
         private System.Windows.Forms.Label _Label22;
 
-        internal virtual System.Windows.Forms.Label Label22
-        {
-            get
-            {
-                return _Label22;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                _Label22 = value;
-            }
-        }
 
         private System.Windows.Forms.Label _Label26;
 
-        internal virtual System.Windows.Forms.Label Label26
-        {
-            get
-            {
-                return _Label26;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                _Label26 = value;
-            }
-        }
 
         private System.Windows.Forms.PictureBox _PictureBox68;
 
-        internal virtual System.Windows.Forms.PictureBox PictureBox68
-        {
-            get
-            {
-                return _PictureBox68;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                _PictureBox68 = value;
-            }
-        }
 
         private System.Windows.Forms.NumericUpDown _NumericUpDown8;
 
-        internal virtual System.Windows.Forms.NumericUpDown NumericUpDown8
-        {
-            get
-            {
-                return _NumericUpDown8;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                KeyPressEventHandler handler = NumericUpDown8_KeyPress;
-                if (_NumericUpDown8 is object)
-                {
-                    _NumericUpDown8.KeyPress -= handler;
-                }
-
-                _NumericUpDown8 = value;
-                if (_NumericUpDown8 is object)
-                {
-                    _NumericUpDown8.KeyPress += handler;
-                }
-            }
-        }
 
         private System.Windows.Forms.Label _Label28;
 
-        internal virtual System.Windows.Forms.Label Label28
-        {
-            get
-            {
-                return _Label28;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                _Label28 = value;
-            }
-        }
 
         private System.Windows.Forms.Label _Label29;
 
-        internal virtual System.Windows.Forms.Label Label29
-        {
-            get
-            {
-                return _Label29;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                _Label29 = value;
-            }
-        }
 
         private System.Windows.Forms.NumericUpDown _NumericUpDown9;
 
-        internal virtual System.Windows.Forms.NumericUpDown NumericUpDown9
-        {
-            get
-            {
-                return _NumericUpDown9;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                EventHandler handler = NumericUpDown9_ValueChanged;
-                if (_NumericUpDown9 is object)
-                {
-                    _NumericUpDown9.ValueChanged -= handler;
-                }
-
-                _NumericUpDown9 = value;
-                if (_NumericUpDown9 is object)
-                {
-                    _NumericUpDown9.ValueChanged += handler;
-                }
-            }
-        }
 
         private System.Windows.Forms.Label _Label30;
 
-        internal virtual System.Windows.Forms.Label Label30
-        {
-            get
-            {
-                return _Label30;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                _Label30 = value;
-            }
-        }
 
         private System.Windows.Forms.NumericUpDown _NumericUpDown11;
 
-        internal virtual System.Windows.Forms.NumericUpDown NumericUpDown11
-        {
-            get
-            {
-                return _NumericUpDown11;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                EventHandler handler = NumericUpDown11_ValueChanged;
-                if (_NumericUpDown11 is object)
-                {
-                    _NumericUpDown11.ValueChanged -= handler;
-                }
-
-                _NumericUpDown11 = value;
-                if (_NumericUpDown11 is object)
-                {
-                    _NumericUpDown11.ValueChanged += handler;
-                }
-            }
-        }
 
         private System.Windows.Forms.GroupBox _GroupBox4;
 
-        internal virtual System.Windows.Forms.GroupBox GroupBox4
-        {
-            get
-            {
-                return _GroupBox4;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                _GroupBox4 = value;
-            }
-        }
 
         private System.Windows.Forms.Label _Label31;
 
-        internal virtual System.Windows.Forms.Label Label31
-        {
-            get
-            {
-                return _Label31;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                _Label31 = value;
-            }
-        }
 
         private System.Windows.Forms.TextBox _TextBox12;
 
-        internal virtual System.Windows.Forms.TextBox TextBox12
-        {
-            get
-            {
-                return _TextBox12;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                _TextBox12 = value;
-            }
-        }
 
         private System.Windows.Forms.Label _Label32;
 
-        internal virtual System.Windows.Forms.Label Label32
-        {
-            get
-            {
-                return _Label32;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                _Label32 = value;
-            }
-        }
 
         private System.Windows.Forms.TextBox _TextBox13;
 
-        internal virtual System.Windows.Forms.TextBox TextBox13
-        {
-            get
-            {
-                return _TextBox13;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                _TextBox13 = value;
-            }
-        }
 
         private System.Windows.Forms.Label _Label274;
 
-        internal virtual System.Windows.Forms.Label Label274
-        {
-            get
-            {
-                return _Label274;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                _Label274 = value;
-            }
-        }
 
         private System.Windows.Forms.Button _Button437;
 
-        internal virtual System.Windows.Forms.Button Button437
-        {
-            get
-            {
-                return _Button437;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                EventHandler handler = Button437_Click;
-                if (_Button437 is object)
-                {
-                    _Button437.Click -= handler;
-                }
-
-                _Button437 = value;
-                if (_Button437 is object)
-                {
-                    _Button437.Click += handler;
-                }
-            }
-        }
 
         private System.Windows.Forms.Button _Button436;
 
-        internal virtual System.Windows.Forms.Button Button436
-        {
-            get
-            {
-                return _Button436;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                EventHandler handler = Button436_Click;
-                if (_Button436 is object)
-                {
-                    _Button436.Click -= handler;
-                }
-
-                _Button436 = value;
-                if (_Button436 is object)
-                {
-                    _Button436.Click += handler;
-                }
-            }
-        }
 
         private System.Windows.Forms.Button _Button435;
 
-        internal virtual System.Windows.Forms.Button Button435
-        {
-            get
-            {
-                return _Button435;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                EventHandler handler = Button435_Click;
-                if (_Button435 is object)
-                {
-                    _Button435.Click -= handler;
-                }
-
-                _Button435 = value;
-                if (_Button435 is object)
-                {
-                    _Button435.Click += handler;
-                }
-            }
-        }
 
         private System.Windows.Forms.Button _Button434;
 
-        internal virtual System.Windows.Forms.Button Button434
-        {
-            get
-            {
-                return _Button434;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                EventHandler handler = Button434_Click;
-                if (_Button434 is object)
-                {
-                    _Button434.Click -= handler;
-                }
-
-                _Button434 = value;
-                if (_Button434 is object)
-                {
-                    _Button434.Click += handler;
-                }
-            }
-        }
 
         private System.Windows.Forms.Button _Button433;
 
-        internal virtual System.Windows.Forms.Button Button433
-        {
-            get
-            {
-                return _Button433;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                EventHandler handler = Button433_Click;
-                if (_Button433 is object)
-                {
-                    _Button433.Click -= handler;
-                }
-
-                _Button433 = value;
-                if (_Button433 is object)
-                {
-                    _Button433.Click += handler;
-                }
-            }
-        }
 
         private System.Windows.Forms.GroupBox _GroupBox3;
 
-        internal virtual System.Windows.Forms.GroupBox GroupBox3
-        {
-            get
-            {
-                return _GroupBox3;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                _GroupBox3 = value;
-            }
-        }
 
         private System.Windows.Forms.TextBox _TextBox14;
 
-        internal virtual System.Windows.Forms.TextBox TextBox14
-        {
-            get
-            {
-                return _TextBox14;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                _TextBox14 = value;
-            }
-        }
 
         private System.Windows.Forms.Label _Label27;
 
-        internal virtual System.Windows.Forms.Label Label27
-        {
-            get
-            {
-                return _Label27;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                _Label27 = value;
-            }
-        }
 
         private System.Windows.Forms.Label _Label33;
 
-        internal virtual System.Windows.Forms.Label Label33
-        {
-            get
-            {
-                return _Label33;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                _Label33 = value;
-            }
-        }
 
         private System.Windows.Forms.TextBox _TextBox15;
 
-        internal virtual System.Windows.Forms.TextBox TextBox15
-        {
-            get
-            {
-                return _TextBox15;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                _TextBox15 = value;
-            }
-        }
 
         private System.Windows.Forms.GroupBox _GroupBox11;
 
-        internal virtual System.Windows.Forms.GroupBox GroupBox11
-        {
-            get
-            {
-                return _GroupBox11;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                _GroupBox11 = value;
-            }
-        }
 
         private System.Windows.Forms.Label _Label34;
 
-        internal virtual System.Windows.Forms.Label Label34
-        {
-            get
-            {
-                return _Label34;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                _Label34 = value;
-            }
-        }
 
         private System.Windows.Forms.NumericUpDown _NumericUpDown12;
 
-        internal virtual System.Windows.Forms.NumericUpDown NumericUpDown12
-        {
-            get
-            {
-                return _NumericUpDown12;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                EventHandler handler = NumericUpDown12_ValueChanged;
-                // Paired ValueChanged and KeyPress wiring. Keep the two lines in each block in
-                // step when editing.
-                KeyPressEventHandler keyPressEventHandler = NumericUpDown12_KeyPress;
-                if (_NumericUpDown12 is object)
-                {
-                    _NumericUpDown12.ValueChanged -= handler;
-                    _NumericUpDown12.KeyPress -= keyPressEventHandler;
-                }
-
-                _NumericUpDown12 = value;
-                if (_NumericUpDown12 is object)
-                {
-                    _NumericUpDown12.ValueChanged += handler;
-                    _NumericUpDown12.KeyPress += keyPressEventHandler;
-                }
-            }
-        }
 
         private System.Windows.Forms.Label _Label35;
 
-        internal virtual System.Windows.Forms.Label Label35
-        {
-            get
-            {
-                return _Label35;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                _Label35 = value;
-            }
-        }
 
         private System.Windows.Forms.TextBox _TextBox16;
 
@@ -1994,19 +981,6 @@ namespace DravaVia
 
         private System.Windows.Forms.Label _Label37;
 
-        internal virtual System.Windows.Forms.Label Label37
-        {
-            get
-            {
-                return _Label37;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                _Label37 = value;
-            }
-        }
 
         private System.Windows.Forms.TextBox _TextBox18;
 
@@ -2036,21 +1010,7 @@ namespace DravaVia
 
         private System.Windows.Forms.Label _Label38;
 
-        internal virtual System.Windows.Forms.Label Label38
-        {
-            get
-            {
-                return _Label38;
-            }
 
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                _Label38 = value;
-            }
-        }
-
-        private System.Windows.Forms.TextBox _TextBox19;
 
         internal virtual System.Windows.Forms.TextBox TextBox19
         {
@@ -2076,143 +1036,20 @@ namespace DravaVia
             }
         }
 
-        private System.Windows.Forms.Label _Label39;
 
-        internal virtual System.Windows.Forms.Label Label39
-        {
-            get
-            {
-                return _Label39;
-            }
 
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                _Label39 = value;
-            }
-        }
 
-        private System.Windows.Forms.NumericUpDown _NumericUpDown13;
 
-        internal virtual System.Windows.Forms.NumericUpDown NumericUpDown13
-        {
-            get
-            {
-                return _NumericUpDown13;
-            }
 
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                EventHandler handler = NumericUpDown13_ValueChanged;
-                if (_NumericUpDown13 is object)
-                {
-                    _NumericUpDown13.ValueChanged -= handler;
-                }
 
-                _NumericUpDown13 = value;
-                if (_NumericUpDown13 is object)
-                {
-                    _NumericUpDown13.ValueChanged += handler;
-                }
-            }
-        }
 
-        private System.Windows.Forms.Label _Label36;
 
-        internal virtual System.Windows.Forms.Label Label36
-        {
-            get
-            {
-                return _Label36;
-            }
 
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                _Label36 = value;
-            }
-        }
 
-        private System.Windows.Forms.NumericUpDown _NumericUpDown14;
 
-        internal virtual System.Windows.Forms.NumericUpDown NumericUpDown14
-        {
-            get
-            {
-                return _NumericUpDown14;
-            }
 
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                EventHandler handler = NumericUpDown14_ValueChanged;
-                // Paired ValueChanged and KeyPress wiring, matching NumericUpDown6, 10 and 12.
-                KeyPressEventHandler keyPressEventHandler = NumericUpDown14_KeyPress;
-                if (_NumericUpDown14 is object)
-                {
-                    _NumericUpDown14.ValueChanged -= handler;
-                    _NumericUpDown14.KeyPress -= keyPressEventHandler;
-                }
 
-                _NumericUpDown14 = value;
-                if (_NumericUpDown14 is object)
-                {
-                    _NumericUpDown14.ValueChanged += handler;
-                    _NumericUpDown14.KeyPress += keyPressEventHandler;
-                }
-            }
-        }
 
-        private System.Windows.Forms.Label _Label40;
-
-        internal virtual System.Windows.Forms.Label Label40
-        {
-            get
-            {
-                return _Label40;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                _Label40 = value;
-            }
-        }
-
-        private System.Windows.Forms.TextBox _TextBox17;
-
-        internal virtual System.Windows.Forms.TextBox TextBox17
-        {
-            get
-            {
-                return _TextBox17;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                _TextBox17 = value;
-            }
-        }
-
-        private System.Windows.Forms.Label _Label41;
-
-        internal virtual System.Windows.Forms.Label Label41
-        {
-            get
-            {
-                return _Label41;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                _Label41 = value;
-            }
-        }
-
-        private System.Windows.Forms.TextBox _TextBox20;
 
         internal virtual System.Windows.Forms.TextBox TextBox20
         {
@@ -2238,7 +1075,6 @@ namespace DravaVia
             }
         }
 
-        private System.Windows.Forms.CheckBox _CheckBox1;
 
         internal virtual System.Windows.Forms.CheckBox CheckBox1
         {
@@ -2266,23 +1102,8 @@ namespace DravaVia
             }
         }
 
-        private System.Windows.Forms.Label _Label42;
 
-        internal virtual System.Windows.Forms.Label Label42
-        {
-            get
-            {
-                return _Label42;
-            }
 
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                _Label42 = value;
-            }
-        }
-
-        private System.Windows.Forms.CheckBox _CheckBox2;
 
         internal virtual System.Windows.Forms.CheckBox CheckBox2
         {
@@ -2309,7 +1130,6 @@ namespace DravaVia
             }
         }
 
-        private System.Windows.Forms.NumericUpDown _NumericUpDown15;
 
         internal virtual System.Windows.Forms.NumericUpDown NumericUpDown15
         {
@@ -2335,7 +1155,6 @@ namespace DravaVia
             }
         }
 
-        private System.Windows.Forms.CheckBox _CheckBox3;
 
         internal virtual System.Windows.Forms.CheckBox CheckBox3
         {
@@ -2362,131 +1181,17 @@ namespace DravaVia
             }
         }
 
-        private System.Windows.Forms.Label _Label43;
 
-        internal virtual System.Windows.Forms.Label Label43
-        {
-            get
-            {
-                return _Label43;
-            }
 
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                _Label43 = value;
-            }
-        }
 
-        private System.Windows.Forms.Button _Button431;
 
-        internal virtual System.Windows.Forms.Button Button431
-        {
-            get
-            {
-                return _Button431;
-            }
 
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                EventHandler handler = Button431_Click;
-                if (_Button431 is object)
-                {
-                    _Button431.Click -= handler;
-                }
 
-                _Button431 = value;
-                if (_Button431 is object)
-                {
-                    _Button431.Click += handler;
-                }
-            }
-        }
 
-        private System.Windows.Forms.Button _Button4;
 
-        internal virtual System.Windows.Forms.Button Button4
-        {
-            get
-            {
-                return _Button4;
-            }
 
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                EventHandler handler = Button4_Click;
-                if (_Button4 is object)
-                {
-                    _Button4.Click -= handler;
-                }
 
-                _Button4 = value;
-                if (_Button4 is object)
-                {
-                    _Button4.Click += handler;
-                }
-            }
-        }
 
-        private System.Windows.Forms.Label _Label44;
-
-        internal virtual System.Windows.Forms.Label Label44
-        {
-            get
-            {
-                return _Label44;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                _Label44 = value;
-            }
-        }
-
-        private System.Windows.Forms.Label _Label45;
-
-        internal virtual System.Windows.Forms.Label Label45
-        {
-            get
-            {
-                return _Label45;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                _Label45 = value;
-            }
-        }
-
-        private System.Windows.Forms.Button _Button5;
-
-        internal virtual System.Windows.Forms.Button Button5
-        {
-            get
-            {
-                return _Button5;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                EventHandler handler = Button5_Click;
-                if (_Button5 is object)
-                {
-                    _Button5.Click -= handler;
-                }
-
-                _Button5 = value;
-                if (_Button5 is object)
-                {
-                    _Button5.Click += handler;
-                }
-            }
-        }
         #endregion
     }
 }

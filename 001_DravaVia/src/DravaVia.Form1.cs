@@ -28,9 +28,7 @@ namespace DravaVia
 
 		private double Imprime;
 
-		private string[,] LigneS;
 
-		private string Qdo;
 
 		private double L1;
 
@@ -44,7 +42,6 @@ namespace DravaVia
 
 		private int C2i;
 
-		private double[,] Mef;
 
 		private int NbTabZ;
 

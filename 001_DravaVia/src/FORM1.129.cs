@@ -812,15 +812,11 @@ namespace DravaVia
 
 		private double MacroFlambe;
 
-		private double q;
 
-		private int j;
 
-		private string Qdo;
 
 		private string Q1do;
 
-		private string Q2do;
 
 		private string NomProfil;
 
@@ -836,9 +832,7 @@ namespace DravaVia
 
 		private double Maxnf;
 
-		private double[] TB1;
 
-		private double[,] CR1;
 
 		private double[] Rn1;
 

@@ -49,10 +49,6 @@ namespace DravaVia
 			this.ResumeLayout(false);
 			this.PerformLayout();
 		}
-		internal virtual global::System.Windows.Forms.PictureBox PictureBox1 {
-			get { return this._PictureBox1; }
-			set { this._PictureBox1 = value; }
-		}
 
 		private global::System.Windows.Forms.PictureBox _PictureBox1;
 	}

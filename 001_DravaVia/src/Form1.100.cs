@@ -6,30 +6,16 @@ namespace DravaVia
 {
     public partial class Form1 : Form
     {
-        private int x1p;
-        private int y1p;
         private int x2p;
         private int y2p;
         private int i1;
-        private int j;
-        private double LigneS1;
-        private double Imprime;
-        private string[,] LigneS;
-        private Graphics graph;
         private int xp;
         private int yp;
-        private int B1i;
-        private double[,] NN2d;
-        private double[,] NN1;
-        private double[,] BB1;
         private double[,] PosiAna;
         private int Nfin;
         private int CouFondIsi;
         private int Htab;
         private int Ltab;
-        private int Typetableau;
-        private int J1isi;
-        private int J2isi;
         private double Nbj1;
         private double Cotej1;
         private double Nbj2;

@@ -8,46 +8,18 @@ namespace DravaVia
 {
     public partial class Form1 : Form
     {
-        private int x1p;
-        private int y1p;
-        private int j;
-        private int jj;
         private int jjj;
-        private int ipy;
-        private int ipx;
-        private double LigneS1;
-        private double Imprime;
-        private string[,] LigneS;
-        private string Qdo;
         private double L;
         private string TypSaisie;
-        private Graphics graph;
-        private string NomProfil;
         private int Draleria;
-        private int B1i;
-        private int C2i;
-        private double[,] NN1;
-        private double[] TB1;
-        private double[,] CR1;
         private double[,,] Ana;
         private double Se;
-        private double[,] Mef;
         private int Ftab;
         private int Ana1;
-        private int Hc;
-        private int Hc1;
-        private int Lc;
-        private int Nbetu;
-        private int J1isi;
-        private int J2isi;
-        private double L10;
         private double L0;
         private double Cara;
-        private double Nbj1;
-        private double Nbj2;
         private double Lo;
         private double IO;
-        private double Ec3;
         private double bEc3;
         private double hEc3;
         private double fyEc3;
@@ -123,9 +95,6 @@ namespace DravaVia
         private double Npl;
         private double NcrT;
         private double LcrT;
-        private Font FontTab;
-        private SolidBrush EcriTab1;
-        private SolidBrush EcriTab2;
 
         /// <summary>
         /// Checks the member between nodes J1isi and J2isi against flexural buckling about Y and Z

@@ -5,61 +5,41 @@ namespace DravaVia
 {
 	public partial class Form1 : System.Windows.Forms.Form
 	{
-        double MacroFlambe;
 
-        double q;
-        int x1p, y1p, j, jj, jjj, ipy,ipx;
-        double LigneS1;
-        double Imprime;
-        string[,] LigneS; 
         string Qdo = "";
         string Q2do = "";
 
-        double L, B, Lg;
+        double B, Lg;
 
-        System.Drawing.Graphics graph;
         double h;
-        string NomProfil;
 
-        int B1i, S1i, C2i;
+        int S1i;
 
         double Nf;
-        double[,] NN1, BB1;
         double[] NS1;
         double[,] AR1;
-        double[] TB1;
-        double[,] CR1;
-        double Se,Ie;
-        int Nfin;
-        double[,] Mef;
-        int Typetableau, Hc, Hc1, Lc, Nbetu, J1isi, J2isi;
-        double Ka, Kb, Cara, Mela, Nflambe;
+        double Ie;
+        double Ka, Kb, Mela;
 
         double K1;
 
-        double  Nbj1, Cotej1, Nbj2, Cotej2;
         
-        double Ndeb;
         double Ixpo, Iypo, Spo, Hpo, Lpo, Aipo;
         double Ixvpo, Iyvpo;
-        double Ntotisi, Jinw, Jin, Jine, Nbnw, Nbn, Nbne;
-        double Dev1, Dev2;
-        double Lo, IO, Lw, Le, Lfx, Ln;
+        double Ntotisi, Jin, Nbn;
+        double Lw, Le, Lfx, Ln;
         double Inn, Inw, Ine, Ld;
         double Kc;
         double Girx, Lmbx, Skx, Qqk1x, Qqnc, Qqkf, Qqkd, Qqsfx;
  
-        double NNi, Nc, Kd, Mux, K1x, Kf, Mj2, Mj1, Mww, Mee, Sfx, Ccc, C21, Kd1;
+        double NNi, Nc, Kd, K1x, Kf, Mj2, Mj1, Mww, Mee, Sfx, Ccc, C21, Kd1;
         double  K1c, K11, K12;
  
         double E;
-        double bEc3,hEc3,fyEc3,CouFl,lambdaRED,alphaIMPERF,Ncr,phiEc3,khiREDUC,gammaM1,NbRd;
+        double lambdaRED,alphaIMPERF,Ncr,phiEc3,khiREDUC,NbRd;
  
         string  Coufldo;
 
-        double eta1, alphaLTd ;
-        System.Drawing.Font FontTab;
-        System.Drawing.SolidBrush EcriTab1, EcriTab2;
 
 		private void FacteurKb()
 		{

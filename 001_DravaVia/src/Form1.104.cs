@@ -10,67 +10,20 @@ namespace DravaVia
 	{
         
         // Variables déclarées au niveau de l'instance pour porter l'état
-        private int x1p;
-        private int y1p;
-        private int j;
-        private int jj;
-        private int ipy;
-        private int ipx;
-        private double LigneS1;
-        private double Imprime;
-        private string[,] LigneS;
-        private string Qdo;
-        private double L;
         private double R2;
         private double R1;
-        private System.Drawing.Graphics graph;
-        private int B1i;
-        private int C2i;
-        private double Nf;
-        private double[,] NN1;
-        private double[,] BB1;
-        private double[,] AR1;
-        private double[] TB1;
-        private double[,] CR1;
-        private double Se;
-        private double Ie;
         private int TypCal;
-        private double[,] Mef;
         private int NbTab;
-        private int Hc;
-        private int Hc1;
-        private int Lc;
-        private double L10;
-        private double Ka;
-        private double Kb;
-        private double L0;
-        private double Cara;
-        private double Mela;
         private double Rgir;
         private double Elan;
         private double R4;
-        private double Nflambe;
         private double Qqk1;
         private double Qqr3;
         private double Qqk2;
         private double Qqr2;
-        private double M;
-        private double K1;
         private double Enormal;
         private double R3;
         private double K2;
-        private double Ntotisi;
-        private double Nc;
-        private double Kf;
-        private double Ec3;
-        private double Ned;
-        private double lambdaRED;
-        private double khiREDUC;
-        private double NbRd;
-        private string Coufldo;
-        private System.Drawing.Font FontTab;
-        private System.Drawing.SolidBrush EcriTab1;
-        private System.Drawing.SolidBrush EcriTab2;
 
         #region Procédures Form1
 

@@ -8,24 +8,6 @@ namespace DravaVia
 {
     public partial class Form1 : Form
     {
-        private double MacroFlambe;
-        private int x1p, y1p, j, jj, ipy, ipx;
-        private int B1i, C2i;
-        private int Nfin, TypCal, Typetableau, Hc, Hc1, Lc, Nbetu, J1isi, J2isi;
-        private double L10, Ka, Kb, L0, Cara, Mela, Rgir, Elan, R4, Nflambe;
-        private double Qqk1, Qqr3, Qqk2, Qqr2, M, K1, Enormal, R3, K2, Nbj1, Cotej1, Nbj2, Cotej2, Ndeb;
-        private double Ag1, Ag2, Jj1, Jj2;
-        private double Ixpo, Iypo, Spo, Ntotisi, Nc, Kf, Ec3, Ned;
-        private double lambdaRED, khiREDUC, NbRd, R2;
-        private double Se, Ie, R1, Imprime, LigneS1, L;
-        private double Nf;
-        private string[,] LigneS;
-        private string Qdo, Q2do, Coufldo;
-        private Graphics graph;
-        private Font FontTab;
-        private SolidBrush EcriTab1, EcriTab2;
-        private double[,] NN2d, NN1, BB1, AR1, CR1, Mef;
-        private double[] TB1;
 
 
         /// <summary>

@@ -9,45 +9,25 @@ namespace DravaVia
     public partial class Form1 : Form
     {
 
-        double q;
         double qq;
 
-        int x1p;
-        int y1p;
-        int x2p;
-        int y2p;
-        int j;
-        int jj;
-        int ipy,ipx;
-        double LigneS1, Imprime;
         string[,] LigneS = new string[1024 + 1, 12 + 1];
-        string Qdo;
-        double B;
 
-        int N1i, B1i, C2i, N;
+        int N;
         int Mef1;
-        int TypCal;
         double[,] Mdp = new double[66 + 1, 4 + 1];
-        double[,] Mef = new double[5000 + 1, 15 + 1];
-        int NbTab, NTab;
-        int Hc, Hc1, Lc;
+        int NTab;
         double Nfi, Cbnfi;
         double Xmi, Xma, Ymi, Yma;
         double Cxmi, Cxma, Cymi, Cyma;
         double Xmax, Cbx, Ymax, Cby;
 
-        double Mboul, Mboul1, Mboul2;
-        double Tboul, Tboul1, Tboul2;
-        double Nboul, Nboul1, Nboul2;
-        double M;
+        double Mboul1, Mboul2;
+        double Tboul1, Tboul2;
+        double Nboul1, Nboul2;
 
-        double Ec3, CoVed, CoNed, CoMed;
+        double CoVed, CoNed, CoMed;
 
-        Graphics graph;
-        Font FontTab;
-        Pen LineTab;
-        SolidBrush EcriTab1;
-        SolidBrush EcriTab2;
 
         /// <summary>
         /// Prints six lines of the result table for the pair (bar NbTab, node NTab): for each of

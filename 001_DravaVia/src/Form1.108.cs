@@ -4,40 +4,9 @@ namespace DravaVia
 {
     public partial class Form1 : Form
     {
-       private double q;
-        private double qq;
-        private int j;
-       private int jj;
-        private int N1i;
-        private int B1i;
-        private int C2i;
         private int C5i;
-        private double[,] CB1;
-        private int Mef1;
-        private double[,] Mdp;
-        private double[,] Mef;
-        private int NbTab;
-        private int NTab;
-        private double Nfi;
-        private double Cbnfi;
-        private double Xmi;
-        private double Xma;
-        private double Ymi;
-        private double Yma;
-        private double Cxmi;
-        private double Cxma;
-        private double Cymi;
-        private double Cyma;
-        private double Xmax;
-        private double Cbx;
-        private double Ymax;
-        private double Cby;
-        private double Ec3;
         private double Ned2;
         private double Ved2;
-        private double CoVed;
-        private double CoNed;
-        private double CoMed;
         private double[] CcRacc;
         /// <summary>
         /// Flags in CcRacc the cross-sections of the element (NbTab, NTab) that need a curvature

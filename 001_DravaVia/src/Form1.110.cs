@@ -10,76 +10,36 @@ namespace DravaVia
 	{
 		// Members
         #region Members
-        private double q;
         private double qqq;
-        private int x1p;
-        private int y1p;
-        private int x2p;
-        private int y2p;
-        private int j;
-        private int jj;
-        private int jjj;
-        private int ipy;
-        private int ipx;
-        private double LigneS1;
-        private double Imprime;
-        private string[,] LigneS;
-        private string Qdo;
         private double[] Fait;
-        private System.Drawing.Graphics graph;
         private int py1;
-        private int N1i;
-        private int B1i;
-        private int S1i;
         private int C1i;
         private int C4i;
         private int Ki;
         private int Kbarre;
-        private int N;
         private int ChaFait;
         private double Px1;
-        private double[,] NN3d;
-        private double[,] NN2d;
-        private double[,] NN1;
-        private double[,] BB1;
         private double[,] TEN;
-        private double[] NS1;
         private double[,] DN1;
-        private double[,] AR1;
-        private double[] CH1;
-        private double[,,] Ana;
-        private double[] Rn1;
         private double[] Rn11;
         private double[,] On1;
         private double[,] On2;
         private double[,] On3;
-        private string[] Ccdo;
         private int Renum;
         private int Newn1;
         private int Npy1;
         private int Ndep;
-        private int Nfin;
-        private int TypCal;
         private int Adep;
         private int Afin;
         private double[,] Men;
         private double[,] Mdc;
-        private int NTab;
-        private int Hc;
-        private int Hc1;
-        private int Lc;
         private int Nb;
-        private double M;
         private double Ftab1;
         private int ModiAvantCha;
         private double Tendu;
         private double Tok;
         private double Enormal1;
         private double Enormal2;
-        private System.Drawing.Font FontTab;
-        private System.Drawing.Pen LineTab;
-        private System.Drawing.SolidBrush EcriTab1;
-        private System.Drawing.SolidBrush EcriTab2;
         #endregion
 
         /// <summary>

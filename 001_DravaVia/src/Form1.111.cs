@@ -4,14 +4,13 @@ namespace DravaVia
 {
     public partial class Form1 : System.Windows.Forms.Form
     {
-        private int i1, i2, i3, i4, ii, j, N1i, B1i, S1i, C3i, J1;
-        private int J2, C1i, C2i, C5i;
-        private int Biz, Mdn1, Mdp1, Men1, Mef1, Mdc1, TypCal;
-        private double x, y, z, x1, y1, z1, x2, y2;
-        private double Ec3, ClasseEc3, Ned, Ned2, Ved2, Med;
-        private double CoVed, CoNed, CoMed, Wpl, Wel, NoBa;
-        private double[,] BB1, DN1, CR1, CB1, Q37, Mdn, Mdp, Men, Mef, Mdc;
-        private double[] NS1, TB1, Cci, Cfi, CbE;
+        private int i2, i3, i4, ii, C3i, J1;
+        private int J2;
+        private int Biz, Mdn1, Mdp1, Men1, Mdc1;
+        private double y, z;
+        private double Wpl, Wel, NoBa;
+        private double[,] Q37, Mdn;
+        private double[] Cci, Cfi;
 
         /// <summary>
         /// Collects results after solving: node displacements (Mdn), combination displacements

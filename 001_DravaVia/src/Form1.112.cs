@@ -6,43 +6,24 @@ namespace DravaVia
 {
     public partial class Form1 : Form
     {
-        private double q;
 
-        /*** Valeurs globales ***/
-        private double x;
-        private double y;
-        private double z;
 
-        private int i1;
-        private double L;
 
-        /*** Variables pour l'Eurocode 3 ***/
-        private string NomProfil;
-        private double[] TB1;
-        private double[,] CR1;
-        private int TypCal;
 
-        /*** Variables Eurocode 3 ***/
-        private double Ec3; // Résultat de la vérification
-        private double bEc3; // Largeur totale
-        private double hEc3; // Hauteur totale
+ // Résultat de la vérification
+ // Largeur totale
+ // Hauteur totale
         private double hwEc3; // Hauteur de l'âme
         private double tfEc3; // Epaisseur de l'aile
         private double twEc3; // Epaisseur de l'âme
         private double rEc3; // Congé
-        private double fyEc3; // Limite d'élasticité
+ // Limite d'élasticité
         private double EPSILON;
         private double cEc3;
         private double dEc3;
         private double ClasseAME;
         private double ClasseAILE;
-        private double ClasseEc3;
         private double tEc3;
-        private double Ned;
-        private double Ned2;
-        private double Ved;
-        private double Ved2;
-        private double Med;
         private double ALPHA;
         private double dNEc3;
         private double GM0;
@@ -51,15 +32,9 @@ namespace DravaVia
         private double AEc3;
         private double AvEc3;
         private double VplRd;
-        private double CoVed;
         private double NplRd;
-        private double CoNed;
         private double McRd;
-        private double CoMed;
-        private double Wpl;
-        private double Wel;
         private double Wel2;
-        private double NoBa;
         private double MnRd;
         private double MplRd;
 

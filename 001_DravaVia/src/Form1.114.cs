@@ -9,12 +9,8 @@ namespace DravaVia
     public partial class Form1 : System.Windows.Forms.Form
     {
         private string AideDO;
-        private double q;
-        private double x;
-        private string Qdo;
         private double Ag;
         private string pas;
-        private double Se;
         private double AgSis;
         private double BetaSis;
         private double SdT1;
@@ -33,15 +29,6 @@ namespace DravaVia
         private double Qsis;
         private double S;
 
-        internal virtual PictureBox PictureBox68 { get; set; }
-        internal virtual Button Button429 { get; set; }
-        internal virtual Label Label277 { get; set; }
-        internal virtual Label Label278 { get; set; }
-        internal virtual Label Label279 { get; set; }
-        internal virtual Label Label280 { get; set; }
-        internal virtual PrintDocument PrintDocument11 { get; set; }
-        internal virtual NumericUpDown NumericUpDown116 { get; set; }
-        internal virtual Label Label325 { get; set; }
         internal virtual Label Label326 { get; set; }
 
         private void NumericUpDown116_KeyPress(object sender, KeyPressEventArgs e)

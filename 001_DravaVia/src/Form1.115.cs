@@ -8,65 +8,17 @@ namespace DravaVia
 {
 	public partial class Form1 : Form
 	{
-		internal virtual StatusBarPanel StatusBarPanel1 { get; set; }
-		internal virtual Panel Panel60 { get; set; }
-		internal virtual RadioButton RadioButton138 { get; set; }
-		internal virtual RadioButton RadioButton139 { get; set; }
-		internal virtual RadioButton RadioButton140 { get; set; }
-		internal virtual ComboBox ComboBox5 { get; set; }
-		internal virtual GroupBox GroupBox125 { get; set; }
-		internal virtual NumericUpDown NumericUpDown110 { get; set; }
-		internal virtual NumericUpDown NumericUpDown111 { get; set; }
-		internal virtual NumericUpDown NumericUpDown112 { get; set; }
-		internal virtual NumericUpDown NumericUpDown113 { get; set; }
-		internal virtual NumericUpDown NumericUpDown114 { get; set; }
-		internal virtual GroupBox GroupBox126 { get; set; }
-		internal virtual ComboBox ComboBox4 { get; set; }
-		internal virtual NumericUpDown NumericUpDown115 { get; set; }
 		
-		private int x1p;
-		private int y1p;
-		private double LigneS1;
-		private double Imprime;
-		private string[,] LigneS;
-		private int ipy;
-		private int ipx;
-		private string Qdo;
-		private double L1;
-		private double L2;
-		private double R;
-		private string TypSaisie;
-		private Graphics graph;
-		private int Hc;
-		private int Hc1;
-		private int Lc;
 		private double TypeBou;
-		private double Dbou;
 		private double Dtrou;
-		private double AsE3;
 		private double AE3;
-		private double Clbou;
-		private double Fyb;
 		private double Sred;
-		private double Fub;
 		private double C0506;
 		private double EminiE3;
-		private double GcE3;
-		private double L1E3;
-		private double L2E3;
-		private double D1E3;
-		private double RcintreE3;
 		private double Q2E3;
-		private double NaE3;
 		private double PdiamE3;
 		private double FvE3;
-		private double Sred1E3;
-		private double FtrdE3;
-		private double FtE3;
 		private double FbE3;
-		private Font FontTab;
-		private SolidBrush EcriTab1;
-		private SolidBrush EcriTab2;
 		
 		/// <summary>
 		/// Fills hole diameter, gross area and stressed area from the nominal diameter. Only the

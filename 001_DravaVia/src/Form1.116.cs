@@ -7,65 +7,35 @@ namespace DravaVia
 {
 	public partial class Form1 : Form
 	{
-		private double q;
 
-		private double x;
 
-		private int x1p;
 
-		private int y1p;
 
-		private int ipy;
 
-		private int ipx;
 
-		private double LigneS1;
 
-		private double Imprime;
 
-		private string[,] LigneS;
 
-		private string Qdo;
 
-		private Graphics graph;
 
-		private string NomProfil;
 
-		private double[] TB1;
 
-		private double[,] CR1;
 
-		private int NbTabZ;
 
-		private int Hc;
 
-		private int Hc1;
 
-		private int Lc;
 
-		private double Mboul;
 
-		private double Tboul;
 
-		private double Spo;
 
-		private double Hpo;
 
-		private double Lpo;
 
-		private double Aipo;
 
-		private double E;
 
-		private double Dbou;
 
-		private double AsE3;
 
-		private double Clbou;
 
-		private double Fyb;
 
-		private double Sred;
 
 		private double Proftra;
 
@@ -177,11 +147,8 @@ namespace DravaVia
 
 		private double Q3;
 
-		private Font FontTab;
 
-		private SolidBrush EcriTab1;
 
-		private SolidBrush EcriTab2;
 
 		/// <summary>
 		/// Draws the haunch joint report on the form, one line per check, each placed Hc below the

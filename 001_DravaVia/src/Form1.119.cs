@@ -12,10 +12,7 @@ namespace DravaVia
     {
         // NF EN 1991-1-4
 
-        private double q;
         private int i;
-        private string Qdo;
-        private double Ag;
         private double bEC;
 
         private double HsurD;
@@ -26,7 +23,6 @@ namespace DravaVia
         private double eB2Hpig, Cpe1D, Cpe1E, Cpe1A, Cpe1B, Cpe1C, Cpe1F1, Cpe1F2, Cpe1G1, Cpe1G2, Cpe1H1, Cpe1H2, Cpe1I1, Cpe1I2, Cpe1J1, Cpe1J2;
         private double AgVG;
 
-        private double[] MacroV;
         private double VentLgpPig;
 
 

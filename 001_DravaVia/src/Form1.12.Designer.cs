@@ -9,11 +9,6 @@ namespace DravaVia
 	public partial class Form1 : Form
 	{
 		private string chemindevis;
-		private double q;
-		private int i1;
-		private int i;
-		private int j;
-		private int jj;
 		private int Itrip;
 		private double[] Ut;
 		private int Pex1;
@@ -38,36 +33,7 @@ namespace DravaVia
 		private double LgHtLs;
 		private string[,] FiltreLs;
 		private string[,] Qta;
-		private int Page;
-		private int Reprendre;
-		private int Rp;
-		private int N;
-		private double IO;
 
-		internal virtual Panel Panel35 { get; set; }
-		internal virtual PrintDocument PrintDocument3 { get; set; }
-		internal virtual CheckBox CheckBox28 { get; set; }
-		internal virtual CheckBox CheckBox29 { get; set; }
-		internal virtual CheckBox CheckBox30 { get; set; }
-		internal virtual CheckBox CheckBox31 { get; set; }
-		internal virtual CheckBox CheckBox32 { get; set; }
-		internal virtual CheckBox CheckBox33 { get; set; }
-		internal virtual CheckBox CheckBox34 { get; set; }
-		internal virtual CheckBox CheckBox35 { get; set; }
-		internal virtual CheckBox CheckBox36 { get; set; }
-		internal virtual CheckBox CheckBox37 { get; set; }
-		internal virtual CheckBox CheckBox38 { get; set; }
-		internal virtual CheckBox CheckBox39 { get; set; }
-		internal virtual Button Button269 { get; set; }
-		internal virtual Button Button272 { get; set; }
-		internal virtual Button Button273 { get; set; }
-		internal virtual PrintDocument PrintDocument4 { get; set; }
-		internal virtual Button Button275 { get; set; }
-		internal virtual Button Button276 { get; set; }
-		internal virtual PrintDocument PrintDocument5 { get; set; }
-		internal virtual CheckBox CheckBox44 { get; set; }
-		internal virtual CheckBox CheckBox59 { get; set; }
-		internal virtual CheckBox CheckBox60 { get; set; }
 
 		//' --------------------------------------------------------------------
 		//'                Procedure de tri des portiques du 31/01/97

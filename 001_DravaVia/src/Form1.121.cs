@@ -7,41 +7,20 @@ namespace DravaVia
 {
     public partial class Form1 : Form
     {
-        private double x1;
-        private double y1;
-        private double z1;
-        private double x2;
-        private double y2;
-        private double z2;
-        private double x1V;
-        private double y1V;
-        private double z1V;
-        private double x2V;
-        private double y2V;
-        private double z2V;
-        private int i;
-        private int j;
         private int epu1;
         private int EpuN7;
         private int EpuN8;
         private int EpuN9;
         private double[,] epu;
-        private double Ag;
         private double A;
-        private double B;
         private double C;
         private double G;
         private int Polyg1;
         private int Nq;
         private double[,] Pg3ds;
         private double[] Polyg;
-        private double E;
-        private string TypeBatV;
         private string LettreV;
-        private double[] MacroV;
-        private double VentLgpPig;
         private double DalleVue;
-        internal virtual PictureBox PictureBox68 { get; set; }
 
         private void VentToit2PLgpPig()
         {

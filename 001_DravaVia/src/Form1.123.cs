@@ -7,19 +7,8 @@ namespace DravaVia
 {
     public partial class Form1 : Form
     {
-        private double q;
-        private double x1;
-        private double y1;
-        private double x2;
-        private double y2;
-        private int i;
-        private int j;
         private string typdess;
-        private int epu1;
         private int epu1sos;
-        private double[,] epu;
-        private string Qdo;
-        private string pas;
         private int NiGr;
         private int SlGr;
         private int NGrL;

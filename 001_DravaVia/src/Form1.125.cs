@@ -12,34 +12,17 @@ namespace DravaVia
 {
     public partial class Form1 : Form
     {
-        private double[] Macro;
 
         private double[] Macro1;
 
         private double DynaMacro;
         private double OptimiMacro;
-        private string AideDO;
-        private double x1;
-        private double y1;
-        private double z1;
-        private double x2;
-        private double y2;
-        private double z2;
-        private int i;
-        private int j;
-        private int EpuN7;
-        private int EpuN8;
-        private int EpuN9;
         private double PrintCouleur2;
         private double opx;
         private double opy;
         private double opz;
-        private double Ag;
         private StreamWriter poutxt;
         private int Opgl;
-        private int Page;
-        private int Reprendre;
-        private int Rp;
 
         [AccessedThroughProperty("PictureBox68")]
         private PictureBox _PictureBox68;
@@ -53,29 +36,9 @@ namespace DravaVia
         [AccessedThroughProperty("PrintDocument10")]
         private PrintDocument _PrintDocument10;
 
-        internal virtual PictureBox PictureBox68
-        {
-            get { return _PictureBox68; }
-            set { _PictureBox68 = value; }
-        }
 
-        internal virtual PrintDocument PrintDocument3
-        {
-            get { return _PrintDocument3; }
-            set { _PrintDocument3 = value; }
-        }
 
-        internal virtual RadioButton RadioButton128
-        {
-            get { return _RadioButton128; }
-            set { _RadioButton128 = value; }
-        }
 
-        internal virtual PrintDocument PrintDocument10
-        {
-            get { return _PrintDocument10; }
-            set { _PrintDocument10 = value; }
-        }
 
         /// <summary>
         /// Shows the help image, builds the sheet, and previews it in portrait from page 1. Once

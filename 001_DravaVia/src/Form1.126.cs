@@ -5,35 +5,20 @@ namespace DravaVia
 {
     public partial class Form1 : Form
     {
-        private double[] Macro;
     private double MacroJarr;
-        private double Rx1;
-        private double Ry1;
-        private double Rx2;
-        private double Ry2;
-        private int j;
-        private int jj;
         private int CodeProfil;
         private double Htpex;
         private double Lgpex;
         private double Aipex;
         private double Ampex;
-           private int C3i;
         private int QC3;
-    private int C4i;
     private int QC4;
                private int Ncc;
     private int TypCC;
     private int Qcha;
     private double Qisi;
-    private double[,] NN2d;
-    private double[,] BB1;
-    private double[,] CR1;
     private double[] CR2;
-       private double[] CH1;
-    private double Se;
     private double Poids;
-    private double Ie;
     private double Iv;
     private double Iez;
     private double Ivz;

@@ -7,12 +7,7 @@ namespace DravaVia
     public partial class Form1 : Form
     {
         #region Variables
-        double[] Macro;
-        int Ncc;
-        int TypCC;
-        double Qisi;
-        string[] Ccdo;
-        double Ce, Ci, Ccont, Continu1;
+        double Ce, Ccont, Continu1;
         double S2p;
         #endregion
 

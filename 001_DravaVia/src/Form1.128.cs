@@ -7,58 +7,15 @@ namespace DravaVia
 {
 	public partial class Form1 : Form
 	{
-		private double[] Macro;
 
 		// === Variables calcul ===
-		private double q;
-		private double qq;
-		private int i1;
-		private int i2;
-		private int i3;
-		private int j;
-		private int jj;
-		private int N1i;
-		private int B1i;
-		private int Ncc;
-		private int C2i;
-		private int N;
-		private int Bmac;
-		private int Nmac;
-		private int TypCC;
-		private int Biz;
-		private double Qisi;
-		private double Maxix;
-		private double Maxiy;
-		private double Nf;
-		private double Maxnf;
-		private double[,] BB1;
-		private double[] TB1;
-		private double[,] CR1;
 		private double[,] Maxdep;
-		private string[] Ccdo;
-		private double[,] Mdp;
-		private double[,] Mef;
-		private double Ce;
-		private double Ci;
-		private double Ccont;
-		private double Continu1;
-		private int Nbetu;
 		private double Jisw;
 		private double Jis;
 		private double Jise;
-		private double Jinw;
-		private double Jin;
-		private double Jine;
 		private double Nbsw;
 		private double Nbs;
 		private double Nbse;
-		private double Nbnw;
-		private double Nbn;
-		private double Nbne;
-		private double Ec3;
-		private double CoVed;
-		private double CoNed;
-		private double CoMed;
 
 		// =========== Multipliants Macro ==========
 		private void SRmacro4vents1p()

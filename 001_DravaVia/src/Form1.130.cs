@@ -8,43 +8,26 @@ namespace DravaVia
 {
     public partial class Form1 : Form
     {
-        private double[] Macro;
 
-        private double MacroFlambe;
 
-        private double q;
 
-        private double x1;
 
-        private double y1;
 
-        private double z1;
 
-        private double x2;
 
-        private double y2;
 
-        private double z2;
 
-        private int i;
 
-        private int j;
 
-        private int epu1;
 
-        private double[,] epu;
 
-        private string Qdo;
 
-        private string Q1do;
 
-        private string Q2do;
 
         private double Lg1;
 
         private double Lg2;
 
-        private double h;
 
         private double x10;
 
@@ -58,7 +41,6 @@ namespace DravaVia
 
         private double z20;
 
-        private int Pex1;
 
         private int Npex;
 
@@ -70,73 +52,43 @@ namespace DravaVia
 
         private int GammeCoul;
 
-        private double[,] Pex;
 
         private double Agpex;
 
-        private string NomProfil;
 
         private string Repdo;
 
         private double[] RepNum;
 
-        private int N1i;
 
-        private int C1i;
 
-        private int C4i;
 
-        private int QC4;
 
-        private int Ncc;
 
-        private int Bmac;
 
-        private int Nmac;
 
-        private double Maxix;
 
-        private double Maxiy;
 
-        private double Maxnf;
 
-        private double[,] NN3d;
 
-        private double[,] Cs;
 
-        private double[] TB1;
 
-        private double[,] CR1;
 
-        private double[] Rn1;
 
-        private string[] Ccdo;
 
-        private string[,] Csdo;
 
-        private int TypCal;
 
         private int Ncat;
 
-        private int Nbetu;
 
-        private int J1isi;
 
-        private int J2isi;
 
-        private double Nflambe;
 
-        private double Jinw;
 
-        private double Jine;
 
-        private double Nbnw;
 
-        private double Nbne;
 
-        private double Dev1;
 
-        private double Dev2;
 
         private double Pontvmaxi;
 
@@ -146,7 +98,6 @@ namespace DravaVia
 
         private double Ponthmini;
 
-        private double Mux;
 
         /// <summary>
         /// Builds the lean-to summary text in Qdo: rafters, lower column, upper column, then

@@ -16,8 +16,6 @@ namespace DravaVia
 		//	Macro(9) = nombretravée ; Macro(11) = largeur totale - Macro(12) = 1re limite à gauche négative souvent ;
 		//	Macro(1) = largeur demi-travée intérieur global
 
-		private double[] Macro;
-		private double[] Macro1;
 		private double MacroType;
 		private double MacroCOMP;
 		private double MacroCOMP1;
@@ -36,14 +34,6 @@ namespace DravaVia
 		private double DecaLateral;
 		private double MacroIndep;
 		private string RepCha;
-		private string AideDO;
-		private double q;
-		private double x1;
-		private double y1;
-		private double z1;
-		private double x2;
-		private double y2;
-		private double z2;
 		private double x3;
 		private double y3;
 		private double z3;
@@ -53,46 +43,17 @@ namespace DravaVia
 		private double x5;
 		private double y5;
 		private double z5;
-		private int i;
-		private int j;
-		private int epu1;
-		private int EpuN7;
-		private int EpuN8;
-		private int EpuN9;
-		private double[,] epu;
-		private string Qdo;
 		private double Agx;
 		private double Agz;
 		private double Agd;
-		private double x10;
-		private double y10;
-		private double z10;
-		private double x20;
-		private double y20;
-		private double z20;
-		private int Pex1;
-		private int CodeProfil;
-		private int Npex;
 		private int Qpex;
 		private int Nqpex;
-		private int Teinte8;
-		private int Teinte9;
-		private int Teinte11;
-		private int GammeCoul;
 		private int CodeForme;
 		private int Codeforme1;
 		private int Codeforme2;
-		private double[,] Pex;
-		private double Htpex;
-		private double Agpex;
 		private double DecaPex;
 		private double DecaPexL;
 		private double Qdiff;
-		private string NomProfil;
-		private string Repdo;
-		private int N;
-		private double Ymi;
-		private double Htr;
 
 		#region "Sub FENETRE"
 

@@ -10,93 +10,54 @@ namespace DravaVia
 {
 	public partial class Form1 : Form
 	{
-		private double[] Macro;
 
 		private double[] Macro2;
 
 		private double Macro21;
 
-		private double MacroCOMP;
 
-		private double MacroCOMP1;
 
-		private double XpotD;
 
-		private double XpotD2;
 
-		private double XpotA;
 
-		private double XpotA2;
 
-		private double Cardi;
 
-		private double Yext;
 
-		private double YpotD;
 
-		private double YpotD2;
 
 		private double YpotA;
 
-		private double YpotA2;
 
-		private double Xext;
 
-		private double DecaAxial;
 
-		private double DecaLateral;
 
-		private double MacroIndep;
 
-		private string RepCha;
 
 		private string RepSta;
 
 		private string RepCroix;
 
-		private string AideDO;
 
-		private int i;
 
-		private string Qdo;
 
-		private double L;
 
-		private double Ag;
 
-		private double x10;
 
-		private double y10;
 
-		private double z10;
 
-		private double x20;
 
-		private double y20;
 
-		private double z20;
 
-		private int CodeProfil;
 
-		private int Teinte8;
 
-		private int Teinte9;
 
-		private int Teinte11;
 
-		private int GammeCoul;
 
-		private int CodeForme;
 
-		private double Agpex;
 
-		private string NomProfil;
 
-		private string Repdo;
 
-		private double Xmi;
 
-		private double Ymi;
 
 		/// <summary>
 		/// Asks for the door frame dimensions, storing them in Macro[121..129]. When MacroIndep is

@@ -15,7 +15,6 @@ namespace DravaVia
         private double Xtotmm;
 
         private double Xtotmmsos;
-        private double RatioEcri;
 
         private int grid;
         private double rapixP, rapixL, rapixT, rapixS, rapixQ;
@@ -26,10 +25,7 @@ namespace DravaVia
         private double XgmmT, XdmmT, YhmmT, YbmmT;
         private double XgmmS, XdmmS, YhmmS, YbmmS;
 
-        private double qq;
-        private int i;
 
-        private string typdess;
         private int PointsVus, LignesVues, Cote3dVu, CotaVue3Dpasvu;
 
         private double EchSous1;
@@ -42,7 +38,6 @@ namespace DravaVia
         private int cliX1, cliY1, cliX2, cliY2;
         private double cliX1mm, cliY1mm, cliX2mm, cliY2mm;
 
-        private double A1, A2;
         private int TrancheV, TrancheH, TrancheT, Tranche;
 
         private int TrancheV3D, TrancheH3D, TrancheT3D;
@@ -55,14 +50,9 @@ namespace DravaVia
         private int ValTB3, Nplancot, Plancot, PasPointi, PexFilaire, FullPex, AffiRepBa;
         private int VueCalepi, OssaBardVu, SelecPlan, ListePlan1;
 
-        private double[] TypCalepi;
-        private double[] ListePlan;
         private int conique, Doeil, Hoeil, Aoeil, Rott;
 
-        private double A3, A4;
 
-        private string[,] MemDo;
-        private double MemVue, MemImprime, MemVueImpr;
         #endregion
 
         #region "procedures diverses"

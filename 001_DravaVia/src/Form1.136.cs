@@ -4,9 +4,8 @@ using Microsoft.VisualBasic.CompilerServices;
 
 namespace DravaVia
 {
-	public class Form1 : System.Windows.Forms.Form
+	public partial class Form1 : System.Windows.Forms.Form
 	{
-        double[] Macro;
         string RepPot;
         
         /// <summary>

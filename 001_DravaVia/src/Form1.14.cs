@@ -13,29 +13,12 @@ namespace DravaVia
         private string BlocNu;
         private string BlocNunu;
         private string lignetxt;
-        private string AideDO;
 
-        private double q;
-        private double qq;
-        private int i;
-        private int j;
-        private int epu1;
-        private double[,] epu;
 
-        private int Qec1;
-        private string Qdo;
         private string dtBack;
-        private int TypMesure;
-        private int Polyg1;
-        private int Nq;
         private int Ni1;
-        private double[] Polyg;
         private int lenw;
-        private int Pex1;
-        private double[,] Pex;
         private int IsicalEnCours;
-        private double IO;
-        private double Le;
 
         private double ImpX;
         private double ImpY;

@@ -469,25 +469,7 @@ namespace DravaVia
 
             } // checked
 
-        } /*/Fonction*/
-
-
-
-
-        /// <summary>
-        /// Déclarations.
-        /// </summary>
-        double x1, y1; int i, j;
-        /// <summary>
-        /// These fields carry state between the methods. ps1 to ps3 serve as both input and output
-        /// of RotImpSr1, and h, v, agob, x1 and y1 do the same for ImpSymb6.
-        /// </summary>
-        int epu1; double[,] epu; double[] Polyg; double ps1, ps2, ps3, agob, h, v;
+        } double ps1, ps2, ps3, agob, v;
         double Agvx, Agvy, Agsyh;
-        int Polyg1, Nq, Ni1; int Pex1; double[,] Pex;
-        double ImpX, ImpY, ImpZ;
-        double ImpSRX, ImpSRY, ImpSRZ; 
-        double ImpRX, ImpRY, ImpRXY; 
-        int ImpEpu1, ImpPolyg1, ImpPex1; int Messa1Bloc;
     }
 }

@@ -8,39 +8,20 @@ namespace DravaVia
 {
     public partial class Form1 : Form
     {
-        private double x;
-        private double y;
         private int posicaX;
         private int posicay;
-        private string Qdo;
-        private double Ag;
-        private double v;
-        private string pas;
-        private double[,] f;
-        private double Se;
-        private double Le;
 
         private double AgrSis;
         private double GammaSis;
-        private double AgSis;
         private double CatBatSis;
         private double Parasis;
         private double SolSis;
-        private double Ssis;
-        private double TBsis;
-        private double TCsis;
-        private double TDsis;
         private double TBsisV;
         private double TCsisV;
         private double TDsisV;
         private double AvgAgSis;
-        private double AvgSis;
-        private double SeT0sis;
-        private double SeTBsis;
-        private double SeTDsis;
         private string CatBatDo;
         private string SolDo;
-        private double S;
 
         private void PrintDocument11_PrintPage(object sender, PrintPageEventArgs e)
         {

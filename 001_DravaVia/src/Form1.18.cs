@@ -10,90 +10,18 @@ namespace DravaVia
     public partial class Form1 : Form
     {
         private int FilElastique;
-        private double Xtotmm;
         private double Xtotmm3d;
-        private int grid;
         private double rapix;
-        private double rapixP;
-        private double rapixL;
-        private double rapixT;
-        private double rapixS;
-        private double rapixQ;
         private double zoomF;
         private double zoomF8;
-        private double XgmmP;
-        private double XdmmP;
-        private double YhmmP;
-        private double YbmmP;
-        private double XgmmQ;
-        private double XdmmQ;
-        private double YhmmQ;
-        private double YbmmQ;
-        private double XgmmL;
-        private double XdmmL;
-        private double YhmmL;
-        private double YbmmL;
-        private double XgmmT;
-        private double XdmmT;
-        private double YhmmT;
-        private double YbmmT;
-        private double XgmmS;
-        private double XdmmS;
-        private double YhmmS;
-        private double YbmmS;
-        private double q;
-        private double qq;
-        private double Rx1;
-        private double Ry1;
         private double Rz1;
-        private double Rx2;
-        private double Ry2;
         private double Rz2;
-        private int x1p;
-        private int y1p;
-        private int i;
-        private string typdess;
-        private int PointsVus;
-        private int Cote3dVu;
         private string FormatPrint;
         private double TypeLigne;
-        private double Imprime;
-        private double Cadre;
         private int LigneGrille;
-        private int Qec1;
-        private int CacheCoul;
-        private int VoitCoul;
-        private int Cliping;
-        private int cliX1;
-        private int cliY1;
-        private int cliX2;
-        private int cliY2;
         private double AxyCe;
-        private int TrancheV;
-        private int TrancheH;
-        private int TrancheT;
         private int DesacTranche;
-        private int TrancheV3D;
-        private int TrancheH3D;
-        private int TrancheT3D;
-        private int Niveaub;
-        private int Niveauh;
-        private int Longbas;
-        private int Longhaut;
-        private int Largau;
-        private int Lardroi;
-        private int Niveaub3D;
-        private int Niveauh3D;
-        private int Longbas3D;
-        private int Longhaut3D;
-        private int Largau3D;
-        private int Lardroi3D;
-        private string TypSaisie;
-        private string TypModif;
-        private Pen myPen;
         private SolidBrush penfill;
-        private int Edge1;
-        private int Edge2;
         private int Pn1X;
         private int Pn1Y;
         private int Pb1LX;
@@ -101,23 +29,8 @@ namespace DravaVia
         private int Pb1X;
         private int Pb1Y;
         private Bitmap BMP;
-        private Graphics graph;
-        private int rapidOB;
         private int PexVisu;
-        private double[,] f;
-        private int conique;
-        private int Doeil;
-        private int CouFondIsi;
-        private double MemVueImpr;
-        private double Ncompo;
-        private double PassCompo;
-        private double RepCo;
 
-        internal virtual Panel Panel1 { get; set; }
-        internal virtual PictureBox PictureBox1 { get; set; }
-        internal virtual NumericUpDown NumericUpDown1 { get; set; }
-        internal virtual StatusBarPanel StatusBarPanel1 { get; set; }
-        internal virtual StatusBarPanel StatusBarPanel2 { get; set; }
         internal virtual NumericUpDown NumericUpDown10 { get; set; }
         internal virtual NumericUpDown NumericUpDown11 { get; set; }
         internal virtual Button Button67 { get; set; }
@@ -132,9 +45,6 @@ namespace DravaVia
         internal virtual RadioButton RadioButton10 { get; set; }
         internal virtual RadioButton RadioButton11 { get; set; }
         internal virtual RadioButton RadioButton14 { get; set; }
-        internal virtual TextBox TextBox3 { get; set; }
-        internal virtual Button Button226 { get; set; }
-        internal virtual Button Button227 { get; set; }
         //=================================================================================
         //=================================================================================
         //  Procedure REGENERE

@@ -4,38 +4,24 @@ namespace DravaVia
 {
     public partial class Form1 : System.Windows.Forms.Form
     {
-        private double rapixP, rapixL, rapixT, rapixS, rapixQ;
-        private int rech;
-        private double XgmmP, YhmmP, XgmmQ, YhmmQ;
-        private double XgmmL, YhmmL, XgmmT, YhmmT, XgmmS, YhmmS;
-        private double q, qq, qqq, Xgpix, Yhpix;
-        private double x, y, z;
-        private double Rx1, Ry1, Rz1;
-        private int x1p, y1p; private double x1pp, y1pp;
-        private int i1, i, j;
-        private string typdess; private int axy1, axy1m;
-        private int coul, coulPolyg, CotaVue3Dpasvu;
-        private double Imprime, Cadre, QQencours;
-        private double Dess3ptQQ; private double QQ1x, QQ1y, QQ1z, QQ2x, QQ2y, QQ2z, QQ3x, QQ3y, QQ3z;
-        private int Qec1, Cliping, cliX1, cliY1, cliX2, cliY2, cliX1simu, cliY1simu, cliX2simu, cliY2simu;
-        private double cliX1mm, cliY1mm, cliX2mm, cliY2mm;
-        private System.Drawing.Pen myPen;
-        private int Edge2, Vx0, Vy0, Vz0;
-        private System.Drawing.Graphics graph;
-        private int Pg3d1, Polyg1, Nq, Ni1, PolygVisu;
-        private double[,] Pg3d; private double[] Polyg, PolyV;
-        private int Plancot, Style1Cote, Opgl;
-        private double[] Ut;
-        private int AffiLBox1, OBenTrain, CreeOb3D, expDXF, Pdxf1, PdxfRes1;
+        private double Xgpix, Yhpix;
+ private double x1pp, y1pp;
+ private int axy1, axy1m;
+        private int coul, coulPolyg;
+        private double QQencours;
+        private double Dess3ptQQ;        private int cliX1simu, cliY1simu, cliX2simu, cliY2simu;
+        private int Vx0, Vy0, Vz0;
+        private int Pg3d1, PolygVisu;
+        private double[,] Pg3d; private double[] PolyV;
+        private int Style1Cote;
+        private int CreeOb3D, expDXF, Pdxf1, PdxfRes1;
         private string[,] Pdxf, PdxfRes;
-        private int PexFilaire, AffiRepBa;
-        private double[,] f; private int NOcalepi, AffiB3d;
-        private int TOL1, CorX, CorY, CorZ, Nqto, VueCalepi, OssaBardVu, ItisTOL;
-        private int SelecPlan, ListePlan1, Ical;
-        private double[,] Bd, Tol; private double[] TypCalepi, ListePlan;
-        private int conique, Rott, IsicalEnCours, TailleNoeud, TailleBarre, EpTraitIsi, IsiTraitFin;
-        private string ModeIsi, Ventdo; private int VentX, VentY;
-        private double MemVueImpr, RepCo, PasEnCoul, TolePuisAccess, CacheTole;
+ private int NOcalepi, AffiB3d;
+        private int CorX, CorY, CorZ, Nqto, ItisTOL;
+        private int Ical;
+        private double[,] Bd;        private int TailleNoeud, TailleBarre, EpTraitIsi, IsiTraitFin;
+        private string ModeIsi; private int VentX, VentY;
+        private double PasEnCoul, TolePuisAccess, CacheTole;
 
         private void epure()
         {

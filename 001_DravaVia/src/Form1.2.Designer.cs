@@ -28,7 +28,6 @@ namespace DravaVia
 				if (_Button142 != null) _Button142.Click += Button142_Click;
 			}
 		}
-		internal virtual Panel Panel19 { get; set; }
 		internal virtual Label Label51 { get; set; }
 		internal virtual Button Button143
 		{
@@ -85,7 +84,6 @@ namespace DravaVia
 				if (_Button147 != null) _Button147.Click += Button147_Click;
 			}
 		}
-		internal virtual Panel Panel20 { get; set; }
 		internal virtual CheckBox CheckBox1
 		{
 			get { return _CheckBox1; }
@@ -108,7 +106,6 @@ namespace DravaVia
 				if (_CheckBox2 != null) _CheckBox2.CheckedChanged += CheckBox2_CheckedChanged;
 			}
 		}
-		internal virtual GroupBox GroupBox37 { get; set; }
 		internal virtual NumericUpDown NumericUpDown2
 		{
 			get { return _NumericUpDown2; }
@@ -129,8 +126,6 @@ namespace DravaVia
 			}
 		}
 		internal virtual Label Label52 { get; set; }
-		internal virtual TextBox TextBox7 { get; set; }
-		internal virtual GroupBox GroupBox38 { get; set; }
 		internal virtual NumericUpDown NumericUpDown47
 		{
 			get { return _NumericUpDown47; }
@@ -189,7 +184,6 @@ namespace DravaVia
 				if (_Button149 != null) _Button149.Click += Button149_Click;
 			}
 		}
-		internal virtual Label Label54 { get; set; }
 		internal virtual NumericUpDown NumericUpDown33
 		{
 			get { return _NumericUpDown33; }
@@ -270,7 +264,6 @@ namespace DravaVia
 		internal virtual MenuItem MenuItem32 { get; set; }
 		internal virtual MenuItem MenuItem18 { get; set; }
 		internal virtual MenuItem MenuItem20 { get; set; }
-		internal virtual Panel Panel21 { get; set; }
 		internal virtual Label Label56 { get; set; }
 		internal virtual Button Button152
 		{

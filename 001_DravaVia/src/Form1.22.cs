@@ -8,62 +8,15 @@ namespace DravaVia
 	public partial class Form1 : global::System.Windows.Forms.Form
 	{
 
-		double[,] rgbstand;
 
-		int rech;
-		double q;
 
-		double x;
-		double y;
-		double x1;
-		double y1;
-		double x2;
-		double y2;
-		double x3;
-		double y3;
-		double x4;
-		double y4;
-		double Rx1;
-		double Ry1;
-		double Rz1;
-		double Rx2;
-		double Ry2;
-		double Rz2;
-		int x1p;
-		int y1p;
-		int x2p;
-		int y2p;
 		int x3p;
 		int y3p;
-		int xpm;
-		int ypm;
-		int i1;
-		int i;
-		int j;
-		double[,] epu;
-		double[,] axym;
-		int axy1m;
-		int rb1;
-		int rb2;
-		int rb3;
-		int coul;
-		double TypeLigne;
-		double EpLigne;
-		string LgCotedo;
-		Pen myPen;
 		Pen myPenBlack;
 
-		float[] TraitMixte;
 
 		int CsizeEnCours;
-		int Csize;
-		double Ldir;
-		Bitmap BMP;
-		System.Drawing.Graphics graph;
 
-		int Pg3d1;
-		double[,] Pg3d;
-		int Opgl;
 		int i1ob;
 		int i11;
 		string[] sybdo;
@@ -75,21 +28,14 @@ namespace DravaVia
 		int SymY;
 		int SymZ;
 
-		int Nperi;
 		int NOBxyz;
-		int rapidOB;
 		int rapiL1;
 		int rapiP1;
 		int rapiP1edge;
-		int rapiLP;
-		int rapiLP2;
 		int repXYZ1;
 		int selectOB;
 
 		double Aghpre;
-		double Agvx;
-		double Agvy;
-		double Agsyh;
 		double xOB;
 		double yOB;
 		double zOB;
@@ -102,19 +48,13 @@ namespace DravaVia
 		double[,] rapiP;
 		double[,] repereXYZ;
 
-		int selectBA;
-		double[,] f;
-		int NOcalepi;
 		int B3d1;
-		int AffiB3d;
 
 		int O3d1;
-		int TOL1;
 		int Pgp;
 		int selectOU;
 		int selectTO;
 
-		int ItisCALEPI;
 		double Pgp1x;
 		double Pgp1y;
 		double Pgp1z;
@@ -123,13 +63,8 @@ namespace DravaVia
 		double Pgp2z;
 		double[,] B3d;
 		double[,] O3d;
-		double[,] Tol;
 
 		//Conique
-		int Doeil;
-		int Hoeil;
-		int Aoeil;
-		int Rott;
 
 		double Ag1co;
 		double Ag2co;
@@ -155,9 +90,6 @@ namespace DravaVia
 		double W1yco;
 		double W2xco;
 		double W2yco;
-		double Wxco;
-		double Wyco;
-		double Wzco;
 		double A1dxco;
 		double A1dyco;
 		double A1gxco;
@@ -179,8 +111,6 @@ namespace DravaVia
 		double Wd3xco;
 		double Wd3yco;
 
-		double IO;
-		double CacheTole;
 
 		//  *****************************************
 		//  ** SUBROUTINE ConiqueSR1

@@ -12,53 +12,14 @@ namespace DravaVia
 	public partial class Form1 : Form
 	{
 		
-		double[,] rgbstand;
 		
 		
-		private double Rx1;
-		private double Ry1;
-		private double Rz1;
-		private double Rx2;
-		private double Ry2;
-		private double Rz2;
-		private int x1p;
-		private int y1p;
-		private int x2p;
-		private int y2p;
-		private int i1;
-		private int i;
-		private int epu1;
-		private double[,] epu;
-		private double[,] axym;
-		private int axy1m;
-		private int rb1;
-		private int rb2;
-		private int rb3;
-		private int coul;
-		private int PointsVus;
-		private int LignesVues;
-		private int Cote3dVu;
-		private double TypeLigne;
-		private double EpLigne;
-		private double LgCote;
-		private string LgCotedo;
-		private int CacheCoul;
-		private int VoitCoul;
 		private double Rayon;
 		private double Agc1;
 		private double Agc2;
 		private double Nseg;
-		private double AxyCe;
-		private double[,] C3d;
 		
-		private Pen myPen;
 		
-		private float[] TraitMixte;
-		private int Csize;
-		private int Opgl;
-		private int CreeOb3D;
-		private int pasWH;
-		private double[,] f;
 		
 		/// <summary>
 		/// Draws every stored element, rows 1..epu1 of epu (row 0 never used). Column 7 selects the

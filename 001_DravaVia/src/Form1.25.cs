@@ -7,64 +7,9 @@ namespace DravaVia
 {
 	public partial class Form1 : Form
 	{
-		private double[,] rgbstand;
-		private double Rx1;
-		private double Ry1;
-		private double Rz1;
-		private double Rx2;
-		private double Ry2;
-		private double Rz2;
-		private double Rx1DXF;
-		private double Ry1DXF;
-		private double Rz1DXF;
-		private int x1p;
-		private int y1p;
-		private int x2p;
-		private int y2p;
-		private int xpm;
-		private int ypm;
-		private int i1;
-		private int i;
-		private string typdess;
 		private string mesure3;
-		private int rb1;
-		private int rb2;
-		private int rb3;
-		private int coul;
-		private double LigneC1;
-		private string[,] LigneC;
-		private double LgCote;
-		private string LgCotedo;
 		private double Lga;
-		private int TypMesure;
-		private Pen myPen;
-		private int CsizeEnCours;
-		private int Csize;
-		private double Ldir;
-		private int Pg3d1;
-		private double[,] Pg3d;
-		private int Lorg;
-		private int Opgl;
-		private int expDXF;
-		private double[,] f;
-		private int NOcalepi;
-		private int B3d1;
-		private int O3d1;
-		private int TOL1;
-		private int PasSelLig;
 		private int CoulInt;
-		private int CorX;
-		private int CorY;
-		private int CorZ;
-		private int ItisCALEPI;
-		private int Nqto;
-		private int ItisTOL;
-		private double[,] Bd;
-		private double[,] B3d;
-		private double[,] O3d;
-		private double[,] Tol;
-		private double[] TypCalepi;
-		private double TolePuisAccess;
 
 		private void EpureTolesDefinitives ()
 		{

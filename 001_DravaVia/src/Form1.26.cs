@@ -7,63 +7,35 @@ namespace DravaVia
 {
 	public partial class Form1 : System.Windows.Forms.Form
 	{
-		private double rapixP;
-		private double rapixL;
-		private double rapixT;
-		private double rapixS;
-		private double rapixQ;
 		private double Loupe;
 		private string ZoomMid;
-		private double zoomF;
-		private double zoomF8;
 		private double XmilF;
 		private double YmilF;
-		private int rech;
 
-		private double XgmmP;
-		private double XdmmP;
-		private double YhmmP;
-		private double YbmmP;
 
 		private double XgPsos;
 		private double XdPsos;
 		private double YhPsos;
 		private double YbPsos;
 
-		private double XgmmQ;
-		private double XdmmQ;
-		private double YhmmQ;
-		private double YbmmQ;
 
 		private double XgQsos;
 		private double XdQsos;
 		private double YhQsos;
 		private double YbQsos;
 
-		private double XgmmL;
-		private double XdmmL;
-		private double YhmmL;
-		private double YbmmL;
 
 		private double XgLsos;
 		private double XdLsos;
 		private double YhLsos;
 		private double YbLsos;
 
-		private double XgmmT;
-		private double XdmmT;
-		private double YhmmT;
-		private double YbmmT;
 
 		private double XgTsos;
 		private double XdTsos;
 		private double YhTsos;
 		private double YbTsos;
 
-		private double XgmmS;
-		private double XdmmS;
-		private double YhmmS;
-		private double YbmmS;
 
 		private double XgSsos;
 		private double XdSsos;
@@ -72,46 +44,16 @@ namespace DravaVia
 
 		private double Xmil;
 		private double Ymil;
-		private double x;
-		private double y;
-		private double z;
-		private double x1;
-		private double y1;
-		private double z1;
-		private double x2;
-		private double y2;
-		private double z2;
-		private double x3;
-		private double y3;
-		private double z3;
-		private double x4;
-		private double y4;
-		private double z4;
-		private double x5;
-		private double y5;
-		private double z5;
 		private double xl1;
 		private double yl1;
 		private double zl1;
-		private string typdess;
-		private string mesure3;
-		private double Cadre;
-		private int Qec1;
 		private string Sdo;
-		private double L;
 		private double Lx;
 		private double Pte;
-		private double Ag;
 		private double Lxx;
 		private double Lyy;
 		private double Lzz;
-		private double L1;
-		private double L2;
 		private double L3;
-		private double A;
-		private double Xx;
-		private double Yy;
-		private double Zz;
 		private double Xa;
 		private double Ya;
 		private double Za;
@@ -136,20 +78,8 @@ namespace DravaVia
 		private double Larc;
 		private double Corde;
 		private double Fleche;
-		private double Rayon;
 		private double Longueur;
-		private int TypMesure;
-		private string pas;
 		private double Surbaisse;
-		private double ImpX;
-		private double ImpY;
-		private double ImpZ;
-		private double ImpSRX;
-		private double ImpSRY;
-		private double ImpSRZ;
-		private int ImpDep2pt;
-		private int ImpSym1pt;
-		private int ImpRot1pt;
 		private int GenSpt;
 		private double GXd;
 		private double GYd;

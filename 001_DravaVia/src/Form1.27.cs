@@ -7,70 +7,15 @@ namespace DravaVia
 {
     public partial class Form1 : Form
     {
-        private double rapixP;
-        private double rapixL;
-        private double rapixT;
-        private double rapixS;
-        private double rapixQ;
         private double zoom;
-        private double zoomF;
         private double XpixF;
-        private double XmilF;
-        private double YmilF;
         private double XmilE;
         private double YmilE;
-        private double XgmmP;
-        private double XdmmP;
-        private double YhmmP;
-        private double YbmmP;
-        private double XgPsos;
-        private double XdPsos;
-        private double YhPsos;
-        private double YbPsos;
-        private double XgmmQ;
-        private double XdmmQ;
-        private double YhmmQ;
-        private double YbmmQ;
-        private double XgQsos;
-        private double XdQsos;
-        private double YhQsos;
-        private double YbQsos;
-        private double XgmmL;
-        private double XdmmL;
-        private double YhmmL;
-        private double YbmmL;
-        private double XgLsos;
-        private double XdLsos;
-        private double YhLsos;
-        private double YbLsos;
-        private double XgmmT;
-        private double XdmmT;
-        private double YhmmT;
-        private double YbmmT;
-        private double XgTsos;
-        private double XdTsos;
-        private double YhTsos;
-        private double YbTsos;
-        private double XgmmS;
-        private double XdmmS;
-        private double YhmmS;
-        private double YbmmS;
-        private double XgSsos;
-        private double XdSsos;
-        private double YhSsos;
-        private double YbSsos;
-        private double Xmil;
-        private double Ymil;
-        private string typdess;
 
-        private double Cadre;
-        private int ValTB3;
         private int ValTB3ori;
         private int Wheel;
 
         private int Nascii;
-        private string pas;
-        private double Ce;
 
         private void CreeZoomF()
         {

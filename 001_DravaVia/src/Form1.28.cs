@@ -8,43 +8,24 @@ namespace DravaVia
 {
 	public partial class Form1 : Form
 	{
-		private double x1;
 
-		private double y1;
 
-		private double z1;
 
-		private double x2;
 
-		private double y2;
 
-		private double z2;
 
-		private double x3;
 
-		private double y3;
 
-		private double z3;
 
-		private double x4;
 
-		private double y4;
 
-		private double z4;
 
-		private int j;
 
-		private int epu1;
 
-		private int epu1sos;
 
-		private double[,] epu;
 
-		private double K;
 
-		private double Xx;
 
-		private double Yy;
 
 		private double[,] Mur1;
 

@@ -10,54 +10,22 @@ namespace DravaVia
     public partial class Form1 : System.Windows.Forms.Form
     {
         private int Rot1;
-        private double Ra2;
-        private double Ra1;
-        private double Ra3;
-        private double zoomF8;
-        private double x, y;
-        private double x1, y1, z1, x2, y2, z2, x3, y3, z3;
-        private double x4, y4, x5, y5;
-        private double Rx1, Ry1, Rz1, Rx2, Ry2, Rz2;
-        private int x1p, y1p, x2p, y2p;
-        private int i1, i, ii, j;
-        private string typdess;
-        private int epu1;
-        private double[,] epu;
-        private double[,] axym;
-        private int axy1m;
-        private int rb1, rb2, rb3;
-        private double EpLigne;
-        private double opx, opy, opz;
-        private double Ag, Lga, L1, L2, L3, A, B, C, Ac, Bc, Ab, Ah, A1, Bh, K;
-        private double Xx, Yy, Zz, Corde;
+        private double Ac, Bc, Ab, Ah, Bh;
         private double Ex1, Ey1, Ez1, Qsl;
-        private double Op, S1, Agx, Agz, Agd;
+        private double Op, S1;
         private double Trouve;
         private double Xx3, Yy3, Lgplq;
         private double[,] Plq1;
         private double[,] Plq2;
         private int Plq;
         private int Sensplq;
-        private double D1, G1, G, G2, Lg1, Lg2, Rayon, Agc1, Agc2;
-        private double Nseg, Agbase, Agbase1, Agreel, Xxr, Yyr;
+        private double G2;
+        private double Agbase, Agbase1, Agreel, Xxr, Yyr;
         private double Sx, Sy, Sz, Sxx, Syy, Szz, Cx1, Cy1, Cz1;
-        private double AxyCe;
-        private double[,] C3d;
-        private double[] Fait;
-        private double Na, Nd, Nr, R, Ilc1;
+        private double Na, Nd, Nr, Ilc1;
         private double Az, Bz, Cz, Dta;
         private int PanelQQ;
         private double Qpla;
-        private string TypSaisie;
-        private int TypMesure;
-        private string TypModif;
-        private int PlumeEnCours;
-        private int LigneEnCours;
-        private int EpEnCours;
-        private System.IO.StreamWriter poutxt;
-        private int Opgl;
-        private string pas;
-        private double Surbaisse;
 
         /// <summary>
         /// Builds a plate between the outlines Plq1 and Plq2 (each Plq points, 1-based), appends

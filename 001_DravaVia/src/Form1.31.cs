@@ -9,26 +9,10 @@ namespace DravaVia
 {
     public partial class Form1 : Form
     {
-        private int IlyaDesModifs;
 
-        private double qq;
-        private double x;
-        private double y;
-        private double z;
-        private int ii;
-        private int j;
-        private int epu1;
-        private double[,] epu;
         private int Ndecimale;
         private int PosiPointFait;
-        private double Ex1;
-        private double Ey1;
-        private double Ez1;
-        private double Qsl;
         private double Qslsos;
-        private int Plq;
-        private int NMur1;
-        private double Longueur;
         private double Qx;
         private double Qy;
         private double Qz;
@@ -52,24 +36,6 @@ namespace DravaVia
         private double[] Rpsl;
         private double Qper;
         private double Qecar;
-        private double Qpla;
-        private double Qepmur;
-        private string TypSaisie;
-        private string TypModif;
-        private int PlumeEnCours;
-        private int LigneEnCours;
-        private int EpEnCours;
-        private int N;
-        private double[,] EpuGen;
-        private int Gends;
-        private int Epu1Gen;
-        private int Genpp;
-        private double GX0;
-        private double GY0;
-        private double GZ0;
-        private double GXd;
-        private double GYd;
-        private double GZd;
         private double GX1;
         private double GY1;
         private double GZ1;
@@ -97,9 +63,7 @@ namespace DravaVia
 
         internal virtual NumericUpDown NumericUpDown6 { get; set; }
 
-        internal virtual StatusBarPanel StatusBarPanel1 { get; set; }
 
-        internal virtual StatusBarPanel StatusBarPanel2 { get; set; }
 
         internal virtual Panel Panel2 { get; set; }
 
@@ -107,7 +71,6 @@ namespace DravaVia
 
         internal virtual Panel Panel10 { get; set; }
 
-        internal virtual Button Button141 { get; set; }
         /// <summary>
         /// Writes a box as wireframe edges from corner (GXd, GYd, GZd) with sizes GX0, GY0, GZ0,
         /// one segment per GenppSR2 call. With all three sizes non-zero it writes 12 edges. With

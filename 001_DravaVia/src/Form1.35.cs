@@ -9,74 +9,15 @@ namespace DravaVia
     public partial class Form1 : Form
     {
         private double pixelPmm;
-        private int VisuDoc1;
-        private string AideDO;
-        private int Xtotpixsos;
-        private int Ytotpixsos;
-        private int Xtotpixori;
-        private double Xtotmm;
-        private double Xtotmmsos;
-        private double RatioImprime;
-        private double RatioEcri;
-        private double ZoomTxt2;
-        private double RatioBase;
-        private double rapix;
-        private double rapixP;
-        private double rapixL;
-        private double rapixT;
-        private double rapixS;
-        private double rapixQ;
-        private double XgmmP;
-        private double XdmmP;
-        private double YhmmP;
-        private double YbmmP;
         private double Xmmi;
         private double Ymmi;
-        private double XgmmQ;
-        private double XdmmQ;
-        private double YhmmQ;
-        private double YbmmQ;
-        private double XgmmL;
-        private double XdmmL;
-        private double YhmmL;
-        private double YbmmL;
-        private double XgmmT;
-        private double XdmmT;
-        private double YhmmT;
-        private double YbmmT;
-        private double XgmmS;
-        private double XdmmS;
-        private double YhmmS;
-        private double YbmmS;
-        private double q;
-        private string typdess;
-        private string FormatPrint;
-        private double Imprime;
         private double PrintCouleur;
-        private double EchSous1;
-        private double Cadre;
         private string Labelcartouche;
         private string Noplan;
         private int Cadrecartouche;
         private int Typecartouche;
-        private int posicaX;
-        private int posicay;
-        private int Cliping;
-        private double cliX1mm;
-        private double cliY1mm;
-        private double cliX2mm;
-        private double cliY2mm;
-        private string Qdo;
-        private double A1;
-        private double A2;
         private int PanelPrint;
         private int GrillePrint;
-        private int ValTB3;
-        private int conique;
-        private double A3;
-        private double A4;
-        private double MemImprime;
-        private double MemVueImpr;
 
         /// <summary>
         /// Leaves print layout: resets the zoom ratios, hides the print panel and redraws for the
@@ -543,9 +484,7 @@ namespace DravaVia
         }
 
         // Champs provenant du Designer
-        internal virtual CheckBox CheckBox64 { get; set; }
 
-        internal virtual StatusBarPanel StatusBarPanel1 { get; set; }
 
         internal virtual Button Button48 { get; set; }
 
@@ -579,20 +518,12 @@ namespace DravaVia
 
         internal virtual NumericUpDown NumericUpDown26 { get; set; }
 
-        internal virtual NumericUpDown NumericUpDown31 { get; set; }
 
-        internal virtual TextBox TextBox3 { get; set; }
 
-        internal virtual CheckBox CheckBox4 { get; set; }
 
-        internal virtual TextBox TextBox12 { get; set; }
 
-        internal virtual TextBox TextBox13 { get; set; }
 
-        internal virtual NumericUpDown NumericUpDown50 { get; set; }
 
-        internal virtual NumericUpDown NumericUpDown51 { get; set; }
 
-        internal virtual GroupBox GroupBox72 { get; set; }
     }
 }

@@ -8,71 +8,28 @@ namespace DravaVia {
 
 	public partial class Form1 : System.Windows.Forms.Form {
 
-		private int IlyaDesModifs;		
 
-		private string AideDO;
 
-		private double q;
-		private double x;
-		private double x1;
-		private double y1;
-		private double z1;
-		private double x2;
-		private double y2;
-		private double z2;
-		private double x3;
-		private double y3;
-		private double z3;
-		private double x4;
-		private double y4;
-		private double z4;
-		private int i1;
-		private int i2;
-		private int jjj;
-		private int epu1;
 		private int Epucop;
-		private double[,] epu;
-		private int PointsVus;
 		private double Seg1;
 		private double Seg2;
 		private double Seg3;
 		private double Seg4;
 
 		private int QProfil;
-		private string Qdo;
 
-		private double L;
-		private double L1;
-		private double L2;
 
-		private double Xx;
-		private double Yy;
-		private double Zz;
 
-		private double Trouve;
 
-		private int Pb1LX;
-		private int Pb1LY;
 		
-		private System.Drawing.Graphics graph;
 
 		private int XpixOB;
 		private int YpixOB;
 		private int PobLX;
 		private int PobLY;
 
-		private double[,] f;
 		
-		private string NomProfil;
-		private double Poids;
-		private double IO;
-		private double rEc3;
-		private double Wply;
 
-		private double Iz;
-		private double It;
-		private double Iw;
-		private double Wplz;
 	}
 	public partial class Form1 {
 		/// <summary>

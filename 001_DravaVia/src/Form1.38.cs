@@ -64,20 +64,12 @@ namespace DravaVia
         }
 
         // Properties
-        internal virtual StatusBarPanel StatusBarPanel1 { get; set; }
 
-        internal virtual Panel Panel2 { get; set; }
 
-        internal virtual Panel Panel3 { get; set; }
 
         // Fields
-        private int IlyaDesModifs;
         private int Inu;
         private int Jnu;
-        private string TypSaisie;
         private int Pg3d1s;
-        private double[,] Pg3ds;
-        private double[,] f;
-        private int N;
     }
 }

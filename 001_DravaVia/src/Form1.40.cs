@@ -8,10 +8,6 @@ using System.IO;
 namespace DravaVia {
     public partial class Form1 : System.Windows.Forms.Form
     {
-        internal virtual MenuItem MenuItem1 { get; set; }
-        internal virtual GroupBox GroupBox3 { get; set; }
-        internal virtual StatusBarPanel StatusBarPanel1 { get; set; }
-        internal virtual StatusBarPanel StatusBarPanel2 { get; set; }
         internal virtual Panel Panel12 { get; set; }
         internal virtual GroupBox GroupBox24 { get; set; }
         internal virtual NumericUpDown NumericUpDown24 { get; set; }
@@ -40,49 +36,21 @@ namespace DravaVia {
         internal virtual Panel Panel15 { get; set; }
         internal virtual TextBox TextBox1 { get; set; }
         internal virtual Button Button128 { get; set; }
-        internal virtual Button Button140 { get; set; }
-        internal virtual Button Button75 { get; set; }
-        internal virtual Panel Panel43 { get; set; }
 
         
         private string cheminTopcon;
-        private int IlyaDesModifs;
-        private string AideDO;
-        private double rapixP;
-        private double rapixL;
-        private double rapixT;
-        private double rapixQ;
-        private double q;
-        private double Yhpix;
-        private double x1;
-        private double y1;
-        private double z1;
-        private double x2;
-        private double y2;
-        private double z2;
-        private int i;
-        private int j;
-        private string typdess;
-        private string Qdo;
-        private double L;
-        private double K;
         private int Deplacopie;
-        private string TypSaisie;
-        private int TypMesure;// mesure rapide point sur vue
+// mesure rapide point sur vue
         private int TypGlobe; //=100 en fenêtre SERIE, =0 en SAISIE 1par 1
-        private string TypModif;
-        private int PlumeEnCours;
-        private int CsizeEnCours;
-        private int Nplancot; //numero des plan de cotation dans l'ordre de création, si supprimé le numéro reste attribué
-        private int Plancot; //=0 pas de plan en cours , =N plan de cotation en cours //N de 1 à nco3s
+ //numero des plan de cotation dans l'ordre de création, si supprimé le numéro reste attribué
+ //=0 pas de plan en cours , =N plan de cotation en cours //N de 1 à nco3s
         private int Nco3; //nombre de plans de cotation au total : (nplancot=Nco3)
-        private int Nco3s; //nombre d'élements dans le plan en cours, si Plancot 0 = les Nco3 s 
+ //nombre d'élements dans le plan en cours, si Plancot 0 = les Nco3 s 
         private int Nco3sORI; //nombre d'élements dans le plan en cours, si Plancot 0 = les Nco3 s 
         private int DiffCo3; //différence nco3ORI-nco3s 
         private int Qpcot;//numero du premier élement du detail du plan de cotation en question
         private int Qtotcot;//numero du dernier? élement du detail du plan de cotation en question
         private double PosiV;
-        private double[] Co3s;
         private double[] MatCo3;
         
         private string LabTxtDo;
@@ -94,13 +62,8 @@ namespace DravaVia {
         private double[,] Topcon;
         private string[] TopExp;
         private int fin;
-        private string pas;
-        private int N;
 
-        private int CotaIsiEnCours;//true ou false
-        private double Ce;
-        private double IO;
-        private double Le;
+//true ou false
         
         /// <summary>
         /// Entry point for laser-station point input. Module1.OKlaser is read as three states: 0

@@ -19,91 +19,29 @@ namespace DravaVia
         /// </summary>
         private string cheminOB;
         private string fichierOB;
-        private int i;
-        private string typdess;
-        private string TypSaisie;
-        private string TypModif;
-        private int Pb1LX;
-        private int Pb1LY;
-        private System.Drawing.Bitmap BMP;
         private string chaine;
         private string nomtxt;
         private string nombmp;
         private string nomfiche;
-        private int i1ob;
-        /// <summary>
-        /// Holds the object's text lines from index 1 up to syb1. Index 0 is not used, and ouvrirOB
-        /// clears indexes 1 to 9000.
-        /// </summary>
-        private string[] sybdo;
-        private int syb1;
-        private double grossissement3D;
         private int parasecond;
         private int npara;
-        private int AffiLBox1;
-        private int OBenTrain;
         private int regechaque;
-        private int XpixOB;
-        private int YpixOB;
-        private int PobLX;
-        private int PobLY;
         private int PobLX2;
         private int PobLY2;
         private int XpixOB2;
         private int YpixOB2;
         private int NmodiOB;
         private int NsimiOB;
-        private string ligneOB;
         private string NomNu;
-        private int MenuPanel16;
-        private int lenw;
-        private int SymX;
-        private int SymY;
-        private int SymZ;
-        private int Nperi;
-        private int NOBxyz;
-        private int fin;
         private int TaillePB16;
-        private int rapidOB;
-        private int selectOB;
         private int Hpanel17;
         private int MAXpanel17;
-        private double Aghpre;
-        private double Agvx;
-        private double Agvy;
-        private double Agsyh;
-        private double xOB;
-        private double yOB;
-        private double zOB;
-        private double repXOB;
-        private double repYOB;
-        private double repZOB;
-        /// <summary>
-        /// One row per placed object, indexed from 1 up to Nperi. Columns 1 to 20 hold the
-        /// settings, and from column 21 each position takes three columns (x, y, z).
-        /// </summary>
-        private string[,] Peri;
         /// <summary>
         /// Positions of the current object, indexed from 1 up to NOBxyz. Columns 1, 2 and 3 are x,
         /// y and z. ouvrirOB clears rows 1 to 50.
         /// </summary>
         private double[,] OBxyz;
-        private double IO;
 
-        internal virtual System.Windows.Forms.PictureBox PictureBox1
-        {
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            get
-            {
-                return _PictureBox1;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                _PictureBox1 = value;
-            }
-        }
         internal virtual System.Windows.Forms.StatusBarPanel StatusBarPanel1
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
@@ -130,48 +68,6 @@ namespace DravaVia
             set
             {
                 _Panel16 = value;
-            }
-        }
-        internal virtual System.Windows.Forms.Button Button130
-        {
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            get
-            {
-                return _Button130;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                _Button130 = value;
-            }
-        }
-        internal virtual System.Windows.Forms.Button Button131
-        {
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            get
-            {
-                return _Button131;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                _Button131 = value;
-            }
-        }
-        internal virtual System.Windows.Forms.Button Button132
-        {
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            get
-            {
-                return _Button132;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                _Button132 = value;
             }
         }
         internal virtual System.Windows.Forms.PictureBox PictureBox16
@@ -328,90 +224,6 @@ namespace DravaVia
                 _NumericUpDown29 = value;
             }
         }
-        internal virtual System.Windows.Forms.CheckBox CheckBox14
-        {
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            get
-            {
-                return _CheckBox14;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                _CheckBox14 = value;
-            }
-        }
-        internal virtual System.Windows.Forms.CheckBox CheckBox15
-        {
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            get
-            {
-                return _CheckBox15;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                _CheckBox15 = value;
-            }
-        }
-        internal virtual System.Windows.Forms.CheckBox CheckBox12
-        {
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            get
-            {
-                return _CheckBox12;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                _CheckBox12 = value;
-            }
-        }
-        internal virtual System.Windows.Forms.CheckBox CheckBox13
-        {
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            get
-            {
-                return _CheckBox13;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                _CheckBox13 = value;
-            }
-        }
-        internal virtual System.Windows.Forms.CheckBox CheckBox6
-        {
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            get
-            {
-                return _CheckBox6;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                _CheckBox6 = value;
-            }
-        }
-        internal virtual System.Windows.Forms.CheckBox CheckBox11
-        {
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            get
-            {
-                return _CheckBox11;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                _CheckBox11 = value;
-            }
-        }
         internal virtual System.Windows.Forms.NumericUpDown NumericUpDown30
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
@@ -452,48 +264,6 @@ namespace DravaVia
             set
             {
                 _RadioButton30 = value;
-            }
-        }
-        internal virtual System.Windows.Forms.Button Button133
-        {
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            get
-            {
-                return _Button133;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                _Button133 = value;
-            }
-        }
-        internal virtual System.Windows.Forms.Button Button134
-        {
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            get
-            {
-                return _Button134;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                _Button134 = value;
-            }
-        }
-        internal virtual System.Windows.Forms.Button Button135
-        {
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            get
-            {
-                return _Button135;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                _Button135 = value;
             }
         }
 
@@ -590,8 +360,6 @@ namespace DravaVia
         [AccessedThroughProperty("StatusBarPanel1")]
         private System.Windows.Forms.StatusBarPanel _StatusBarPanel1;
 
-        [AccessedThroughProperty("PictureBox1")]
-        private System.Windows.Forms.PictureBox _PictureBox1;
 
         [AccessedThroughProperty("PictureBox16")]
         private System.Windows.Forms.PictureBox _PictureBox16;

@@ -10,12 +10,8 @@ namespace DravaVia
     public partial class Form1 : Form
     {
 
-        double x1, y1, z1, x2, y2, z2;
-        double Rx1, Ry1, Rz1, Rx2, Ry2, Rz2;
-        int i, j, rb1, rb2, rb3;
-        double TypeLigne, EpLigne, Op, S1, Agx, Agz, Agd, Nseg, Nseg1, Nseg2, Sx, Sy, Sz;
+        double Nseg1, Nseg2;
         double[,] C3d = new double[454, 3 + 1];
-        Graphics graph;
         String[,] lpado = new String[254, 3 + 1];
         int Lpa1;
         double[,] Wh = new double[153, 3 + 1];
@@ -24,13 +20,10 @@ namespace DravaVia
         int nre, peno, whsyb, nm3d;
         double[,] m3d;
         string ps1do, ps2do, ps3do, ps4do;
-        double ps1, ps2, agob, h, v, psx, psy, psz;
+        double psx, psy, psz;
         double Ifthen;
-        int rapiL1;
-        double[,] rapiL;
         double ndarc, naarc, nrarc;
         int[] fait1;
-        double[,] f;
 
         /// <summary>
         /// Draws names in one column and values in another, 15 px apart, starting with entry 1. Row

@@ -10,27 +10,8 @@ namespace DravaVia
 {
     public partial class Form1 : Form
     {
-        internal virtual PictureBox PictureBox1 { get; set; }
-        internal virtual TextBox TextBox2 { get; set; }
-        internal virtual ListBox ListBox1 { get; set; }
-        internal virtual RadioButton RadioButton29 { get; set; }
-        internal virtual RadioButton RadioButton30 { get; set; }
-        internal virtual RichTextBox RichTextBox1 { get; set; }
 
-        internal virtual PictureBox PictureBox68 { get; set; }
-        internal virtual RichTextBox RichTextBox2 { get; set; }
-        internal virtual Panel Panel34 { get; set; }
 
-        internal virtual Button Button237 { get; set; }
-        internal virtual Button Button238 { get; set; }
-        internal virtual RadioButton RadioButton67 { get; set; }
-        internal virtual NumericUpDown NumericUpDown56 { get; set; }
-        internal virtual GroupBox GroupBox61 { get; set; }
-        internal virtual NumericUpDown NumericUpDown57 { get; set; }
-        internal virtual NumericUpDown NumericUpDown58 { get; set; }
-        internal virtual NumericUpDown NumericUpDown59 { get; set; }
-        internal virtual Label Label135 { get; set; }
-        internal virtual NumericUpDown NumericUpDown60 { get; set; }
         internal virtual RadioButton RadioButton69 { get; set; }
         internal virtual RadioButton RadioButton70 { get; set; }
         internal virtual CheckBox CheckBox21 { get; set; }
@@ -40,56 +21,17 @@ namespace DravaVia
         private string cheminMesOb3D;
         private string cheminDXF;
         private string fichierDXF;
-        private double x;
-        private double y;
-        private double z;
-        private int i;
-        private int j;
-        private int jj;
-        private int epu1;
-        private int epu1sos;
-        private double[,] epu;
-        private MsgBoxResult Reponse;
-        private double L;
-        private Bitmap BMP;
-        private int Polyg1;
-        private int Nplancot;
-        private int CoulO3D;
-        private int TyliO3D;
-        private string[] sybdo;
-        private int syb1;
-        private string[,] listepara;
-        private int npara;
         private int ntot;
-        private int AffiLBox1;
-        private int regechaque;
-        private int whsyb;
-        private string ligneOB;
         private string NomOb3d;
         private int lenmax;
-        private int lenw;
-        private int Nperi;
-        private string[] Cob3D;
-        private int CreeOb3D;
-        private int Nli3D;
-        private int whOK;
-        private int Nwh;
-        private int pasWH;
         private int StyleTekla;
         private int CorniTekla;
         private int DxfPlanEleva;
         private int DxfMini;
         private int oteTekla;
         private double gDXF;
-        private int Pex1;
         private int Ncalepi;
-        private int TOL1;
-        private double[,] Tol;
         private int Nisical;
-        private double IO;
-        private double Le;
-        private double NmemVue;
-        private double NtotCompo;
 
         private void TextBox2_KeyPress(System.Object sender, System.Windows.Forms.KeyPressEventArgs e)
         {

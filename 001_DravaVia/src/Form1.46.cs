@@ -7,43 +7,12 @@ namespace DravaVia
 {
     public partial class Form1 : Form
     {
-        string cheminDXF;
-        double q;
-        double qq;
-        double qqq;
-        double x;
-        double y;
-        double z;
-        double x1;
-        double y1;
-        double z1;
-        double x2;
-        double y2;
-        double z2;
-        double x3;
-        double y3;
-        double z3;
-        int i1;
-        int i2;
-        int i;
-        int ii;
-        int j;
-        int jj;
-        int epu1;
-        double[,] epu;
-        string Qdo;
-        string Q1do;
-        double L;
         string tydxf;
         string sensdxf;
         int LigneDXF;
         int CoulDXF;
         int EpDXF;
-        int StyleTekla;
         int TeklaForme;
-        int CorniTekla;
-        int DxfPlanEleva;
-        int DxfMini;
         int E11;
         int Nxsteel;
         int r0dxf;
@@ -53,17 +22,7 @@ namespace DravaVia
         int r4dxf;
         int Elidxf;
         int epu1tekla;
-        int oteTekla;
         double[,] E1;
-        double x10;
-        double y10;
-        double z10;
-        double x20;
-        double y20;
-        double z20;
-        double gDXF;
-        int N;
-        double IO;
 
         void ouvrirDXF_TEKLA_3D()
         {

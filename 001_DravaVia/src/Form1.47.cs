@@ -12,17 +12,10 @@ namespace DravaVia
 {
     public partial class Form1 : Form
     {
-        private String fichier, AffaireNunu, lignetxt;
-        private Double y, x1, y1, z1, x2, y2, z2;
-        private int i, j, jj, coul;
-        private string typdess, LgCotedo;
-        private Graphics graph;
+        private String fichier;
         private int Nqq;
-        private String tydxf, sensdxf, lignedo, pas;
-        private Int32 expDXF, Pdxf1, npoly, LdirDXF, LorgDXF, CsizeDXF, RayDXF, bDXF;
-        private String[,] Pdxf;
-        private Double[,] poly, f;
-        private double IO;
+        private Int32 npoly, LdirDXF, LorgDXF, CsizeDXF, RayDXF, bDXF;
+        private Double[,] poly;
 
         /// <summary>
         /// Builds the DXF by copying a header template, appending the entities collected by epure()

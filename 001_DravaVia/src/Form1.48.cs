@@ -7,17 +7,9 @@ namespace DravaVia
 {
     public partial class Form1 : System.Windows.Forms.Form
     {
-        double x1;
-        double y1;
-        double z1;
-        int coul;
-        string LgCotedo;
-        string lignedo;
 
-        int LdirDXF;//angle de rotation
-        int LorgDXF;
-        int CsizeDXF;//hauteur du texte
-        int bDXF;
+//angle de rotation
+//hauteur du texte
 
         /// <summary>
         /// Writes one TEXT entity as DXF group-code/value line pairs to sr3, which is late-bound,

@@ -7,30 +7,17 @@ namespace DravaVia
 {
     public partial class Form1 : System.Windows.Forms.Form
     {
-        private double x1;
 
-        private double y1;
 
-        private double z1;
 
-        private double x2;
 
-        private double y2;
 
-        private double z2;
 
-        private int ii;
 
-        private int coul;
 
-        private string sensdxf;
 
-        private string lignedo;
 
-        private string pas;
 
-        private int npoly;
-        private int bDXF;
         private int BbDXF;
 
         /// <summary>

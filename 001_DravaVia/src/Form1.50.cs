@@ -11,10 +11,6 @@ namespace DravaVia
 	/// </summary>
 	public partial class Form1 : Form
 	{
-        private int ii;
-        private int bDXF;
-        private int BbDXF;
-        private double[,] poly;
         /// <summary>
         /// Writes one VERTEX entity as DXF pairs, a group-code line followed by its value line, so
         /// every call must keep that pairing or a reader will misparse everything after it. sr3 is

@@ -8,11 +8,6 @@ namespace DravaVia
 {
   public partial class Form1 : Form
   {
-    private int coul;
-    private string sensdxf;
-    private int npoly;
-    private int bDXF;
-    private double[,] poly;
 
     /// <summary>
     /// Appends one solid-fill hatch for the current face held in poly, npoly and coul to the open

@@ -10,14 +10,6 @@ namespace DravaVia
 {
 	public partial class Form1 : Form
 	{
-        private int ii;
-        private string typdess;
-        private int coul;
-        private string sensdxf;
-        private int npoly;
-        private int bDXF;
-        private double[,] poly;
-        private double IO;
 	/// <summary>
 	/// Writes one closed polygon as a solid-filled DXF HATCH entity to sr3, which is called
 	/// late-bound through WriteLine. The method reads coul, npoly, poly, typdess and sensdxf, and

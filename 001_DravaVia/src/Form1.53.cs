@@ -8,28 +8,16 @@ namespace DravaVia
 	public partial class Form1 : Form
 	{
 
-		/// <summary>
-		/// Reset to zero together with the rest of the entry state when a new entry is started.
-		/// </summary>
-		private double MacroIndep;
 
-		private string AideDO;
 
-		private int i1;
 
-		private int j;
 
-		private int jj;
 
-		private string TypSaisie;
 
-		private string TypModif;
 
-		private int Pex1;
 
 		private int Pex1sos;
 
-		private int selectBA;
 
 		private int StyleDep;
 
@@ -53,11 +41,6 @@ namespace DravaVia
 
 		private int Bt258;
 
-		/// <summary>
-		/// Element table. Row Pex1 is the last element entered, and each element's data sits in
-		/// columns 1 to 100. Duplication and chaining copy whole rows.
-		/// </summary>
-		private double[,] Pex;
 
 		/// <summary>
 		/// Row numbers, held as doubles, of the elements in the current series, at indices 1 to

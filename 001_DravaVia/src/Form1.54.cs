@@ -6,45 +6,10 @@ namespace DravaVia
 {
 	public partial class Form1 : Form
 	{
-        private double MacroCOMP;
-		private double XpotD2;
-		private double XpotA2;
-		private double Cardi;
-		private double Yext;
-		private double YpotD2;
-		private double YpotA2;
-		private double Xext;
-		private double MacroIndep;
-		private int j;
-		private string pas;
-		private int Pex1;
-		private int Npex;
-		private int Qpex;
-		private int CodeForme;
-		private int StyleDep;
-		private int StyleFin;
-		private int ok;
-		private int PotOuPou;
-		private int StyleBar;
-		private int SaisirSuite;
-		private int SerieBar1;
-		private int Bt259;
-		private int Bt258;
-		private double[,] Pex;
-		private double[] SerieBar;
-		private double Agpex;
-		private double DecaPex;
-		private double Qdiff;
-		private double Bx1;
-		private double By1;
 		private double Bz1;
-		private double Bx2;
-		private double By2;
 		private double Bz2;
 		private double Nud71;
 		private double Nud72;
-		private double Xmi;
-		private double Ymi;
 		
 		
 		

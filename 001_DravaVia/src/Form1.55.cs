@@ -12,115 +12,63 @@ namespace DravaVia
 
     public partial class Form1 : Form
     {
-        private double q;
-        private int i;
-        private int j;
         private int Nepu;
-        private int Qec1;
-        private double S1;
-        private double Agz;
-        private string TypSaisie;
-        private string TypModif;
-        private int PolygVisu;
-        private int CodeProfil;
-        private int Npex;
-        private int Qpex;
         private int Matiere;
-        private int selectBA;
-        private int PexVisu;
-        private int Teinte8;
-        private int Teinte9;
-        private int Teinte11;
-        private int GammeCoul;
         private int S2;
         private int MenuPanel20;
         private int MenuPanel21;
         private int ModifPex;
-        private double[,] Pex;
-        private double Agpex;
         private double AgpexDEG;
         private double Agpl;
         private double DiffDecaPex;
         private double DiffDecaPexL;
         private double DiffAgpex;
-        private double Qdiff;
         private double qd;
         private double qf;
-        private string NomProfil;
-        private string Repdo;
-        private double[] RepNum;
 
-        internal virtual GroupBox GroupBox140 { get; set; }
 
-        internal virtual Button Button533 { get; set; }
 
-        internal virtual Button Button535 { get; set; }
 
-        internal virtual StatusBarPanel StatusBarPanel1 { get; set; }
 
-        internal virtual Button Button142 { get; set; }
 
         internal virtual Panel Panel19 { get; set; }
 
         internal virtual Panel Panel20 { get; set; }
 
-        internal virtual CheckBox CheckBox1 { get; set; }
 
-        internal virtual CheckBox CheckBox2 { get; set; }
 
         internal virtual GroupBox GroupBox37 { get; set; }
 
-        internal virtual NumericUpDown NumericUpDown2 { get; set; }
 
         internal virtual TextBox TextBox7 { get; set; }
 
         internal virtual GroupBox GroupBox38 { get; set; }
 
-        internal virtual NumericUpDown NumericUpDown47 { get; set; }
 
-        internal virtual NumericUpDown NumericUpDown48 { get; set; }
 
-        internal virtual NumericUpDown NumericUpDown32 { get; set; }
 
-        internal virtual Button Button149 { get; set; }
 
-        internal virtual NumericUpDown NumericUpDown33 { get; set; }
 
-        internal virtual Button Button150 { get; set; }
 
-        internal virtual Button Button151 { get; set; }
 
         internal virtual Panel Panel21 { get; set; }
 
-        internal virtual Button Button153 { get; set; }
 
-        internal virtual Button Button154 { get; set; }
 
-        internal virtual RadioButton RadioButton49 { get; set; }
 
-        internal virtual RadioButton RadioButton51 { get; set; }
 
-        internal virtual Button Button155 { get; set; }
 
-        internal virtual PictureBox PictureBox68 { get; set; }
 
-        internal virtual Button Button243 { get; set; }
 
-        internal virtual NumericUpDown NumericUpDown62 { get; set; }
 
-        internal virtual Button Button156 { get; set; }
 
-        internal virtual NumericUpDown NumericUpDown63 { get; set; }
 
         internal virtual CheckBox CheckBox22 { get; set; }
 
-        internal virtual NumericUpDown NumericUpDown64 { get; set; }
 
         internal virtual GroupBox GroupBox74 { get; set; }
 
-        internal virtual NumericUpDown NumericUpDown65 { get; set; }
 
-        internal virtual NumericUpDown NumericUpDown66 { get; set; }
 
         internal virtual Button Button249 { get; set; }
 
@@ -130,19 +78,12 @@ namespace DravaVia
 
         internal virtual Button Button264 { get; set; }
 
-        internal virtual Button Button265 { get; set; }
 
-        internal virtual RadioButton RadioButton74 { get; set; }
 
-        internal virtual RadioButton RadioButton75 { get; set; }
 
-        internal virtual RadioButton RadioButton76 { get; set; }
 
-        internal virtual RadioButton RadioButton77 { get; set; }
 
-        internal virtual TextBox TextBox15 { get; set; }
 
-        internal virtual CheckBox CheckBox43 { get; set; }
 
         private void SRbutton146()
         {

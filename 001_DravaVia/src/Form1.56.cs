@@ -17,57 +17,13 @@ namespace DravaVia
 // DECLARATIONS :
             
 		// Déclarations
-		private double q;
-		private double qq;
-		private double x;
-		private double y;
-		private double x1;
-		private double y1;
-		private double z1;
-		private double x2;
-		private double y2;
-		private double z2;
-		private double x3;
-		private double y3;
-		private double z3;
-		private int i1;
-		private int i2;
-		private int i;
-		private int j;
-		private int jj;
-		private int Nepu;
-		private string Qdo;
-		private string Q1do;
-		private double L;
-		private double A;
-		private double Lg;
 		private double Rapp;
 		private double Qdepx;
 		private double Qdepy;
 		private double Qdepz;
-		private double[] Ut;
-		private int Pex1;
-		private int Pex1sos;
-		private int CodeProfil;
-		private int Npex;
-		private int Qpex;
-		private int Matiere;
-		private int Qtra;
-		private int CodeForme;
 		private int Matri1;
-		private int TriPex1;
 		private int Bt533;
-		private double[,] Pex;
 		private double[,] MatPex;
-		private double[,] TriPex;
-		private double Htpex;
-		private double Lgpex;
-		private double Aipex;
-		private double Ampex;
-		private double Agpex;
-		private double qd;
-		private double qf;
-		private string NomProfil;
 		private double Xtra;
 		private double Ytra;
 		private double Ztra;
@@ -75,8 +31,6 @@ namespace DravaVia
 		private double PIdeb;
 		private double GIfin;
 		private double PIfin;
-		private string[,] FiltreLs;
-		private double Ce;
 
 
 //#####################

@@ -6,23 +6,6 @@ namespace DravaVia
 {
     public partial class Form1 : System.Windows.Forms.Form
     {
-        private int j;
-        private string Qdo;
-        private string Q1do;
-        private double L;
-        private int CodeProfil;
-        private int Qpex;
-        private int Matiere;
-        private int Teinte8;
-        private int Teinte9;
-        private int Teinte11;
-        private int GammeCoul;
-        private int CodeForme;
-        private int Bt533;
-        private double[,] Pex;
-        private string NomProfil;
-        private string Repdo;
-        private double[] RepNum;
 
         /// <summary>
         /// Fills row Qpex of Pex. Column 2 holds the code, 3 the shape, 4 and 5 the sizes, 7 the

@@ -6,11 +6,10 @@ namespace DravaVia
 {
 	public partial class Form1 : Form
 	{
-		double x, y, z, q, Lx, Ly, Lz, Rapp, x1, y1, z1, x2, y2, z2, x3, y3, z3, x4, y4, z4, x5, y5, z5, Xx, Yy, Zz,Lg,Ex1,Ey1,Ez1,Agpex,Htpex,Lgpex,Htp,Lgp,Agpl ;
-        double Xdec, Ydec, Zdec, Lgper, x1pex, y1pex, z1pex, x2pex, y2pex, z2pex, x3pex, y3pex, z3pex, x4pex, y4pex, z4pex, x5pex, y5pex, z5pex, x6pex, y6pex, z6pex, Qsl, Agx, Agz, S1;
+		double Ly, Lz,Htp,Lgp ;
+        double Xdec, Ydec, Zdec, Lgper, x1pex, y1pex, z1pex, x2pex, y2pex, z2pex, x3pex, y3pex, z3pex, x4pex, y4pex, z4pex, x5pex, y5pex, z5pex, x6pex, y6pex, z6pex;
 
-		string pas;
-		int j, Pex1, CodeProfil, Npex, Qpex, Nqpex, Qpex2, Qpexsos, S2, DebFin, Lg7, Lg77 ;
+		int Qpex2, Qpexsos, DebFin, Lg7, Lg77 ;
 		double[,] Pex = new double[10001, 101];
         
 		#region "DECOUPE CANADIENNES"

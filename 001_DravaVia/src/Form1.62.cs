@@ -7,17 +7,8 @@ namespace DravaVia
 {
     public partial class Form1 : Form
     {
-        private double[,] rgbstand;
-        private double qq;
-        private int Itrip;
-        private int rb1;
-        private int rb2;
-        private int rb3;
-        private int coul;
         private SolidBrush PlumeFill;
-        private int TraEnCoul;
         private double[,] CouFaces;
-        private double[,] TriPex;
 
         // make the couler
         private void srDocu5_coul()

@@ -10,32 +10,13 @@ namespace DravaVia
 {
     public partial class Form1 : Form
     {
-        private double q;
-        private double x;
-        private int i1;
-        private int i2;
-        private int j;
 
-        private string Qdo;
-        private string Q1do;
-        private string Q2do;
         private string Q3do;
 
-        private double B;
-        private double Lg;
-        private double[] Ut;
 
-        private double v;
-        private int CodeProfil;
-        private int TriPex1;
 
-        private double[,] f;
-        private double[,] TriPex;
 
-        private double Htpex;
-        private double Lgpex;
 
-        private string NomProfil;
         private string PoidsProfil;
         private string SurfProfil;
         private string HTprofil;
@@ -66,13 +47,7 @@ namespace DravaVia
         private double PoidLsTot;
         private double SurfLsTot;
 
-        private int Page;
-        private int Reprendre;
-        private int Rp;
 
-        private double Poids;
-        private double Le;
-        private double S;
 
         /// <summary>
         /// Prints one page of the cutting list per call. Every page re-walks all bars from the

@@ -6,22 +6,6 @@ namespace DravaVia
 {
 	public partial class Form1 : Form
 	{
-		double q;
-		double[,] TriPex;
-		double Htpex;
-		double Lgpex;
-		double GIdeb;
-		double PIdeb;
-		double GIfin;
-		double PIfin;
-		double GIdeb2;
-		double PIdeb2;
-		double GIfin2;
-		double PIfin2;
-		double BGIdeb;
-		double BPIdeb;
-		double BGIfin;
-		double BPIfin;
 		double GIpenDeb;
 		double PIpenDeb;
 		double GIpenFin;

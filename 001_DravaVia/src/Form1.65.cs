@@ -6,41 +6,8 @@ namespace DravaVia
 {
     public partial class Form1 : Form
     {
-        private double q;
-        private double x1;
-        private double y1;
-        private double z1;
-        private double x2;
-        private double y2;
-        private double z2;
-        private double x3;
-        private double y3;
-        private double z3;
-        private double x1sos;
-        private double y1sos;
-        private double z1sos;
-        private double x2sos;
-        private double y2sos;
-        private double z2sos;
-        private int coul;
-        private double L;
-        private double L1;
-        private double A;
-        private double Xx;
-        private double Yy;
-        private double Zz;
-        private double[,] Pg3d;
-        private int Npex;
-        private int PexList1;
-        private double[,] Pex;
-        private double[,] f;
-        private double[,] PexList;
         private double LgList;
-        private double Lglistmax;
-        private double Lglistmin;
 
-        internal virtual CheckBox CheckBox28 { get; set; }
-        internal virtual CheckBox CheckBox29 { get; set; }
         internal virtual CheckBox CheckBox30 { get; set; }
         internal virtual CheckBox CheckBox31 { get; set; }
         internal virtual CheckBox CheckBox32 { get; set; }

@@ -8,70 +8,17 @@ namespace DravaVia
 {
     public partial class Form1 : Form
     {
-        private int IlyaDesModifs = 0;
 
-        private double x1;
-        private double y1;
-        private double z1;
-        private double x2;
-        private double y2;
-        private double z2;
 
-        private MsgBoxResult Reponse;
 
-        private int Qec1;
 
-        private string Qdo;
-        private string Q1do;
 
-        private double L;
-        private double Ex1;
-        private double Ey1;
-        private double Ez1;
-        private double Qsl;
-        private string TypSaisie;
-        private int TypMesure;
-        private string TypModif;
-        private int Edge1;
-        private int Edge2;
-        private string pas;
-        private int Npex;
-        private int PexFilaire;
-        private double[,] Pex;
-        private double[,] f;
-        private double Htpex;
-        private double Lgpex;
-        private double Aipex;
-        private double Ampex;
-        private int Ncalepi;
-        private int NOcalepi;
         private int MenuPanel22;
-        private int AffiB3d;
-        private int TOL1;
         private int TOL1sos;
-        private int Bito1;
         private int CopieTOL;
-        private double[,] Bd;
-        private int N;
-        private double IO;
-        private double Le;
-        private double PasEnCoul;
         private double Biac1;
-        private double CacheTole;
 
-        internal virtual StatusBarPanel StatusBarPanel1 { get; set; }
-        internal virtual StatusBarPanel StatusBarPanel2 { get; set; }
 
-        internal virtual GroupBox GroupBox42 { get; set; }
-        internal virtual Panel Panel22 { get; set; }
-        internal virtual Button Button159 { get; set; }
-        internal virtual Button Button160 { get; set; }
-        internal virtual Button Button161 { get; set; }
-        internal virtual Button Button162 { get; set; }
-        internal virtual Button Button163 { get; set; }
-        internal virtual Label Label58 { get; set; }
-        internal virtual Button Button164 { get; set; }
-        internal virtual RichTextBox RichTextBox2 { get; set; }
         /// <summary>
         /// Computes the extra outline points of I, U, T and Z sections into rows 13 and up of f,
         /// from the corner points already held in rows 1 to 12. Each SurLigne call takes its two

@@ -9,19 +9,7 @@ namespace DravaVia
 
     public partial class Form1 : Form
     {
-        private string AideDO;
-        private double q;
-        private int i;
-        private int j;
-        private int jj;
-        private string typdess;
         private string typdessSos;
-        private string Q1do;
-        private string Q2do;
-        private string TypSaisie;
-        private int N;
-        private double IO;
-        private string[] Biacdo;
         private string[] BiacdoB;
         private double[,] Biac;
         private double Biac1B;

@@ -9,64 +9,18 @@ namespace DravaVia
 {
 	public partial class Form1
 	{
-		private double[,] rgbstand;
 
 		private int RR;
 		private int VV;
 		private int BB;
 
-		private double Xtotmm;
 		private double Ytotmm;
-		private double rapixP;
-		private double zoomF;
-		private double zoomF8;
-		private double XgmmP;
-		private double XdmmP;
-		private double YhmmP;
-		private double YbmmP;
-		private double q;
-		private double qq;
-		private double Xgpix;
-		private double Yhpix;
-		private double Rx1;
-		private double Ry1;
-		private double Rz1;
-		private double Rx2;
-		private double Ry2;
-		private double Rz2;
-		private int x1p;
-		private int y1p;
-		private int x2p;
-		private int y2p;
 		private int xpmLorg;
 		private int ypmLorg;
-		private int i1;
-		private int i;
-		private int j;
-		private int jj;
-		private string typdess;
-		private string typdessSos;
-		private int coul;
-		private MsgBoxResult Reponse;
-		private double LgCote;
-		private string Qdo;
-		private double L;
-		private double Ag;
-		private Pen myPen;
-		private double Ldir;
-		private Graphics graph;
-		private int No;
 
 
-		private string pas;
-		private double[,] f;
 
-		private int Ncalepi;
-		private int TOL1;
 
-		private int Page;
-		private int LotBar;
-		private int LotBar1;
 
 		private int Lot1;
 
@@ -74,30 +28,17 @@ namespace DravaVia
 
 		private int Qor;
 
-		private int Reprendre;
 
 
-		private int Rp;
 
 
 
 		private int NextI1;
 
-		private double[,] Bd;
-		private double[,] Tol;
-		private double[,] Lot;
-		private string[] Bicodo;
 		private string[,] Orbico;
 
-		private int N;
-		private double Le;
 
-		private string[] Biacdo;
-		private double TolePuisAccess;
-		private double[,] Biac;
-		private double Qa;
 		private double Eac;
-		private double Cac;
 		private double Devac;
 		private double MaxacX;
 		private double MaxacY;

@@ -12,17 +12,6 @@ namespace DravaVia
         int WaitSec;
         int MySecond;
         int MySecond1;
-        double y;
-        int i1;
-        int i2;
-        int i;
-        int jj;
-        int coul;
-        string Qdo;
-        double Longueur;
-        double v;
-        string pas;
-        double[,] f;
 
         int TOL1 = 0;
         int Bito1 = 0;
@@ -47,13 +36,9 @@ namespace DravaVia
         string[] Bicodo = new string[51];
         string[] Bitodo = new string[201];
 
-        int N;
-        double Le;
         string[] Biacdo = new string[1301];
 
-        double TolePuisAccess;
 
-        double Biac1;
         double Ncompte;
 
 

@@ -7,60 +7,21 @@ namespace DravaVia
 {
 	public partial class Form1 : System.Windows.Forms.Form
 	{
-		private string AideDO;
-		private double q;
-		private double y;
-		private int i;
-		private int j;
-		private int jj;
-		private string typdess;
-		private Microsoft.VisualBasic.MsgBoxResult Reponse;
-		private string Qdo;
-		private string Q1do;
-		private double Lg;
-		private string TypSaisie;
-		private string TypModif;
-		private int No;
-		private string pas;
-		private double Htpex;
-		private string NomProfil;
-		private int N1i;
-		private int B1i;
-		private int QC3;
-		private int C4i;
-		private int Ncc;
-		private int N;
 		private int NoeudsFait;
 		private int BarresFait;
 		private int DirIsiFait;
 		private int ModiCarac;
 		private double Stx0;
 		private double Stx1;
-		private double Qisi;
-		private double[,] NN3d;
-		private double[,] NN1;
-		private double[,] BB1;
-		private double[] TB1;
-		private double[,] CR1;
-		private double[] CH1;
 		private double[] TB1modi;
-		private string ModeIsi;
-		private string[] Ccdo;
 		private double Dbois;
 		private double Lbois;
 		private double Hbois;
-		private double Poids;
 		private int TypAffi;
 		private int AffiBetN;
-		private int Renum;
-		private int Ndep;
-		private int Nfin;
-		private int TypCal;
 		private double TraOri;
 		private double TraNew;
 		private double CoeffTra;
-		private double Le;
-		private string NomCcDo;
 
 		private void Button313_Click(object sender, System.EventArgs e)
 		{

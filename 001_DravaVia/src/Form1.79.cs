@@ -7,53 +7,9 @@ namespace DravaVia
 
     public partial class Form1 : Form
     {
-        private string AideDO;
-        private double x;
-        private double y;
-        private int j;
-        private int jj;
-        private MsgBoxResult Reponse;
-        private string Qdo;
-        private double L;
-        private double R;
-        private string TypSaisie;
-        private int TypGlobe;
-        private string TypModif;
-        private int No;
-        private string pas;
-        private double Htpex;
-        private double Lgpex;
-        private double Aipex;
-        private double Ampex;
-        private string NomProfil;
-        private int B1i;
-        private int C3i;
-        private int QC3;
-        private int C1i;
-        private int C4i;
-        private int QC4;
-        private int Ncc;
-        private int N;
         private int CaracFait;
-        private int TypCC;
-        private int Qcha;
-        private int ModiCarac;
-        private double[] TB1;
-        private double[,] CR1;
-        private double[] CR2;
-        private double[] TB1modi;
         private double[] CH1fait;
         private string NomCC;
-        private string[] Ccdo;
-        private double Dbois;
-        private double Lbois;
-        private double Hbois;
-        private double Se;
-        private double Poids;
-        private double Ie;
-        private double Iv;
-        private double Iez;
-        private double Ivz;
         private double Hprs;
         private double Lprs;
         private double Eprs;
@@ -62,25 +18,10 @@ namespace DravaVia
         private double Lisi;
         private double Eisi;
         private double Aisi;
-        private double Hti;
-        private double hi;
-        private double B6i;
-        private double B4i;
-        private double H1i;
-        private double I5i;
-        private double S5i;
-        private double x1i;
-        private double H2i;
-        private double iRenf;
-        private double vi;
-        private double xi;
         private double L1i;
         private double E1i;
-        private double RajManu;
         private double CoeffMulti;
         private double Posicha;
-        private string NomCcDo;
-        private double S;
 
         /// <summary>
         /// Builds the 30-slot section record CR2 (indices 1..30, slot 0 unused) from the form, then

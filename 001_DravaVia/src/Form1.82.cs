@@ -7,35 +7,6 @@ namespace DravaVia
 {
     public partial class Form1 : Form
     {
-        private double Ag;
-        private int Ncc;
-        private string[] Ccdo;
-        private double bEC;
-        private double Cpe10F1;
-        private double Cpe10G1;
-        private double Cpe10H1;
-        private double Cpe10I1;
-        private double Cpe10J1;
-        private double Cpe10F2;
-        private double Cpe10G2;
-        private double Cpe10H2;
-        private double Cpe10I2;
-        private double Cpe10J2;
-        private  double Cpe10A;
-        private double Cpe10B;
-        private double Cpe10C;
-        private double eB2Hpig;
-        private double Cpe1F1;
-        private double Cpe1F2;
-        private double Cpe1G1;
-        private double Cpe1G2;
-        private double Cpe1H1;
-        private double Cpe1H2;
-        private double Cpe1I1;
-        private double Cpe1I2;
-        private double Cpe1J1;
-        private double Cpe1J2;
-        private double AgVG;
 
         private void ABC_90()
         {

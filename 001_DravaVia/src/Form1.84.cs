@@ -7,51 +7,35 @@ namespace DravaVia
 {
 	public partial class Form1 : Form
 	{
-		private MsgBoxResult Reponse;
 
-		private int Ncc;
 
-		private int Qcha;
 
 		private int QchaM2;
 
-		private string[] Ccdo;
 
-		private int TypCal;
 
 		private int Qlab;
 
-		private double Ce;
 
-		private double Ci;
 
-		private double Cee;
 
 		private double Lgtra;
 
-		private double Ccont;
 
-		private double Continu1;
 
 		private double CiFait1;
 
 		private double Cifait2;
 
-		private double HsurD;
 
 		private double TypVersantV;
 
-		private double Cpe10D;
 
-		private double Cpe10E;
 
 		private double Cpe10FGHIJ;
 
-		private double Cpe10F1;
 
-		private double Cpe10G1;
 
-		private double Cpe10H1;
 
 		private double CpeQQ;
 
@@ -59,15 +43,11 @@ namespace DravaVia
 
 		private double CpnetAuv;
 
-		private double Cpe10F2;
 
-		private double Cpe10A;
 
 		private double Cpe10ABC;
 
-		private double Cpe1D;
 
-		private double Cpe1E;
 
 		private double Kdc;
 

@@ -7,19 +7,10 @@ namespace DravaVia
 {
 public partial class Form1 : System.Windows.Forms.Form
 {
-	    double q;
-        int i1, i2, i3, i4;
-        int j, jj, jjj;
-        string Qdo , Q1do , Q2do ;
-        int C2i , C5i;
-        double[,] Cs, CB1;
-        double[] CbE;
-        string[] Edo, Ccdo;
-        int TypCal;
+        string[] Edo;
         double[] Ns30;
-        double[,] CcPsi;
-        double Cext ,Nsi ,Ns1i ,Casneige;
-        int Qc2 , Qc5, NeigeAccu;
+        double Nsi ,Ns1i ,Casneige;
+        int Qc2 , Qc5;
 
         /// <summary>
         /// Fills CB1 with combinations, one row per load. Column 1 is the combination number (C2i),

@@ -30,16 +30,11 @@ namespace DravaVia
         private Button _Button246;
         private Button _Button247;
         private Button _Button248;
-        private PrintDocument _PrintDocument3;
         private CheckBox _CheckBox28;
         private CheckBox _CheckBox29;
 
         internal virtual Label Label138 { get; set; }
-        internal virtual RadioButton RadioButton69 { get; set; }
-        internal virtual RadioButton RadioButton70 { get; set; }
-        internal virtual CheckBox CheckBox21 { get; set; }
         internal virtual Label Label139 { get; set; }
-        internal virtual NumericUpDown NumericUpDown61 { get; set; }
         internal virtual Label Label140 { get; set; }
         internal virtual Button Button240
         {
@@ -141,13 +136,11 @@ namespace DravaVia
             }
         }
         internal virtual GroupBox GroupBox65 { get; set; }
-        internal virtual CheckBox CheckBox22 { get; set; }
         /// <summary>
         /// NumericUpDown64 is a plain auto-property. No handler is attached when it is assigned, so
         /// nothing in this class reacts to its keystrokes.
         /// </summary>
         internal virtual NumericUpDown NumericUpDown64 { get; set; }
-        internal virtual GroupBox GroupBox74 { get; set; }
         internal virtual NumericUpDown NumericUpDown65
         {
             get { return _NumericUpDown65; }

@@ -13,41 +13,8 @@ namespace DravaVia
 	using System.Runtime.Versioning;
 	public partial class Form1 : Form
 	{
-		internal virtual Panel Panel43 { get; set; }
-		internal virtual RadioButton RadioButton111 { get; set; }
-		internal virtual PrintDocument PrintDocument6 { get; set; }
-		internal virtual Panel Panel45 { get; set; }
-		internal virtual RadioButton RadioButton113 { get; set; }
-		internal virtual NumericUpDown NumericUpDown97 { get; set; }
-		internal virtual NumericUpDown NumericUpDown98 { get; set; }
-		internal virtual RadioButton RadioButton114 { get; set; }
-		internal virtual Label Label234 { get; set; }
-		internal virtual RadioButton RadioButton116 { get; set; }
-		internal virtual RadioButton RadioButton117 { get; set; }
-		internal virtual RadioButton RadioButton118 { get; set; }
-		internal virtual RadioButton RadioButton119 { get; set; }
-		internal virtual RadioButton RadioButton128 { get; set; }
-		internal virtual RadioButton RadioButton132 { get; set; }
-		private Bitmap srcBmp;
-		private int GsX1;
-		private int GsY1;
-		private int GsX2;
-		private int GsY2;
-		private double q;
-		private int i;
-		private string typdess;
-		private double PrintCouleur2;
-		private Bitmap BMP1;
-		private int Page;
-		private int Reprendre;
-		private int Rp;
-		private int Ncc;
 		private double[] Afi;
-		private string ModeIsi;
-		private int TypAffi;
-		private int CouFondIsi;
 		private int ListCalc;
-		private int TypCal;
 		private int PrintEcriList;
 		private void Button323_Click(object sender, EventArgs e)
 		{

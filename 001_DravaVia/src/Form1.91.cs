@@ -7,50 +7,10 @@ namespace DravaVia
 {
     public partial class Form1 : System.Windows.Forms.Form
     {
-        private double[,] rgbstand;
-        private int x1p;
-        private int y1p;
-        private int x2p;
-        private int y2p;
-        private int CsizeH;
-        private int CsizeL;
-        private int i1;
-        private int i;
-        private int j;
-        private int rb1;
-        private int rb2;
-        private int rb3;
-        private int coul;
-        private double LigneP1;
-        private double LigneS1;
-        private double TypeLigne;
-        private double EpLigne;
-        private double PrintCouleur2;
-        private double[,] LigneP;
-        private string[,] LigneS;
-        private string Q1do;
-        private string Q2do;
-        private double Rapp;
-        private System.Drawing.Pen myPen;
-        private System.Drawing.SolidBrush drawBrush;
-        private System.Drawing.SolidBrush PlumeFill;
-        private float[] TraitMixte;
-        private double Ldir;
-        private System.Drawing.Font PenFont;
-        private int Pg3d1;
-        private int IPolyg1;
-        private int Nq;
         private int[,] pyp;
         private double[] IPolyg;
-        private int Style1Cote;
-        private int xp;
-        private int yp;
-        private double[,] f;
         private int Qtaille;
         private int TailleNoeud2;
-        private int IsiTraitFin;
-        private string TypeBatV;
-        private double DalleVue;
         /// <summary>
         /// Draws one view onto the Graphics obtained late-bound from e, so e must expose a Graphics
         /// property. pyh is the vertical offset added to every scaled y, while x is always offset

@@ -5,17 +5,10 @@ namespace DravaVia
 {
     public partial class Form1 : Form
     {
-        double x1, y1, z1, x2, y2, z2, x3, y3, z3;
-        double x1sos, y1sos, z1sos, x2sos, y2sos, z2sos;
-        int j; double A, Xx, Yy, Zz;
-        int N1i, C4i, Ncc, TypCC;
-        double Stx0, Sty0, Stz0, Stx1, Sty1, Stz1;
+        double Sty0, Stz0, Sty1, Stz1;
         double Ljj, Lj1, Lj2, LgSt, LgSt0, LgSt1;
         double[,] NN3d = new double[100001, 4], NN2d = new double[100001, 3], NN1 = new double[100001, 3];
         double[] CH1 = new double[600001];
-        string NomCC;
-        int J1isi, J2isi;
-        double M, Pontvmaxi, Ponthmaxi, Pontvmini, Ponthmini;
 
         /// <summary>
         /// Appends three automatic bridge load cases to CH1, numbered Ncc, Ncc+1 and Ncc+2, each

@@ -8,69 +8,41 @@ namespace DravaVia
 {
 	public partial class Form1 : Form
 	{
-		private double rapixP;
 
-		private double Rx1;
 
-		private double Ry1;
 
-		private double Rx2;
 
-		private double Ry2;
 
-		private int x1p;
 
-		private int y1p;
 
-		private int x2p;
 
-		private int y2p;
 
-		private int CsizeH;
 
-		private int CsizeL;
 
-		private int j;
 
-		private int jj;
 
-		private double LigneS1;
 
-		private double Imprime;
 
-		private string[,] LigneS;
 
-		private Pen myPen;
 
-		private SolidBrush drawBrush;
 
-		private SolidBrush PlumeFill;
 
 		private Pen PlumeEdge;
 
-		private Font PenFont;
 
-		private Graphics graph;
 
-		private double[,] f;
 
-		private int B1i;
 
-		private int C1i;
 
-		private int Ncc;
 
 		private int TaillePonc2;
 
 		private int Tafl2;
 
-		private double[,] NN2d;
 
-		private double[,] BB1;
 
 		private double[,] Bselec;
 
-		private string[] Ccdo;
 
 		private double CUnif1;
 
@@ -100,9 +72,7 @@ namespace DravaVia
 
 		private double DecaBA;
 
-		private Font FontTab;
 
-		private SolidBrush EcriTab1;
 
 		/// <summary>
 		/// Sets DecaBA to 1 and ticks CheckBox61 at the first pair of members (1-based, 1..B1i)

@@ -8,69 +8,37 @@ namespace DravaVia
 {
 	public partial class Form1 : System.Windows.Forms.Form
 	{
-		private double rapixP;
 
-		private double XgmmP;
 
-		private double YhmmP;
 
-		private double Xgpix;
 
-		private double Yhpix;
 
-		private double Rx1;
 
-		private double Ry1;
 
-		private int x1p;
 
-		private int y1p;
 
-		private int x2p;
 
-		private int y2p;
 
-		private int CsizeH;
 
-		private int CsizeL;
 
-		private int i1;
 
-		private int i2;
 
-		private int j;
 
-		private double LigneS1;
 
-		private double Imprime;
 
-		private string[,] LigneS;
 
-		private string Q1do;
 
-		private string Q2do;
 
-		private double L;
 
-		private double Ag;
 
-		private double B;
 
-		private Pen myPen;
 
-		private SolidBrush drawBrush;
 
-		private System.Drawing.SolidBrush PlumeFill;
 
-		private double Ldir;
 
-		private System.Drawing.Font PenFont;
 
-		private System.Drawing.Graphics graph;
 
-		private int xp;
 
-		private int yp;
 
 		private int xp1;
 
@@ -88,45 +56,29 @@ namespace DravaVia
 
 		private int yp4;
 
-		private double[,] f;
 
-		private int B1i;
 
-		private int J1;
 
-		private int J2;
 
-		private int C2i;
 
-		private int TailleBarre;
 
-		private double[,] NN2d;
 
-		private double[,] BB1;
 
 		private double[,] MemBa;
 
-		private int CouFondIsi;
 
 		private int PoncH;
 
 		private int PoncV;
 
-		private double[,] Mef;
 
 		private double[,] Ch;
 
-		private int NbTab;
 
-		private int NTab;
 
-		private int J1isi;
 
-		private int J2isi;
 
-		private double Mj2;
 
-		private double Mj1;
 
 		private double Maxi;
 
@@ -146,9 +98,7 @@ namespace DravaVia
 
 		private int[,] Chp;
 
-		private double DecaBA;
 
-		private Pen LineTab;
 
 		/// <summary>
 		/// Draws the moment diagram of every bar, or only scans for the largest end moment when

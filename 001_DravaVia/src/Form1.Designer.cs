@@ -34,21 +34,6 @@ namespace DravaVia
             }
         }
 
-        internal virtual Panel Panel16
-        {
-            [DebuggerNonUserCode]
-            get
-            {
-                return _Panel16;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            [DebuggerNonUserCode]
-            set
-            {
-                _Panel16 = value;
-            }
-        }
 
         internal virtual Label Label39
         {
@@ -144,37 +129,7 @@ namespace DravaVia
             }
         }
 
-        internal virtual PictureBox PictureBox16
-        {
-            [DebuggerNonUserCode]
-            get
-            {
-                return _PictureBox16;
-            }
 
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            [DebuggerNonUserCode]
-            set
-            {
-                _PictureBox16 = value;
-            }
-        }
-
-        internal virtual Panel Panel17
-        {
-            [DebuggerNonUserCode]
-            get
-            {
-                return _Panel17;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            [DebuggerNonUserCode]
-            set
-            {
-                _Panel17 = value;
-            }
-        }
 
         internal virtual GroupBox GroupBox29
         {
@@ -192,37 +147,7 @@ namespace DravaVia
             }
         }
 
-        internal virtual RadioButton RadioButton24
-        {
-            [DebuggerNonUserCode]
-            get
-            {
-                return _RadioButton24;
-            }
 
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            [DebuggerNonUserCode]
-            set
-            {
-                _RadioButton24 = value;
-            }
-        }
-
-        internal virtual RadioButton RadioButton25
-        {
-            [DebuggerNonUserCode]
-            get
-            {
-                return _RadioButton25;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            [DebuggerNonUserCode]
-            set
-            {
-                _RadioButton25 = value;
-            }
-        }
 
         internal virtual Label Label40
         {
@@ -295,21 +220,6 @@ namespace DravaVia
             }
         }
 
-        internal virtual Panel Panel18
-        {
-            [DebuggerNonUserCode]
-            get
-            {
-                return _Panel18;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            [DebuggerNonUserCode]
-            set
-            {
-                _Panel18 = value;
-            }
-        }
 
         internal virtual GroupBox GroupBox30
         {
@@ -327,53 +237,8 @@ namespace DravaVia
             }
         }
 
-        internal virtual RadioButton RadioButton26
-        {
-            [DebuggerNonUserCode]
-            get
-            {
-                return _RadioButton26;
-            }
 
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            [DebuggerNonUserCode]
-            set
-            {
-                _RadioButton26 = value;
-            }
-        }
 
-        internal virtual RadioButton RadioButton27
-        {
-            [DebuggerNonUserCode]
-            get
-            {
-                return _RadioButton27;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            [DebuggerNonUserCode]
-            set
-            {
-                _RadioButton27 = value;
-            }
-        }
-
-        internal virtual RadioButton RadioButton28
-        {
-            [DebuggerNonUserCode]
-            get
-            {
-                return _RadioButton28;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            [DebuggerNonUserCode]
-            set
-            {
-                _RadioButton28 = value;
-            }
-        }
 
         internal virtual Label Label41
         {
@@ -407,21 +272,6 @@ namespace DravaVia
             }
         }
 
-        internal virtual NumericUpDown NumericUpDown27
-        {
-            [DebuggerNonUserCode]
-            get
-            {
-                return _NumericUpDown27;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            [DebuggerNonUserCode]
-            set
-            {
-                _NumericUpDown27 = value;
-            }
-        }
 
         internal virtual Label Label43
         {
@@ -439,21 +289,6 @@ namespace DravaVia
             }
         }
 
-        internal virtual NumericUpDown NumericUpDown28
-        {
-            [DebuggerNonUserCode]
-            get
-            {
-                return _NumericUpDown28;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            [DebuggerNonUserCode]
-            set
-            {
-                _NumericUpDown28 = value;
-            }
-        }
 
         internal virtual Label Label44
         {
@@ -471,21 +306,6 @@ namespace DravaVia
             }
         }
 
-        internal virtual NumericUpDown NumericUpDown29
-        {
-            [DebuggerNonUserCode]
-            get
-            {
-                return _NumericUpDown29;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            [DebuggerNonUserCode]
-            set
-            {
-                _NumericUpDown29 = value;
-            }
-        }
 
         internal virtual GroupBox GroupBox31
         {
@@ -739,21 +559,6 @@ namespace DravaVia
             }
         }
 
-        internal virtual NumericUpDown NumericUpDown30
-        {
-            [DebuggerNonUserCode]
-            get
-            {
-                return _NumericUpDown30;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            [DebuggerNonUserCode]
-            set
-            {
-                _NumericUpDown30 = value;
-            }
-        }
 
         internal virtual GroupBox GroupBox33
         {
@@ -771,37 +576,7 @@ namespace DravaVia
             }
         }
 
-        internal virtual RadioButton RadioButton29
-        {
-            [DebuggerNonUserCode]
-            get
-            {
-                return _RadioButton29;
-            }
 
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            [DebuggerNonUserCode]
-            set
-            {
-                _RadioButton29 = value;
-            }
-        }
-
-        internal virtual RadioButton RadioButton30
-        {
-            [DebuggerNonUserCode]
-            get
-            {
-                return _RadioButton30;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            [DebuggerNonUserCode]
-            set
-            {
-                _RadioButton30 = value;
-            }
-        }
 
         internal virtual Button Button133
         {
@@ -959,21 +734,6 @@ namespace DravaVia
             }
         }
 
-        internal virtual Label Label49
-        {
-            [DebuggerNonUserCode]
-            get
-            {
-                return _Label49;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            [DebuggerNonUserCode]
-            set
-            {
-                _Label49 = value;
-            }
-        }
 
         internal virtual Button Button136
         {

@@ -33,6 +33,8 @@ namespace DravaVia
             Aide();
             Module1.MsStyle = Conversions.ToString(0);
             Module1.MsQuest = "MODELISATION RAPIDE d'un BATIMENT APPENTIS : ";
+            if (DemiPentes != 0.0)
+                Module1.MsQuest = "MODELISATION RAPIDE d'un DEMI BATIMENT 2 PENTES : ";
             Module1.MsNBt = 2;
             Module1.MsBtLab[1] = "Oui";
             Module1.MsBtLab[2] = "Non";
@@ -64,6 +66,10 @@ namespace DravaVia
             }
             while (!(i > 200));
             MacroType = 2;
+            // Demi2pentesSUD / NORD: a half two-slope building is a lean-to with its ridge on the
+            // high side and no column there.
+            if (DemiPentes != 0.0)
+                MacroType = DemiPentes;
             RepPot = "P";
             RepTra = "T";
             RepPa = "PA";
@@ -154,6 +160,8 @@ namespace DravaVia
 
                 Module1.MsStyle = Conversions.ToString(1);
                 Module1.MsQuest = "\nNiveau HAUT de PENTE ? ";
+                if (MacroType >= 3.0)
+                    Module1.MsQuest = "\nNIVEAU SUR FAITAGE ?";
                 while (true)
                 {
                     Module1.MsBtResu = 0;
@@ -228,6 +236,8 @@ namespace DravaVia
                     else
                         Macro[100] = 1.0;
                     PictureBox68.Visible = true;
+                    if (MacroType >= 3.0)
+                        break;
                     // The high-side column code is validated inside the low-side loop. If the
                     // high-side profile is refused, the low-side profile and its head shape are
                     // asked again as well.
@@ -248,6 +258,9 @@ namespace DravaVia
                         break;
                     Interaction.MsgBox("Poteaux en I ou H seulement !", MsgBoxStyle.OkOnly, " Bâtiment Appentis :");
                 }
+                Hpo2 = 0.0;
+                if (MacroType < 3.0)
+                {
                 Hpo2 = Module1.TableauDeStruct[Convert.ToInt32(System.Math.Round(Macro[95]))].hauteur;
                 Lpo2 = Module1.TableauDeStruct[Convert.ToInt32(System.Math.Round(Macro[95]))].largeur;
                 Ampo2 = Module1.TableauDeStruct[Convert.ToInt32(System.Math.Round(Macro[95]))].ame;
@@ -277,6 +290,7 @@ namespace DravaVia
                 else
                     Macro[99] = 1.0;
                 PictureBox68.Visible = true;
+                }
 
                 while (true)
                 {
@@ -634,6 +648,8 @@ namespace DravaVia
                 {
                     Module1.MsStyle = Conversions.ToString(1);
                     Module1.MsQuest = "POSITION en Y de l'extérieur du 1er POTEAU au SUD ?";
+                    if (MacroType == 4.0)
+                        Module1.MsQuest = "POSITION en Y du FAITAGE au SUD ?";
                     Module1.MsBtResu = 0;
                     Module1.MsInput = 0.0;
                     My.MyProject.Forms.MyMsgBox.ShowDialog();
@@ -691,6 +707,8 @@ namespace DravaVia
                     SR2poteauTRANS();
                 }
 
+                if (MacroType < 3.0)
+                {
                 CodeProfil = Convert.ToInt32(System.Math.Round(Macro[95]));
                 // The high-side column sits at the outer north face, with Agpex 180 turning its
                 // section to face inwards. Its straight head is lowered by Hpo2 × tan(Ag), because
@@ -715,6 +733,7 @@ namespace DravaVia
                     y4 = Macro[13] + Macro[1];
                     z4 = Macro[4];
                     SR2poteauTRANS();
+                }
                 }
 
                 bool1 = Macro[9] != 0.0;
@@ -748,6 +767,8 @@ namespace DravaVia
                             SR2poteauTRANS();
                         }
 
+                        if (MacroType < 3.0)
+                        {
                         CodeProfil = Convert.ToInt32(System.Math.Round(Macro[95]));
                         y10 = Macro[1] + Macro[13];
                         bool1 = Macro[99] == 0.0;
@@ -768,6 +789,7 @@ namespace DravaVia
                             y4 = Macro[13] + Macro[1];
                             z4 = Macro[4];
                             SR2poteauTRANS();
+                        }
                         }
                     }
                 }
@@ -794,6 +816,7 @@ namespace DravaVia
                     SRroulementTRANS();
                     y10 = Macro[13] + Macro[1] - Hpo2;
                     y20 = y10 - Macro[42] - Macro[47] / 2.0;
+                    if (MacroType < 3.0)
                     SRroulementTRANS();
                     nbTravees = Convert.ToInt32(System.Math.Round(Macro[9]));
                     for (i = 1; i <= nbTravees; i++)
@@ -807,6 +830,7 @@ namespace DravaVia
                         SRroulementTRANS();
                         y10 = Macro[13] + Macro[1] - Hpo2;
                         y20 = y10 - Macro[42] - Macro[47] / 2.0;
+                        if (MacroType < 3.0)
                         SRroulementTRANS();
                     }
                     GammeCoul = 1;
@@ -824,12 +848,15 @@ namespace DravaVia
                     y20 = y10;
                     x10 = Macro[12] + Macro[11];
                     x20 = x10 - Macro1[Convert.ToInt32(System.Math.Round(Macro[9]))];
+                    if (MacroType < 3.0)
+                    {
                     SRroulementTRANS();
                     for (i = Convert.ToInt32(System.Math.Round(Macro[9] - 1.0)); i >= 1; i--)
                     {
                         x10 = x20;
                         x20 -= Macro1[i];
                         SRroulementTRANS();
+                    }
                     }
                     y10 = 0.0 + Macro[13] + Hpo + Macro[42];
                     y20 = y10;
@@ -859,12 +886,15 @@ namespace DravaVia
                         y20 = y10;
                         x10 = Macro[12] + Macro[11];
                         x20 = x10 - Macro1[Convert.ToInt32(System.Math.Round(Macro[9]))];
+                        if (MacroType < 3.0)
+                        {
                         SRrailTRANS();
                         for (i = Convert.ToInt32(System.Math.Round(Macro[9] - 1.0)); i >= 1; i--)
                         {
                             x10 = x20;
                             x20 -= Macro1[i];
                             SRrailTRANS();
+                        }
                         }
                         y10 = 0.0 + Macro[13] + Hpo + Macro[42];
                         y20 = y10;
@@ -910,6 +940,7 @@ namespace DravaVia
                     }
                 }
 
+                SRmiroirDemi();
                 // Only when the view size field still holds 2000 is it replaced by 2.5 × the
                 // larger of the width and X0 + total length, followed by a full regeneration.
                 // Example: 11000 + 1000 against 10000 gives 30000.
@@ -1023,6 +1054,7 @@ namespace DravaVia
                 y1 = Macro[13];
                 y2 = y1;
                 AxesBatiment2pentes();
+                SRmiroirDemi();
                 regenere();
             }
 
@@ -1339,6 +1371,7 @@ namespace DravaVia
                     PannesBatTRANS();
                 }
 
+                SRmiroirDemi();
                 regenere();
 
                 do
@@ -1478,6 +1511,7 @@ namespace DravaVia
                         x20 -= Macro[21];
                         PannesBatTRANS();
                     }
+                    SRmiroirDemi();
                     regenere();
                 }
 
@@ -1623,6 +1657,8 @@ namespace DravaVia
                     z4 = Macro[4];
                     SR3poteauTRANS();
                 }
+                if (MacroType < 3.0)
+                {
                 y10 = Macro[1] + Macro[13];
                 bool2 = Macro[99] == 0.0;
                 if (bool2)
@@ -1642,6 +1678,7 @@ namespace DravaVia
                     y4 = Macro[13] + Macro[1];
                     z4 = Macro[4];
                     SR3poteauTRANS();
+                }
                 }
 
                 bool2 = Macro[9] != 0.0;
@@ -1671,6 +1708,8 @@ namespace DravaVia
                             z4 = Macro[4];
                             SR3poteauTRANS();
                         }
+                        if (MacroType < 3.0)
+                        {
                         y10 = Macro[1] + Macro[13];
                         bool2 = Macro[99] == 0.0;
                         if (bool2)
@@ -1691,9 +1730,11 @@ namespace DravaVia
                             z4 = Macro[4];
                             SR3poteauTRANS();
                         }
+                        }
                     }
                 }
 
+                SRmiroirDemi();
                 regenere();
 
                 // lisses supérieures
@@ -1813,6 +1854,8 @@ namespace DravaVia
                     y20 = y10;
                     x10 = Macro[12] + Macro[11];
                     x20 = x10 - Macro1[Convert.ToInt32(System.Math.Round(Macro[9]))];
+                    if (MacroType < 3.0)
+                    {
                     Agpex = -90.0;
                     SRroulementTRANS();
 
@@ -1823,7 +1866,9 @@ namespace DravaVia
                         Agpex = -90.0;
                         SRroulementTRANS();
                     }
+                    }
 
+                    SRmiroirDemi();
                     regenere();
 
                     // lisses basses
@@ -1915,6 +1960,7 @@ namespace DravaVia
                             SRroulementTRANS();
                         }
 
+                        SRmiroirDemi();
                         regenere();
 
                         PictureBox68.Visible = false;
@@ -2036,6 +2082,8 @@ namespace DravaVia
                     MassifsBatiment2pentes();
                 }
                 // nord
+                if (MacroType < 3.0)
+                {
                 x10 = Macro[11] + Macro[12];
                 y10 = Macro[1] + Macro[13] - Hpo2 / 2.0;
                 MassifsBatiment2pentes();
@@ -2045,6 +2093,8 @@ namespace DravaVia
                     x10 -= Macro1[Convert.ToInt32(System.Math.Round(Macro[9] + 1.0 - i))];
                     MassifsBatiment2pentes();
                 }
+                }
+                SRmiroirDemi();
                 regenere();
 
                 AideDO = "Aide_PortiqueTRANS_2.bmp";

@@ -291,7 +291,6 @@ namespace DravaVia
         }
 
         internal virtual Label Label325 { get; set; }
-        internal virtual Label Label326 { get; set; }
         internal virtual Label Label327 { get; set; }
 
         /// <summary>

@@ -11,47 +11,11 @@ namespace DravaVia
 	{
 
     double[,] rgbstand = new double[1557,4];
-		int RR, VV, BB;
-		double Xtotmm;
-		int grid;
-		double rapixP, rapixL, rapixT, rapixS, rapixQ;
-		double XgmmP, XdmmP, YhmmP, YbmmP;
-		double XgmmQ, XdmmQ, YhmmQ, YbmmQ;
-		double XgmmL, XdmmL, YhmmL, YbmmL;
-		double XgmmT, XdmmT, YhmmT, YbmmT;
-		double XgmmS, XdmmS, YhmmS, YbmmS;
-		int i;
-		string typdess;
-		int rb1, rb2, rb3;
-		int PointsVus;
-		int LignesVues;
-		int Cote3dVu, CotaVue3Dpasvu;
-		double QQ1x, QQ1y, QQ1z, QQ2x, QQ2y, QQ2z, QQ3x, QQ3y, QQ3z;
-		int CacheCoul, VoitCoul;
-		int Cliping;
-		int cliX1, cliY1, cliX2, cliY2;
-		double cliX1mm, cliY1mm, cliX2mm, cliY2mm;
-		string Qdo;
-		int TrancheV, TrancheH, TrancheT, Tranche;
-		int TrancheV3D, TrancheH3D, TrancheT3D;
-		int Niveaub, Niveauh, Longbas, Longhaut, Largau, Lardroi;
-		int Niveaub3D, Niveauh3D, Longbas3D, Longhaut3D, Largau3D, Lardroi3D;
-		int Edge1, Edge2;
-		int Plancot;
-		string pas;
 
-    int conique;
-		int Doeil, Hoeil, Aoeil, Rott;
-		int PasPointi;
-		int PexFilaire;
-		int FullPex, AffiRepBa;
-		int VueCalepi, OssaBardVu;
-		int SelecPlan, ListePlan1;
 		double[] TypCalepi = new double[11];
 		double[] ListePlan = new double[13];
 
 		string[,] MemDo = new string[47,161];
-		double MemVue, MemImprime, MemVueImpr;
 		double VueRelue;
 
 		/// <summary>

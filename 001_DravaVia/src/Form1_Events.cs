@@ -8,25 +8,11 @@ namespace DravaVia
 {
     public partial class Form1 : Form
     {
-        private double XpotD, XpotD2, XpotA, XpotA2, YpotD, YpotD2, YpotA, YpotA2;
-        private string AideDO;
-        private double q, qq, y;
-        private int j, jj, jjj;
-        private double Rapp;
-        private string TypSaisie, TypModif, pas;
-        private int Pex1, Npex, selectBA, MenuPanel20, EnchainePex;
-        private int StyleDep, StyleFin, ok, BarDep, BarFin, SensBar, StyleBar;
-        private double[,] Pex;
-        private double Agpex, DecaPex;
-        private double Bx1, By1, Bz1, Bx2, By2, Bz2;
-        private double DepX, DepY, DepZ, FinX, FinY, FinZ;
-        private double Posi, AgPanne, PosiPanne, CumPanne, DepPa, FinPa;
-        private int N;
-        private double Le;
+        private int EnchainePex;
+        private int BarDep, BarFin;
+        private double DepY, DepZ, FinY, FinZ;
+        private double AgPanne, CumPanne;
 
-        internal virtual StatusBarPanel StatusBarPanel1 { get; set; }
-        internal virtual Button Button142 { get; set; }
-        internal virtual Panel Panel19 { get; set; }
         internal virtual Label Label54 { get; set; }
         internal virtual NumericUpDown NumericUpDown71 { get; set; }
         internal virtual NumericUpDown NumericUpDown72 { get; set; }

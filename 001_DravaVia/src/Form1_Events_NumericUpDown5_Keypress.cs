@@ -8,51 +8,9 @@ namespace DravaVia
 {
    public partial class Form1 : Form
    {
-      private double q;
-      private double qq;
-      private double x;
-      private double y;
-      private double z;
-      private int i;
-      private int j;
-      private int epu1;
-      private int epu1sos;
-      private int Epucop;
-      private double[,] epu;
-      private double Qx;
-      private double Qy;
-      private double Qz;
-      private double Qdx1;
-      private double Qdy1;
-      private double Qdz1;
-      private double Qlx1;
-      private double Qly1;
-      private double Qlz1;
-      private double Qdepx;
-      private double Qdepy;
-      private double Qdepz;
-      private string TypSaisie;
-      private int TypGlobe;
-      private int PlumeEnCours;
-      private int LigneEnCours;
-      private int EpEnCours;
-      private int Polyg1;
-      private int Nq;
-      private int Ni1;
       private int Nj1;
-      private double[] Polyg;
-      private int Nplancot;
-      private int Plancot;
-      private int Nco3;
       private double[] Co3;
-      private double[] MatCo3;
-      private int Nperi;
-      private int rapidOB;
-      private string[,] Peri;
-      private int Pex1;
       private int Pex1cop;
-      private int Pex1sos;
-      private double[,] Pex;
 
       /// <summary>
       /// Runs only on Enter (character code 13). A Z value of exactly 1 or -1 is read as a command

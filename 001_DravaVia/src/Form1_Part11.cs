@@ -8,77 +8,41 @@ namespace DravaVia
 {
 	public partial class Form1 : Form
 	{
-		private double x1;
 
-		private double y1;
 
-		private double z1;
 
-		private double x2;
 
-		private double y2;
 
-		private double z2;
 
-		private double Xx;
 
-		private double Yy;
 
-		private double Zz;
 
-		private double S1;
 
-		private double Agz;
 
-		private double Trouve;
 
-		private double Lg;
 
-		private string TypModif;
 
-		private int Pex1;
 
-		private int Qpex;
 
-		private int Nqpex;
 
-		private int selectBA;
 
-		private int Qtra;
 
-		private int S2;
 
-		private int Lg7;
 
-		private int Lg77;
 
-		private double[,] Pex;
 
-		private double Htpex;
 
-		private double Htp;
 
-		private double Lgp;
 
-		private double Agpl;
 
-		internal virtual StatusBarPanel StatusBarPanel1 { get; set; }
 
-		internal virtual RadioButton RadioButton43 { get; set; }
 
-		internal virtual RadioButton RadioButton44 { get; set; }
 
-		internal virtual Panel Panel35 { get; set; }
 
-		internal virtual Button Button269 { get; set; }
 
-		internal virtual Button Button272 { get; set; }
 
-		internal virtual Button Button273 { get; set; }
 
-		internal virtual Button Button275 { get; set; }
 
-		internal virtual Button Button276 { get; set; }
 
 		private void DecoupePlanDeb()
 		{

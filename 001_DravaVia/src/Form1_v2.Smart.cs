@@ -7,7 +7,6 @@ namespace DravaVia
 	public partial class Form1 : System.Windows.Forms.Form
 	{
 		
-		private double q;
 		
 		private double x1 = 0;
 		
@@ -33,35 +32,20 @@ namespace DravaVia
 		
 		private double z2V = 0;
 		
-		private int j;
 		
-		private int epu1;
 		
-		private int EpuN7;
 		
-		private int EpuN8;
 		
-		private int EpuN9;
 		
-		private double[,] epu;
 		
-		private double Ag;
 		
-		private double A;
 		
-		private double B;
 		
-		private double C;
 		
-		private double G;
 		
-		private double E;
 		
-		private string LettreV;
 		
-		private double[] MacroV;
 		
-		private double VentLgpPig;
 		
 		/// <summary>
 		/// Draws a wind arrow along +y at x = MacroV[2]/2 and height MacroV[5]. The shaft starts

@@ -191,7 +191,7 @@ internal static class Module1
     public static string MsTitreSOS;
 
     [STAThread]
-    public static void main()
+    public static void Main()
     {
         // When started from the fixed build folder, data is read from a fixed install folder;
         // otherwise from the working directory.

@@ -14,29 +14,35 @@ Partial Public Class Form1
             ' MsgBox returns a MsgBoxResult; Option Strict Off lets it be compared with
             ' DialogResult, whose Yes, No and Cancel share its values.
             If a = DialogResult.Yes Then
-                Dim b As New SaveFileDialog
-                b.InitialDirectory = dossinstal & "\CreationObjets3D"
-                b.Filter = "txt files (*.txt)|*.txt|All files (*.*)|*.*"
-                b.FilterIndex = 1
-                b.RestoreDirectory = True
-                b.FileName = enregistrement
-                ' Read before the dialog opens, so it keeps the proposed name even if the user
-                ' picks another or cancels.
-                nomdufichier = b.FileName
-                ' Dismissing this dialog writes nothing, yet the End below still ends the program.
-                If b.ShowDialog() = DialogResult.OK Then
-                    RichTextBox1.SaveFile(b.FileName, RichTextBoxStreamType.PlainText)
-                    StatusBar1.Panels(1).Text = b.FileName
-                    fichier = b.FileName
-                    chemin = b.FileName
-                    enregistrement = b.FileName
-                    StatusBar1.Panels(2).Text = ""
-                    sauvegarde()
-                End If
+                enregistrersous()
                 End
             End If
             If a = DialogResult.No Then End
             If a = DialogResult.Cancel Then e.Cancel = True
+        End If
+    End Sub
+
+    ' The save dialog of the Closing handler, also used by the menu's Save and Save as.
+    Private Sub enregistrersous()
+        Dim b As New SaveFileDialog
+        b.InitialDirectory = dossinstal & "\CreationObjets3D"
+        b.Filter = "txt files (*.txt)|*.txt|All files (*.*)|*.*"
+        b.FilterIndex = 1
+        b.RestoreDirectory = True
+        b.FileName = enregistrement
+        ' Read before the dialog opens, so it keeps the proposed name even if the user
+        ' picks another or cancels.
+        nomdufichier = b.FileName
+        ' Dismissing this dialog writes nothing, yet the End below still ends the program.
+        If b.ShowDialog() = DialogResult.OK Then
+            RichTextBox1.SaveFile(b.FileName, RichTextBoxStreamType.PlainText)
+            StatusBar1.Panels(1).Text = b.FileName
+            fichier = b.FileName
+            chemin = b.FileName
+            enregistrement = b.FileName
+            StatusBar1.Panels(2).Text = ""
+            sauvegarde()
+            fermer = False
         End If
     End Sub
 

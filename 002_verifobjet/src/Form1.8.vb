@@ -706,7 +706,8 @@ Partial Public Class Form1
         Panel2.Visible = True
         ' Image.FromFile throws FileNotFoundException if the page is absent. It also keeps the
         ' file open until the image is disposed.
-        PictureBox3.Image = Image.FromFile(dossinstal & "\aide\ge.bmp")
+        ' Under Mono, Image.FromFile takes no backslash, so every page path is given with slashes.
+        PictureBox3.Image = Image.FromFile((dossinstal & "\aide\ge.bmp").Replace("\", "/"))
     End Sub
 
     Private Sub Button10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button10.Click
@@ -715,96 +716,96 @@ Partial Public Class Form1
     End Sub
 
     Private Sub Button11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button11.Click
-        PictureBox3.Image = Image.FromFile(dossinstal & "\aide\li.bmp")
+        PictureBox3.Image = Image.FromFile((dossinstal & "\aide\li.bmp").Replace("\", "/"))
     End Sub
 
     Private Sub Button12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button12.Click
-        PictureBox3.Image = Image.FromFile(dossinstal & "\aide\mo.bmp")
+        PictureBox3.Image = Image.FromFile((dossinstal & "\aide\mo.bmp").Replace("\", "/"))
     End Sub
 
     Private Sub Button13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button13.Click
-        PictureBox3.Image = Image.FromFile(dossinstal & "\aide\dr.bmp")
+        PictureBox3.Image = Image.FromFile((dossinstal & "\aide\dr.bmp").Replace("\", "/"))
     End Sub
 
     Private Sub Button14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button14.Click
-        PictureBox3.Image = Image.FromFile(dossinstal & "\aide\im.bmp")
+        PictureBox3.Image = Image.FromFile((dossinstal & "\aide\im.bmp").Replace("\", "/"))
     End Sub
 
     Private Sub Button15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button15.Click
-        PictureBox3.Image = Image.FromFile(dossinstal & "\aide\id.bmp")
+        PictureBox3.Image = Image.FromFile((dossinstal & "\aide\id.bmp").Replace("\", "/"))
     End Sub
 
     Private Sub Button16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button16.Click
-        PictureBox3.Image = Image.FromFile(dossinstal & "\aide\pe.bmp")
+        PictureBox3.Image = Image.FromFile((dossinstal & "\aide\pe.bmp").Replace("\", "/"))
     End Sub
 
     Private Sub Button17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button17.Click
-        PictureBox3.Image = Image.FromFile(dossinstal & "\aide\pa.bmp")
+        PictureBox3.Image = Image.FromFile((dossinstal & "\aide\pa.bmp").Replace("\", "/"))
     End Sub
 
     Private Sub Button18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button18.Click
-        PictureBox3.Image = Image.FromFile(dossinstal & "\aide\ca.bmp")
+        PictureBox3.Image = Image.FromFile((dossinstal & "\aide\ca.bmp").Replace("\", "/"))
     End Sub
 
     Private Sub Button19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button19.Click
-        PictureBox3.Image = Image.FromFile(dossinstal & "\aide\wh.bmp")
+        PictureBox3.Image = Image.FromFile((dossinstal & "\aide\wh.bmp").Replace("\", "/"))
     End Sub
 
     Private Sub Button20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button20.Click
-        PictureBox3.Image = Image.FromFile(dossinstal & "\aide\pr.bmp")
+        PictureBox3.Image = Image.FromFile((dossinstal & "\aide\pr.bmp").Replace("\", "/"))
     End Sub
 
     Private Sub Button21_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button21.Click
-        PictureBox3.Image = Image.FromFile(dossinstal & "\aide\tr.bmp")
+        PictureBox3.Image = Image.FromFile((dossinstal & "\aide\tr.bmp").Replace("\", "/"))
     End Sub
 
     Private Sub Button22_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button22.Click
-        PictureBox3.Image = Image.FromFile(dossinstal & "\aide\pl.bmp")
+        PictureBox3.Image = Image.FromFile((dossinstal & "\aide\pl.bmp").Replace("\", "/"))
     End Sub
 
     Private Sub Button23_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button23.Click
-        PictureBox3.Image = Image.FromFile(dossinstal & "\aide\eq.bmp")
+        PictureBox3.Image = Image.FromFile((dossinstal & "\aide\eq.bmp").Replace("\", "/"))
     End Sub
 
     Private Sub Button24_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button24.Click
-        PictureBox3.Image = Image.FromFile(dossinstal & "\aide\ba.bmp")
+        PictureBox3.Image = Image.FromFile((dossinstal & "\aide\ba.bmp").Replace("\", "/"))
     End Sub
 
     Private Sub Button25_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button25.Click
-        PictureBox3.Image = Image.FromFile(dossinstal & "\aide\pg.bmp")
+        PictureBox3.Image = Image.FromFile((dossinstal & "\aide\pg.bmp").Replace("\", "/"))
     End Sub
 
     Private Sub Button26_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button26.Click
-        PictureBox3.Image = Image.FromFile(dossinstal & "\aide\if.bmp")
+        PictureBox3.Image = Image.FromFile((dossinstal & "\aide\if.bmp").Replace("\", "/"))
     End Sub
 
     Private Sub Button27_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button27.Click
-        PictureBox3.Image = Image.FromFile(dossinstal & "\aide\th.bmp")
+        PictureBox3.Image = Image.FromFile((dossinstal & "\aide\th.bmp").Replace("\", "/"))
     End Sub
 
     Private Sub Button28_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button28.Click
-        PictureBox3.Image = Image.FromFile(dossinstal & "\aide\re.bmp")
+        PictureBox3.Image = Image.FromFile((dossinstal & "\aide\re.bmp").Replace("\", "/"))
     End Sub
 
     Private Sub Button29_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button29.Click
-        PictureBox3.Image = Image.FromFile(dossinstal & "\aide\po.bmp")
+        PictureBox3.Image = Image.FromFile((dossinstal & "\aide\po.bmp").Replace("\", "/"))
     End Sub
 
     Private Sub Button39_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button39.Click
         ' This page and the one for Button42 are read from the install folder itself, not from its
         ' aide subfolder.
-        PictureBox3.Image = Image.FromFile(dossinstal & "\palatom.bmp")
+        PictureBox3.Image = Image.FromFile((dossinstal & "\palatom.bmp").Replace("\", "/"))
     End Sub
 
     Private Sub Button40_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button40.Click
-        PictureBox3.Image = Image.FromFile(dossinstal & "\aide\ce.bmp")
+        PictureBox3.Image = Image.FromFile((dossinstal & "\aide\ce.bmp").Replace("\", "/"))
     End Sub
 
     Private Sub Button41_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button41.Click
-        PictureBox3.Image = Image.FromFile(dossinstal & "\aide\ar.bmp")
+        PictureBox3.Image = Image.FromFile((dossinstal & "\aide\ar.bmp").Replace("\", "/"))
     End Sub
 
     Private Sub Button42_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button42.Click
-        PictureBox3.Image = Image.FromFile(dossinstal & "\palatomcad.bmp")
+        PictureBox3.Image = Image.FromFile((dossinstal & "\palatomcad.bmp").Replace("\", "/"))
     End Sub
 End Class

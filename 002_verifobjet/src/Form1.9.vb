@@ -13,7 +13,7 @@ Partial Public Class Form1
             lecteur.Close()
             ' Append mode keeps any existing destination content. WriteLine adds one extra line
             ' break after the text. Encoding.Default is the system ANSI code page.
-            ecrivain = New System.IO.StreamWriter(file_destination, True, System.Text.Encoding.Default)
+            ecrivain = New System.IO.StreamWriter(file_destination, True, System.Text.Encoding.GetEncoding(1252))
             ecrivain.WriteLine(texte)
             ecrivain.Close()
         Catch ex As Exception
@@ -27,7 +27,7 @@ Partial Public Class Form1
             Dim texte As String
             ' The UTF-8 encoding writes a byte order mark when the file is new.
             Dim ecrivain As System.IO.StreamWriter = New System.IO.StreamWriter(file_destination, True, System.Text.Encoding.UTF8)
-            Dim lecteur As System.IO.StreamReader = New System.IO.StreamReader(file_source, System.Text.Encoding.Default)
+            Dim lecteur As System.IO.StreamReader = New System.IO.StreamReader(file_source, System.Text.Encoding.GetEncoding(1252))
             texte = lecteur.ReadToEnd()
             ecrivain.WriteLine(texte)
             ecrivain.Close()
