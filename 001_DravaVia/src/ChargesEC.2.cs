@@ -184,6 +184,11 @@ namespace DravaVia
             }
         }
 
+        /// <summary>
+        /// Plain wrapper: this text box has no key filter, unlike TextBox1, so any characters typed
+        /// here reach it unchecked by this form.
+        /// </summary>
+        internal virtual TextBox TextBox4 { [System.Diagnostics.DebuggerNonUserCode] get => _TextBox4; [System.Diagnostics.DebuggerNonUserCode, System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)] set => _TextBox4 = value; }
 
         internal virtual Label Label5 { [System.Diagnostics.DebuggerNonUserCode] get => _Label5; [System.Diagnostics.DebuggerNonUserCode, System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)] set => _Label5 = value; }
 
@@ -442,9 +447,11 @@ namespace DravaVia
 
         internal virtual Label Label35 { [System.Diagnostics.DebuggerNonUserCode] get => _Label35; [System.Diagnostics.DebuggerNonUserCode, System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)] set => _Label35 = value; }
 
+        internal virtual TextBox TextBox16 { [System.Diagnostics.DebuggerNonUserCode] get => _TextBox16; [System.Diagnostics.DebuggerNonUserCode, System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)] set => _TextBox16 = value; }
 
         internal virtual Label Label37 { [System.Diagnostics.DebuggerNonUserCode] get => _Label37; [System.Diagnostics.DebuggerNonUserCode, System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)] set => _Label37 = value; }
 
+        internal virtual TextBox TextBox18 { [System.Diagnostics.DebuggerNonUserCode] get => _TextBox18; [System.Diagnostics.DebuggerNonUserCode, System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)] set => _TextBox18 = value; }
 
         /// <summary>
         /// Label38 is wired the same way as the other labels: a stored reference with no

@@ -64,6 +64,20 @@ namespace DravaVia
 		[global::System.Runtime.CompilerServices.AccessedThroughProperty("Button5")]
 		private global::System.Windows.Forms.Button _Button5;
 
+		internal virtual global::System.Windows.Forms.TextBox TextBox19
+		{
+			[global::System.Diagnostics.DebuggerNonUserCode]
+			get
+			{
+				return this._TextBox19;
+			}
+			[global::System.Diagnostics.DebuggerNonUserCode]
+			[global::System.Runtime.CompilerServices.MethodImpl(global::System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
+			set
+			{
+				this._TextBox19 = value;
+			}
+		}
 
 		internal virtual global::System.Windows.Forms.Label Label39
 		{
@@ -188,7 +202,35 @@ namespace DravaVia
 			}
 		}
 
+		internal virtual global::System.Windows.Forms.TextBox TextBox20
+		{
+			[global::System.Diagnostics.DebuggerNonUserCode]
+			get
+			{
+				return this._TextBox20;
+			}
+			[global::System.Diagnostics.DebuggerNonUserCode]
+			[global::System.Runtime.CompilerServices.MethodImpl(global::System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
+			set
+			{
+				this._TextBox20 = value;
+			}
+		}
 
+		internal virtual global::System.Windows.Forms.CheckBox CheckBox1
+		{
+			[global::System.Diagnostics.DebuggerNonUserCode]
+			get
+			{
+				return this._CheckBox1;
+			}
+			[global::System.Diagnostics.DebuggerNonUserCode]
+			[global::System.Runtime.CompilerServices.MethodImpl(global::System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
+			set
+			{
+				this._CheckBox1 = value;
+			}
+		}
 
 		internal virtual global::System.Windows.Forms.Label Label42
 		{
@@ -205,8 +247,50 @@ namespace DravaVia
 			}
 		}
 
+		internal virtual global::System.Windows.Forms.CheckBox CheckBox2
+		{
+			[global::System.Diagnostics.DebuggerNonUserCode]
+			get
+			{
+				return this._CheckBox2;
+			}
+			[global::System.Diagnostics.DebuggerNonUserCode]
+			[global::System.Runtime.CompilerServices.MethodImpl(global::System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
+			set
+			{
+				this._CheckBox2 = value;
+			}
+		}
 
+		internal virtual global::System.Windows.Forms.NumericUpDown NumericUpDown15
+		{
+			[global::System.Diagnostics.DebuggerNonUserCode]
+			get
+			{
+				return this._NumericUpDown15;
+			}
+			[global::System.Diagnostics.DebuggerNonUserCode]
+			[global::System.Runtime.CompilerServices.MethodImpl(global::System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
+			set
+			{
+				this._NumericUpDown15 = value;
+			}
+		}
 
+		internal virtual global::System.Windows.Forms.CheckBox CheckBox3
+		{
+			[global::System.Diagnostics.DebuggerNonUserCode]
+			get
+			{
+				return this._CheckBox3;
+			}
+			[global::System.Diagnostics.DebuggerNonUserCode]
+			[global::System.Runtime.CompilerServices.MethodImpl(global::System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
+			set
+			{
+				this._CheckBox3 = value;
+			}
+		}
 
 		internal virtual global::System.Windows.Forms.Label Label43
 		{

@@ -800,29 +800,6 @@ namespace DravaVia
 
         private System.Windows.Forms.TextBox _TextBox4;
 
-        internal virtual System.Windows.Forms.TextBox TextBox4
-        {
-            get
-            {
-                return _TextBox4;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                KeyPressEventHandler handler = TextBox4_KeyPress;
-                if (_TextBox4 is object)
-                {
-                    _TextBox4.KeyPress -= handler;
-                }
-
-                _TextBox4 = value;
-                if (_TextBox4 is object)
-                {
-                    _TextBox4.KeyPress += handler;
-                }
-            }
-        }
 
         private System.Windows.Forms.Label _Label5;
 
@@ -955,86 +932,17 @@ namespace DravaVia
 
         private System.Windows.Forms.TextBox _TextBox16;
 
-        internal virtual System.Windows.Forms.TextBox TextBox16
-        {
-            get
-            {
-                return _TextBox16;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                KeyPressEventHandler handler = TextBox16_KeyPress;
-                if (_TextBox16 is object)
-                {
-                    _TextBox16.KeyPress -= handler;
-                }
-
-                _TextBox16 = value;
-                if (_TextBox16 is object)
-                {
-                    _TextBox16.KeyPress += handler;
-                }
-            }
-        }
 
         private System.Windows.Forms.Label _Label37;
 
 
         private System.Windows.Forms.TextBox _TextBox18;
 
-        internal virtual System.Windows.Forms.TextBox TextBox18
-        {
-            get
-            {
-                return _TextBox18;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                KeyPressEventHandler handler = TextBox18_KeyPress;
-                if (_TextBox18 is object)
-                {
-                    _TextBox18.KeyPress -= handler;
-                }
-
-                _TextBox18 = value;
-                if (_TextBox18 is object)
-                {
-                    _TextBox18.KeyPress += handler;
-                }
-            }
-        }
 
         private System.Windows.Forms.Label _Label38;
 
 
 
-        internal virtual System.Windows.Forms.TextBox TextBox19
-        {
-            get
-            {
-                return _TextBox19;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                KeyPressEventHandler handler = TextBox19_KeyPress;
-                if (_TextBox19 is object)
-                {
-                    _TextBox19.KeyPress -= handler;
-                }
-
-                _TextBox19 = value;
-                if (_TextBox19 is object)
-                {
-                    _TextBox19.KeyPress += handler;
-                }
-            }
-        }
 
 
 
@@ -1051,135 +959,16 @@ namespace DravaVia
 
 
 
-        internal virtual System.Windows.Forms.TextBox TextBox20
-        {
-            get
-            {
-                return _TextBox20;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                KeyPressEventHandler handler = TextBox20_KeyPress;
-                if (_TextBox20 is object)
-                {
-                    _TextBox20.KeyPress -= handler;
-                }
-
-                _TextBox20 = value;
-                if (_TextBox20 is object)
-                {
-                    _TextBox20.KeyPress += handler;
-                }
-            }
-        }
-
-
-        internal virtual System.Windows.Forms.CheckBox CheckBox1
-        {
-            get
-            {
-                return _CheckBox1;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                // CheckedChanged fires on every toggle, including one made from code. Setting
-                // Checked inside the handler re-enters it.
-                EventHandler handler = CheckBox1_CheckedChanged;
-                if (_CheckBox1 is object)
-                {
-                    _CheckBox1.CheckedChanged -= handler;
-                }
-
-                _CheckBox1 = value;
-                if (_CheckBox1 is object)
-                {
-                    _CheckBox1.CheckedChanged += handler;
-                }
-            }
-        }
 
 
 
 
-        internal virtual System.Windows.Forms.CheckBox CheckBox2
-        {
-            get
-            {
-                return _CheckBox2;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                // Same CheckedChanged wiring as CheckBox1, with its own handler.
-                EventHandler handler = CheckBox2_CheckedChanged;
-                if (_CheckBox2 is object)
-                {
-                    _CheckBox2.CheckedChanged -= handler;
-                }
-
-                _CheckBox2 = value;
-                if (_CheckBox2 is object)
-                {
-                    _CheckBox2.CheckedChanged += handler;
-                }
-            }
-        }
 
 
-        internal virtual System.Windows.Forms.NumericUpDown NumericUpDown15
-        {
-            get
-            {
-                return _NumericUpDown15;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                EventHandler handler = NumericUpDown15_ValueChanged;
-                if (_NumericUpDown15 is object)
-                {
-                    _NumericUpDown15.ValueChanged -= handler;
-                }
-
-                _NumericUpDown15 = value;
-                if (_NumericUpDown15 is object)
-                {
-                    _NumericUpDown15.ValueChanged += handler;
-                }
-            }
-        }
 
 
-        internal virtual System.Windows.Forms.CheckBox CheckBox3
-        {
-            get
-            {
-                return _CheckBox3;
-            }
 
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                // Same CheckedChanged wiring as CheckBox1, with its own handler.
-                EventHandler handler = CheckBox3_CheckedChanged;
-                if (_CheckBox3 is object)
-                {
-                    _CheckBox3.CheckedChanged -= handler;
-                }
 
-                _CheckBox3 = value;
-                if (_CheckBox3 is object)
-                {
-                    _CheckBox3.CheckedChanged += handler;
-                }
-            }
-        }
 
 
 

@@ -157,7 +157,7 @@ namespace DravaVia
 
             //plan de face transparent
             //Droite limite ouverture Est
-            SRepuresDRALERIA();
+            SRepuresISICAL();
             // Walk x from the far edge Macro[11]+Macro[12] leftwards, subtracting Macro1 entries
             // from index Macro[9] down to 1, so one line is traced at the edge plus one per entry.
             // With Macro[9]=3 the order is Macro1[3], Macro1[2], Macro1[1]. Macro1 must hold at
@@ -173,24 +173,24 @@ namespace DravaVia
                 // before each new run of this loop.
                 x1 -= Macro1[checked ((int) System.Math.Round(Macro[9] + 1.0 - i))];
                 x2 = x1;
-                SRepuresDRALERIA();
+                SRepuresISICAL();
             }
 
             x1 = Macro[12];
             x2 = Macro[12] + Macro[11];
             y1 = Macro[13] + Macro[1];
             y2 = y1;
-            SRepuresDRALERIA();
+            SRepuresISICAL();
             y1 = Macro[13];
             y2 = y1;
-            SRepuresDRALERIA();
+            SRepuresISICAL();
 
             //Horizontle du mur 
             if (Macro[7] == 1.0)
             {
                 y1 = Macro[13] + (Macro[1]/2.0);
                 y2 = y1;
-                SRepuresDRALERIA();
+                SRepuresISICAL();
             }
 
             // EpuN7, EpuN8 and EpuN9 are read by SRepuresDRALERIA as style codes, so they must be
@@ -201,15 +201,15 @@ namespace DravaVia
             z2 = z1;
             y1 = Macro[13] + Macro[1];
             y2 = y1;
-            SRepuresDRALERIA();
+            SRepuresISICAL();
             y1 = Macro[13];
             y2 = y1;
-            SRepuresDRALERIA();
+            SRepuresISICAL();
             z1 = Macro[4];
             z2 = z1;
             y1 = Macro[13] + (Macro[1]/2.0);
             y2 = y1;
-            SRepuresDRALERIA();
+            SRepuresISICAL();
             // Flags Macro[55], Macro[40] and Macro[50] act only when exactly 1.0; any other value
             // skips the stiffener, shutter or reveal.
             if (Macro[55] == 1.0)
@@ -221,7 +221,7 @@ namespace DravaVia
                 z2 = z1;
                 y1 = Macro[13] - Macro[56];
                 y2 = y1;
-                SRepuresDRALERIA();
+                SRepuresISICAL();
             }
 
             if (Macro[40] == 1.0)
@@ -235,10 +235,10 @@ namespace DravaVia
                 y1 = Macro[1] + Macro[13] - Macro[42];
                 y2 = y1;
                 //Droite limite volet Sud
-                SRepuresDRALERIA();
+                SRepuresISICAL();
                 y1 = Macro[13] + Macro[42];
                 y2 = y1;
-                SRepuresDRALERIA();
+                SRepuresISICAL();
             }
 
             //tableau
@@ -251,10 +251,10 @@ namespace DravaVia
                 y1 = Macro[1] + Macro[13];
                 y2 = y1;
                 //Droite limite tableau Nord
-                SRepuresDRALERIA();
+                SRepuresISICAL();
                 y1 = Macro[13];
                 y2 = y1;
-                SRepuresDRALERIA();
+                SRepuresISICAL();
             }
 
 
@@ -272,7 +272,7 @@ namespace DravaVia
             y1 = Macro[13];
             y2 = y1;
 
-            SRepuresDRALERIA();
+            SRepuresISICAL();
             // Same leftward walk as the face plane, but each stop now draws an upright from z
             // Macro[2] to Macro[3] instead of a horizontal line.
             i = 1;
@@ -281,7 +281,7 @@ namespace DravaVia
             {
                 x1 -= Macro1[checked((int) System.Math.Round(Macro[9] + 1.0 - i))];
                 x2 = x1;
-                SRepuresDRALERIA();
+                SRepuresISICAL();
             }
 
             // x1 was left at the last subtracted position by the previous loop, so it is reset to
@@ -290,7 +290,7 @@ namespace DravaVia
             x2 = x1;
             y1 = Macro[13] + Macro[1];
             y2 = y1;
-            SRepuresDRALERIA();
+            SRepuresISICAL();
             i = 1;
             num = checked ((int) System.Math.Round(Macro[9]));
             for (; i <= num; i++)
@@ -298,7 +298,7 @@ namespace DravaVia
                 x1 -= Macro1[checked ((int) System.Math.Round(Macro[9] + 1.0 - i))];
                 x2 = x1;
 
-                SRepuresDRALERIA();
+                SRepuresISICAL();
             }
 
             if (Macro[7] == 1.0)
@@ -310,14 +310,14 @@ namespace DravaVia
                 x2 = x1;
                 y1 = Macro[13] + (Macro[1]/2.0);
                 y2 = y1;
-                SRepuresDRALERIA();
+                SRepuresISICAL();
                 i = 1;
                 num = checked ((int) System.Math.Round(Macro[9]));
                 for (; i <= num; i++)
                 {
                     x1 -= Macro1[checked ((int) System.Math.Round(Macro[9] + 1.0 - i))];
                     x2 = x1;
-                    SRepuresDRALERIA();
+                    SRepuresISICAL();
                 }
             }
             //Montant de droite
@@ -328,7 +328,7 @@ namespace DravaVia
             y1 = Macro[13] + Macro[1];
             y2 = Macro[13] + (Macro[1]/2.0);
 
-            SRepuresDRALERIA();
+            SRepuresISICAL();
             i = 1;
             num = checked ((int) System.Math.Round(Macro[9]));
 
@@ -336,7 +336,7 @@ namespace DravaVia
             {
                 x1 -= Macro1[checked ((int) System.Math.Round(Macro[9] + 1.0 - i))];
                 x2 = x1;
-                SRepuresDRALERIA();
+                SRepuresISICAL();
             }
 
             x1 = Macro[11] + Macro[12];
@@ -344,7 +344,7 @@ namespace DravaVia
             y1 = Macro[13];
             y2 = Macro[13] + (Macro[1]/2.0);
 
-            SRepuresDRALERIA();
+            SRepuresISICAL();
 
             i = 1;
             int num2 = checked ((int) System.Math.Round(Macro[9]));
@@ -353,7 +353,7 @@ namespace DravaVia
             {
                 x1 -= Macro1[checked ((int) System.Math.Round(Macro[9] + 1.0 - i))];
                 x2 = x1;
-                SRepuresDRALERIA();
+                SRepuresISICAL();
             }
 
             if (Macro[55] == 1.0)
@@ -368,14 +368,14 @@ namespace DravaVia
                 y1 = Macro[13];
                 y2 = Macro[13] - Macro[56];
 
-                SRepuresDRALERIA();
+                SRepuresISICAL();
                 i = 1;
                 int num3 = checked ((int) System.Math.Round(Macro[9]));
                 for (; i <= num3; i++)
                 {
                     x1 -= Macro1[checked ((int) System.Math.Round(Macro[9] + 1.0 - i))];
                     x2 = x1;
-                    SRepuresDRALERIA();
+                    SRepuresISICAL();
                 }
             }
 
@@ -388,14 +388,14 @@ namespace DravaVia
                 x2 = x1;
                 y1 = Macro[13] + Macro[1];
                 y2 = y1 - Macro[42];
-                SRepuresDRALERIA();
+                SRepuresISICAL();
                 i = 1;
                 int num4 = checked ((int) System.Math.Round(Macro[9]));
                 for (; i <= num4; i++)
                 {
                     x1 -= Macro1[checked ((int) System.Math.Round(Macro[9] + 1.0 - i))];
                     x2 = x1;
-                    SRepuresDRALERIA();
+                    SRepuresISICAL();
                 }
 
                 //volet
@@ -403,14 +403,14 @@ namespace DravaVia
                 x2 = x1;
                 y1 = Macro[13];
                 y2 = Macro[13] + Macro[42];
-                SRepuresDRALERIA();
+                SRepuresISICAL();
                 i = 1;
                 int num5 = checked ((int) System.Math.Round(Macro[9]));
                 for (; i <= num5; i++)
                 {
                     x1 -= Macro1[checked ((int) System.Math.Round(Macro[9] + 1.0 - i))];
                     x2 = x1;
-                    SRepuresDRALERIA();
+                    SRepuresISICAL();
                 }
 
                 if (Macro[7] == 1.0)
@@ -420,14 +420,14 @@ namespace DravaVia
                     x2 = x1;
                     y1 = Macro[13] + (Macro[1]/2.0);
                     y2 = y1 - Macro[42];
-                    SRepuresDRALERIA();
+                    SRepuresISICAL();
                     i = 1;
                     int num6 = checked ((int) System.Math.Round(Macro[9]));
                     for (; i <= num6; i++)
                     {
                         x1 -= Macro1[checked ((int) System.Math.Round(Macro[9] + 1.0 - i))];
                         x2 = x1;
-                        SRepuresDRALERIA();
+                        SRepuresISICAL();
                     }
 
                     //volet central
@@ -435,14 +435,14 @@ namespace DravaVia
                     x2 = x1;
                     y1 = Macro[13] + (Macro[1]/2.0);
                     y2 = y1 + Macro[42];
-                    SRepuresDRALERIA();
+                    SRepuresISICAL();
                     i = 1;
                     int num7 = checked ((int) System.Math.Round(Macro[9]));
                     for (; i <= num7; i++)
                     {
                         x1 -= Macro1[checked ((int) System.Math.Round(Macro[9] + 1.0 - i))];
                         x2 = x1;
-                        SRepuresDRALERIA();
+                        SRepuresISICAL();
                     }
                 }
             }
@@ -457,28 +457,28 @@ namespace DravaVia
                 y1 = Macro[13];
                 y2 = y1;
                 //Droite limite tableau Nord
-                SRepuresDRALERIA();
+                SRepuresISICAL();
                 i = 1;
                 int num8 = checked ((int) System.Math.Round(Macro[9]));
                 for (; i <= num8; i++)
                 {
                     x1 -= Macro1[checked ((int) System.Math.Round(Macro[9] + 1.0 - i))];
                     x2 = x1;
-                    SRepuresDRALERIA();
+                    SRepuresISICAL();
                 }
 
                 x1 = Macro[11] + Macro[12];
                 x2 = x1;
                 y1 = Macro[13] + Macro[1];
                 y2 = y1;
-                SRepuresDRALERIA();
+                SRepuresISICAL();
                 i = 1;
                 int num9 = checked ((int) System.Math.Round(Macro[9]));
                 for (; i <= num9; i++)
                 {
                     x1 -= Macro1[checked ((int) System.Math.Round(Macro[9] + 1.0 - i))];
                     x2 = x1;
-                    SRepuresDRALERIA();
+                    SRepuresISICAL();
                 }
             }
 
@@ -497,7 +497,7 @@ namespace DravaVia
             // Macro[6] inside the edge at the same height.
             y1 = (Macro[13] + Macro[1]) - (Macro[6]*Math.Cos(Ag));
             z1 = Macro[3] + (Macro[6]*Math.Sin(Ag));
-            SRepuresDRALERIA();
+            SRepuresISICAL();
             i = 1;
             int num10 = checked ((int) System.Math.Round(Macro[9]));
             for (; i <= num10; i++)
@@ -506,19 +506,19 @@ namespace DravaVia
                 // degenerate.
                 x1 -= Macro1[checked ((int) System.Math.Round(Macro[9] + 1.0 - i))];
                 x2 = x1;
-                SRepuresDRALERIA();
+                SRepuresISICAL();
             }
 
             x1 = Macro[11] + Macro[12];
             y1 = Macro[13] + (Macro[6]*Math.Cos(Ag));
-            SRepuresDRALERIA();
+            SRepuresISICAL();
             i = 1;
             int num11 = checked ((int) System.Math.Round(Macro[9]));
             for (; i <= num11; i++)
             {
                 x1 -= Macro1[checked ((int) System.Math.Round(Macro[9] + 1.0 - i))];
                 x2 = x1;
-                SRepuresDRALERIA();
+                SRepuresISICAL();
             }
 
             if (Macro[7] == 1.0)
@@ -527,26 +527,26 @@ namespace DravaVia
                 x1 = Macro[11] + Macro[12];
                 y1 = (Macro[13] + (Macro[1]/2.0)) - (Macro[6]*Math.Cos(Ag));
                 z1 = Macro[4] - (Macro[6]*Math.Sin(Ag));
-                SRepuresDRALERIA();
+                SRepuresISICAL();
                 i = 1;
                 int num12 = checked ((int) System.Math.Round(Macro[9]));
                 for (; i <= num12; i++)
                 {
                     x1 -= Macro1[checked ((int) System.Math.Round(Macro[9] + 1.0 - i))];
                     x2 = x1;
-                    SRepuresDRALERIA();
+                    SRepuresISICAL();
                 }
 
                 x1 = Macro[11] + Macro[12];
                 y1 = (Macro[13] + (Macro[1]/2.0)) + (Macro[6]*Math.Cos(Ag));
-                SRepuresDRALERIA();
+                SRepuresISICAL();
                 i = 1;
                 int num13 = checked ((int) System.Math.Round(Macro[9]));
                 for (; i <= num13; i++)
                 {
                     x1 -= Macro1[checked ((int) System.Math.Round(Macro[9] + 1.0 - i))];
                     x2 = x1;
-                    SRepuresDRALERIA();
+                    SRepuresISICAL();
                 }
 
                 x1 = Macro[11] + Macro[12];
@@ -555,27 +555,27 @@ namespace DravaVia
                 // tan(Ag)=0.5 that is Macro[3]+15. The 1/4 point reuses the same z.
                 y1 = Macro[13] + (Macro[1]*(3.0/4.0));
                 z1 = Macro[3] + (Macro[1]/4.0)*Math.Tan(Ag);
-                SRepuresDRALERIA();
+                SRepuresISICAL();
                 i = 1;
                 int num14 = checked ((int) System.Math.Round(Macro[9]));
                 for (; i <= num14; i++)
                 {
                     x1 -= Macro1[checked ((int) System.Math.Round(Macro[9] + 1.0 - i))];
                     x2 = x1;
-                    SRepuresDRALERIA();
+                    SRepuresISICAL();
                 }
 
                 x1 = Macro[11] + Macro[12];
                 y1 = Macro[13] + (Macro[1]/4.0);
 
-                SRepuresDRALERIA();
+                SRepuresISICAL();
                 i = 1;
                 int num15 = checked ((int) System.Math.Round(Macro[9]));
                 for (; i <= num15; i++)
                 {
                     x1 -= Macro1[checked ((int) System.Math.Round(Macro[9] + 1.0 - i))];
                     x2 = x1;
-                    SRepuresDRALERIA();
+                    SRepuresISICAL();
                 }
             }
 
@@ -589,14 +589,14 @@ namespace DravaVia
                 y1 = Macro[13] - (Macro[57]*Math.Cos(Ag));
                 z1 = Macro[3] - (Macro[57]*Math.Sin(Ag));
 
-                SRepuresDRALERIA();
+                SRepuresISICAL();
                 i = 1;
                 int num16 = checked ((int) System.Math.Round(Macro[9]));
                 for (; i <= num16; i++)
                 {
                     x1 -= Macro1[checked ((int) System.Math.Round(Macro[9] + 1.0 - i))];
                     x2 = x1;
-                    SRepuresDRALERIA();
+                    SRepuresISICAL();
                 }
             }
         }
@@ -621,24 +621,24 @@ namespace DravaVia
             //plan de face transparent
 
             //Droite limite ouverture Est
-            SRepuresDRALERIA();
+            SRepuresISICAL();
             i = 1;
             int num = checked ((int) System.Math.Round(Macro[9]));
             for (; i <= num; i++)
             {
                 x1 -= Macro1[checked ((int) System.Math.Round(Macro[9] + 1.0 - i))];
                 x2 = x1;
-                SRepuresDRALERIA();
+                SRepuresISICAL();
             }
 
             x1 = Macro[12];
             x2 = Macro[12] + Macro[11];
             y1 = Macro[13] + Macro[1];
             y2 = y1;
-            SRepuresDRALERIA();
+            SRepuresISICAL();
             y1 = Macro[13];
             y2 = y1;
-            SRepuresDRALERIA();
+            SRepuresISICAL();
 
             EpuN7 = 1; //paroi transparente avec madrier
             EpuN8 = 251; //paroi transparente avec madrier
@@ -647,12 +647,12 @@ namespace DravaVia
             z2 = z1;
             y1 = Macro[13] + Macro[1];
             y2 = y1;
-            SRepuresDRALERIA();
+            SRepuresISICAL();
             z1 = Macro[3];
             z2 = z1;
             y1 = Macro[13];
             y2 = y1;
-            SRepuresDRALERIA();
+            SRepuresISICAL();
             if (Macro[55] == 1.0)
             {
                 // With Macro[58] at 0 the stiffener rises along the pane slope beyond the high
@@ -672,7 +672,7 @@ namespace DravaVia
                 z2 = z1;
                 y1 = (Macro[13] + Macro[1]) + Macro[56];
                 y2 = y1;
-                SRepuresDRALERIA();
+                SRepuresISICAL();
             }
             //volet
             if (Macro[40] == 1.0)
@@ -685,10 +685,10 @@ namespace DravaVia
                 y1 = Macro[1] + Macro[13] - Macro[42];
                 y2 = y1;
                 //Droite limite volet Sud
-                SRepuresDRALERIA();
+                SRepuresISICAL();
                 y1 = Macro[13] + Macro[42];
                 y2 = y1;
-                SRepuresDRALERIA();
+                SRepuresISICAL();
             }
             //tableau
             if (Macro[50] == 1.0)
@@ -699,7 +699,7 @@ namespace DravaVia
                 x2 = Macro[12] + Macro[11];
                 y1 = Macro[13];
                 y2 = y1;
-                SRepuresDRALERIA();
+                SRepuresISICAL();
             }
             EpuN7 = 1; //paroi opaque avec madrier      HORIZONTALE
             EpuN8 = 12; //paroi opaque avec madrier NORMAL
@@ -713,7 +713,7 @@ namespace DravaVia
             x2 = x1;
             y1 = Macro[13];
             y2 = y1;
-            SRepuresDRALERIA();
+            SRepuresISICAL();
 
             i = 1;
             int num2 = checked ((int) System.Math.Round(Macro[9]));
@@ -721,7 +721,7 @@ namespace DravaVia
             {
                 x1 -= Macro1[checked ((int) System.Math.Round(Macro[9] + 1.0 - i))];
                 x2 = x1;
-                SRepuresDRALERIA();
+                SRepuresISICAL();
             }
 
             //Montant de droite
@@ -732,7 +732,7 @@ namespace DravaVia
             x2 = x1;
             y1 = Macro[13] + Macro[1];
             y2 = y1;
-            SRepuresDRALERIA();
+            SRepuresISICAL();
 
             i = 1;
             int num3 = checked ((int) System.Math.Round(Macro[9]));
@@ -741,7 +741,7 @@ namespace DravaVia
                 x1 -= Macro1[checked ((int) System.Math.Round(Macro[9] + 1.0 - i))];
                 x2 = x1;
 
-                SRepuresDRALERIA();
+                SRepuresISICAL();
             }
 
             //Montant de droite
@@ -752,7 +752,7 @@ namespace DravaVia
             x2 = x1;
             y1 = Macro[13];
             y2 = Macro[13] + Macro[1];
-            SRepuresDRALERIA();
+            SRepuresISICAL();
 
             i = 1;
             int num4 = checked ((int) System.Math.Round(Macro[9]));
@@ -760,7 +760,7 @@ namespace DravaVia
             {
                 x1 -= Macro1[checked ((int) System.Math.Round(Macro[9] + 1.0 - i))];
                 x2 = x1;
-                SRepuresDRALERIA();
+                SRepuresISICAL();
             }
 
             if (Macro[55] == 1.0)
@@ -782,7 +782,7 @@ namespace DravaVia
                 x2 = x1;
                 y1 = Macro[13] + Macro[1];
                 y2 = (Macro[13] + Macro[1]) + Macro[56];
-                SRepuresDRALERIA();
+                SRepuresISICAL();
 
                 i = 1;
                 int num5 = checked ((int) System.Math.Round(Macro[9]));
@@ -790,7 +790,7 @@ namespace DravaVia
                 {
                     x1 -= Macro1[checked ((int) System.Math.Round(Macro[9] + 1.0 - i))];
                     x2 = x1;
-                    SRepuresDRALERIA();
+                    SRepuresISICAL();
                 }
             }
 
@@ -803,14 +803,14 @@ namespace DravaVia
                 x2 = x1;
                 y1 = Macro[13] + Macro[1];
                 y2 = y1 - Macro[42];
-                SRepuresDRALERIA();
+                SRepuresISICAL();
                 i = 1;
                 int num7 = checked ((int) System.Math.Round(Macro[9]));
                 for (; i <= num7; i++)
                 {
                     x1 -= Macro1[checked ((int) System.Math.Round(Macro[9] + 1.0 - i))];
                     x2 = x1;
-                    SRepuresDRALERIA();
+                    SRepuresISICAL();
                 }
 
                 //volet
@@ -818,14 +818,14 @@ namespace DravaVia
                 x2 = x1;
                 y1 = Macro[13];
                 y2 = Macro[13] + Macro[42];
-                SRepuresDRALERIA();
+                SRepuresISICAL();
                 i = 1;
                 int num8 = checked ((int) System.Math.Round(Macro[9]));
                 for (; i <= num8; i++)
                 {
                     x1 -= Macro1[checked ((int) System.Math.Round(Macro[9] + 1.0 - i))];
                     x2 = x1;
-                    SRepuresDRALERIA();
+                    SRepuresISICAL();
                 }
             }
 
@@ -838,14 +838,14 @@ namespace DravaVia
                 x2 = x1;
                 y1 = Macro[13];
                 y2 = y1;
-                SRepuresDRALERIA();
+                SRepuresISICAL();
                 i = 1;
                 int num9 = checked ((int) System.Math.Round(Macro[9]));
                 for (; i <= num9; i++)
                 {
                     x1 -= Macro1[checked ((int) System.Math.Round(Macro[9] + 1.0 - i))];
                     x2 = x1;
-                    SRepuresDRALERIA();
+                    SRepuresISICAL();
                 }
             }
 
@@ -859,27 +859,27 @@ namespace DravaVia
             x1 = Macro[11] + Macro[12];
             y1 = (Macro[13] + Macro[1]) - (Macro[6]*Math.Cos(Ag));
             z1 = Macro[4] - (Macro[6]*Math.Sin(Ag));
-            SRepuresDRALERIA();
+            SRepuresISICAL();
             i = 1;
             int num10 = checked ((int) System.Math.Round(Macro[9]));
             for (; i <= num10; i++)
             {
                 x1 -= Macro1[checked ((int) System.Math.Round(Macro[9] + 1.0 - i))];
                 x2 = x1;
-                SRepuresDRALERIA();
+                SRepuresISICAL();
             }
 
             x1 = Macro[11] + Macro[12];
             y1 = Macro[13] + (Macro[6]*Math.Cos(Ag));
             z1 = Macro[3] + (Macro[6]*Math.Sin(Ag));
-            SRepuresDRALERIA();
+            SRepuresISICAL();
             i = 1;
             int num11 = checked ((int) System.Math.Round(Macro[9]));
             for (; i <= num11; i++)
             {
                 x1 -= Macro1[checked ((int) System.Math.Round(Macro[9] + 1.0 - i))];
                 x2 = x1;
-                SRepuresDRALERIA();
+                SRepuresISICAL();
             }
 
             x1 = Macro[11] + Macro[12];
@@ -887,14 +887,14 @@ namespace DravaVia
             // Mid-span point on the single slope: z = Macro[3] + (width/2)*tan(Ag). With width 120
             // and tan(Ag)=0.25 that is Macro[3]+15.
             z1 = Macro[3] + (Macro[1]/2.0)*Math.Tan(Ag);
-            SRepuresDRALERIA();
+            SRepuresISICAL();
             i = 1;
             int num12 = checked ((int) System.Math.Round(Macro[9]));
             for (; i <= num12; i++)
             {
                 x1 -= Macro1[checked ((int) System.Math.Round(Macro[9] + 1.0 - i))];
                 x2 = x1;
-                SRepuresDRALERIA();
+                SRepuresISICAL();
             }
 
             if (Macro[55] == 1.0)
@@ -915,14 +915,14 @@ namespace DravaVia
                     y1 = (Macro[13] + Macro[1]) + (Macro[57]*Math.Cos(Math.Atan(Macro[58]/100.0)));
                 }
 
-                SRepuresDRALERIA();
+                SRepuresISICAL();
                 i = 1;
                 int num6 = checked ((int) System.Math.Round(Macro[9]));
                 for (; i <= num6; i++)
                 {
                     x1 -= Macro1[checked ((int) System.Math.Round(Macro[9] + 1.0 - i))];
                     x2 = x1;
-                    SRepuresDRALERIA();
+                    SRepuresISICAL();
                 }
             }
         }

@@ -976,9 +976,9 @@ namespace DravaVia
 			{
 				this.Panel33.Visible = false;
 				this.Panel25.Visible = true;
-				Form1.selectTO = 1;
+				selectTO = 1;
 				this.selectionligne();
-				Form1.selectTO = 0;
+				selectTO = 0;
 				this.Question();
 				if (this.IncJoint == 1)
 				{

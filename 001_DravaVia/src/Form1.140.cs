@@ -427,7 +427,6 @@ namespace DravaVia
 
             // ISICAL frame of the first portal
             SR281();
-            TypCal = 1;
             Module1.Hypodo[1] = reference;
             SRisiModele();
             NoeudsFait = 1;

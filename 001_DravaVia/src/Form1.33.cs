@@ -14,7 +14,7 @@ namespace DravaVia
         /// <summary>
         /// This translates the point of row i in place by (Ex1, Ey1, Ez1), with no mirroring.
         /// </summary>
-        private void L57372()
+        private void Element1()
         {
             // L57372:
             epu[i, 1] = epu[i, 1] + Ex1;
@@ -115,7 +115,7 @@ namespace DravaVia
         /// This translates only the second end of row i, columns 4 to 6. The first end is moved
         /// elsewhere.
         /// </summary>
-        private void L57376()
+        private void Element2()
         {
             // L57376:
             epu[i, 4] = epu[i, 4] + Ex1;
@@ -558,7 +558,7 @@ namespace DravaVia
         /// This removes row i by moving rows i+1..epu1 up by one, then shrinks epu1 by 1. i must
         /// lie between 1 and epu1. When i = epu1, nothing moves and only the count drops.
         /// </summary>
-        private void L56911()
+        private void modifpour3D2()
         {
             // L56911:
             jj = i;
@@ -609,7 +609,7 @@ namespace DravaVia
         /// The current line type, pen and thickness are applied only in modes 5 and 6, which
         /// Button94 and Button95 set. In any other mode, row i is left unchanged.
         /// </summary>
-        private void L57130()
+        private void modifligne()
         {
             // L57130:
             if (TypGlobe == 5 | TypGlobe == 6)

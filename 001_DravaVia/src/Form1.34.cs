@@ -26,7 +26,7 @@ namespace DravaVia
 					this.regenere();
 				}
 				this.selectionligne();
-				Module1.TypModif = "PIPETC";
+				TypModif = "PIPETC";
 				this.Question();
 				this.StatusBarPanel1.Text = " Cliquer sur 1 LIGNE pour PRENDRE la COULEUR à CACHER ... ";
 			}
@@ -56,7 +56,7 @@ namespace DravaVia
 					this.regenere();
 				}
 				this.selectionligne();
-				Module1.TypModif = "PIPETV";
+				TypModif = "PIPETV";
 				this.Question();
 				this.StatusBarPanel1.Text = " Cliquer sur 1 LIGNE pour PRENDRE la SEULE COULEUR à VOIR ... ";
 			}
@@ -107,7 +107,7 @@ namespace DravaVia
 			this.GroupBox10.Visible = false;
 			this.GroupBox11.Visible = false;
 			this.GroupBox12.Visible = false;
-			bool flag = Operators.CompareString(Module1.typdess, "3D", false) == 0;
+			bool flag = Operators.CompareString(typdess, "3D", false) == 0;
 			if (flag)
 			{
 				this.GroupBox10.Visible = true;
@@ -152,7 +152,7 @@ namespace DravaVia
 					this.Button73.Text = "Activer";
 				}
 			}
-			flag = Operators.CompareString(Module1.typdess, "PLAN", false) == 0;
+			flag = Operators.CompareString(typdess, "PLAN", false) == 0;
 			if (flag)
 			{
 				this.GroupBox10.Visible = true;
@@ -169,7 +169,7 @@ namespace DravaVia
 					this.Button67.Text = "Activer";
 				}
 			}
-			flag = Operators.CompareString(Module1.typdess, "LONG", false) == 0;
+			flag = Operators.CompareString(typdess, "LONG", false) == 0;
 			if (flag)
 			{
 				this.GroupBox11.Visible = true;
@@ -186,7 +186,7 @@ namespace DravaVia
 					this.Button70.Text = "Activer";
 				}
 			}
-			flag = Operators.CompareString(Module1.typdess, "TRANS", false) == 0;
+			flag = Operators.CompareString(typdess, "TRANS", false) == 0;
 			if (flag)
 			{
 				this.GroupBox12.Visible = true;
@@ -218,7 +218,7 @@ namespace DravaVia
 		private void Ntranche_sub()
 		{
 			this.StatusBarPanel2.Text = "";
-			bool flag = Operators.CompareString(Module1.typdess, "PLAN", false) == 0;
+			bool flag = Operators.CompareString(typdess, "PLAN", false) == 0;
 			if (flag)
 			{
 				flag = this.TrancheV == 1;
@@ -233,7 +233,7 @@ namespace DravaVia
 					});
 				}
 			}
-			flag = Operators.CompareString(Module1.typdess, "LONG", false) == 0;
+			flag = Operators.CompareString(typdess, "LONG", false) == 0;
 			if (flag)
 			{
 				flag = this.TrancheH == 1;
@@ -249,7 +249,7 @@ namespace DravaVia
 					});
 				}
 			}
-			flag = Operators.CompareString(Module1.typdess, "TRANS", false) == 0;
+			flag = Operators.CompareString(typdess, "TRANS", false) == 0;
 			if (flag)
 			{
 				flag = this.TrancheT == 1;
@@ -265,7 +265,7 @@ namespace DravaVia
 					});
 				}
 			}
-			flag = Operators.CompareString(Module1.typdess, "3D", false) == 0;
+			flag = Operators.CompareString(typdess, "3D", false) == 0;
 			if (flag)
 			{
 				this.NomTranche = "";
@@ -324,7 +324,7 @@ namespace DravaVia
 		/// </summary>
 		private void Button67_Click(object sender, EventArgs e)
 		{
-			bool flag = Operators.CompareString(Module1.typdess, "PLAN", false) == 0;
+			bool flag = Operators.CompareString(typdess, "PLAN", false) == 0;
 			if (flag)
 			{
 				flag = this.TrancheV == 1;
@@ -363,7 +363,7 @@ namespace DravaVia
 		/// </summary>
 		private void Button70_Click(object sender, EventArgs e)
 		{
-			bool flag = Operators.CompareString(Module1.typdess, "LONG", false) == 0;
+			bool flag = Operators.CompareString(typdess, "LONG", false) == 0;
 			if (flag)
 			{
 				flag = this.TrancheH == 1;
@@ -401,7 +401,7 @@ namespace DravaVia
 		/// </summary>
 		private void Button73_Click(object sender, EventArgs e)
 		{
-			bool flag = Operators.CompareString(Module1.typdess, "TRANS", false) == 0;
+			bool flag = Operators.CompareString(typdess, "TRANS", false) == 0;
 			if (flag)
 			{
 				flag = this.TrancheT == 1;
@@ -456,8 +456,8 @@ namespace DravaVia
 			this.TrancheV3D = 0;
 			this.TrancheH3D = 0;
 			this.TrancheT3D = 0;
-			this.typdessori = Module1.typdess;
-			Module1.typdess = "3D";
+			this.typdessori = typdess;
+			typdess = "3D";
 			this.regenere();
 		}
 
@@ -477,42 +477,42 @@ namespace DravaVia
 		private void Button63_Click(object sender, EventArgs e)
 		{
 			this.DebutTranche();
-			Module1.TypSaisie = "TR1P";
+			TypSaisie = "TR1P";
 			this.StatusBarPanel1.Text = " Cliquer sur POINT de TRANCHE en PLAN ... ";
 		}
 
 		private void Button69_Click(object sender, EventArgs e)
 		{
 			this.DebutTranche();
-			Module1.TypSaisie = "TR1L";
+			TypSaisie = "TR1L";
 			this.StatusBarPanel1.Text = " Cliquer sur POINT de TRANCHE LONGITUDINALE ... ";
 		}
 
 		private void Button72_Click(object sender, EventArgs e)
 		{
 			this.DebutTranche();
-			Module1.TypSaisie = "TR1T";
+			TypSaisie = "TR1T";
 			this.StatusBarPanel1.Text = " Cliquer sur POINT de TRANCHE TRANSVERSALE ... ";
 		}
 
 		private void Button64_Click(object sender, EventArgs e)
 		{
 			this.DebutTranche();
-			Module1.TypSaisie = "TR2P";
+			TypSaisie = "TR2P";
 			this.StatusBarPanel1.Text = " Cliquer sur POINT de NIVEAU BAS ... ";
 		}
 
 		private void Button68_Click(object sender, EventArgs e)
 		{
 			this.DebutTranche();
-			Module1.TypSaisie = "TR2L";
+			TypSaisie = "TR2L";
 			this.StatusBarPanel1.Text = " Cliquer sur POINT le PLUS PRET en TRANCHE LONGITUDINALE ... ";
 		}
 
 		private void Button71_Click(object sender, EventArgs e)
 		{
 			this.DebutTranche();
-			Module1.TypSaisie = "TR2T";
+			TypSaisie = "TR2T";
 			this.StatusBarPanel1.Text = " Cliquer sur POINT le PLUS PRET en TRANCHE TRANSVERSALE ... ";
 		}
 
@@ -571,11 +571,11 @@ namespace DravaVia
 		private void Button245_Click(object sender, EventArgs e)
 		{
 			this.conique = 1;
-			Module1.Doeil = Convert.ToInt32(this.NumericUpDown67.Value);
-			Module1.Hoeil = Convert.ToInt32(this.NumericUpDown68.Value);
-			Module1.Aoeil = Convert.ToInt32(this.NumericUpDown69.Value);
-			Module1.Rott = Convert.ToInt32(this.NumericUpDown70.Value);
-			bool flag = this.conique == 1 & Operators.CompareString(Module1.typdess, "3D", false) == 0;
+			Doeil = Convert.ToInt32(this.NumericUpDown67.Value);
+			Hoeil = Convert.ToInt32(this.NumericUpDown68.Value);
+			Aoeil = Convert.ToInt32(this.NumericUpDown69.Value);
+			Rott = Convert.ToInt32(this.NumericUpDown70.Value);
+			bool flag = this.conique == 1 & Operators.CompareString(typdess, "3D", false) == 0;
 			if (flag)
 			{
 				this.B28();
@@ -992,21 +992,21 @@ namespace DravaVia
 		/// </summary>
 		private void GstoreIsiEcran3()
 		{
-			Module1.CouFondIsi = 1;
-			Module1.EcranIsi = 1;
-			Module1.GsX1 = 0;
-			Module1.GsY1 = 0;
+			CouFondIsi = 1;
+			EcranIsi = 1;
+			GsX1 = 0;
+			GsY1 = 0;
 			// Capture rectangle ends 3 pixels short of the full width and height. The checked
 			// context throws on overflow rather than wrapping.
-			Module1.GsX2 = checked(Module1.Xtotpix - 3);
-			Module1.GsY2 = checked(Module1.Ytotpix - 3);
+			GsX2 = checked(Module1.Xtotpix - 3);
+			GsY2 = checked(Module1.Ytotpix - 3);
 			this.regenere();
 			this.GStore();
 			Clipboard.SetDataObject(this.srcBmp);
 			// The flags must be cleared before the second regenere, or the normal screen would
 			// keep the capture settings.
-			Module1.CouFondIsi = 0;
-			Module1.EcranIsi = 0;
+			CouFondIsi = 0;
+			EcranIsi = 0;
 			this.regenere();
 		}
 
@@ -1020,8 +1020,8 @@ namespace DravaVia
 			e.Graphics.DrawRectangle(p, 20, 25, 750, 20);
 			e.Graphics.DrawRectangle(p, 20, 25, 200, 20);
 			e.Graphics.DrawRectangle(p, 20, 25, 500, 20);
-			Module1.Qdo = "ATOMCAD + ISICAL v." + Module1.NomVersion;
-			e.Graphics.DrawString(Module1.Qdo, new Font("Arial", 8f), Brushes.Black, 45f, 30f);
+			Qdo = "ATOMCAD + ISICAL v." + Module1.NomVersion;
+			e.Graphics.DrawString(Qdo, new Font("Arial", 8f), Brushes.Black, 45f, 30f);
 			e.Graphics.DrawString("Le " + Conversions.ToString(now), new Font("Arial", 9f), Brushes.Black, 545f, 28f);
 			// The page is rotated so the screen image is drawn along the 1050-unit length of the
 			// frame. The origin moves to the bottom-left corner of the frame (20, 60 + 1050 =
@@ -1061,14 +1061,14 @@ namespace DravaVia
 			{
 				this.EffaceZoomF();
 			}
-			Module1.Ncompo = 0.0;
+			Ncompo = 0.0;
 			flag = (this.MemImprime == 1.0 && this.Cadre == 0.0 && this.MemVueImpr != 0.0);
 			if (flag)
 			{
 				this.StockEcranOri();
 				this.efface();
 				this.LiMemImprime();
-				Module1.VisuDoc1 = 0;
+				VisuDoc1 = 0;
 				this.Cadre = 1.0;
 				this.ZoomTxt2 = this.RatioImprime * this.RatioEcri;
 				// Ratio of the current width to the saved width. For example, 1200 / 800 gives
@@ -1110,7 +1110,7 @@ namespace DravaVia
 		/// </summary>
 		private void StockEcranOri()
 		{
-			this.Xtotmmori = Module1.Xtotmm;
+			this.Xtotmmori = Xtotmm;
 			this.Xtotpixori = Module1.Xtotpix;
 			this.Ytotpixori = Module1.Ytotpix;
 			this.rapixPori = this.rapixP;
@@ -1146,7 +1146,7 @@ namespace DravaVia
 		/// </summary>
 		private void StockEcranVisu()
 		{
-			this.Xtotmmvisu = Module1.Xtotmm;
+			this.Xtotmmvisu = Xtotmm;
 			this.Xtotpixvisu = Module1.Xtotpix;
 			this.Ytotpixvisu = Module1.Ytotpix;
 			this.rapixPvisu = this.rapixP;
@@ -1178,7 +1178,7 @@ namespace DravaVia
 
 		private void LiEcranOri()
 		{
-			Module1.Xtotmm = this.Xtotmmori;
+			Xtotmm = this.Xtotmmori;
 			Module1.Xtotpix = this.Xtotpixori;
 			Module1.Ytotpix = this.Ytotpixori;
 			this.rapixP = this.rapixPori;
@@ -1210,7 +1210,7 @@ namespace DravaVia
 
 		private void LiEcranVisu()
 		{
-			Module1.Xtotmm = this.Xtotmmvisu;
+			Xtotmm = this.Xtotmmvisu;
 			Module1.Xtotpix = this.Xtotpixvisu;
 			Module1.Ytotpix = this.Ytotpixvisu;
 			this.rapixP = this.rapixPvisu;
@@ -1242,7 +1242,7 @@ namespace DravaVia
 
 		private void Button504_Click(object sender, EventArgs e)
 		{
-			Module1.AideDO = "AideImprime.bmp";
+			AideDO = "AideImprime.bmp";
 			this.Aide();
 		}
 

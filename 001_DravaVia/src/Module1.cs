@@ -1,4 +1,4 @@
-using System;
+﻿using System;
 using System.Drawing;
 using System.Globalization;
 using System.IO;
@@ -346,6 +346,8 @@ internal static class Module1
         while (num2 <= 1000);
         streamReader.Close();
     }
+
+    public const int SRCCOPY = 0x00CC0020;
 
     [DllImport("GDI32.DLL", EntryPoint = "BitBlt", CharSet = CharSet.Auto, SetLastError = true)]
     public static extern bool BitBlt(IntPtr hdcDest, int nXDest, int nYDest, int nWidth, int nHeight, IntPtr hdcSrc, int nXSrc, int nYSrc, int dwRop);
