@@ -15,6 +15,7 @@ namespace DravaVia
 			if (e.Button == MouseButtons.Middle && Cadre != 1.0)
 			{
 				ZoomMid = "OK";
+				Module1.MouseMo = 0;
 			}
 		}
 	}
