@@ -2485,7 +2485,7 @@ namespace DravaVia
         {
             try
             {
-                this.PictureBox68.Image = System.Drawing.Image.FromFile((DravaVia.Module1.dossinstal + ("\\aide\\" + this.AideDO2)));
+                this.PictureBox68.Image = System.Drawing.Image.FromFile((DravaVia.Module1.dossinstal + ("\\aide\\" + this.AideDO2)).Replace("\\", "/"));
                 this.XpixOB2 = this.PictureBox68.Size.Width;
                 this.YpixOB2 = this.PictureBox68.Size.Height;
                 this.XpixOB3 = this.ClientSize.Width;

@@ -255,7 +255,7 @@ public partial class ChargesEC : Form
 		Point location;
 		try
 		{
-			PictureBox68.Image = Image.FromFile(Module1.dossinstal + "\\aide\\" + AideDO2);
+			PictureBox68.Image = Image.FromFile((Module1.dossinstal + "\\aide\\" + AideDO2).Replace("\\", "/"));
 			XpixOB2 = PictureBox68.Size.Width;
 			YpixOB2 = PictureBox68.Size.Height;
 			XpixOB3 = base.ClientSize.Width;

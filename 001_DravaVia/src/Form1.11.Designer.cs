@@ -83,7 +83,7 @@ namespace DravaVia
 				int logoHeight = boxHeight - 4;
 				try
 				{
-					Image image = Image.FromFile(Module1.dossinstal + "\\logoatomcad.bmp");
+					Image image = Image.FromFile((Module1.dossinstal + "\\logoatomcad.bmp").Replace("\\", "/"));
 					Point topLeft = new Point(posicaX + 2, posicay + 2);
 					Point topRight = new Point(posicaX + 2 + logoWidth, posicay + 2);
 					Point bottomLeft = new Point(posicaX + 2, posicay + 2 + logoHeight);

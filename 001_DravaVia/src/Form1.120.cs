@@ -102,7 +102,7 @@ namespace DravaVia
                 {
                     // Image.FromFile throws when the file is missing or is not an image; the catch
                     // below shows a message and printing goes on without that logo.
-                    var image = Image.FromFile(Module1.dossinstal + @"\logoatomcad.bmp");
+                    var image = Image.FromFile((Module1.dossinstal + @"\logoatomcad.bmp").Replace("\\", "/"));
                     var ptsField_1 = new System.Drawing.Point(posicaX, posicay);
                     var ptsField_2 = new System.Drawing.Point(posicaX + iQFW, posicay);
                     var ptsField_3 = new System.Drawing.Point(posicaX, posicay + iQFWH);
@@ -132,7 +132,7 @@ namespace DravaVia
                 posicay = 20 + dec + 2;
                 try
                 {
-                    var image2 = Image.FromFile(Module1.dossinstal + @"\logosocial.bmp");
+                    var image2 = Image.FromFile((Module1.dossinstal + @"\logosocial.bmp").Replace("\\", "/"));
                     var posF_1 = new System.Drawing.Point(posicaX, posicay);
                     var posF_2 = new System.Drawing.Point(posicaX + iQFW, posicay);
                     var posF_3 = new System.Drawing.Point(posicaX, posicay + iQFWH);

@@ -83,7 +83,7 @@ namespace DravaVia
             try
             {
                 var with_1 = e;  // printeur
-                Image logoatomcad = Image.FromFile(Module1.dossinstal + @"\logoatomcad.bmp");
+                Image logoatomcad = Image.FromFile((Module1.dossinstal + @"\logoatomcad.bmp").Replace("\\", "/"));
                 Point point1 = new Point(posicaX, posicay);
                 Point point2 = new Point(posicaX + largeur, posicay);
                 Point point3 = new Point(posicaX, posicay + hauteu);
@@ -104,7 +104,7 @@ namespace DravaVia
             try
             {
                 var with_2 = e;  // printeur
-                Image logosocial = Image.FromFile(Module1.dossinstal + @"\logosocial.bmp");
+                Image logosocial = Image.FromFile((Module1.dossinstal + @"\logosocial.bmp").Replace("\\", "/"));
                 Point point1 = new Point(posicaX, posicay);
                 Point point2 = new Point(posicaX + largeur, posicay);
                 Point point3 = new Point(posicaX, posicay + hauteu);
@@ -125,7 +125,7 @@ namespace DravaVia
             try
             {
                 var with_3 = e;  // printeur
-                Image carteSismique = Image.FromFile(Module1.dossinstal + @"\aide\Aide_carte_sismique.bmp");
+                Image carteSismique = Image.FromFile((Module1.dossinstal + @"\aide\Aide_carte_sismique.bmp").Replace("\\", "/"));
                 Point point1 = new Point(posicaX, posicay);
                 Point point2 = new Point(posicaX + largeur, posicay);
                 Point point3 = new Point(posicaX, posicay + hauteu);

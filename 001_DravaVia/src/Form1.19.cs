@@ -30,7 +30,7 @@ namespace DravaVia
                 try
                 {
                     // A missing or unreadable help image is ignored so drawing continues.
-                    System.Drawing.Image image = System.Drawing.Image.FromFile(Module1.dossinstal + "\\aide\\" + Ventdo);
+                    System.Drawing.Image image = System.Drawing.Image.FromFile((Module1.dossinstal + "\\aide\\" + Ventdo).Replace("\\", "/"));
                     graph.DrawImage(image, VentX, VentY);
                 }
                 catch (Exception) { }

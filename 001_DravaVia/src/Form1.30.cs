@@ -267,21 +267,21 @@ namespace DravaVia
                     this.Btn22 = 0;
                     this.LigneEnCours = 1;
                     this.EpEnCours = 1;
-                    this.Button22.Image = Image.FromFile(Module1.dossinstal + "\\aide\\Bt22a.bmp");
+                    this.Button22.Image = Image.FromFile((Module1.dossinstal + "\\aide\\Bt22a.bmp").Replace("\\", "/"));
                 }
                 else if (Operators.CompareString(this.Gst0, "te", false) == 0)
                 {
                     this.Btn22 = 2;
                     this.LigneEnCours = 1;
                     this.EpEnCours = 2;
-                    this.Button22.Image = Image.FromFile(Module1.dossinstal + "\\aide\\Bt22c.bmp");
+                    this.Button22.Image = Image.FromFile((Module1.dossinstal + "\\aide\\Bt22c.bmp").Replace("\\", "/"));
                 }
                 else if (Operators.CompareString(this.Gst0, "tm", false) == 0)
                 {
                     this.Btn22 = 1;
                     this.LigneEnCours = 2;
                     this.EpEnCours = 1;
-                    this.Button22.Image = Image.FromFile(Module1.dossinstal + "\\aide\\Bt22b.bmp");
+                    this.Button22.Image = Image.FromFile((Module1.dossinstal + "\\aide\\Bt22b.bmp").Replace("\\", "/"));
                 }
                 else if (Operators.CompareString(this.Gst0, "im", false) == 0 || Operators.CompareString(this.Gst0, "id", false) == 0)
                 {

@@ -989,7 +989,7 @@ namespace DravaVia
                 LigneEnCours = 2;
                 EpEnCours = 1;
                 // Image.FromFile throws if the bitmap is missing from the install folder.
-                Button22.Image = Image.FromFile(Module1.dossinstal + "\\aide\\Bt22b.bmp");
+                Button22.Image = Image.FromFile((Module1.dossinstal + "\\aide\\Bt22b.bmp").Replace("\\", "/"));
                 return;
             }
             if (Btn22 == 1)
@@ -997,7 +997,7 @@ namespace DravaVia
                 Btn22 = 2;
                 LigneEnCours = 1;
                 EpEnCours = 2;
-                Button22.Image = Image.FromFile(Module1.dossinstal + "\\aide\\Bt22c.bmp");
+                Button22.Image = Image.FromFile((Module1.dossinstal + "\\aide\\Bt22c.bmp").Replace("\\", "/"));
                 return;
             }
             if (Btn22 == 2)
@@ -1005,7 +1005,7 @@ namespace DravaVia
                 Btn22 = 0;
                 LigneEnCours = 1;
                 EpEnCours = 1;
-                Button22.Image = Image.FromFile(Module1.dossinstal + "\\aide\\Bt22a.bmp");
+                Button22.Image = Image.FromFile((Module1.dossinstal + "\\aide\\Bt22a.bmp").Replace("\\", "/"));
                 return;
             }
         }

@@ -668,7 +668,7 @@ namespace DravaVia {
 			
 			try {
 
-				PictureBox68.Image = Image.FromFile(Module1.dossinstal + "\\aide\\" + AideDO); 
+				PictureBox68.Image = Image.FromFile((Module1.dossinstal + "\\aide\\" + AideDO).Replace("\\", "/")); 
 
                 XpixOB = PictureBox68.Size.Width;
                 YpixOB = PictureBox68.Size.Height;

@@ -1015,7 +1015,7 @@ namespace DravaVia
         {
             try
             {
-                PictureBox16.Image = Image.FromFile(nomfiche);
+                PictureBox16.Image = Image.FromFile(nomfiche.Replace("\\", "/"));
                 // The ratio is taken from the box size at this moment, before any resizing below.
                 XpixOB = PictureBox16.Size.Width;
                 YpixOB = PictureBox16.Size.Height;
@@ -1046,7 +1046,7 @@ namespace DravaVia
                 // If the preview cannot be loaded, pasdimage.bmp is shown instead. That file is
                 // not guarded, so if it is missing this line throws.
                 nomfiche = Module1.dossinstal + "\\pasdimage.bmp";
-                PictureBox16.Image = Image.FromFile(nomfiche);
+                PictureBox16.Image = Image.FromFile(nomfiche.Replace("\\", "/"));
                 PictureBox16.SizeMode = PictureBoxSizeMode.AutoSize;
                 XpixOB = PictureBox16.Size.Width;
                 YpixOB = PictureBox16.Size.Height;

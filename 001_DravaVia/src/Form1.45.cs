@@ -175,8 +175,8 @@ namespace DravaVia
         private void EnregistreOb3Dfixe()
         {
             SaveFileDialog dialog = new SaveFileDialog();
-            cheminMesOb3D = Module1.dossinstal + "\\objets3D\\Mes Objets\\" + NomOb3d;
-            dialog.InitialDirectory = Module1.dossinstal + "\\objets3D\\Mes Objets";
+            cheminMesOb3D = Module1.dossinstal + "\\Objets3D\\Mes Objets\\" + NomOb3d;
+            dialog.InitialDirectory = Module1.dossinstal + "\\Objets3D\\Mes Objets";
             dialog.Filter = "Objets3D (.txt)|*.txt";
             dialog.FilterIndex = 1;
             dialog.RestoreDirectory = true;

@@ -568,24 +568,24 @@ namespace DravaVia
 					{
 					// Image.FromFile throws if the file is missing from the aide folder under the
 					// install folder.
-					PictureBox55.Image = System.Drawing.Image.FromFile(Module1.dossinstal + @"\aide\gb46Ha.bmp");
+					PictureBox55.Image = System.Drawing.Image.FromFile((Module1.dossinstal + @"\aide\gb46Ha.bmp").Replace("\\", "/"));
 					CodeForme = 2;
 					}
 					else
 					{
 								if (Operators.CompareString(Q1do, "TR", false) == 0)
 								{
-								PictureBox55.Image = System.Drawing.Image.FromFile(Module1.dossinstal + @"\aide\gb46TRa.bmp");
+								PictureBox55.Image = System.Drawing.Image.FromFile((Module1.dossinstal + @"\aide\gb46TRa.bmp").Replace("\\", "/"));
 								CodeForme = 9;
 								}
 								if (Operators.CompareString(Q1do, "TC", false) == 0 | Operators.CompareString(Q1do, "TG", false) == 0)
 								{
-								PictureBox55.Image = System.Drawing.Image.FromFile(Module1.dossinstal + @"\aide\gb46TGa.bmp");
+								PictureBox55.Image = System.Drawing.Image.FromFile((Module1.dossinstal + @"\aide\gb46TGa.bmp").Replace("\\", "/"));
 								CodeForme = 1;
 								}
 								if (Operators.CompareString(Q1do, "TP", false) == 0)
 								{
-								PictureBox55.Image = System.Drawing.Image.FromFile(Module1.dossinstal + @"\aide\gb46PSB.bmp");
+								PictureBox55.Image = System.Drawing.Image.FromFile((Module1.dossinstal + @"\aide\gb46PSB.bmp").Replace("\\", "/"));
 								CodeForme = 1;
 								}
 					}
@@ -597,17 +597,17 @@ namespace DravaVia
 					GroupBox46.Visible = false;
 					if (Operators.CompareString(Qdo, "U", false) == 0)
 					{
-					PictureBox57.Image = System.Drawing.Image.FromFile(Module1.dossinstal + @"\aide\gb47Ua.bmp");
+					PictureBox57.Image = System.Drawing.Image.FromFile((Module1.dossinstal + @"\aide\gb47Ua.bmp").Replace("\\", "/"));
 					CodeForme = 3; // Intérieur GB47 (repère 533)
 					}
 					if (Operators.CompareString(Qdo, "Z", false) == 0)
 					{
-					PictureBox57.Image = System.Drawing.Image.FromFile(Module1.dossinstal + @"\aide\gb47Za.bmp");
+					PictureBox57.Image = System.Drawing.Image.FromFile((Module1.dossinstal + @"\aide\gb47Za.bmp").Replace("\\", "/"));
 					CodeForme = 7; // Intérieur GB47
 					}
 					if (Operators.CompareString(Qdo, "L", false) == 0)
 					{
-					PictureBox57.Image = System.Drawing.Image.FromFile(Module1.dossinstal + @"\aide\gb47La.bmp");
+					PictureBox57.Image = System.Drawing.Image.FromFile((Module1.dossinstal + @"\aide\gb47La.bmp").Replace("\\", "/"));
 					CodeForme = 5; // Intérieur GB47
 					}
 					}
@@ -617,7 +617,7 @@ namespace DravaVia
 				// -------------------------------- Si c'est du bois ou du Métal                      *
 				GroupBox47.Visible = false; // c'est une épure GB46, non voilé,non tordu
 				GroupBox46.Visible = true;
-				PictureBox55.Image = System.Drawing.Image.FromFile(Module1.dossinstal + @"\aide\gb46a.bmp");
+				PictureBox55.Image = System.Drawing.Image.FromFile((Module1.dossinstal + @"\aide\gb46a.bmp").Replace("\\", "/"));
 				CodeForme = 1;
 			}
 				Bt533 = 0;

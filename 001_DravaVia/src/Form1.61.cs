@@ -176,7 +176,7 @@ namespace DravaVia
 			// This happens on every page printed.
 			try
 			{
-				logo = Image.FromFile(Module1.dossinstal + "\\logodorvivel.bmp");
+				logo = Image.FromFile((Module1.dossinstal + "\\logodorvivel.bmp").Replace("\\", "/"));
 				logoTopLeft = new Point(posicaX + 2, posicay + 2);
 				logoTopRight = new Point(posicaX + 2 + boxWidth, posicay + 2);
 				logoBottomLeft = new Point(posicaX + 2, posicay + 2 + boxHeight);

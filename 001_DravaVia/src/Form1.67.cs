@@ -831,7 +831,7 @@ namespace DravaVia
 
         private void MenuItem38_Click(object sender, EventArgs e)
         {
-            Process.Start(Module1.dossinstal + "\\Verifobjet.exe");
+            Process.Start((Module1.dossinstal + "\\Verifobjet.exe").Replace("\\", "/"));
         }
 
         private void MenuItem76_Click(object sender, EventArgs e)

@@ -115,7 +115,7 @@ namespace DravaVia {
                 posicaX = 22;
                 posicay = (20 + (E + 2));
                 try {
-                    IMLOGO1 = System.Drawing.Image.FromFile((Module1.dossinstal + "\\logoatomcad.bmp"));
+                    IMLOGO1 = System.Drawing.Image.FromFile((Module1.dossinstal + "\\logoatomcad.bmp").Replace("\\", "/"));
                     // DrawImage with three points maps the image onto the parallelogram top-left,
                     // top-right, bottom-left. Here that is a 271 x 60 rectangle starting at (22,
                     // 62), so the bitmap is stretched to that size whatever its real size is.
@@ -138,7 +138,7 @@ namespace DravaVia {
                 posicaX = 295;
                 posicay = (20 + (E + 2));
                 try {
-                    IMLOGO2 = System.Drawing.Image.FromFile((Module1.dossinstal + "\\logosocial.bmp"));
+                    IMLOGO2 = System.Drawing.Image.FromFile((Module1.dossinstal + "\\logosocial.bmp").Replace("\\", "/"));
                     Rect21 = new System.Drawing.Point(posicaX, posicay);
                     Rect21M = new System.Drawing.Point((posicaX + L), posicay);
                     Rect31E = new System.Drawing.Point(posicaX, (posicay + H1));

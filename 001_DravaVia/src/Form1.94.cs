@@ -149,7 +149,7 @@ namespace DravaVia
             QacadP = pg0h - 4;
             try
             {
-                Icone = System.Drawing.Image.FromFile(Module1.dossinstal + "\\logodorvivel.bmp");
+                Icone = System.Drawing.Image.FromFile((Module1.dossinstal + "\\logodorvivel.bmp").Replace("\\", "/"));
                 dpoint1 = new System.Drawing.Point(posicaX + 2, posicay + 2);
                 dpoint2 = new System.Drawing.Point(posicaX + 2 + par1, posicay + 2);
                 parapoint = new System.Drawing.Point(posicaX + 2, posicay + 2 + QacadP);

@@ -252,12 +252,12 @@ namespace DravaVia
             if (FullPex == 0)
             {
                 FullPex = 1;
-                Button262.Image = Image.FromFile(Module1.dossinstal + "\\aide\\vb_full1.bmp");
+                Button262.Image = Image.FromFile((Module1.dossinstal + "\\aide\\vb_full1.bmp").Replace("\\", "/"));
             }
             else
             {
                 FullPex = 0;
-                Button262.Image = Image.FromFile(Module1.dossinstal + "\\aide\\vb_full0.bmp");
+                Button262.Image = Image.FromFile((Module1.dossinstal + "\\aide\\vb_full0.bmp").Replace("\\", "/"));
             }
             regenere();
         }

@@ -186,9 +186,9 @@ namespace DravaVia
 			//Full display
 			FullPex = (int) (Math.Round(Conversion.Val(MemDo[(int) (Math.Round(MemVue)), 25])));
 			if (FullPex == 1)
-				Button262.Image = Image.FromFile(Module1.dossinstal + "\\aide\\vb_full1.bmp");
+				Button262.Image = Image.FromFile((Module1.dossinstal + "\\aide\\vb_full1.bmp").Replace("\\", "/"));
 			else
-				Button262.Image = Image.FromFile(Module1.dossinstal + "\\aide\\vb_full0.bmp");
+				Button262.Image = Image.FromFile((Module1.dossinstal + "\\aide\\vb_full0.bmp").Replace("\\", "/"));
 			
 			//Cliping window
 			Cliping = (int) (Math.Round(Conversion.Val(MemDo[(int) (Math.Round(MemVue)), 28])));
@@ -273,9 +273,9 @@ namespace DravaVia
 
 			FullPex = (int) (Math.Round(Conversion.Val(MemDo[(int) (Math.Round(MemVue)), 68])));
 			if (FullPex == 1)
-				Button262.Image = Image.FromFile(Module1.dossinstal + "\\aide\\vb_full1.bmp");
+				Button262.Image = Image.FromFile((Module1.dossinstal + "\\aide\\vb_full1.bmp").Replace("\\", "/"));
 			else
-				Button262.Image = Image.FromFile(Module1.dossinstal + "\\aide\\vb_full0.bmp");
+				Button262.Image = Image.FromFile((Module1.dossinstal + "\\aide\\vb_full0.bmp").Replace("\\", "/"));
 			// Only a stored value of exactly 1 ticks these boxes. Any other number clears them.
 			if (Conversions.ToDouble(MemDo[(int) (Math.Round(MemVue)), 69]) == 1)
 				CheckBox24.Checked = true;
