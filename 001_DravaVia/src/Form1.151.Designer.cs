@@ -5,9 +5,6 @@ using System.Drawing.Printing;
 using System.Runtime.CompilerServices;
 using System.Windows.Forms;
 
-using System;
-using System.Drawing;
-
 namespace DravaVia
 {
 	public partial class Form1
