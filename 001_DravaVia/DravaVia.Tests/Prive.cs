@@ -1,5 +1,9 @@
 using System;
 using System.Reflection;
+using Xunit;
+
+// Form1 and Module1 hold shared state: the tests run one after another.
+[assembly: CollectionBehavior(DisableTestParallelization = true)]
 
 namespace DravaVia.Tests
 {

@@ -119,9 +119,9 @@ public partial class  Form1: System.Windows.Forms.Form{
 			Qdo = a.ReadLine();
 		} catch( Exception){
 		}
-		// Files with a "Dorvivel" header carry a version line before the point count; older files
+		// Files with a "Dorvivel" or "Atomcad" header carry a version line before the point count; older files
 		// start directly with the count.
-		if (String.Compare( Qdo, "Dorvivel", false) == 0) {
+		if (String.Compare( Qdo, "Dorvivel", false) == 0 || String.Compare( Qdo, "Atomcad", false) == 0) {
 			try{
 				Module1.NomVersionLu = a.ReadLine();
 			} catch( Exception){
