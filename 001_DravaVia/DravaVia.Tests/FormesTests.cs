@@ -1,0 +1,96 @@
+using System;
+using System.Collections.Generic;
+using System.Linq;
+using System.Windows.Forms;
+using Xunit;
+
+namespace DravaVia.Tests
+{
+    // Answers the MyMsgBox prompts of a routine as its user would, while it runs. Each time the box
+    // shows, it is laid out (MyMsgBox_activate, which Xvfb does not fire), then the first unused
+    // answer whose key is in the question is typed (double: number, string: text, then OK) or
+    // clicked (int: button number); with none, Enter takes what the box proposes. Past 300
+    // questions the box answers 9 (leave), which the wizards take as an exit. Any other modal
+    // window is handed to the answer keyed by its Name (an Action<Form>), else closed (Escape).
+    // Returns the questions asked and the titles of the other windows.
+    static class Reponses
+    {
+        public static List<string> Pendant(Action routine, params (string cle, object rep)[] table)
+        {
+            var vues = new List<string>();
+            var faites = new bool[table.Length];
+            var b = My.MyProject.Forms.MyMsgBox;
+            bool nouvelle = false;
+            EventHandler montre = (s, e) => nouvelle = b.Visible;
+            EventHandler repond = (s, e) =>
+            {
+                if (!nouvelle || !b.Visible)
+                    return;
+                nouvelle = false;
+                vues.Add(Module1.MsQuest);
+                Prive.Appel(b, "MyMsgBox_activate", b, EventArgs.Empty);
+                object rep = null;
+                for (int k = 0; k < table.Length && rep == null; k++)
+                    if (!faites[k] && !(table[k].rep is Delegate) && Module1.MsQuest.Contains(table[k].cle)) { faites[k] = true; rep = table[k].rep; }
+                if (vues.Count > 300) { Module1.MsBtResu = 9; b.Close(); return; }
+                if (rep is double d) b.NumericUpDown1.Value = (decimal)d;
+                if (rep is string t) b.TextBox1.Text = t;
+                int n = rep is int c ? c : Module1.MsStyle == "0" ? Math.Max(Module1.MsBtFocus, 1) : 8;
+                ((Button)Prive.Lire(b, "Button" + n)).PerformClick();
+            };
+            EventHandler ferme = (s, e) =>
+            {
+                foreach (var x in new List<Form>(Application.OpenForms.Cast<Form>()))
+                    if (x != b && x.Modal && x.Visible)
+                    {
+                        vues.Add("[" + x.Text + "]");
+                        int k = Array.FindIndex(table, t => t.cle == x.Name);
+                        if (k >= 0) ((Action<Form>)table[k].rep)(x); else x.Close();
+                    }
+            };
+            b.VisibleChanged += montre;
+            Application.Idle += repond;
+            Application.Idle += ferme;
+            try { routine(); }
+            finally { Application.Idle -= repond; Application.Idle -= ferme; b.VisibleChanged -= montre; }
+            return vues;
+        }
+    }
+
+    [Collection("Form1")]
+    public class FormesTests
+    {
+        [Fact]
+        public void MyMsgBoxRendLeNombreTapeEtLeChoixClique()
+        {
+            Module1.MsStyle = "1";
+            Module1.MsDeci = 1;
+            Module1.MsInput = 3;
+            Module1.MsQuest = "Hauteur ?";
+            Reponses.Pendant(() => My.MyProject.Forms.MyMsgBox.ShowDialog(), ("Hauteur", 1234.5));
+            Assert.Equal((8, 1234.5), (Module1.MsBtResu, Module1.MsInput));
+            Module1.MsStyle = "0";
+            Module1.MsNBt = 3;
+            Module1.MsBtLab[1] = "Un"; Module1.MsBtLab[2] = "Deux"; Module1.MsBtLab[3] = "Trois";
+            Module1.MsQuest = "Lequel ?";
+            Reponses.Pendant(() => My.MyProject.Forms.MyMsgBox.ShowDialog(), ("Lequel", 3));
+            Assert.Equal(3, Module1.MsBtResu);
+            Assert.Equal("Trois", My.MyProject.Forms.MyMsgBox.Button3.Text);
+        }
+
+        [Fact]
+        public void LaCarteSismiqueDonneLaZoneQueForm1Lit()
+        {
+            var f = new Form1();
+            var carte = My.MyProject.Forms.CarteSismique;
+            EventHandler clic = (s, e) => { if (carte.Visible) carte.Button4.PerformClick(); };
+            Application.Idle += clic;
+            try { carte.ShowDialog(); }
+            finally { Application.Idle -= clic; }
+            Assert.Equal((4, "moyenne", 2), (Module1.RegSis, Module1.RegSisDo, Module1.ChargesFait));
+            Prive.Appel(f, "Form1_activate", f, EventArgs.Empty);
+            Assert.Equal("4", f.Label267.Text);
+            Assert.Equal("moyenne : Agr=1.6 m/s2", f.Label269.Text);
+        }
+    }
+}
