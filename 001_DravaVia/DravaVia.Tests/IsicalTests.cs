@@ -1,0 +1,253 @@
+using System;
+using System.Collections.Generic;
+using System.IO;
+using System.Linq;
+using System.Reflection;
+using System.Windows.Forms;
+using Xunit;
+
+namespace DravaVia.Tests
+{
+    // ISICAL driven as a user does it: the buttons of its panels, the clicks on the drawing, and
+    // the answers to its dialogs.
+    [Collection("Form1")]
+    public class IsicalTests
+    {
+        // Answers the dialogs while the action runs, in turn: MyMsgBox with the button number
+        // given, an input box with the text given; any other modal window (message box) with Yes.
+        static void Repond(Action action, params object[] reponses)
+        {
+            var suite = new Queue<object>(reponses);
+            var b = My.MyProject.Forms.MyMsgBox;
+            EventHandler h = (s, e) =>
+            {
+                foreach (var x in Application.OpenForms.Cast<Form>().ToList())
+                    if (x.Modal && x.Visible)
+                    {
+                        if (x == b) { Module1.MsBtResu = (int)suite.Dequeue(); b.Close(); continue; }
+                        var t = x.Controls.OfType<TextBox>().FirstOrDefault();
+                        if (t == null) { x.DialogResult = DialogResult.Yes; continue; }
+                        t.Text = suite.Count > 0 ? (string)suite.Dequeue() : t.Text;
+                        x.DialogResult = DialogResult.OK;
+                    }
+            };
+            Application.Idle += h;
+            try { action(); }
+            finally { Application.Idle -= h; }
+        }
+
+        static void Bouton(Form1 f, string nom, params object[] reponses) =>
+            Repond(() => Prive.Appel(f, nom + "_Click", f, EventArgs.Empty), reponses);
+
+        static void Clic(Form1 f, double x, double y, params object[] reponses) =>
+            Repond(() => Prive.Appel(f, "picturebox1_MouseDown", f, new MouseEventArgs(MouseButtons.Left, 1, (int)Math.Round(x), (int)Math.Round(y), 0)), reponses);
+
+        static double[,] T(Form1 f, string nom) => (double[,])Prive.Lire(f, nom);
+
+        // Click on the line end at (x, y, z) of the drawing.
+        static void ClicPoint(Form1 f, double x, double y, double z)
+        {
+            var a = T(f, "axy");
+            int k = Enumerable.Range(1, Convert.ToInt32(Prive.Lire(f, "axy1"))).First(r => a[r, 3] == x && a[r, 4] == y && a[r, 5] == z);
+            Clic(f, a[k, 1], a[k, 2]);
+        }
+
+        // Click on the marker of ISICAL node (992) or bar (991) n.
+        static void ClicMarque(Form1 f, double genre, double n, params object[] reponses)
+        {
+            var a = T(f, "axym");
+            int k = Enumerable.Range(1, Convert.ToInt32(Prive.Lire(f, "axy1m"))).First(r => a[r, 3] == genre && a[r, 6] == n);
+            Clic(f, a[k, 1], a[k, 2], reponses);
+        }
+
+        // Click on bar n a little off its middle, on the side of its node 1.
+        static void ClicBarreCote1(Form1 f, int n)
+        {
+            var a = T(f, "axym");
+            int k = Enumerable.Range(1, Convert.ToInt32(Prive.Lire(f, "axy1m"))).First(r => a[r, 3] == 991 && a[r, 6] == n);
+            Clic(f, a[k, 1] + 3 * Math.Sign(a[k, 7] - a[k, 1]), a[k, 2] + 3 * Math.Sign(a[k, 8] - a[k, 2]));
+        }
+
+        // Node of the 2D frame at (x, y) mm.
+        static int Noeud(Form1 f, double x, double y)
+        {
+            var nn = T(f, "NN2d");
+            return Enumerable.Range(1, Convert.ToInt32(Prive.Lire(f, "N1i"))).First(j => nn[j, 1] == x && nn[j, 2] == y);
+        }
+
+        static void Vide(Form1 f) => Clic(f, 1200, 1000);
+
+        // An L frame drawn in the épure (column A-B 3 m, beam B-C 4 m, ground A-D), made an
+        // ISICAL frame node by node and bar by bar, with its 2D base A-D, A pinned and C on a
+        // roller, IPE 200 bars, 1000 kg pushing B along the beam, calculated.
+        static Form1 Portique(Action<Form1> charges = null)
+        {
+            string d = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../bin/Debug/net48"));
+            Module1.dossinstal = d;
+            Module1.OKbase = 2;
+            Module1.OKisical = 2;
+            typeof(Module1).GetMethod("chargercatalogue", BindingFlags.NonPublic | BindingFlags.Static).Invoke(null, null);
+            var f = new Form1();
+            f.Size = new System.Drawing.Size(1920, 1080);
+            Repond(() => Prive.Appel(f, "Form1_Load", f, EventArgs.Empty));
+            foreach (var l in new[] { new[] { 0, 0, 0, 0, 0, 3000.0 }, new[] { 0, 0, 3000, 0, 4000, 3000.0 }, new[] { 0, 0, 0, 0, 4000, 0.0 } })
+            {
+                string[] c = { "x1", "y1", "z1", "x2", "y2", "z2" };
+                for (int k = 0; k < 6; k++) Prive.Ecrire(f, c[k], l[k]);
+                Prive.Appel(f, "SRmacroLigne");
+            }
+            f.TextBox3.Text = "12000";
+            Prive.Appel(f, "TextBox3_KeyPress", f, new KeyPressEventArgs('\r'));
+
+            Bouton(f, "Button277");
+            Bouton(f, "Button281");
+            Bouton(f, "Button307");
+            ClicPoint(f, 0, 0, 0);
+            ClicPoint(f, 0, 0, 3000);
+            ClicPoint(f, 0, 4000, 3000);
+            Bouton(f, "Button312");
+            foreach (int n in new[] { 1, 2, 2, 3 })
+                ClicMarque(f, 992, n);
+            Bouton(f, "Button313");
+            ClicPoint(f, 0, 0, 0);
+            ClicPoint(f, 0, 4000, 0);
+            Bouton(f, "Button314");
+            ClicMarque(f, 992, Noeud(f, 0, 0), 2);
+            ClicMarque(f, 992, Noeud(f, 4000, 3000), 3);
+            Vide(f);
+            Bouton(f, "Button308");
+
+            f.CheckBox45.Checked = true;
+            f.RadioButton103.Checked = true;
+            f.NumericUpDown76.Value = 7;
+            Bouton(f, "Button287");
+            Bouton(f, "Button286");
+            ClicMarque(f, 991, 1);
+            ClicMarque(f, 991, 2);
+            Vide(f);
+            Bouton(f, "Button285");
+
+            Bouton(f, "Button333");
+            (charges ?? (g => Charge(g, "Button291", 1000, 992, Noeud(g, 0, 3000))))(f);
+            Bouton(f, "Button294");
+            Bouton(f, "Button295");
+            Bouton(f, "Button298");
+            Bouton(f, "Button300");
+            return f;
+        }
+
+        // A load of the type of the button, of the value typed, on the node or bar clicked.
+        static void Charge(Form1 f, string bouton, decimal valeur, double genre, int n)
+        {
+            Bouton(f, bouton);
+            f.NumericUpDown74.Value = valeur;
+            Prive.Appel(f, "NumericUpDown74_KeyPress", f, new KeyPressEventArgs('\r'));
+            ClicMarque(f, genre, n);
+            Vide(f);
+        }
+
+        [Fact]
+        public void UnPortiqueDessineAuClicDonneLesReactionsDeLaStatique()
+        {
+            var f = Portique();
+            var r = T(f, "Mdc");
+            int a = Noeud(f, 0, 0), c = Noeud(f, 4000, 3000);
+            var lignes = Enumerable.Range(1, Convert.ToInt32(Prive.Lire(f, "Mdc1"))).ToDictionary(k => (int)r[k, 1]);
+            Assert.Equal(2, lignes.Count);
+            // The forces the frame puts on its supports: A takes the 1000 kg, and the overturning
+            // moment 1000 kg x 3 m over the 4 m lifts A and presses C by 750 kg; no moments.
+            Assert.Equal(1000, r[lignes[a], 3], 0);
+            Assert.Equal(750, r[lignes[a], 4], 0);
+            Assert.Equal(0, r[lignes[c], 3], 0);
+            Assert.Equal(-750, r[lignes[c], 4], 0);
+            Assert.Equal(0, r[lignes[a], 5] + r[lignes[c], 5], 0);
+        }
+    
+        [Fact]
+        public void LesTableauxDeResultatsSePlacentSeDeplacentEtSEffacent()
+        {
+            var f = Portique();
+            f.NumericUpDown100.Value = 1;
+            Bouton(f, "Button351");
+            Bouton(f, "Button352");
+            // Forces of bar 2 (the beam) at its end B, placed at (600, 300).
+            Bouton(f, "Button356");
+            ClicBarreCote1(f, 2);
+            Clic(f, 600, 300);
+            var ana = (double[,,])Prive.Lire(f, "Ana");
+            var boite = T(f, "PosiAna");
+            int b = Noeud(f, 0, 3000);
+            Assert.Equal(new[] { 1.0, 1, 2, b }, new[] { ana[1, 1, 1], ana[1, 1, 2], ana[1, 1, 4], ana[1, 1, 5] });
+            Assert.Equal(new[] { 600.0, 300 }, new[] { boite[1, 1], boite[1, 2] });
+            // Buckling of the column A-B (bar 1), factor typed 0.7, placed below.
+            Bouton(f, "Button362");
+            ClicMarque(f, 992, Noeud(f, 0, 0));
+            ClicMarque(f, 992, b);
+            ClicMarque(f, 991, 1, "0.7");
+            Clic(f, 600, 600);
+            Assert.Equal(new[] { 9.0, Noeud(f, 0, 0), b, 1, 0.7 }, new[] { ana[1, 2, 2], ana[1, 2, 13], ana[1, 2, 14], ana[1, 2, 15], ana[1, 2, 16] });
+            // The first table moved to (900, 300), then erased: the buckling table takes its row.
+            Bouton(f, "Button364");
+            Clic(f, 600, 300);
+            Clic(f, 900, 300);
+            Assert.Equal(900, T(f, "PosiAna")[1, 1], 0);
+            Bouton(f, "Button365");
+            Clic(f, 900, 300);
+            Assert.Equal(9, ana[1, 1, 2]);
+            Assert.Equal(0, ana[1, 2, 1]);
+        }
+    
+        [Fact]
+        public void UneChargeUniformeDevientPonctuelleEtSeMultiplie()
+        {
+            int b = 0, c = 0;
+            var f = Portique(g =>
+            {
+                // -100 kg/ml down the beam, made two point loads on B and C, B's doubled.
+                b = Noeud(g, 0, 3000);
+                c = Noeud(g, 4000, 3000);
+                Charge(g, "Button289", -100, 991, 2);
+                Bouton(g, "Button481");
+                ClicMarque(g, 991, 2);
+                Vide(g);
+                Bouton(g, "Button410", "2");
+                ClicMarque(g, 992, b);
+                Vide(g);
+            });
+            var ch = (double[])Prive.Lire(f, "CH1");
+            Assert.Equal(4, Prive.Lire(f, "C4i"));
+            Assert.Equal(new[] { 1.0, 1, b, 0, 1, 1, c, 0, 1, 2, b, -400, 1, 2, c, -200 },
+                Enumerable.Range(0, 4).SelectMany(k => new[] { ch[k * 6 + 1], ch[k * 6 + 2], ch[k * 6 + 3], ch[k * 6 + 4] }));
+            // B's load goes down the column to A; C's is on its support.
+            var r = T(f, "Mdc");
+            Assert.Equal(-400, r[Enumerable.Range(1, 2).First(k => r[k, 1] == Noeud(f, 0, 0)), 4], 0);
+        }
+    
+        [Fact]
+        public void UnNoeudSeRajouteSurUneBarreSeDeplaceEtLesBarresSeRefont()
+        {
+            var f = Portique();
+            var bb = T(f, "BB1");
+            // A node 1000 mm along the beam from B, cutting it in two.
+            Bouton(f, "Button328");
+            ClicMarque(f, 991, 2, "1000");
+            Vide(f);
+            int n = Noeud(f, 1000, 3000), c = Noeud(f, 4000, 3000);
+            Assert.Equal(new[] { 3.0, n, c }, new[] { Convert.ToDouble(Prive.Lire(f, "B1i")), bb[2, 2], bb[3, 2] });
+            // Its bar to C taken away and drawn again, then the node raised by 500 mm.
+            Bouton(f, "Button331");
+            ClicMarque(f, 991, 3);
+            Vide(f);
+            Assert.Equal(2, Prive.Lire(f, "B1i"));
+            Bouton(f, "Button330");
+            ClicMarque(f, 992, n);
+            ClicMarque(f, 992, c);
+            Vide(f);
+            Assert.Equal(new[] { 3.0, n, c }, new[] { Convert.ToDouble(Prive.Lire(f, "B1i")), bb[3, 1], bb[3, 2] });
+            Bouton(f, "Button329", "500");
+            ClicMarque(f, 992, n);
+            Vide(f);
+            Assert.Equal(3500, T(f, "NN2d")[n, 2]);
+        }
+    }
+}
