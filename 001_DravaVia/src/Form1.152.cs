@@ -31,7 +31,7 @@ namespace DravaVia
 			}
 			// Each group returns true when the mode is one of its own; the groups of the drafting
 			// constructions, members and ISICAL join this chain the same way.
-			if (ClicVues(e) || ClicCotes(e) || ClicBlocs(e) || ClicEpures(e) || ClicBarres(e) || ClicIsical(e))
+			if (ClicVues(e) || ClicCotes(e) || ClicBlocs(e) || ClicEpures(e) || ClicConstructions(e) || ClicBarres(e) || ClicIsical(e))
 				return;
 		}
 

@@ -61,7 +61,6 @@ namespace DravaVia
 
         internal virtual Label Label5 { get; set; }
 
-        internal virtual NumericUpDown NumericUpDown6 { get; set; }
 
 
 
