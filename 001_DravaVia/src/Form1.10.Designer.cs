@@ -1846,7 +1846,7 @@ namespace DravaVia
 			this.Panel44.BorderStyle = BorderStyle.FixedSingle;
 			this.Panel44.Location = new Point(104, 64);
 			this.Panel44.Name = "Panel44";
-			this.Panel44.Size = new Size(659, 66);
+			this.Panel44.Size = new Size(633, 66);
 			this.Panel44.TabIndex = 1;
 			this.Panel44.Visible = false;
 			//
@@ -1870,29 +1870,29 @@ namespace DravaVia
 			//
 			this.Button309.Location = new Point(237, 8);
 			this.Button309.Name = "Button309";
-			this.Button309.Size = new Size(205, 23);
+			this.Button309.Size = new Size(192, 23);
 			this.Button309.TabIndex = 2;
-			this.Button309.Text = "e BARRE à ENCASTRER au 2 BOUTS";
+			this.Button309.Text = "BARRE à ENCASTRER au 2 BOUTS";
 			//
 			//Button310
 			//
-			this.Button310.Location = new Point(446, 8);
+			this.Button310.Location = new Point(433, 8);
 			this.Button310.Name = "Button310";
-			this.Button310.Size = new Size(205, 23);
+			this.Button310.Size = new Size(192, 23);
 			this.Button310.TabIndex = 3;
-			this.Button310.Text = "e BARRE à ARTICULER au 2 BOUTS";
+			this.Button310.Text = "BARRE à ARTICULER au 2 BOUTS";
 			//
 			//Button311
 			//
 			this.Button311.Location = new Point(8, 35);
 			this.Button311.Name = "Button311";
-			this.Button311.Size = new Size(217, 23);
+			this.Button311.Size = new Size(205, 23);
 			this.Button311.TabIndex = 4;
-			this.Button311.Text = "e BARRE à ARTICULER ou ENCASTRER";
+			this.Button311.Text = "BARRE à ARTICULER ou ENCASTRER";
 			//
 			//Label226
 			//
-			this.Label226.Location = new Point(229, 35);
+			this.Label226.Location = new Point(217, 35);
 			this.Label226.Name = "Label226";
 			this.Label226.Size = new Size(54, 16);
 			this.Label226.TabIndex = 5;
@@ -1901,7 +1901,7 @@ namespace DravaVia
 			//NumericUpDown94
 			//
 			this.NumericUpDown94.DecimalPlaces = 2;
-			this.NumericUpDown94.Location = new Point(287, 35);
+			this.NumericUpDown94.Location = new Point(275, 35);
 			this.NumericUpDown94.Maximum = 1000000000;
 			this.NumericUpDown94.Minimum = -1000000000;
 			this.NumericUpDown94.Name = "NumericUpDown94";
@@ -1940,7 +1940,7 @@ namespace DravaVia
 			//
 			//Button306
 			//
-			this.Button306.Location = new Point(371, 35);
+			this.Button306.Location = new Point(359, 35);
 			this.Button306.Name = "Button306";
 			this.Button306.Size = new Size(72, 23);
 			this.Button306.TabIndex = 7;
@@ -1980,7 +1980,7 @@ namespace DravaVia
 			//
 			//CheckBox47
 			//
-			this.CheckBox47.Location = new Point(447, 35);
+			this.CheckBox47.Location = new Point(435, 35);
 			this.CheckBox47.Name = "CheckBox47";
 			this.CheckBox47.Size = new Size(89, 20);
 			this.CheckBox47.TabIndex = 8;
@@ -1988,7 +1988,7 @@ namespace DravaVia
 			//
 			//CheckBox48
 			//
-			this.CheckBox48.Location = new Point(540, 35);
+			this.CheckBox48.Location = new Point(528, 35);
 			this.CheckBox48.Name = "CheckBox48";
 			this.CheckBox48.Size = new Size(89, 20);
 			this.CheckBox48.TabIndex = 9;
@@ -2398,9 +2398,9 @@ namespace DravaVia
 			//
 			this.Button332.Location = new Point(122, 62);
 			this.Button332.Name = "Button332";
-			this.Button332.Size = new Size(179, 23);
+			this.Button332.Size = new Size(167, 23);
 			this.Button332.TabIndex = 11;
-			this.Button332.Text = "s BARRES de Croix St André";
+			this.Button332.Text = "BARRES de Croix St André";
 			//
 			//Panel46
 			//
@@ -2489,7 +2489,7 @@ namespace DravaVia
 			this.Panel47.BorderStyle = BorderStyle.FixedSingle;
 			this.Panel47.Location = new Point(104, 64);
 			this.Panel47.Name = "Panel47";
-			this.Panel47.Size = new Size(697, 364);
+			this.Panel47.Size = new Size(697, 484);
 			this.Panel47.TabIndex = 4;
 			this.Panel47.Visible = false;
 			//
@@ -2530,7 +2530,7 @@ namespace DravaVia
 			this.Panel48.BorderStyle = BorderStyle.FixedSingle;
 			this.Panel48.Location = new Point(104, 64);
 			this.Panel48.Name = "Panel48";
-			this.Panel48.Size = new Size(628, 91);
+			this.Panel48.Size = new Size(584, 91);
 			this.Panel48.TabIndex = 5;
 			this.Panel48.Visible = false;
 			//
@@ -2569,16 +2569,16 @@ namespace DravaVia
 			//
 			this.Button340.Location = new Point(396, 8);
 			this.Button340.Name = "Button340";
-			this.Button340.Size = new Size(123, 23);
+			this.Button340.Size = new Size(79, 23);
 			this.Button340.TabIndex = 3;
-			this.Button340.Text = "isical accuneige1";
+			this.Button340.Text = "accuneige1";
 			//
 			//GroupBox101
 			//
 			this.GroupBox101.Controls.Add(this.RadioButton121);
 			this.GroupBox101.Controls.Add(this.RadioButton122);
 			this.GroupBox101.Controls.Add(this.Button341);
-			this.GroupBox101.Location = new Point(336, 59);
+			this.GroupBox101.Location = new Point(8, 291);
 			this.GroupBox101.Name = "GroupBox101";
 			this.GroupBox101.Size = new Size(248, 75);
 			this.GroupBox101.TabIndex = 3;
@@ -2613,7 +2613,7 @@ namespace DravaVia
 			//
 			this.GroupBox102.Controls.Add(this.RadioButton123);
 			this.GroupBox102.Controls.Add(this.RadioButton124);
-			this.GroupBox102.Location = new Point(72, 166);
+			this.GroupBox102.Location = new Point(260, 291);
 			this.GroupBox102.Name = "GroupBox102";
 			this.GroupBox102.Size = new Size(248, 48);
 			this.GroupBox102.TabIndex = 4;
@@ -2641,7 +2641,7 @@ namespace DravaVia
 			this.GroupBox103.Controls.Add(this.Button343);
 			this.GroupBox103.Controls.Add(this.Button346);
 			this.GroupBox103.Controls.Add(this.Button347);
-			this.GroupBox103.Location = new Point(64, 250);
+			this.GroupBox103.Location = new Point(8, 370);
 			this.GroupBox103.Name = "GroupBox103";
 			this.GroupBox103.Size = new Size(308, 51);
 			this.GroupBox103.TabIndex = 5;
@@ -2697,7 +2697,7 @@ namespace DravaVia
 			//
 			//Button348
 			//
-			this.Button348.Location = new Point(523, 8);
+			this.Button348.Location = new Point(479, 8);
 			this.Button348.Name = "Button348";
 			this.Button348.Size = new Size(97, 23);
 			this.Button348.TabIndex = 4;
@@ -2777,7 +2777,7 @@ namespace DravaVia
 			//
 			//Button351
 			//
-			this.Button351.Location = new Point(305, 62);
+			this.Button351.Location = new Point(293, 62);
 			this.Button351.Name = "Button351";
 			this.Button351.Size = new Size(97, 23);
 			this.Button351.TabIndex = 12;
@@ -2806,7 +2806,7 @@ namespace DravaVia
 			this.Panel50.BorderStyle = BorderStyle.FixedSingle;
 			this.Panel50.Location = new Point(104, 64);
 			this.Panel50.Name = "Panel50";
-			this.Panel50.Size = new Size(593, 161);
+			this.Panel50.Size = new Size(682, 161);
 			this.Panel50.TabIndex = 7;
 			this.Panel50.Visible = false;
 			//
@@ -3534,13 +3534,13 @@ namespace DravaVia
 			//
 			this.Button402.Location = new Point(294, 62);
 			this.Button402.Name = "Button402";
-			this.Button402.Size = new Size(192, 23);
+			this.Button402.Size = new Size(223, 23);
 			this.Button402.TabIndex = 22;
-			this.Button402.Text = "e BARRE pour en retrouver le";
+			this.Button402.Text = "BARRE pour en retrouver le PROFIL";
 			//
 			//Button403
 			//
-			this.Button403.Location = new Point(490, 62);
+			this.Button403.Location = new Point(521, 62);
 			this.Button403.Name = "Button403";
 			this.Button403.Size = new Size(72, 23);
 			this.Button403.TabIndex = 23;
@@ -3548,7 +3548,7 @@ namespace DravaVia
 			//
 			//Button404
 			//
-			this.Button404.Location = new Point(566, 62);
+			this.Button404.Location = new Point(597, 62);
 			this.Button404.Name = "Button404";
 			this.Button404.Size = new Size(72, 23);
 			this.Button404.TabIndex = 24;
@@ -3561,7 +3561,6 @@ namespace DravaVia
 			this.Panel55.Controls.Add(this.RichTextBox5);
 			this.Panel55.Controls.Add(this.Label263);
 			this.Panel55.Controls.Add(this.Button407);
-			this.Panel55.Controls.Add(this.GroupBox108);
 			this.Panel55.BorderStyle = BorderStyle.FixedSingle;
 			this.Panel55.Location = new Point(104, 64);
 			this.Panel55.Name = "Panel55";
@@ -3587,7 +3586,7 @@ namespace DravaVia
 			//
 			//Button406
 			//
-			this.Button406.Location = new Point(406, 62);
+			this.Button406.Location = new Point(394, 62);
 			this.Button406.Name = "Button406";
 			this.Button406.Size = new Size(66, 23);
 			this.Button406.TabIndex = 13;
@@ -3595,14 +3594,14 @@ namespace DravaVia
 			//
 			//RichTextBox5
 			//
-			this.RichTextBox5.Location = new Point(8, 35);
+			this.RichTextBox5.Location = new Point(8, 48);
 			this.RichTextBox5.Name = "RichTextBox5";
 			this.RichTextBox5.Size = new Size(704, 248);
 			this.RichTextBox5.TabIndex = 2;
 			//
 			//Label263
 			//
-			this.Label263.Location = new Point(8, 287);
+			this.Label263.Location = new Point(174, 8);
 			this.Label263.Name = "Label263";
 			this.Label263.Size = new Size(54, 16);
 			this.Label263.TabIndex = 3;
@@ -3610,7 +3609,7 @@ namespace DravaVia
 			//
 			//Button407
 			//
-			this.Button407.Location = new Point(66, 287);
+			this.Button407.Location = new Point(232, 8);
 			this.Button407.Name = "Button407";
 			this.Button407.Size = new Size(66, 23);
 			this.Button407.TabIndex = 4;
@@ -3623,10 +3622,10 @@ namespace DravaVia
 			this.GroupBox108.Controls.Add(this.Button408);
 			this.GroupBox108.Controls.Add(this.Button409);
 			this.GroupBox108.Controls.Add(this.Label261);
-			this.GroupBox108.Location = new Point(136, 287);
+			this.GroupBox108.Location = new Point(8, 89);
 			this.GroupBox108.Name = "GroupBox108";
-			this.GroupBox108.Size = new Size(330, 75);
-			this.GroupBox108.TabIndex = 5;
+			this.GroupBox108.Size = new Size(464, 71);
+			this.GroupBox108.TabIndex = 14;
 			this.GroupBox108.Text = "GroupBox108";
 			//
 			//RadioButton132
@@ -3647,7 +3646,7 @@ namespace DravaVia
 			//
 			//Button408
 			//
-			this.Button408.Location = new Point(8, 44);
+			this.Button408.Location = new Point(244, 20);
 			this.Button408.Name = "Button408";
 			this.Button408.Size = new Size(104, 23);
 			this.Button408.TabIndex = 2;
@@ -3655,7 +3654,7 @@ namespace DravaVia
 			//
 			//Button409
 			//
-			this.Button409.Location = new Point(116, 44);
+			this.Button409.Location = new Point(352, 20);
 			this.Button409.Name = "Button409";
 			this.Button409.Size = new Size(104, 23);
 			this.Button409.TabIndex = 3;
@@ -3687,7 +3686,7 @@ namespace DravaVia
 			//
 			//Label261
 			//
-			this.Label261.Location = new Point(224, 44);
+			this.Label261.Location = new Point(8, 47);
 			this.Label261.Name = "Label261";
 			this.Label261.Size = new Size(98, 16);
 			this.Label261.TabIndex = 4;
@@ -3703,42 +3702,45 @@ namespace DravaVia
 			//
 			//GroupBox109
 			//
+			this.GroupBox109.Controls.Add(this.Button414);
+			this.GroupBox109.Controls.Add(this.Button415);
+			this.GroupBox109.Controls.Add(this.Button416);
 			this.GroupBox109.Location = new Point(262, 315);
 			this.GroupBox109.Name = "GroupBox109";
-			this.GroupBox109.Size = new Size(68, 28);
+			this.GroupBox109.Size = new Size(240, 51);
 			this.GroupBox109.TabIndex = 7;
 			this.GroupBox109.Text = "GroupBox109";
 			//
 			//Button414
 			//
-			this.Button414.Location = new Point(334, 315);
+			this.Button414.Location = new Point(8, 20);
 			this.Button414.Name = "Button414";
 			this.Button414.Size = new Size(72, 23);
-			this.Button414.TabIndex = 8;
+			this.Button414.TabIndex = 0;
 			this.Button414.Text = "Button414";
 			//
 			//Button415
 			//
-			this.Button415.Location = new Point(410, 315);
+			this.Button415.Location = new Point(84, 20);
 			this.Button415.Name = "Button415";
 			this.Button415.Size = new Size(72, 23);
-			this.Button415.TabIndex = 9;
+			this.Button415.TabIndex = 1;
 			this.Button415.Text = "Button415";
 			//
 			//Button416
 			//
-			this.Button416.Location = new Point(486, 315);
+			this.Button416.Location = new Point(160, 20);
 			this.Button416.Name = "Button416";
 			this.Button416.Size = new Size(72, 23);
-			this.Button416.TabIndex = 10;
+			this.Button416.TabIndex = 2;
 			this.Button416.Text = "Button416";
 			//
 			//Button417
 			//
-			this.Button417.Location = new Point(562, 315);
+			this.Button417.Location = new Point(506, 315);
 			this.Button417.Name = "Button417";
 			this.Button417.Size = new Size(72, 23);
-			this.Button417.TabIndex = 11;
+			this.Button417.TabIndex = 8;
 			this.Button417.Text = "Géométrie";
 			//
 			//Panel56
@@ -3753,7 +3755,7 @@ namespace DravaVia
 			this.Panel56.BorderStyle = BorderStyle.FixedSingle;
 			this.Panel56.Location = new Point(104, 64);
 			this.Panel56.Name = "Panel56";
-			this.Panel56.Size = new Size(633, 66);
+			this.Panel56.Size = new Size(589, 66);
 			this.Panel56.TabIndex = 13;
 			this.Panel56.Visible = false;
 			//
@@ -3801,9 +3803,9 @@ namespace DravaVia
 			//
 			this.Button420.Location = new Point(502, 8);
 			this.Button420.Name = "Button420";
-			this.Button420.Size = new Size(123, 23);
+			this.Button420.Size = new Size(79, 23);
 			this.Button420.TabIndex = 5;
-			this.Button420.Text = "isical glissnoeud";
+			this.Button420.Text = "glissnoeud";
 			//
 			//Button421
 			//
@@ -3834,10 +3836,10 @@ namespace DravaVia
 			//
 			//RadioButton128
 			//
-			this.RadioButton128.Location = new Point(476, 62);
+			this.RadioButton128.Location = new Point(476, 89);
 			this.RadioButton128.Name = "RadioButton128";
 			this.RadioButton128.Size = new Size(114, 20);
-			this.RadioButton128.TabIndex = 14;
+			this.RadioButton128.TabIndex = 15;
 			this.RadioButton128.Text = "RadioButton128";
 			//
 			//Button447
@@ -4453,15 +4455,6 @@ namespace DravaVia
 			this.Panel1.Controls.Add(this.PictureBox68);
 			this.Panel1.Controls.Add(this.GroupBox110);
 			this.Panel1.Controls.Add(this.NumericUpDown1);
-			this.Panel1.Controls.Add(this.NumericUpDown10);
-			this.Panel1.Controls.Add(this.NumericUpDown11);
-			this.Panel1.Controls.Add(this.Button67);
-			this.Panel1.Controls.Add(this.NumericUpDown12);
-			this.Panel1.Controls.Add(this.Button70);
-			this.Panel1.Controls.Add(this.NumericUpDown13);
-			this.Panel1.Controls.Add(this.NumericUpDown14);
-			this.Panel1.Controls.Add(this.Button73);
-			this.Panel1.Controls.Add(this.NumericUpDown16);
 			this.Panel1.Controls.Add(this.RadioButton1);
 			this.Panel1.Controls.Add(this.RadioButton10);
 			this.Panel1.Controls.Add(this.RadioButton11);
@@ -4486,7 +4479,6 @@ namespace DravaVia
 			this.Panel1.Controls.Add(this.Button132);
 			this.Panel1.Controls.Add(this.RichTextBox2);
 			this.Panel1.Controls.Add(this.RichTextBox1);
-			this.Panel1.Controls.Add(this.Button249);
 			this.Panel1.Controls.Add(this.Button422);
 			this.Panel1.Controls.Add(this.GroupBox124);
 			this.Panel1.Controls.Add(this.Button246);
@@ -4552,7 +4544,6 @@ namespace DravaVia
 			this.Panel1.Controls.Add(this.Button109);
 			this.Panel1.Controls.Add(this.Button113);
 			this.Panel1.Controls.Add(this.Button114);
-			this.Panel1.Controls.Add(this.Button250);
 			this.Panel1.Controls.Add(this.PictureBox1);
 			this.Panel1.Name = "Panel1";
 			this.Panel1.Size = new Size(1250, 958);
@@ -4562,7 +4553,7 @@ namespace DravaVia
 			//
 			this.NumericUpDown1.Anchor = AnchorStyles.Top | AnchorStyles.Right;
 			this.NumericUpDown1.DecimalPlaces = 2;
-			this.NumericUpDown1.Location = new Point(1136, 927);
+			this.NumericUpDown1.Location = new Point(1193, 710);
 			this.NumericUpDown1.Maximum = 1000000000;
 			this.NumericUpDown1.Minimum = -1000000000;
 			this.NumericUpDown1.Name = "NumericUpDown1";
@@ -4571,150 +4562,138 @@ namespace DravaVia
 			//
 			//NumericUpDown10
 			//
-			this.NumericUpDown10.Anchor = AnchorStyles.Top | AnchorStyles.Right;
 			this.NumericUpDown10.DecimalPlaces = 2;
-			this.NumericUpDown10.Location = new Point(1193, 752);
+			this.NumericUpDown10.Location = new Point(8, 20);
 			this.NumericUpDown10.Maximum = 1000000000;
 			this.NumericUpDown10.Minimum = -1000000000;
 			this.NumericUpDown10.Name = "NumericUpDown10";
-			this.NumericUpDown10.Size = new Size(55, 20);
-			this.NumericUpDown10.TabIndex = 17;
+			this.NumericUpDown10.Size = new Size(80, 20);
+			this.NumericUpDown10.TabIndex = 0;
 			//
 			//NumericUpDown11
 			//
-			this.NumericUpDown11.Anchor = AnchorStyles.Top | AnchorStyles.Right;
 			this.NumericUpDown11.DecimalPlaces = 2;
-			this.NumericUpDown11.Location = new Point(1136, 777);
+			this.NumericUpDown11.Location = new Point(92, 20);
 			this.NumericUpDown11.Maximum = 1000000000;
 			this.NumericUpDown11.Minimum = -1000000000;
 			this.NumericUpDown11.Name = "NumericUpDown11";
-			this.NumericUpDown11.Size = new Size(55, 20);
-			this.NumericUpDown11.TabIndex = 18;
+			this.NumericUpDown11.Size = new Size(80, 20);
+			this.NumericUpDown11.TabIndex = 1;
 			//
 			//Button67
 			//
-			this.Button67.Anchor = AnchorStyles.Top | AnchorStyles.Right;
-			this.Button67.Location = new Point(1136, 752);
+			this.Button67.Location = new Point(176, 20);
 			this.Button67.Name = "Button67";
-			this.Button67.Size = new Size(55, 23);
-			this.Button67.TabIndex = 19;
+			this.Button67.Size = new Size(64, 23);
+			this.Button67.TabIndex = 2;
 			this.Button67.Text = "PLAN";
-			this.ToolTip1.SetToolTip(this.Button67, "Activer");
 			this.Button67.Click += this.Button67_Click;
 			//
 			//NumericUpDown12
 			//
-			this.NumericUpDown12.Anchor = AnchorStyles.Top | AnchorStyles.Right;
 			this.NumericUpDown12.DecimalPlaces = 2;
-			this.NumericUpDown12.Location = new Point(1136, 802);
+			this.NumericUpDown12.Location = new Point(8, 20);
 			this.NumericUpDown12.Maximum = 1000000000;
 			this.NumericUpDown12.Minimum = -1000000000;
 			this.NumericUpDown12.Name = "NumericUpDown12";
-			this.NumericUpDown12.Size = new Size(55, 20);
-			this.NumericUpDown12.TabIndex = 20;
+			this.NumericUpDown12.Size = new Size(80, 20);
+			this.NumericUpDown12.TabIndex = 0;
 			//
 			//Button70
 			//
-			this.Button70.Anchor = AnchorStyles.Top | AnchorStyles.Right;
-			this.Button70.Location = new Point(1193, 777);
+			this.Button70.Location = new Point(92, 20);
 			this.Button70.Name = "Button70";
-			this.Button70.Size = new Size(55, 23);
-			this.Button70.TabIndex = 21;
+			this.Button70.Size = new Size(64, 23);
+			this.Button70.TabIndex = 1;
 			this.Button70.Text = "LONG";
-			this.ToolTip1.SetToolTip(this.Button70, "Activer");
 			this.Button70.Click += this.Button70_Click;
 			//
 			//NumericUpDown13
 			//
-			this.NumericUpDown13.Anchor = AnchorStyles.Top | AnchorStyles.Right;
 			this.NumericUpDown13.DecimalPlaces = 2;
-			this.NumericUpDown13.Location = new Point(1193, 802);
+			this.NumericUpDown13.Location = new Point(160, 20);
 			this.NumericUpDown13.Maximum = 1000000000;
 			this.NumericUpDown13.Minimum = -1000000000;
 			this.NumericUpDown13.Name = "NumericUpDown13";
-			this.NumericUpDown13.Size = new Size(55, 20);
-			this.NumericUpDown13.TabIndex = 22;
+			this.NumericUpDown13.Size = new Size(80, 20);
+			this.NumericUpDown13.TabIndex = 2;
 			//
 			//NumericUpDown14
 			//
-			this.NumericUpDown14.Anchor = AnchorStyles.Top | AnchorStyles.Right;
 			this.NumericUpDown14.DecimalPlaces = 2;
-			this.NumericUpDown14.Location = new Point(1193, 827);
+			this.NumericUpDown14.Location = new Point(8, 20);
 			this.NumericUpDown14.Maximum = 1000000000;
 			this.NumericUpDown14.Minimum = -1000000000;
 			this.NumericUpDown14.Name = "NumericUpDown14";
-			this.NumericUpDown14.Size = new Size(55, 20);
-			this.NumericUpDown14.TabIndex = 23;
+			this.NumericUpDown14.Size = new Size(80, 20);
+			this.NumericUpDown14.TabIndex = 0;
 			//
 			//Button73
 			//
-			this.Button73.Anchor = AnchorStyles.Top | AnchorStyles.Right;
-			this.Button73.Location = new Point(1136, 827);
+			this.Button73.Location = new Point(92, 20);
 			this.Button73.Name = "Button73";
-			this.Button73.Size = new Size(55, 23);
-			this.Button73.TabIndex = 24;
+			this.Button73.Size = new Size(64, 23);
+			this.Button73.TabIndex = 1;
 			this.Button73.Text = "TRANS";
-			this.ToolTip1.SetToolTip(this.Button73, "Activer");
 			this.Button73.Click += this.Button73_Click;
 			//
 			//NumericUpDown16
 			//
-			this.NumericUpDown16.Anchor = AnchorStyles.Top | AnchorStyles.Right;
 			this.NumericUpDown16.DecimalPlaces = 2;
-			this.NumericUpDown16.Location = new Point(1136, 852);
+			this.NumericUpDown16.Location = new Point(160, 20);
 			this.NumericUpDown16.Maximum = 1000000000;
 			this.NumericUpDown16.Minimum = -1000000000;
 			this.NumericUpDown16.Name = "NumericUpDown16";
-			this.NumericUpDown16.Size = new Size(55, 20);
-			this.NumericUpDown16.TabIndex = 25;
+			this.NumericUpDown16.Size = new Size(80, 20);
+			this.NumericUpDown16.TabIndex = 2;
 			//
 			//RadioButton1
 			//
 			this.RadioButton1.Anchor = AnchorStyles.Top | AnchorStyles.Right;
-			this.RadioButton1.Location = new Point(1193, 852);
+			this.RadioButton1.Location = new Point(1136, 662);
 			this.RadioButton1.Name = "RadioButton1";
 			this.RadioButton1.Size = new Size(55, 20);
-			this.RadioButton1.TabIndex = 26;
+			this.RadioButton1.TabIndex = 17;
 			this.RadioButton1.Text = "PointsVus 1";
 			this.RadioButton1.CheckedChanged += this.RadioButton1_CheckedChanged;
 			//
 			//RadioButton10
 			//
 			this.RadioButton10.Anchor = AnchorStyles.Top | AnchorStyles.Right;
-			this.RadioButton10.Location = new Point(1136, 877);
+			this.RadioButton10.Location = new Point(1193, 662);
 			this.RadioButton10.Name = "RadioButton10";
 			this.RadioButton10.Size = new Size(55, 20);
-			this.RadioButton10.TabIndex = 27;
+			this.RadioButton10.TabIndex = 18;
 			this.RadioButton10.Text = "Cote3dVu 1";
 			this.RadioButton10.CheckedChanged += this.RadioButton10_CheckedChanged;
 			//
 			//RadioButton11
 			//
 			this.RadioButton11.Anchor = AnchorStyles.Top | AnchorStyles.Right;
-			this.RadioButton11.Location = new Point(1193, 877);
+			this.RadioButton11.Location = new Point(1136, 686);
 			this.RadioButton11.Name = "RadioButton11";
 			this.RadioButton11.Size = new Size(55, 20);
-			this.RadioButton11.TabIndex = 28;
+			this.RadioButton11.TabIndex = 19;
 			this.RadioButton11.Text = "Edge2 0";
 			this.RadioButton11.CheckedChanged += this.RadioButton11_CheckedChanged;
 			//
 			//RadioButton14
 			//
 			this.RadioButton14.Anchor = AnchorStyles.Top | AnchorStyles.Right;
-			this.RadioButton14.Location = new Point(1136, 902);
+			this.RadioButton14.Location = new Point(1193, 686);
 			this.RadioButton14.Name = "RadioButton14";
 			this.RadioButton14.Size = new Size(55, 20);
-			this.RadioButton14.TabIndex = 29;
+			this.RadioButton14.TabIndex = 20;
 			this.RadioButton14.Text = "Edge1 0";
 			this.RadioButton14.CheckedChanged += this.RadioButton14_CheckedChanged;
 			//
 			//TextBox3
 			//
 			this.TextBox3.Anchor = AnchorStyles.Top | AnchorStyles.Right;
-			this.TextBox3.Location = new Point(1193, 902);
+			this.TextBox3.Location = new Point(1136, 710);
 			this.TextBox3.Name = "TextBox3";
 			this.TextBox3.Size = new Size(55, 20);
-			this.TextBox3.TabIndex = 30;
+			this.TextBox3.TabIndex = 21;
 			this.TextBox3.Text = "2000";
 			//
 			//Button226
@@ -4722,7 +4701,7 @@ namespace DravaVia
 			this.Button226.Location = new Point(569, 28);
 			this.Button226.Name = "Button226";
 			this.Button226.Size = new Size(41, 23);
-			this.Button226.TabIndex = 31;
+			this.Button226.TabIndex = 22;
 			this.Button226.Text = "Rien";
 			this.ToolTip1.SetToolTip(this.Button226, "Cliquer sur 1 LIGNE pour PRENDRE la COULEUR à CACHER");
 			//
@@ -4731,7 +4710,7 @@ namespace DravaVia
 			this.Button227.Location = new Point(614, 28);
 			this.Button227.Name = "Button227";
 			this.Button227.Size = new Size(41, 23);
-			this.Button227.TabIndex = 32;
+			this.Button227.TabIndex = 23;
 			this.Button227.Text = "Rien";
 			this.ToolTip1.SetToolTip(this.Button227, "Cliquer sur 1 LIGNE pour PRENDRE la SEULE COULEUR à VOIR");
 			//
@@ -4740,7 +4719,7 @@ namespace DravaVia
 			this.Button141.Location = new Point(52, 236);
 			this.Button141.Name = "Button141";
 			this.Button141.Size = new Size(50, 23);
-			this.Button141.TabIndex = 33;
+			this.Button141.TabIndex = 24;
 			this.Button141.Text = "RPTX";
 			this.ToolTip1.SetToolTip(this.Button141, "Cliquer sur AUTRE POINT de REPETITION");
 			//
@@ -4751,7 +4730,7 @@ namespace DravaVia
 			this.GroupBox36.Location = new Point(1136, 64);
 			this.GroupBox36.Name = "GroupBox36";
 			this.GroupBox36.Size = new Size(112, 45);
-			this.GroupBox36.TabIndex = 34;
+			this.GroupBox36.TabIndex = 25;
 			this.GroupBox36.Text = "Barres";
 			//
 			//Button142
@@ -4776,7 +4755,7 @@ namespace DravaVia
 			this.Panel19.Location = new Point(104, 64);
 			this.Panel19.Name = "Panel19";
 			this.Panel19.Size = new Size(456, 91);
-			this.Panel19.TabIndex = 35;
+			this.Panel19.TabIndex = 26;
 			this.Panel19.Visible = false;
 			//
 			//Label51
@@ -4854,8 +4833,8 @@ namespace DravaVia
 			this.Panel20.BorderStyle = BorderStyle.FixedSingle;
 			this.Panel20.Location = new Point(104, 64);
 			this.Panel20.Name = "Panel20";
-			this.Panel20.Size = new Size(855, 518);
-			this.Panel20.TabIndex = 36;
+			this.Panel20.Size = new Size(911, 546);
+			this.Panel20.TabIndex = 27;
 			this.Panel20.Visible = false;
 			//
 			//CheckBox1
@@ -5255,8 +5234,6 @@ namespace DravaVia
 			this.Panel21.Controls.Add(this.Label57);
 			this.Panel21.Controls.Add(this.Button153);
 			this.Panel21.Controls.Add(this.GroupBox44);
-			this.Panel21.Controls.Add(this.RadioButton43);
-			this.Panel21.Controls.Add(this.RadioButton44);
 			this.Panel21.Controls.Add(this.RadioButton74);
 			this.Panel21.Controls.Add(this.RadioButton75);
 			this.Panel21.Controls.Add(this.RadioButton76);
@@ -5272,8 +5249,8 @@ namespace DravaVia
 			this.Panel21.BorderStyle = BorderStyle.FixedSingle;
 			this.Panel21.Location = new Point(104, 64);
 			this.Panel21.Name = "Panel21";
-			this.Panel21.Size = new Size(680, 224);
-			this.Panel21.TabIndex = 37;
+			this.Panel21.Size = new Size(680, 247);
+			this.Panel21.TabIndex = 28;
 			this.Panel21.Visible = false;
 			//
 			//Label56
@@ -5309,26 +5286,28 @@ namespace DravaVia
 			//
 			//GroupBox44
 			//
-			this.GroupBox44.Location = new Point(571, 8);
+			this.GroupBox44.Controls.Add(this.RadioButton43);
+			this.GroupBox44.Controls.Add(this.RadioButton44);
+			this.GroupBox44.Location = new Point(8, 35);
 			this.GroupBox44.Name = "GroupBox44";
-			this.GroupBox44.Size = new Size(68, 28);
+			this.GroupBox44.Size = new Size(140, 48);
 			this.GroupBox44.TabIndex = 4;
 			this.GroupBox44.Text = "GroupBox44";
 			//
 			//RadioButton43
 			//
-			this.RadioButton43.Location = new Point(8, 40);
+			this.RadioButton43.Location = new Point(8, 20);
 			this.RadioButton43.Name = "RadioButton43";
 			this.RadioButton43.Size = new Size(60, 20);
-			this.RadioButton43.TabIndex = 5;
+			this.RadioButton43.TabIndex = 0;
 			this.RadioButton43.Text = "Bas";
 			//
 			//RadioButton44
 			//
-			this.RadioButton44.Location = new Point(72, 40);
+			this.RadioButton44.Location = new Point(72, 20);
 			this.RadioButton44.Name = "RadioButton44";
 			this.RadioButton44.Size = new Size(60, 20);
-			this.RadioButton44.TabIndex = 6;
+			this.RadioButton44.TabIndex = 1;
 			this.RadioButton44.Text = "Haut";
 			//
 			//Button508
@@ -5397,16 +5376,12 @@ namespace DravaVia
 			this.Panel14.Controls.Add(this.RadioButton164);
 			this.Panel14.Controls.Add(this.GroupBox131);
 			this.Panel14.Controls.Add(this.GroupBox133);
-			this.Panel14.Controls.Add(this.Button516);
-			this.Panel14.Controls.Add(this.TextBox21);
-			this.Panel14.Controls.Add(this.ComboBox6);
 			this.Panel14.Controls.Add(this.GroupBox132);
-			this.Panel14.Controls.Add(this.CheckBox65);
 			this.Panel14.BorderStyle = BorderStyle.FixedSingle;
 			this.Panel14.Location = new Point(104, 64);
 			this.Panel14.Name = "Panel14";
-			this.Panel14.Size = new Size(685, 103);
-			this.Panel14.TabIndex = 38;
+			this.Panel14.Size = new Size(685, 126);
+			this.Panel14.TabIndex = 29;
 			this.Panel14.Visible = false;
 			//
 			//NumericUpDown44
@@ -5529,48 +5504,52 @@ namespace DravaVia
 			//
 			//GroupBox133
 			//
-			this.GroupBox133.Location = new Point(490, 35);
+			this.GroupBox133.Controls.Add(this.Button516);
+			this.GroupBox133.Controls.Add(this.TextBox21);
+			this.GroupBox133.Controls.Add(this.ComboBox6);
+			this.GroupBox133.Location = new Point(8, 67);
 			this.GroupBox133.Name = "GroupBox133";
-			this.GroupBox133.Size = new Size(68, 28);
+			this.GroupBox133.Size = new Size(317, 51);
 			this.GroupBox133.TabIndex = 14;
 			this.GroupBox133.Text = "GroupBox133";
 			//
 			//Button516
 			//
-			this.Button516.Location = new Point(562, 35);
+			this.Button516.Location = new Point(8, 20);
 			this.Button516.Name = "Button516";
 			this.Button516.Size = new Size(72, 23);
-			this.Button516.TabIndex = 15;
+			this.Button516.TabIndex = 0;
 			this.Button516.Text = "Button516";
 			//
 			//TextBox21
 			//
-			this.TextBox21.Location = new Point(8, 67);
+			this.TextBox21.Location = new Point(84, 20);
 			this.TextBox21.Name = "TextBox21";
 			this.TextBox21.Size = new Size(100, 20);
-			this.TextBox21.TabIndex = 16;
+			this.TextBox21.TabIndex = 1;
 			//
 			//ComboBox6
 			//
-			this.ComboBox6.Location = new Point(112, 67);
+			this.ComboBox6.Location = new Point(188, 20);
 			this.ComboBox6.Name = "ComboBox6";
 			this.ComboBox6.Size = new Size(121, 21);
-			this.ComboBox6.TabIndex = 17;
+			this.ComboBox6.TabIndex = 2;
 			//
 			//GroupBox132
 			//
-			this.GroupBox132.Location = new Point(237, 67);
+			this.GroupBox132.Controls.Add(this.CheckBox65);
+			this.GroupBox132.Location = new Point(329, 67);
 			this.GroupBox132.Name = "GroupBox132";
-			this.GroupBox132.Size = new Size(68, 28);
-			this.GroupBox132.TabIndex = 18;
+			this.GroupBox132.Size = new Size(105, 48);
+			this.GroupBox132.TabIndex = 15;
 			this.GroupBox132.Text = "GroupBox132";
 			//
 			//CheckBox65
 			//
-			this.CheckBox65.Location = new Point(309, 67);
+			this.CheckBox65.Location = new Point(8, 20);
 			this.CheckBox65.Name = "CheckBox65";
 			this.CheckBox65.Size = new Size(89, 20);
-			this.CheckBox65.TabIndex = 19;
+			this.CheckBox65.TabIndex = 0;
 			this.CheckBox65.Text = "CheckBox65";
 			//
 			//GroupBox135
@@ -5769,7 +5748,7 @@ namespace DravaVia
 			this.GroupBox138.Controls.Add(this.Button531);
 			this.GroupBox138.Location = new Point(8, 361);
 			this.GroupBox138.Name = "GroupBox138";
-			this.GroupBox138.Size = new Size(261, 51);
+			this.GroupBox138.Size = new Size(217, 51);
 			this.GroupBox138.TabIndex = 7;
 			this.GroupBox138.Text = "GroupBox138";
 			//
@@ -5793,9 +5772,9 @@ namespace DravaVia
 			//
 			this.Button531.Location = new Point(124, 20);
 			this.Button531.Name = "Button531";
-			this.Button531.Size = new Size(129, 23);
+			this.Button531.Size = new Size(85, 23);
 			this.Button531.TabIndex = 2;
-			this.Button531.Text = "isical extraitcata";
+			this.Button531.Text = "extraitcata";
 			//
 			//Button265
 			//
@@ -5817,7 +5796,7 @@ namespace DravaVia
 			this.GroupBox81.Controls.Add(this.Label162);
 			this.GroupBox81.Location = new Point(84, 219);
 			this.GroupBox81.Name = "GroupBox81";
-			this.GroupBox81.Size = new Size(297, 103);
+			this.GroupBox81.Size = new Size(336, 128);
 			this.GroupBox81.TabIndex = 7;
 			this.GroupBox81.Text = "GroupBox81";
 			//
@@ -5841,14 +5820,14 @@ namespace DravaVia
 			//
 			this.Button266.Location = new Point(160, 20);
 			this.Button266.Name = "Button266";
-			this.Button266.Size = new Size(129, 23);
+			this.Button266.Size = new Size(116, 23);
 			this.Button266.TabIndex = 2;
-			this.Button266.Text = "e BARRE à DECOUPER";
+			this.Button266.Text = "BARRE à DECOUPER";
 			//
 			//PictureBox81
 			//
 			this.PictureBox81.BorderStyle = BorderStyle.FixedSingle;
-			this.PictureBox81.Location = new Point(8, 47);
+			this.PictureBox81.Location = new Point(280, 20);
 			this.PictureBox81.Name = "PictureBox81";
 			this.PictureBox81.Size = new Size(48, 48);
 			this.PictureBox81.TabIndex = 3;
@@ -5857,7 +5836,7 @@ namespace DravaVia
 			//PictureBox82
 			//
 			this.PictureBox82.BorderStyle = BorderStyle.FixedSingle;
-			this.PictureBox82.Location = new Point(60, 47);
+			this.PictureBox82.Location = new Point(8, 72);
 			this.PictureBox82.Name = "PictureBox82";
 			this.PictureBox82.Size = new Size(48, 48);
 			this.PictureBox82.TabIndex = 4;
@@ -5865,24 +5844,24 @@ namespace DravaVia
 			//
 			//RadioButton74
 			//
-			this.RadioButton74.Location = new Point(136, 40);
+			this.RadioButton74.Location = new Point(152, 35);
 			this.RadioButton74.Name = "RadioButton74";
 			this.RadioButton74.Size = new Size(107, 20);
-			this.RadioButton74.TabIndex = 7;
+			this.RadioButton74.TabIndex = 5;
 			this.RadioButton74.Text = "RadioButton74";
 			//
 			//RadioButton75
 			//
-			this.RadioButton75.Location = new Point(247, 40);
+			this.RadioButton75.Location = new Point(263, 35);
 			this.RadioButton75.Name = "RadioButton75";
 			this.RadioButton75.Size = new Size(107, 20);
-			this.RadioButton75.TabIndex = 8;
+			this.RadioButton75.TabIndex = 6;
 			this.RadioButton75.Text = "RadioButton75";
 			//
 			//PictureBox83
 			//
 			this.PictureBox83.BorderStyle = BorderStyle.FixedSingle;
-			this.PictureBox83.Location = new Point(112, 47);
+			this.PictureBox83.Location = new Point(60, 72);
 			this.PictureBox83.Name = "PictureBox83";
 			this.PictureBox83.Size = new Size(48, 48);
 			this.PictureBox83.TabIndex = 5;
@@ -5890,16 +5869,16 @@ namespace DravaVia
 			//
 			//RadioButton76
 			//
-			this.RadioButton76.Location = new Point(358, 40);
+			this.RadioButton76.Location = new Point(374, 35);
 			this.RadioButton76.Name = "RadioButton76";
 			this.RadioButton76.Size = new Size(107, 20);
-			this.RadioButton76.TabIndex = 9;
+			this.RadioButton76.TabIndex = 7;
 			this.RadioButton76.Text = "RadioButton76";
 			//
 			//PictureBox84
 			//
 			this.PictureBox84.BorderStyle = BorderStyle.FixedSingle;
-			this.PictureBox84.Location = new Point(164, 47);
+			this.PictureBox84.Location = new Point(112, 72);
 			this.PictureBox84.Name = "PictureBox84";
 			this.PictureBox84.Size = new Size(48, 48);
 			this.PictureBox84.TabIndex = 6;
@@ -5907,15 +5886,15 @@ namespace DravaVia
 			//
 			//RadioButton77
 			//
-			this.RadioButton77.Location = new Point(469, 40);
+			this.RadioButton77.Location = new Point(485, 35);
 			this.RadioButton77.Name = "RadioButton77";
 			this.RadioButton77.Size = new Size(107, 20);
-			this.RadioButton77.TabIndex = 10;
+			this.RadioButton77.TabIndex = 8;
 			this.RadioButton77.Text = "RadioButton77";
 			//
 			//Label162
 			//
-			this.Label162.Location = new Point(216, 47);
+			this.Label162.Location = new Point(164, 72);
 			this.Label162.Name = "Label162";
 			this.Label162.Size = new Size(54, 16);
 			this.Label162.TabIndex = 7;
@@ -5925,7 +5904,7 @@ namespace DravaVia
 			//
 			this.GroupBox82.Controls.Add(this.Button270);
 			this.GroupBox82.Controls.Add(this.Button271);
-			this.GroupBox82.Location = new Point(385, 219);
+			this.GroupBox82.Location = new Point(424, 219);
 			this.GroupBox82.Name = "GroupBox82";
 			this.GroupBox82.Size = new Size(227, 51);
 			this.GroupBox82.TabIndex = 8;
@@ -6176,7 +6155,7 @@ namespace DravaVia
 			this.GroupBox87.Location = new Point(1136, 158);
 			this.GroupBox87.Name = "GroupBox87";
 			this.GroupBox87.Size = new Size(112, 45);
-			this.GroupBox87.TabIndex = 39;
+			this.GroupBox87.TabIndex = 30;
 			this.GroupBox87.Text = "Calcul";
 			//
 			//Button277
@@ -6197,9 +6176,6 @@ namespace DravaVia
 			this.Panel37.Controls.Add(this.Button411);
 			this.Panel37.Controls.Add(this.Button412);
 			this.Panel37.Controls.Add(this.GroupBox109);
-			this.Panel37.Controls.Add(this.Button414);
-			this.Panel37.Controls.Add(this.Button415);
-			this.Panel37.Controls.Add(this.Button416);
 			this.Panel37.Controls.Add(this.Button417);
 			this.Panel37.Controls.Add(this.Label165);
 			this.Panel37.Controls.Add(this.Button279);
@@ -6228,91 +6204,91 @@ namespace DravaVia
 			this.Panel37.BorderStyle = BorderStyle.FixedSingle;
 			this.Panel37.Location = new Point(104, 64);
 			this.Panel37.Name = "Panel37";
-			this.Panel37.Size = new Size(700, 466);
-			this.Panel37.TabIndex = 40;
+			this.Panel37.Size = new Size(648, 489);
+			this.Panel37.TabIndex = 31;
 			this.Panel37.Visible = false;
 			//
 			//Label165
 			//
-			this.Label165.Location = new Point(638, 315);
+			this.Label165.Location = new Point(582, 315);
 			this.Label165.Name = "Label165";
 			this.Label165.Size = new Size(54, 16);
-			this.Label165.TabIndex = 12;
+			this.Label165.TabIndex = 9;
 			this.Label165.Text = "Label165";
 			//
 			//Button279
 			//
-			this.Button279.Location = new Point(8, 347);
+			this.Button279.Location = new Point(8, 370);
 			this.Button279.Name = "Button279";
 			this.Button279.Size = new Size(64, 23);
-			this.Button279.TabIndex = 13;
+			this.Button279.TabIndex = 10;
 			this.Button279.Text = "FIN";
 			//
 			//Button280
 			//
-			this.Button280.Location = new Point(76, 347);
+			this.Button280.Location = new Point(76, 370);
 			this.Button280.Name = "Button280";
 			this.Button280.Size = new Size(72, 23);
-			this.Button280.TabIndex = 14;
+			this.Button280.TabIndex = 11;
 			this.Button280.Text = "Continuer";
 			//
 			//Button281
 			//
-			this.Button281.Location = new Point(152, 347);
+			this.Button281.Location = new Point(152, 370);
 			this.Button281.Name = "Button281";
 			this.Button281.Size = new Size(72, 23);
-			this.Button281.TabIndex = 15;
+			this.Button281.TabIndex = 12;
 			this.Button281.Text = "Dupliquer";
 			//
 			//Button282
 			//
-			this.Button282.Location = new Point(228, 347);
+			this.Button282.Location = new Point(228, 370);
 			this.Button282.Name = "Button282";
 			this.Button282.Size = new Size(79, 23);
-			this.Button282.TabIndex = 16;
+			this.Button282.TabIndex = 13;
 			this.Button282.Text = "Désactiver";
 			//
 			//Button283
 			//
-			this.Button283.Location = new Point(311, 347);
+			this.Button283.Location = new Point(311, 370);
 			this.Button283.Name = "Button283";
 			this.Button283.Size = new Size(64, 23);
-			this.Button283.TabIndex = 17;
+			this.Button283.TabIndex = 14;
 			this.Button283.Text = "Activer";
 			//
 			//Label166
 			//
-			this.Label166.Location = new Point(379, 347);
+			this.Label166.Location = new Point(379, 370);
 			this.Label166.Name = "Label166";
 			this.Label166.Size = new Size(230, 30);
-			this.Label166.TabIndex = 18;
+			this.Label166.TabIndex = 15;
 			this.Label166.Text = "CREATION d'un premier calcul ISICAL ?";
 			//
 			//Label169
 			//
-			this.Label169.Location = new Point(8, 381);
+			this.Label169.Location = new Point(8, 404);
 			this.Label169.Name = "Label169";
 			this.Label169.Size = new Size(160, 16);
-			this.Label169.TabIndex = 19;
+			this.Label169.TabIndex = 16;
 			//
 			//Label171
 			//
-			this.Label171.Location = new Point(172, 381);
+			this.Label171.Location = new Point(172, 404);
 			this.Label171.Name = "Label171";
 			this.Label171.Size = new Size(160, 16);
-			this.Label171.TabIndex = 20;
+			this.Label171.TabIndex = 17;
 			//
 			//Label172
 			//
-			this.Label172.Location = new Point(336, 381);
+			this.Label172.Location = new Point(336, 404);
 			this.Label172.Name = "Label172";
 			this.Label172.Size = new Size(29, 16);
-			this.Label172.TabIndex = 21;
+			this.Label172.TabIndex = 18;
 			this.Label172.Text = "Fait";
 			//
 			//Button532
 			//
-			this.Button532.Location = new Point(616, 219);
+			this.Button532.Location = new Point(8, 351);
 			this.Button532.Name = "Button532";
 			this.Button532.Size = new Size(64, 23);
 			this.Button532.TabIndex = 9;
@@ -6326,9 +6302,9 @@ namespace DravaVia
 			this.GroupBox140.Controls.Add(this.Button536);
 			this.GroupBox140.Controls.Add(this.Button537);
 			this.GroupBox140.Controls.Add(this.Button538);
-			this.GroupBox140.Location = new Point(8, 326);
+			this.GroupBox140.Location = new Point(76, 351);
 			this.GroupBox140.Name = "GroupBox140";
-			this.GroupBox140.Size = new Size(314, 78);
+			this.GroupBox140.Size = new Size(302, 78);
 			this.GroupBox140.TabIndex = 10;
 			this.GroupBox140.Text = "GroupBox140";
 			//
@@ -6352,9 +6328,9 @@ namespace DravaVia
 			//
 			this.Button535.Location = new Point(171, 20);
 			this.Button535.Name = "Button535";
-			this.Button535.Size = new Size(135, 23);
+			this.Button535.Size = new Size(123, 23);
 			this.Button535.TabIndex = 2;
-			this.Button535.Text = "e BARRE à SUPPRIMER";
+			this.Button535.Text = "BARRE à SUPPRIMER";
 			//
 			//Button536
 			//
@@ -6382,10 +6358,10 @@ namespace DravaVia
 			//
 			//Button487
 			//
-			this.Button487.Location = new Point(369, 381);
+			this.Button487.Location = new Point(369, 404);
 			this.Button487.Name = "Button487";
 			this.Button487.Size = new Size(205, 23);
-			this.Button487.TabIndex = 22;
+			this.Button487.TabIndex = 19;
 			this.Button487.Text = "Fonction pour contreventements";
 			//
 			//Button1
@@ -6393,26 +6369,26 @@ namespace DravaVia
 			this.Button1.Location = new Point(314, 2);
 			this.Button1.Name = "Button1";
 			this.Button1.Size = new Size(84, 23);
-			this.Button1.TabIndex = 41;
+			this.Button1.TabIndex = 32;
 			this.Button1.Text = "Vue initiale";
 			//
 			//GroupBox1
 			//
 			this.GroupBox1.Anchor = AnchorStyles.Top | AnchorStyles.Right;
-			this.GroupBox1.Location = new Point(1136, 355);
+			this.GroupBox1.Location = new Point(1136, 301);
 			this.GroupBox1.Name = "GroupBox1";
-			this.GroupBox1.Size = new Size(112, 20);
-			this.GroupBox1.TabIndex = 42;
+			this.GroupBox1.Size = new Size(55, 20);
+			this.GroupBox1.TabIndex = 33;
 			this.GroupBox1.Text = "GroupBox1";
 			//
 			//GroupBox2
 			//
 			this.GroupBox2.Anchor = AnchorStyles.Top | AnchorStyles.Right;
 			this.GroupBox2.Controls.Add(this.Label1);
-			this.GroupBox2.Location = new Point(1136, 377);
+			this.GroupBox2.Location = new Point(1193, 301);
 			this.GroupBox2.Name = "GroupBox2";
-			this.GroupBox2.Size = new Size(112, 45);
-			this.GroupBox2.TabIndex = 43;
+			this.GroupBox2.Size = new Size(55, 45);
+			this.GroupBox2.TabIndex = 34;
 			this.GroupBox2.Text = "GroupBox2";
 			//
 			//Label1
@@ -6432,7 +6408,7 @@ namespace DravaVia
 			this.GroupBox3.Location = new Point(104, 2);
 			this.GroupBox3.Name = "GroupBox3";
 			this.GroupBox3.Size = new Size(206, 42);
-			this.GroupBox3.TabIndex = 44;
+			this.GroupBox3.TabIndex = 35;
 			this.GroupBox3.Text = "Vues";
 			//
 			//Button4
@@ -6488,7 +6464,7 @@ namespace DravaVia
 			this.GroupBox4.Location = new Point(1, 64);
 			this.GroupBox4.Name = "GroupBox4";
 			this.GroupBox4.Size = new Size(102, 145);
-			this.GroupBox4.TabIndex = 45;
+			this.GroupBox4.TabIndex = 36;
 			this.GroupBox4.Text = "Epure";
 			//
 			//Button9
@@ -6533,114 +6509,114 @@ namespace DravaVia
 			//
 			//GroupBox6
 			//
+			this.GroupBox6.Controls.Add(this.NumericUpDown3);
+			this.GroupBox6.Controls.Add(this.Label2);
+			this.GroupBox6.Controls.Add(this.Label3);
+			this.GroupBox6.Controls.Add(this.NumericUpDown4);
+			this.GroupBox6.Controls.Add(this.Label4);
+			this.GroupBox6.Controls.Add(this.NumericUpDown5);
 			this.GroupBox6.Location = new Point(8, 8);
 			this.GroupBox6.Name = "GroupBox6";
-			this.GroupBox6.Size = new Size(68, 28);
+			this.GroupBox6.Size = new Size(296, 72);
 			this.GroupBox6.TabIndex = 0;
 			this.GroupBox6.Text = "Crée Point";
 			//
 			//NumericUpDown3
 			//
 			this.NumericUpDown3.DecimalPlaces = 2;
-			this.NumericUpDown3.Location = new Point(80, 8);
+			this.NumericUpDown3.Location = new Point(8, 20);
 			this.NumericUpDown3.Maximum = 1000000000;
 			this.NumericUpDown3.Minimum = -1000000000;
 			this.NumericUpDown3.Name = "NumericUpDown3";
 			this.NumericUpDown3.Size = new Size(80, 20);
-			this.NumericUpDown3.TabIndex = 1;
+			this.NumericUpDown3.TabIndex = 0;
 			//
 			//Label2
 			//
-			this.Label2.Location = new Point(164, 8);
+			this.Label2.Location = new Point(92, 20);
 			this.Label2.Name = "Label2";
-			this.Label2.Size = new Size(24, 16);
-			this.Label2.TabIndex = 2;
-			this.Label2.Text = "X";
+			this.Label2.Size = new Size(54, 16);
+			this.Label2.TabIndex = 1;
+			this.Label2.Text = "Dépla. X";
 			//
 			//Label3
 			//
-			this.Label3.Location = new Point(192, 8);
+			this.Label3.Location = new Point(150, 20);
 			this.Label3.Name = "Label3";
-			this.Label3.Size = new Size(24, 16);
-			this.Label3.TabIndex = 3;
-			this.Label3.Text = "Y";
+			this.Label3.Size = new Size(54, 16);
+			this.Label3.TabIndex = 2;
+			this.Label3.Text = "Dépla. Y";
 			//
 			//NumericUpDown4
 			//
 			this.NumericUpDown4.DecimalPlaces = 2;
-			this.NumericUpDown4.Location = new Point(220, 8);
+			this.NumericUpDown4.Location = new Point(208, 20);
 			this.NumericUpDown4.Maximum = 1000000000;
 			this.NumericUpDown4.Minimum = -1000000000;
 			this.NumericUpDown4.Name = "NumericUpDown4";
 			this.NumericUpDown4.Size = new Size(80, 20);
-			this.NumericUpDown4.TabIndex = 4;
+			this.NumericUpDown4.TabIndex = 3;
 			//
 			//Label4
 			//
-			this.Label4.Location = new Point(304, 8);
+			this.Label4.Location = new Point(8, 44);
 			this.Label4.Name = "Label4";
-			this.Label4.Size = new Size(24, 16);
-			this.Label4.TabIndex = 5;
-			this.Label4.Text = "Z";
+			this.Label4.Size = new Size(54, 16);
+			this.Label4.TabIndex = 4;
+			this.Label4.Text = "Dépla. Z";
 			//
 			//NumericUpDown5
 			//
 			this.NumericUpDown5.DecimalPlaces = 2;
-			this.NumericUpDown5.Location = new Point(332, 8);
+			this.NumericUpDown5.Location = new Point(66, 44);
 			this.NumericUpDown5.Maximum = 1000000000;
 			this.NumericUpDown5.Minimum = -1000000000;
 			this.NumericUpDown5.Name = "NumericUpDown5";
 			this.NumericUpDown5.Size = new Size(80, 20);
-			this.NumericUpDown5.TabIndex = 6;
+			this.NumericUpDown5.TabIndex = 5;
 			this.NumericUpDown5.KeyPress += this.NumericUpDown5_KeyPress;
 			//
 			//GroupBox7
 			//
+			this.GroupBox7.Controls.Add(this.Label5);
+			this.GroupBox7.Controls.Add(this.NumericUpDown6);
 			this.GroupBox7.Location = new Point(8, 8);
 			this.GroupBox7.Name = "GroupBox7";
-			this.GroupBox7.Size = new Size(68, 28);
+			this.GroupBox7.Size = new Size(129, 48);
 			this.GroupBox7.TabIndex = 0;
 			this.GroupBox7.Text = "Perpendiculaire à 1 ligne";
 			//
 			//Label5
 			//
-			this.Label5.Location = new Point(80, 8);
+			this.Label5.Location = new Point(8, 20);
 			this.Label5.Name = "Label5";
-			this.Label5.Size = new Size(48, 16);
-			this.Label5.TabIndex = 1;
-			this.Label5.Text = "Dist. X";
+			this.Label5.Size = new Size(29, 16);
+			this.Label5.TabIndex = 0;
+			this.Label5.Text = "Dist";
 			//
 			//NumericUpDown6
 			//
 			this.NumericUpDown6.DecimalPlaces = 2;
-			this.NumericUpDown6.Location = new Point(132, 8);
+			this.NumericUpDown6.Location = new Point(41, 20);
 			this.NumericUpDown6.Maximum = 1000000000;
 			this.NumericUpDown6.Minimum = -1000000000;
 			this.NumericUpDown6.Name = "NumericUpDown6";
 			this.NumericUpDown6.Size = new Size(80, 20);
-			this.NumericUpDown6.TabIndex = 2;
+			this.NumericUpDown6.TabIndex = 1;
 			//
 			//Panel2
 			//
 			this.Panel2.Controls.Add(this.GroupBox7);
-			this.Panel2.Controls.Add(this.Label5);
-			this.Panel2.Controls.Add(this.NumericUpDown6);
 			this.Panel2.BorderStyle = BorderStyle.FixedSingle;
 			this.Panel2.Location = new Point(104, 64);
 			this.Panel2.Name = "Panel2";
-			this.Panel2.Size = new Size(220, 44);
-			this.Panel2.TabIndex = 46;
+			this.Panel2.Size = new Size(145, 64);
+			this.Panel2.TabIndex = 37;
 			this.Panel2.Visible = false;
 			//
 			//Panel3
 			//
 			this.Panel3.Controls.Add(this.GroupBox6);
-			this.Panel3.Controls.Add(this.NumericUpDown3);
-			this.Panel3.Controls.Add(this.Label2);
-			this.Panel3.Controls.Add(this.Label3);
-			this.Panel3.Controls.Add(this.NumericUpDown4);
-			this.Panel3.Controls.Add(this.Label4);
-			this.Panel3.Controls.Add(this.NumericUpDown5);
 			this.Panel3.Controls.Add(this.Button224);
 			this.Panel3.Controls.Add(this.Button36);
 			this.Panel3.Controls.Add(this.Button37);
@@ -6648,8 +6624,8 @@ namespace DravaVia
 			this.Panel3.BorderStyle = BorderStyle.FixedSingle;
 			this.Panel3.Location = new Point(104, 64);
 			this.Panel3.Name = "Panel3";
-			this.Panel3.Size = new Size(647, 71);
-			this.Panel3.TabIndex = 47;
+			this.Panel3.Size = new Size(691, 115);
+			this.Panel3.TabIndex = 38;
 			this.Panel3.Visible = false;
 			//
 			//Panel10
@@ -6680,7 +6656,7 @@ namespace DravaVia
 			this.Panel10.Location = new Point(104, 64);
 			this.Panel10.Name = "Panel10";
 			this.Panel10.Size = new Size(691, 147);
-			this.Panel10.TabIndex = 48;
+			this.Panel10.TabIndex = 39;
 			this.Panel10.Visible = false;
 			//
 			//CheckBox64
@@ -6696,7 +6672,7 @@ namespace DravaVia
 			this.Button48.Location = new Point(659, 28);
 			this.Button48.Name = "Button48";
 			this.Button48.Size = new Size(84, 23);
-			this.Button48.TabIndex = 49;
+			this.Button48.TabIndex = 40;
 			this.Button48.Text = "Aide souris";
 			this.Button48.Click += this.Button48_Click;
 			//
@@ -6727,7 +6703,7 @@ namespace DravaVia
 			this.Panel7.Location = new Point(104, 64);
 			this.Panel7.Name = "Panel7";
 			this.Panel7.Size = new Size(685, 119);
-			this.Panel7.TabIndex = 50;
+			this.Panel7.TabIndex = 41;
 			this.Panel7.Visible = false;
 			//
 			//Button77
@@ -6735,7 +6711,7 @@ namespace DravaVia
 			this.Button77.Location = new Point(877, 2);
 			this.Button77.Name = "Button77";
 			this.Button77.Size = new Size(84, 23);
-			this.Button77.TabIndex = 51;
+			this.Button77.TabIndex = 42;
 			this.Button77.Text = "Imprimer vue";
 			this.Button77.Click += this.Button77_Click;
 			//
@@ -6911,66 +6887,66 @@ namespace DravaVia
 			//
 			//Label173
 			//
-			this.Label173.Location = new Point(578, 381);
+			this.Label173.Location = new Point(578, 404);
 			this.Label173.Name = "Label173";
 			this.Label173.Size = new Size(29, 16);
-			this.Label173.TabIndex = 23;
+			this.Label173.TabIndex = 20;
 			this.Label173.Text = "Fait";
 			//
 			//Label174
 			//
-			this.Label174.Location = new Point(611, 381);
+			this.Label174.Location = new Point(611, 404);
 			this.Label174.Name = "Label174";
 			this.Label174.Size = new Size(29, 16);
-			this.Label174.TabIndex = 24;
+			this.Label174.TabIndex = 21;
 			this.Label174.Text = "Fait";
 			//
 			//Label175
 			//
-			this.Label175.Location = new Point(8, 408);
+			this.Label175.Location = new Point(8, 431);
 			this.Label175.Name = "Label175";
 			this.Label175.Size = new Size(54, 16);
-			this.Label175.TabIndex = 25;
+			this.Label175.TabIndex = 22;
 			this.Label175.Text = "Label175";
 			//
 			//Label176
 			//
-			this.Label176.Location = new Point(66, 408);
+			this.Label176.Location = new Point(66, 431);
 			this.Label176.Name = "Label176";
 			this.Label176.Size = new Size(160, 16);
-			this.Label176.TabIndex = 26;
+			this.Label176.TabIndex = 23;
 			//
 			//Label177
 			//
-			this.Label177.Location = new Point(230, 408);
+			this.Label177.Location = new Point(230, 431);
 			this.Label177.Name = "Label177";
 			this.Label177.Size = new Size(54, 16);
-			this.Label177.TabIndex = 27;
+			this.Label177.TabIndex = 24;
 			this.Label177.Text = "Label177";
 			//
 			//Label178
 			//
-			this.Label178.Location = new Point(288, 408);
+			this.Label178.Location = new Point(288, 431);
 			this.Label178.Name = "Label178";
 			this.Label178.Size = new Size(54, 16);
-			this.Label178.TabIndex = 28;
+			this.Label178.TabIndex = 25;
 			this.Label178.Text = "Label178";
 			//
 			//Button278
 			//
-			this.Button278.Location = new Point(346, 408);
+			this.Button278.Location = new Point(346, 431);
 			this.Button278.Name = "Button278";
 			this.Button278.Size = new Size(64, 23);
-			this.Button278.TabIndex = 29;
-			this.Button278.Text = "e BARRE";
+			this.Button278.TabIndex = 26;
+			this.Button278.Text = "BARRE";
 			this.Button278.Click += this.Button278_Click;
 			//
 			//Button284
 			//
-			this.Button284.Location = new Point(414, 408);
+			this.Button284.Location = new Point(414, 431);
 			this.Button284.Name = "Button284";
 			this.Button284.Size = new Size(64, 23);
-			this.Button284.TabIndex = 30;
+			this.Button284.TabIndex = 27;
 			this.Button284.Text = "NOEUD";
 			this.Button284.Click += this.Button284_Click;
 			//
@@ -7014,7 +6990,7 @@ namespace DravaVia
 			this.Panel38.Location = new Point(104, 64);
 			this.Panel38.Name = "Panel38";
 			this.Panel38.Size = new Size(700, 374);
-			this.Panel38.TabIndex = 52;
+			this.Panel38.TabIndex = 43;
 			this.Panel38.Visible = false;
 			//
 			//Label181
@@ -7038,9 +7014,9 @@ namespace DravaVia
 			//
 			this.Button286.Location = new Point(451, 8);
 			this.Button286.Name = "Button286";
-			this.Button286.Size = new Size(148, 23);
+			this.Button286.Size = new Size(135, 23);
 			this.Button286.TabIndex = 3;
-			this.Button286.Text = "s BARRES de profil N°";
+			this.Button286.Text = "BARRES de profil N°";
 			this.Button286.Click += this.Button286_Click;
 			//
 			//Label180
@@ -7297,7 +7273,7 @@ namespace DravaVia
 			this.Panel39.Location = new Point(104, 64);
 			this.Panel39.Name = "Panel39";
 			this.Panel39.Size = new Size(681, 269);
-			this.Panel39.TabIndex = 53;
+			this.Panel39.TabIndex = 44;
 			this.Panel39.Visible = false;
 			//
 			//Label186
@@ -7419,7 +7395,7 @@ namespace DravaVia
 			this.Panel41.Location = new Point(104, 64);
 			this.Panel41.Name = "Panel41";
 			this.Panel41.Size = new Size(248, 448);
-			this.Panel41.TabIndex = 54;
+			this.Panel41.TabIndex = 45;
 			this.Panel41.Visible = false;
 			//
 			//Label191
@@ -7539,7 +7515,7 @@ namespace DravaVia
 			//
 			//Button154
 			//
-			this.Button154.Location = new Point(326, 326);
+			this.Button154.Location = new Point(382, 351);
 			this.Button154.Name = "Button154";
 			this.Button154.Size = new Size(198, 23);
 			this.Button154.TabIndex = 11;
@@ -7553,42 +7529,42 @@ namespace DravaVia
 			this.GroupBox45.Controls.Add(this.PictureBox53);
 			this.GroupBox45.Controls.Add(this.PictureBox54);
 			this.GroupBox45.Controls.Add(this.PictureBox56);
-			this.GroupBox45.Location = new Point(8, 64);
+			this.GroupBox45.Location = new Point(8, 87);
 			this.GroupBox45.Name = "GroupBox45";
 			this.GroupBox45.Size = new Size(331, 128);
-			this.GroupBox45.TabIndex = 11;
+			this.GroupBox45.TabIndex = 9;
 			this.GroupBox45.Text = "GroupBox45";
 			//
 			//RadioButton45
 			//
-			this.RadioButton45.Location = new Point(343, 64);
+			this.RadioButton45.Location = new Point(343, 87);
 			this.RadioButton45.Name = "RadioButton45";
 			this.RadioButton45.Size = new Size(107, 20);
-			this.RadioButton45.TabIndex = 12;
+			this.RadioButton45.TabIndex = 10;
 			this.RadioButton45.Text = "RadioButton45";
 			//
 			//RadioButton46
 			//
-			this.RadioButton46.Location = new Point(454, 64);
+			this.RadioButton46.Location = new Point(454, 87);
 			this.RadioButton46.Name = "RadioButton46";
 			this.RadioButton46.Size = new Size(107, 20);
-			this.RadioButton46.TabIndex = 13;
+			this.RadioButton46.TabIndex = 11;
 			this.RadioButton46.Text = "RadioButton46";
 			//
 			//RadioButton47
 			//
-			this.RadioButton47.Location = new Point(565, 64);
+			this.RadioButton47.Location = new Point(565, 87);
 			this.RadioButton47.Name = "RadioButton47";
 			this.RadioButton47.Size = new Size(107, 20);
-			this.RadioButton47.TabIndex = 14;
+			this.RadioButton47.TabIndex = 12;
 			this.RadioButton47.Text = "RadioButton47";
 			//
 			//RadioButton49
 			//
-			this.RadioButton49.Location = new Point(8, 196);
+			this.RadioButton49.Location = new Point(8, 219);
 			this.RadioButton49.Name = "RadioButton49";
 			this.RadioButton49.Size = new Size(107, 20);
-			this.RadioButton49.TabIndex = 15;
+			this.RadioButton49.TabIndex = 13;
 			this.RadioButton49.Text = "RadioButton49";
 			//
 			//RadioButton50
@@ -7637,10 +7613,10 @@ namespace DravaVia
 			//
 			//RadioButton51
 			//
-			this.RadioButton51.Location = new Point(119, 196);
+			this.RadioButton51.Location = new Point(119, 219);
 			this.RadioButton51.Name = "RadioButton51";
 			this.RadioButton51.Size = new Size(107, 20);
-			this.RadioButton51.TabIndex = 16;
+			this.RadioButton51.TabIndex = 14;
 			this.RadioButton51.Text = "RadioButton51";
 			//
 			//PictureBox56
@@ -7655,7 +7631,7 @@ namespace DravaVia
 			//GroupBox46
 			//
 			this.GroupBox46.Controls.Add(this.PictureBox55);
-			this.GroupBox46.Location = new Point(528, 326);
+			this.GroupBox46.Location = new Point(584, 351);
 			this.GroupBox46.Name = "GroupBox46";
 			this.GroupBox46.Size = new Size(68, 76);
 			this.GroupBox46.TabIndex = 12;
@@ -7681,7 +7657,7 @@ namespace DravaVia
 			this.GroupBox47.Controls.Add(this.Button129);
 			this.GroupBox47.Controls.Add(this.NumericUpDown62);
 			this.GroupBox47.Controls.Add(this.NumericUpDown63);
-			this.GroupBox47.Location = new Point(528, 326);
+			this.GroupBox47.Location = new Point(584, 351);
 			this.GroupBox47.Name = "GroupBox47";
 			this.GroupBox47.Size = new Size(319, 155);
 			this.GroupBox47.TabIndex = 13;
@@ -7722,18 +7698,18 @@ namespace DravaVia
 			//
 			//RadioButton39
 			//
-			this.RadioButton39.Location = new Point(230, 196);
+			this.RadioButton39.Location = new Point(230, 219);
 			this.RadioButton39.Name = "RadioButton39";
 			this.RadioButton39.Size = new Size(107, 20);
-			this.RadioButton39.TabIndex = 17;
+			this.RadioButton39.TabIndex = 15;
 			this.RadioButton39.Text = "RadioButton39";
 			//
 			//RadioButton40
 			//
-			this.RadioButton40.Location = new Point(341, 196);
+			this.RadioButton40.Location = new Point(341, 219);
 			this.RadioButton40.Name = "RadioButton40";
 			this.RadioButton40.Size = new Size(107, 20);
-			this.RadioButton40.TabIndex = 18;
+			this.RadioButton40.TabIndex = 16;
 			this.RadioButton40.Text = "RadioButton40";
 			//
 			//PictureBox50
@@ -7765,10 +7741,10 @@ namespace DravaVia
 			//RadioButton61
 			//
 			this.RadioButton61.Anchor = AnchorStyles.Top | AnchorStyles.Right;
-			this.RadioButton61.Location = new Point(1136, 952);
+			this.RadioButton61.Location = new Point(1193, 734);
 			this.RadioButton61.Name = "RadioButton61";
 			this.RadioButton61.Size = new Size(55, 20);
-			this.RadioButton61.TabIndex = 55;
+			this.RadioButton61.TabIndex = 46;
 			this.RadioButton61.Text = "PointsVus 0";
 			//
 			//Button129
@@ -7785,7 +7761,7 @@ namespace DravaVia
 			this.PictureBox60.Location = new Point(104, 64);
 			this.PictureBox60.Name = "PictureBox60";
 			this.PictureBox60.Size = new Size(980, 730);
-			this.PictureBox60.TabIndex = 56;
+			this.PictureBox60.TabIndex = 47;
 			this.PictureBox60.Visible = false;
 			//
 			//GroupBox42
@@ -7795,7 +7771,7 @@ namespace DravaVia
 			this.GroupBox42.Location = new Point(1136, 111);
 			this.GroupBox42.Name = "GroupBox42";
 			this.GroupBox42.Size = new Size(112, 45);
-			this.GroupBox42.TabIndex = 57;
+			this.GroupBox42.TabIndex = 48;
 			this.GroupBox42.Text = "Calepinage";
 			//
 			//Button158
@@ -7839,7 +7815,7 @@ namespace DravaVia
 			this.Panel22.Location = new Point(104, 64);
 			this.Panel22.Name = "Panel22";
 			this.Panel22.Size = new Size(683, 118);
-			this.Panel22.TabIndex = 58;
+			this.Panel22.TabIndex = 49;
 			this.Panel22.Visible = false;
 			//
 			//Button159
@@ -7872,7 +7848,7 @@ namespace DravaVia
 			this.Button162.Name = "Button162";
 			this.Button162.Size = new Size(154, 23);
 			this.Button162.TabIndex = 4;
-			this.Button162.Text = "Saisir nouveau plan N°";
+			this.Button162.Text = "Compléments de saisies";
 			//
 			//Button163
 			//
@@ -7880,7 +7856,7 @@ namespace DravaVia
 			this.Button163.Name = "Button163";
 			this.Button163.Size = new Size(64, 23);
 			this.Button163.TabIndex = 5;
-			this.Button163.Text = "QUITTER";
+			this.Button163.Text = "ABANDON";
 			//
 			//Label38
 			//
@@ -7928,7 +7904,7 @@ namespace DravaVia
 			this.Panel24.Location = new Point(104, 64);
 			this.Panel24.Name = "Panel24";
 			this.Panel24.Size = new Size(635, 233);
-			this.Panel24.TabIndex = 59;
+			this.Panel24.TabIndex = 50;
 			this.Panel24.Visible = false;
 			//
 			//Label60
@@ -8070,8 +8046,8 @@ namespace DravaVia
 			this.Panel12.BorderStyle = BorderStyle.FixedSingle;
 			this.Panel12.Location = new Point(104, 64);
 			this.Panel12.Name = "Panel12";
-			this.Panel12.Size = new Size(567, 271);
-			this.Panel12.TabIndex = 60;
+			this.Panel12.Size = new Size(476, 295);
+			this.Panel12.TabIndex = 51;
 			this.Panel12.Visible = false;
 			//
 			//GroupBox24
@@ -8108,20 +8084,16 @@ namespace DravaVia
 			this.GroupBox25.Controls.Add(this.RadioButton16);
 			this.GroupBox25.Controls.Add(this.Button110);
 			this.GroupBox25.Controls.Add(this.ListView1);
-			this.GroupBox25.Controls.Add(this.Button116);
-			this.GroupBox25.Controls.Add(this.Button117);
-			this.GroupBox25.Controls.Add(this.Button118);
-			this.GroupBox25.Controls.Add(this.Button119);
 			this.GroupBox25.Location = new Point(220, 8);
 			this.GroupBox25.Name = "GroupBox25";
-			this.GroupBox25.Size = new Size(339, 255);
+			this.GroupBox25.Size = new Size(248, 279);
 			this.GroupBox25.TabIndex = 1;
 			this.GroupBox25.Text = "GroupBox25";
 			this.GroupBox25.Visible = false;
 			//
 			//RadioButton15
 			//
-			this.RadioButton15.Location = new Point(184, 76);
+			this.RadioButton15.Location = new Point(8, 116);
 			this.RadioButton15.Name = "RadioButton15";
 			this.RadioButton15.Size = new Size(114, 20);
 			this.RadioButton15.TabIndex = 0;
@@ -8130,7 +8102,7 @@ namespace DravaVia
 			//
 			//RadioButton16
 			//
-			this.RadioButton16.Location = new Point(8, 116);
+			this.RadioButton16.Location = new Point(126, 116);
 			this.RadioButton16.Name = "RadioButton16";
 			this.RadioButton16.Size = new Size(114, 20);
 			this.RadioButton16.TabIndex = 1;
@@ -8146,7 +8118,7 @@ namespace DravaVia
 			//
 			//Button110
 			//
-			this.Button110.Location = new Point(126, 116);
+			this.Button110.Location = new Point(8, 140);
 			this.Button110.Name = "Button110";
 			this.Button110.Size = new Size(205, 23);
 			this.Button110.TabIndex = 2;
@@ -8181,17 +8153,17 @@ namespace DravaVia
 			//Button115
 			//
 			this.Button115.Anchor = AnchorStyles.Top | AnchorStyles.Right;
-			this.Button115.Location = new Point(1136, 230);
+			this.Button115.Location = new Point(1136, 229);
 			this.Button115.Name = "Button115";
 			this.Button115.Size = new Size(112, 23);
-			this.Button115.TabIndex = 61;
+			this.Button115.TabIndex = 52;
 			this.Button115.Text = "Cotation";
 			this.ToolTip1.SetToolTip(this.Button115, "CREATION d'un PLAN de COTATION N° 1 pour CETTE VUE ?");
 			this.Button115.Click += this.Button115_Click;
 			//
 			//Button116
 			//
-			this.Button116.Location = new Point(8, 143);
+			this.Button116.Location = new Point(8, 244);
 			this.Button116.Name = "Button116";
 			this.Button116.Size = new Size(205, 23);
 			this.Button116.TabIndex = 4;
@@ -8200,7 +8172,7 @@ namespace DravaVia
 			//
 			//Button117
 			//
-			this.Button117.Location = new Point(8, 170);
+			this.Button117.Location = new Point(230, 244);
 			this.Button117.Name = "Button117";
 			this.Button117.Size = new Size(217, 23);
 			this.Button117.TabIndex = 5;
@@ -8209,7 +8181,7 @@ namespace DravaVia
 			//
 			//Button118
 			//
-			this.Button118.Location = new Point(8, 197);
+			this.Button118.Location = new Point(8, 271);
 			this.Button118.Name = "Button118";
 			this.Button118.Size = new Size(198, 23);
 			this.Button118.TabIndex = 6;
@@ -8218,7 +8190,7 @@ namespace DravaVia
 			//
 			//Button119
 			//
-			this.Button119.Location = new Point(8, 224);
+			this.Button119.Location = new Point(230, 271);
 			this.Button119.Name = "Button119";
 			this.Button119.Size = new Size(211, 23);
 			this.Button119.TabIndex = 7;
@@ -8239,11 +8211,15 @@ namespace DravaVia
 			this.Panel13.Controls.Add(this.Button127);
 			this.Panel13.Controls.Add(this.Button124);
 			this.Panel13.Controls.Add(this.Button125);
+			this.Panel13.Controls.Add(this.Button116);
+			this.Panel13.Controls.Add(this.Button117);
+			this.Panel13.Controls.Add(this.Button118);
+			this.Panel13.Controls.Add(this.Button119);
 			this.Panel13.BorderStyle = BorderStyle.FixedSingle;
 			this.Panel13.Location = new Point(104, 64);
 			this.Panel13.Name = "Panel13";
-			this.Panel13.Size = new Size(695, 244);
-			this.Panel13.TabIndex = 62;
+			this.Panel13.Size = new Size(695, 302);
+			this.Panel13.TabIndex = 53;
 			this.Panel13.Visible = false;
 			//
 			//Label34
@@ -8316,7 +8292,7 @@ namespace DravaVia
 			this.Panel15.Location = new Point(104, 64);
 			this.Panel15.Name = "Panel15";
 			this.Panel15.Size = new Size(495, 39);
-			this.Panel15.TabIndex = 63;
+			this.Panel15.TabIndex = 54;
 			this.Panel15.Visible = false;
 			//
 			//TextBox1
@@ -8360,6 +8336,7 @@ namespace DravaVia
 			this.Panel43.Controls.Add(this.Button332);
 			this.Panel43.Controls.Add(this.Button351);
 			this.Panel43.Controls.Add(this.Button406);
+			this.Panel43.Controls.Add(this.GroupBox108);
 			this.Panel43.Controls.Add(this.RadioButton128);
 			this.Panel43.Controls.Add(this.NumericUpDown93);
 			this.Panel43.Controls.Add(this.GroupBox94);
@@ -8373,8 +8350,8 @@ namespace DravaVia
 			this.Panel43.BorderStyle = BorderStyle.FixedSingle;
 			this.Panel43.Location = new Point(104, 64);
 			this.Panel43.Name = "Panel43";
-			this.Panel43.Size = new Size(682, 275);
-			this.Panel43.TabIndex = 64;
+			this.Panel43.Size = new Size(682, 350);
+			this.Panel43.TabIndex = 55;
 			this.Panel43.Visible = false;
 			//
 			//Panel16
@@ -8413,8 +8390,8 @@ namespace DravaVia
 			this.Panel16.BorderStyle = BorderStyle.FixedSingle;
 			this.Panel16.Location = new Point(104, 64);
 			this.Panel16.Name = "Panel16";
-			this.Panel16.Size = new Size(690, 369);
-			this.Panel16.TabIndex = 65;
+			this.Panel16.Size = new Size(701, 345);
+			this.Panel16.TabIndex = 56;
 			this.Panel16.Visible = false;
 			//
 			//Button130
@@ -8439,7 +8416,7 @@ namespace DravaVia
 			this.Button132.Location = new Point(1136, 205);
 			this.Button132.Name = "Button132";
 			this.Button132.Size = new Size(112, 23);
-			this.Button132.TabIndex = 66;
+			this.Button132.TabIndex = 57;
 			this.Button132.Text = "OBJETS 3D";
 			//
 			//PictureBox16
@@ -8456,7 +8433,7 @@ namespace DravaVia
 			this.Panel17.Location = new Point(104, 64);
 			this.Panel17.Name = "Panel17";
 			this.Panel17.Size = new Size(226, 300);
-			this.Panel17.TabIndex = 67;
+			this.Panel17.TabIndex = 58;
 			this.Panel17.Visible = false;
 			//
 			//Panel18
@@ -8465,20 +8442,20 @@ namespace DravaVia
 			this.Panel18.Location = new Point(104, 64);
 			this.Panel18.Name = "Panel18";
 			this.Panel18.Size = new Size(68, 16);
-			this.Panel18.TabIndex = 68;
+			this.Panel18.TabIndex = 59;
 			this.Panel18.Visible = false;
 			//
 			//Button133
 			//
 			this.Button133.Location = new Point(196, 8);
 			this.Button133.Name = "Button133";
-			this.Button133.Size = new Size(72, 23);
+			this.Button133.Size = new Size(142, 23);
 			this.Button133.TabIndex = 3;
-			this.Button133.Text = "SIMILAIRE";
+			this.Button133.Text = "Bon pour enregistrer";
 			//
 			//Button134
 			//
-			this.Button134.Location = new Point(272, 8);
+			this.Button134.Location = new Point(342, 8);
 			this.Button134.Name = "Button134";
 			this.Button134.Size = new Size(66, 23);
 			this.Button134.TabIndex = 4;
@@ -8486,7 +8463,7 @@ namespace DravaVia
 			//
 			//Button135
 			//
-			this.Button135.Location = new Point(342, 8);
+			this.Button135.Location = new Point(412, 8);
 			this.Button135.Name = "Button135";
 			this.Button135.Size = new Size(66, 23);
 			this.Button135.TabIndex = 5;
@@ -8496,12 +8473,12 @@ namespace DravaVia
 			//
 			this.RichTextBox2.Location = new Point(104, 64);
 			this.RichTextBox2.Name = "RichTextBox2";
-			this.RichTextBox2.TabIndex = 69;
+			this.RichTextBox2.TabIndex = 60;
 			this.RichTextBox2.Visible = false;
 			//
 			//RadioButton24
 			//
-			this.RadioButton24.Location = new Point(412, 8);
+			this.RadioButton24.Location = new Point(482, 8);
 			this.RadioButton24.Name = "RadioButton24";
 			this.RadioButton24.Size = new Size(107, 20);
 			this.RadioButton24.TabIndex = 6;
@@ -8509,7 +8486,7 @@ namespace DravaVia
 			//
 			//RadioButton25
 			//
-			this.RadioButton25.Location = new Point(523, 8);
+			this.RadioButton25.Location = new Point(8, 60);
 			this.RadioButton25.Name = "RadioButton25";
 			this.RadioButton25.Size = new Size(107, 20);
 			this.RadioButton25.TabIndex = 7;
@@ -8517,7 +8494,7 @@ namespace DravaVia
 			//
 			//RadioButton26
 			//
-			this.RadioButton26.Location = new Point(8, 60);
+			this.RadioButton26.Location = new Point(119, 60);
 			this.RadioButton26.Name = "RadioButton26";
 			this.RadioButton26.Size = new Size(107, 20);
 			this.RadioButton26.TabIndex = 8;
@@ -8525,7 +8502,7 @@ namespace DravaVia
 			//
 			//RadioButton27
 			//
-			this.RadioButton27.Location = new Point(119, 60);
+			this.RadioButton27.Location = new Point(230, 60);
 			this.RadioButton27.Name = "RadioButton27";
 			this.RadioButton27.Size = new Size(107, 20);
 			this.RadioButton27.TabIndex = 9;
@@ -8533,7 +8510,7 @@ namespace DravaVia
 			//
 			//RadioButton28
 			//
-			this.RadioButton28.Location = new Point(230, 60);
+			this.RadioButton28.Location = new Point(341, 60);
 			this.RadioButton28.Name = "RadioButton28";
 			this.RadioButton28.Size = new Size(107, 20);
 			this.RadioButton28.TabIndex = 10;
@@ -8542,7 +8519,7 @@ namespace DravaVia
 			//NumericUpDown27
 			//
 			this.NumericUpDown27.DecimalPlaces = 2;
-			this.NumericUpDown27.Location = new Point(341, 60);
+			this.NumericUpDown27.Location = new Point(452, 60);
 			this.NumericUpDown27.Maximum = 1000000000;
 			this.NumericUpDown27.Minimum = -1000000000;
 			this.NumericUpDown27.Name = "NumericUpDown27";
@@ -8552,7 +8529,7 @@ namespace DravaVia
 			//NumericUpDown28
 			//
 			this.NumericUpDown28.DecimalPlaces = 2;
-			this.NumericUpDown28.Location = new Point(425, 60);
+			this.NumericUpDown28.Location = new Point(536, 60);
 			this.NumericUpDown28.Maximum = 1000000000;
 			this.NumericUpDown28.Minimum = -1000000000;
 			this.NumericUpDown28.Name = "NumericUpDown28";
@@ -8562,7 +8539,7 @@ namespace DravaVia
 			//NumericUpDown29
 			//
 			this.NumericUpDown29.DecimalPlaces = 2;
-			this.NumericUpDown29.Location = new Point(509, 60);
+			this.NumericUpDown29.Location = new Point(8, 84);
 			this.NumericUpDown29.Maximum = 1000000000;
 			this.NumericUpDown29.Minimum = -1000000000;
 			this.NumericUpDown29.Name = "NumericUpDown29";
@@ -8571,7 +8548,7 @@ namespace DravaVia
 			//
 			//CheckBox14
 			//
-			this.CheckBox14.Location = new Point(593, 60);
+			this.CheckBox14.Location = new Point(92, 84);
 			this.CheckBox14.Name = "CheckBox14";
 			this.CheckBox14.Size = new Size(89, 20);
 			this.CheckBox14.TabIndex = 14;
@@ -8579,7 +8556,7 @@ namespace DravaVia
 			//
 			//CheckBox15
 			//
-			this.CheckBox15.Location = new Point(8, 84);
+			this.CheckBox15.Location = new Point(185, 84);
 			this.CheckBox15.Name = "CheckBox15";
 			this.CheckBox15.Size = new Size(89, 20);
 			this.CheckBox15.TabIndex = 15;
@@ -8587,7 +8564,7 @@ namespace DravaVia
 			//
 			//CheckBox12
 			//
-			this.CheckBox12.Location = new Point(101, 84);
+			this.CheckBox12.Location = new Point(278, 84);
 			this.CheckBox12.Name = "CheckBox12";
 			this.CheckBox12.Size = new Size(89, 20);
 			this.CheckBox12.TabIndex = 16;
@@ -8595,7 +8572,7 @@ namespace DravaVia
 			//
 			//CheckBox13
 			//
-			this.CheckBox13.Location = new Point(194, 84);
+			this.CheckBox13.Location = new Point(371, 84);
 			this.CheckBox13.Name = "CheckBox13";
 			this.CheckBox13.Size = new Size(89, 20);
 			this.CheckBox13.TabIndex = 17;
@@ -8603,7 +8580,7 @@ namespace DravaVia
 			//
 			//CheckBox6
 			//
-			this.CheckBox6.Location = new Point(287, 84);
+			this.CheckBox6.Location = new Point(464, 84);
 			this.CheckBox6.Name = "CheckBox6";
 			this.CheckBox6.Size = new Size(82, 20);
 			this.CheckBox6.TabIndex = 18;
@@ -8611,7 +8588,7 @@ namespace DravaVia
 			//
 			//CheckBox11
 			//
-			this.CheckBox11.Location = new Point(373, 84);
+			this.CheckBox11.Location = new Point(550, 84);
 			this.CheckBox11.Name = "CheckBox11";
 			this.CheckBox11.Size = new Size(89, 20);
 			this.CheckBox11.TabIndex = 19;
@@ -8620,7 +8597,7 @@ namespace DravaVia
 			//NumericUpDown30
 			//
 			this.NumericUpDown30.DecimalPlaces = 2;
-			this.NumericUpDown30.Location = new Point(466, 84);
+			this.NumericUpDown30.Location = new Point(8, 108);
 			this.NumericUpDown30.Maximum = 1000000000;
 			this.NumericUpDown30.Minimum = -1000000000;
 			this.NumericUpDown30.Name = "NumericUpDown30";
@@ -8629,7 +8606,7 @@ namespace DravaVia
 			//
 			//RadioButton29
 			//
-			this.RadioButton29.Location = new Point(550, 84);
+			this.RadioButton29.Location = new Point(92, 108);
 			this.RadioButton29.Name = "RadioButton29";
 			this.RadioButton29.Size = new Size(107, 20);
 			this.RadioButton29.TabIndex = 21;
@@ -8637,7 +8614,7 @@ namespace DravaVia
 			//
 			//RadioButton30
 			//
-			this.RadioButton30.Location = new Point(8, 108);
+			this.RadioButton30.Location = new Point(203, 108);
 			this.RadioButton30.Name = "RadioButton30";
 			this.RadioButton30.Size = new Size(107, 20);
 			this.RadioButton30.TabIndex = 22;
@@ -8645,7 +8622,7 @@ namespace DravaVia
 			//
 			//Label49
 			//
-			this.Label49.Location = new Point(119, 108);
+			this.Label49.Location = new Point(314, 108);
 			this.Label49.Name = "Label49";
 			this.Label49.Size = new Size(160, 16);
 			this.Label49.TabIndex = 23;
@@ -8668,7 +8645,7 @@ namespace DravaVia
 			//
 			this.RichTextBox1.Location = new Point(104, 64);
 			this.RichTextBox1.Name = "RichTextBox1";
-			this.RichTextBox1.TabIndex = 70;
+			this.RichTextBox1.TabIndex = 61;
 			this.RichTextBox1.Visible = false;
 			//
 			//Panel34
@@ -8682,7 +8659,7 @@ namespace DravaVia
 			this.Panel34.Location = new Point(104, 64);
 			this.Panel34.Name = "Panel34";
 			this.Panel34.Size = new Size(690, 136);
-			this.Panel34.TabIndex = 71;
+			this.Panel34.TabIndex = 62;
 			this.Panel34.Visible = false;
 			//
 			//Button237
@@ -8814,6 +8791,7 @@ namespace DravaVia
 			this.NumericUpDown61.Name = "NumericUpDown61";
 			this.NumericUpDown61.Size = new Size(80, 20);
 			this.NumericUpDown61.TabIndex = 8;
+			this.NumericUpDown61.Value = 1;
 			//
 			//NumericUpDown83
 			//
@@ -8885,7 +8863,7 @@ namespace DravaVia
 			//
 			//Label201
 			//
-			this.Label201.Location = new Point(632, 111);
+			this.Label201.Location = new Point(633, 111);
 			this.Label201.Name = "Label201";
 			this.Label201.Size = new Size(54, 16);
 			this.Label201.TabIndex = 23;
@@ -8903,7 +8881,7 @@ namespace DravaVia
 			//
 			//Label202
 			//
-			this.Label202.Location = new Point(632, 131);
+			this.Label202.Location = new Point(633, 131);
 			this.Label202.Name = "Label202";
 			this.Label202.Size = new Size(54, 16);
 			this.Label202.TabIndex = 24;
@@ -8911,7 +8889,7 @@ namespace DravaVia
 			//
 			//Label203
 			//
-			this.Label203.Location = new Point(632, 151);
+			this.Label203.Location = new Point(633, 151);
 			this.Label203.Name = "Label203";
 			this.Label203.Size = new Size(54, 16);
 			this.Label203.TabIndex = 25;
@@ -9215,7 +9193,7 @@ namespace DravaVia
 			this.Panel42.Location = new Point(104, 64);
 			this.Panel42.Name = "Panel42";
 			this.Panel42.Size = new Size(680, 66);
-			this.Panel42.TabIndex = 72;
+			this.Panel42.TabIndex = 63;
 			this.Panel42.Visible = false;
 			//
 			//Label223
@@ -9245,10 +9223,10 @@ namespace DravaVia
 			//
 			//Button298
 			//
-			this.Button298.Location = new Point(482, 408);
+			this.Button298.Location = new Point(482, 431);
 			this.Button298.Name = "Button298";
 			this.Button298.Size = new Size(104, 23);
-			this.Button298.TabIndex = 31;
+			this.Button298.TabIndex = 28;
 			this.Button298.Text = "Calculs ISICAL";
 			//
 			//Button299
@@ -9269,12 +9247,12 @@ namespace DravaVia
 			//
 			//NumericUpDown93
 			//
-			this.NumericUpDown93.Location = new Point(594, 62);
+			this.NumericUpDown93.Location = new Point(594, 89);
 			this.NumericUpDown93.Maximum = 1000000000;
 			this.NumericUpDown93.Minimum = -1000000000;
 			this.NumericUpDown93.Name = "NumericUpDown93";
 			this.NumericUpDown93.Size = new Size(80, 20);
-			this.NumericUpDown93.TabIndex = 15;
+			this.NumericUpDown93.TabIndex = 16;
 			//
 			//Label182
 			//
@@ -9306,10 +9284,10 @@ namespace DravaVia
 			this.GroupBox94.Controls.Add(this.RadioButton110);
 			this.GroupBox94.Controls.Add(this.Button301);
 			this.GroupBox94.Controls.Add(this.RadioButton111);
-			this.GroupBox94.Location = new Point(8, 89);
+			this.GroupBox94.Location = new Point(8, 164);
 			this.GroupBox94.Name = "GroupBox94";
 			this.GroupBox94.Size = new Size(324, 75);
-			this.GroupBox94.TabIndex = 16;
+			this.GroupBox94.TabIndex = 17;
 			this.GroupBox94.Text = "GroupBox94";
 			//
 			//RadioButton109
@@ -9349,10 +9327,10 @@ namespace DravaVia
 			this.GroupBox95.Controls.Add(this.Button303);
 			this.GroupBox95.Controls.Add(this.Button304);
 			this.GroupBox95.Controls.Add(this.Button302);
-			this.GroupBox95.Location = new Point(336, 89);
+			this.GroupBox95.Location = new Point(336, 164);
 			this.GroupBox95.Name = "GroupBox95";
 			this.GroupBox95.Size = new Size(216, 51);
-			this.GroupBox95.TabIndex = 17;
+			this.GroupBox95.TabIndex = 18;
 			this.GroupBox95.Text = "GroupBox95";
 			//
 			//Button303
@@ -9528,7 +9506,7 @@ namespace DravaVia
 			this.Panel25.Location = new Point(104, 64);
 			this.Panel25.Name = "Panel25";
 			this.Panel25.Size = new Size(679, 255);
-			this.Panel25.TabIndex = 73;
+			this.Panel25.TabIndex = 64;
 			this.Panel25.Visible = false;
 			//
 			//Button175
@@ -9624,13 +9602,13 @@ namespace DravaVia
 			//
 			this.Button180.Location = new Point(8, 47);
 			this.Button180.Name = "Button180";
-			this.Button180.Size = new Size(211, 23);
+			this.Button180.Size = new Size(217, 23);
 			this.Button180.TabIndex = 2;
-			this.Button180.Text = "er POINT d'une OUVERTURE ... ou";
+			this.Button180.Text = "1er POINT d'une OUVERTURE ... ou";
 			//
 			//Button181
 			//
-			this.Button181.Location = new Point(223, 47);
+			this.Button181.Location = new Point(229, 47);
 			this.Button181.Name = "Button181";
 			this.Button181.Size = new Size(79, 23);
 			this.Button181.TabIndex = 3;
@@ -9667,7 +9645,7 @@ namespace DravaVia
 			this.Panel26.Location = new Point(104, 64);
 			this.Panel26.Name = "Panel26";
 			this.Panel26.Size = new Size(346, 202);
-			this.Panel26.TabIndex = 74;
+			this.Panel26.TabIndex = 65;
 			this.Panel26.Visible = false;
 			//
 			//GroupBox55
@@ -9771,7 +9749,7 @@ namespace DravaVia
 			this.Panel27.Location = new Point(104, 64);
 			this.Panel27.Name = "Panel27";
 			this.Panel27.Size = new Size(416, 257);
-			this.Panel27.TabIndex = 75;
+			this.Panel27.TabIndex = 66;
 			this.Panel27.Visible = false;
 			//
 			//GroupBox56
@@ -9901,7 +9879,7 @@ namespace DravaVia
 			//
 			//Button243
 			//
-			this.Button243.Location = new Point(8, 408);
+			this.Button243.Location = new Point(8, 433);
 			this.Button243.Name = "Button243";
 			this.Button243.Size = new Size(179, 23);
 			this.Button243.TabIndex = 14;
@@ -9919,7 +9897,7 @@ namespace DravaVia
 			//
 			//Button156
 			//
-			this.Button156.Location = new Point(191, 408);
+			this.Button156.Location = new Point(191, 433);
 			this.Button156.Name = "Button156";
 			this.Button156.Size = new Size(91, 23);
 			this.Button156.TabIndex = 15;
@@ -9937,7 +9915,7 @@ namespace DravaVia
 			//
 			//CheckBox22
 			//
-			this.CheckBox22.Location = new Point(286, 408);
+			this.CheckBox22.Location = new Point(286, 433);
 			this.CheckBox22.Name = "CheckBox22";
 			this.CheckBox22.Size = new Size(89, 20);
 			this.CheckBox22.TabIndex = 16;
@@ -9946,7 +9924,7 @@ namespace DravaVia
 			//NumericUpDown64
 			//
 			this.NumericUpDown64.DecimalPlaces = 2;
-			this.NumericUpDown64.Location = new Point(379, 408);
+			this.NumericUpDown64.Location = new Point(379, 433);
 			this.NumericUpDown64.Maximum = 1000000000;
 			this.NumericUpDown64.Minimum = -1000000000;
 			this.NumericUpDown64.Name = "NumericUpDown64";
@@ -9957,12 +9935,13 @@ namespace DravaVia
 			//
 			this.GroupBox74.Controls.Add(this.NumericUpDown65);
 			this.GroupBox74.Controls.Add(this.NumericUpDown66);
+			this.GroupBox74.Controls.Add(this.Button249);
 			this.GroupBox74.Controls.Add(this.CheckBox41);
 			this.GroupBox74.Controls.Add(this.Button263);
 			this.GroupBox74.Controls.Add(this.Button264);
-			this.GroupBox74.Location = new Point(8, 435);
+			this.GroupBox74.Location = new Point(8, 460);
 			this.GroupBox74.Name = "GroupBox74";
-			this.GroupBox74.Size = new Size(273, 75);
+			this.GroupBox74.Size = new Size(313, 78);
 			this.GroupBox74.TabIndex = 18;
 			this.GroupBox74.Text = "GroupBox74";
 			//
@@ -9988,53 +9967,51 @@ namespace DravaVia
 			//
 			//Button249
 			//
-			this.Button249.Anchor = AnchorStyles.Top | AnchorStyles.Right;
-			this.Button249.Location = new Point(1136, 280);
+			this.Button249.Location = new Point(176, 20);
 			this.Button249.Name = "Button249";
-			this.Button249.Size = new Size(112, 23);
-			this.Button249.TabIndex = 76;
+			this.Button249.Size = new Size(129, 23);
+			this.Button249.TabIndex = 2;
 			this.Button249.Text = "Aides modélisation";
-			this.ToolTip1.SetToolTip(this.Button249, "Il faut déjà saisir un profil de barre !");
 			this.Button249.Click += this.Button249_Click;
 			//
 			//CheckBox41
 			//
-			this.CheckBox41.Location = new Point(176, 20);
+			this.CheckBox41.Location = new Point(8, 47);
 			this.CheckBox41.Name = "CheckBox41";
 			this.CheckBox41.Size = new Size(89, 20);
-			this.CheckBox41.TabIndex = 2;
+			this.CheckBox41.TabIndex = 3;
 			this.CheckBox41.Text = "CheckBox41";
 			this.CheckBox41.CheckedChanged += this.CheckBox41_CheckedChanged;
 			//
 			//Button263
 			//
-			this.Button263.Location = new Point(8, 44);
+			this.Button263.Location = new Point(101, 47);
 			this.Button263.Name = "Button263";
 			this.Button263.Size = new Size(72, 23);
-			this.Button263.TabIndex = 3;
+			this.Button263.TabIndex = 4;
 			this.Button263.Text = "Button263";
 			this.Button263.Click += this.Button263_Click;
 			//
 			//Button264
 			//
-			this.Button264.Location = new Point(84, 44);
+			this.Button264.Location = new Point(177, 47);
 			this.Button264.Name = "Button264";
 			this.Button264.Size = new Size(72, 23);
-			this.Button264.TabIndex = 4;
+			this.Button264.TabIndex = 5;
 			this.Button264.Text = "Button264";
 			this.Button264.Click += this.Button264_Click;
 			//
 			//Button361
 			//
-			this.Button361.Location = new Point(8, 130);
+			this.Button361.Location = new Point(589, 8);
 			this.Button361.Name = "Button361";
-			this.Button361.Size = new Size(129, 23);
+			this.Button361.Size = new Size(85, 23);
 			this.Button361.TabIndex = 4;
-			this.Button361.Text = "isical deversement";
+			this.Button361.Text = "deversement";
 			//
 			//Button362
 			//
-			this.Button362.Location = new Point(141, 130);
+			this.Button362.Location = new Point(8, 130);
 			this.Button362.Name = "Button362";
 			this.Button362.Size = new Size(72, 23);
 			this.Button362.TabIndex = 5;
@@ -10042,7 +10019,7 @@ namespace DravaVia
 			//
 			//Button363
 			//
-			this.Button363.Location = new Point(217, 130);
+			this.Button363.Location = new Point(84, 130);
 			this.Button363.Name = "Button363";
 			this.Button363.Size = new Size(72, 23);
 			this.Button363.TabIndex = 6;
@@ -10050,7 +10027,7 @@ namespace DravaVia
 			//
 			//Button364
 			//
-			this.Button364.Location = new Point(293, 130);
+			this.Button364.Location = new Point(160, 130);
 			this.Button364.Name = "Button364";
 			this.Button364.Size = new Size(72, 23);
 			this.Button364.TabIndex = 7;
@@ -10058,7 +10035,7 @@ namespace DravaVia
 			//
 			//Button365
 			//
-			this.Button365.Location = new Point(369, 130);
+			this.Button365.Location = new Point(236, 130);
 			this.Button365.Name = "Button365";
 			this.Button365.Size = new Size(72, 23);
 			this.Button365.TabIndex = 8;
@@ -10066,7 +10043,7 @@ namespace DravaVia
 			//
 			//Button366
 			//
-			this.Button366.Location = new Point(445, 130);
+			this.Button366.Location = new Point(312, 130);
 			this.Button366.Name = "Button366";
 			this.Button366.Size = new Size(85, 23);
 			this.Button366.TabIndex = 9;
@@ -10074,18 +10051,18 @@ namespace DravaVia
 			//
 			//CheckBox49
 			//
-			this.CheckBox49.Location = new Point(8, 435);
+			this.CheckBox49.Location = new Point(8, 458);
 			this.CheckBox49.Name = "CheckBox49";
 			this.CheckBox49.Size = new Size(107, 20);
-			this.CheckBox49.TabIndex = 32;
+			this.CheckBox49.TabIndex = 29;
 			this.CheckBox49.Text = "AffiProfils 1";
 			//
 			//Button367
 			//
-			this.Button367.Location = new Point(556, 89);
+			this.Button367.Location = new Point(556, 164);
 			this.Button367.Name = "Button367";
 			this.Button367.Size = new Size(72, 23);
-			this.Button367.TabIndex = 18;
+			this.Button367.TabIndex = 19;
 			this.Button367.Text = "Button367";
 			//
 			//Button157
@@ -10098,26 +10075,26 @@ namespace DravaVia
 			//
 			//Button368
 			//
-			this.Button368.Location = new Point(8, 168);
+			this.Button368.Location = new Point(8, 243);
 			this.Button368.Name = "Button368";
 			this.Button368.Size = new Size(205, 23);
-			this.Button368.TabIndex = 19;
+			this.Button368.TabIndex = 20;
 			this.Button368.Text = "NOEUD pour en étudier le RATIO";
 			//
 			//Button369
 			//
-			this.Button369.Location = new Point(217, 168);
+			this.Button369.Location = new Point(217, 243);
 			this.Button369.Name = "Button369";
 			this.Button369.Size = new Size(205, 23);
-			this.Button369.TabIndex = 20;
+			this.Button369.TabIndex = 21;
 			this.Button369.Text = "NOEUD pour en étudier le RATIO";
 			//
 			//Button370
 			//
-			this.Button370.Location = new Point(119, 435);
+			this.Button370.Location = new Point(119, 458);
 			this.Button370.Name = "Button370";
 			this.Button370.Size = new Size(91, 23);
-			this.Button370.TabIndex = 33;
+			this.Button370.TabIndex = 30;
 			this.Button370.Text = "Copier en N°";
 			//
 			//Button371
@@ -10158,10 +10135,10 @@ namespace DravaVia
 			this.GroupBox105.Controls.Add(this.RadioButton126);
 			this.GroupBox105.Controls.Add(this.RadioButton127);
 			this.GroupBox105.Controls.Add(this.CheckBox52);
-			this.GroupBox105.Location = new Point(8, 195);
+			this.GroupBox105.Location = new Point(8, 270);
 			this.GroupBox105.Name = "GroupBox105";
 			this.GroupBox105.Size = new Size(332, 72);
-			this.GroupBox105.TabIndex = 21;
+			this.GroupBox105.TabIndex = 22;
 			this.GroupBox105.Text = "GroupBox105";
 			this.GroupBox105.Visible = false;
 			//
@@ -10203,10 +10180,10 @@ namespace DravaVia
 			//
 			this.GroupBox106.Controls.Add(this.RadioButton129);
 			this.GroupBox106.Controls.Add(this.Button375);
-			this.GroupBox106.Location = new Point(344, 195);
+			this.GroupBox106.Location = new Point(344, 270);
 			this.GroupBox106.Name = "GroupBox106";
 			this.GroupBox106.Size = new Size(206, 51);
-			this.GroupBox106.TabIndex = 22;
+			this.GroupBox106.TabIndex = 23;
 			this.GroupBox106.Text = "GroupBox106";
 			//
 			//RadioButton129
@@ -10227,10 +10204,10 @@ namespace DravaVia
 			//
 			//Button313
 			//
-			this.Button313.Location = new Point(214, 435);
+			this.Button313.Location = new Point(214, 458);
 			this.Button313.Name = "Button313";
 			this.Button313.Size = new Size(66, 23);
-			this.Button313.TabIndex = 34;
+			this.Button313.TabIndex = 31;
 			this.Button313.Text = "Vérifier";
 			//
 			//Panel52
@@ -10240,7 +10217,7 @@ namespace DravaVia
 			this.Panel52.Location = new Point(104, 64);
 			this.Panel52.Name = "Panel52";
 			this.Panel52.Size = new Size(663, 121);
-			this.Panel52.TabIndex = 77;
+			this.Panel52.TabIndex = 67;
 			this.Panel52.Visible = false;
 			//
 			//GroupBox107
@@ -10427,7 +10404,7 @@ namespace DravaVia
 			this.Panel53.Location = new Point(104, 64);
 			this.Panel53.Name = "Panel53";
 			this.Panel53.Size = new Size(640, 66);
-			this.Panel53.TabIndex = 78;
+			this.Panel53.TabIndex = 68;
 			this.Panel53.Visible = false;
 			//
 			//Button383
@@ -10541,7 +10518,7 @@ namespace DravaVia
 			this.Panel28.Location = new Point(104, 64);
 			this.Panel28.Name = "Panel28";
 			this.Panel28.Size = new Size(694, 306);
-			this.Panel28.TabIndex = 79;
+			this.Panel28.TabIndex = 69;
 			this.Panel28.Visible = false;
 			//
 			//Panel29
@@ -10571,8 +10548,8 @@ namespace DravaVia
 			this.Panel29.BorderStyle = BorderStyle.FixedSingle;
 			this.Panel29.Location = new Point(104, 64);
 			this.Panel29.Name = "Panel29";
-			this.Panel29.Size = new Size(640, 523);
-			this.Panel29.TabIndex = 80;
+			this.Panel29.Size = new Size(679, 527);
+			this.Panel29.TabIndex = 70;
 			this.Panel29.Visible = false;
 			//
 			//Label68
@@ -10585,7 +10562,7 @@ namespace DravaVia
 			//
 			//Label69
 			//
-			this.Label69.Location = new Point(273, 361);
+			this.Label69.Location = new Point(229, 361);
 			this.Label69.Name = "Label69";
 			this.Label69.Size = new Size(48, 16);
 			this.Label69.TabIndex = 8;
@@ -10593,7 +10570,7 @@ namespace DravaVia
 			//
 			//Button204
 			//
-			this.Button204.Location = new Point(325, 361);
+			this.Button204.Location = new Point(281, 361);
 			this.Button204.Name = "Button204";
 			this.Button204.Size = new Size(79, 23);
 			this.Button204.TabIndex = 9;
@@ -10601,7 +10578,7 @@ namespace DravaVia
 			//
 			//Button205
 			//
-			this.Button205.Location = new Point(408, 361);
+			this.Button205.Location = new Point(364, 361);
 			this.Button205.Name = "Button205";
 			this.Button205.Size = new Size(72, 23);
 			this.Button205.TabIndex = 10;
@@ -10617,7 +10594,7 @@ namespace DravaVia
 			//
 			//Button207
 			//
-			this.Button207.Location = new Point(484, 361);
+			this.Button207.Location = new Point(440, 361);
 			this.Button207.Name = "Button207";
 			this.Button207.Size = new Size(72, 23);
 			this.Button207.TabIndex = 11;
@@ -10702,7 +10679,7 @@ namespace DravaVia
 			//
 			//Button208
 			//
-			this.Button208.Location = new Point(560, 361);
+			this.Button208.Location = new Point(516, 361);
 			this.Button208.Name = "Button208";
 			this.Button208.Size = new Size(72, 23);
 			this.Button208.TabIndex = 12;
@@ -10710,7 +10687,7 @@ namespace DravaVia
 			//
 			//Button209
 			//
-			this.Button209.Location = new Point(8, 416);
+			this.Button209.Location = new Point(592, 361);
 			this.Button209.Name = "Button209";
 			this.Button209.Size = new Size(79, 23);
 			this.Button209.TabIndex = 13;
@@ -10718,7 +10695,7 @@ namespace DravaVia
 			//
 			//Button210
 			//
-			this.Button210.Location = new Point(91, 416);
+			this.Button210.Location = new Point(8, 416);
 			this.Button210.Name = "Button210";
 			this.Button210.Size = new Size(79, 23);
 			this.Button210.TabIndex = 14;
@@ -10753,7 +10730,7 @@ namespace DravaVia
 			//GroupBox67
 			//
 			this.GroupBox67.Controls.Add(this.Label72);
-			this.GroupBox67.Location = new Point(174, 416);
+			this.GroupBox67.Location = new Point(91, 416);
 			this.GroupBox67.Name = "GroupBox67";
 			this.GroupBox67.Size = new Size(176, 44);
 			this.GroupBox67.TabIndex = 15;
@@ -10761,7 +10738,7 @@ namespace DravaVia
 			//
 			//Label71
 			//
-			this.Label71.Location = new Point(354, 416);
+			this.Label71.Location = new Point(271, 416);
 			this.Label71.Name = "Label71";
 			this.Label71.Size = new Size(160, 16);
 			this.Label71.TabIndex = 16;
@@ -10777,7 +10754,7 @@ namespace DravaVia
 			//
 			this.GroupBox68.Controls.Add(this.Button213);
 			this.GroupBox68.Controls.Add(this.Button214);
-			this.GroupBox68.Location = new Point(8, 464);
+			this.GroupBox68.Location = new Point(435, 416);
 			this.GroupBox68.Name = "GroupBox68";
 			this.GroupBox68.Size = new Size(214, 51);
 			this.GroupBox68.TabIndex = 17;
@@ -10786,7 +10763,7 @@ namespace DravaVia
 			//PictureBox67
 			//
 			this.PictureBox67.BorderStyle = BorderStyle.FixedSingle;
-			this.PictureBox67.Location = new Point(226, 464);
+			this.PictureBox67.Location = new Point(8, 471);
 			this.PictureBox67.Name = "PictureBox67";
 			this.PictureBox67.Size = new Size(48, 48);
 			this.PictureBox67.TabIndex = 18;
@@ -10809,7 +10786,7 @@ namespace DravaVia
 			//
 			//Label74
 			//
-			this.Label74.Location = new Point(278, 464);
+			this.Label74.Location = new Point(60, 471);
 			this.Label74.Name = "Label74";
 			this.Label74.Size = new Size(24, 16);
 			this.Label74.TabIndex = 19;
@@ -10817,7 +10794,7 @@ namespace DravaVia
 			//
 			//TextBox5
 			//
-			this.TextBox5.Location = new Point(306, 464);
+			this.TextBox5.Location = new Point(88, 471);
 			this.TextBox5.Name = "TextBox5";
 			this.TextBox5.Size = new Size(100, 20);
 			this.TextBox5.TabIndex = 20;
@@ -10845,7 +10822,7 @@ namespace DravaVia
 			this.Panel30.Location = new Point(104, 64);
 			this.Panel30.Name = "Panel30";
 			this.Panel30.Size = new Size(688, 87);
-			this.Panel30.TabIndex = 81;
+			this.Panel30.TabIndex = 71;
 			this.Panel30.Visible = false;
 			//
 			//Label73
@@ -10973,7 +10950,7 @@ namespace DravaVia
 			this.Panel31.Location = new Point(104, 64);
 			this.Panel31.Name = "Panel31";
 			this.Panel31.Size = new Size(619, 112);
-			this.Panel31.TabIndex = 82;
+			this.Panel31.TabIndex = 72;
 			this.Panel31.Visible = false;
 			//
 			//Label83
@@ -11074,7 +11051,7 @@ namespace DravaVia
 			this.Button422.Location = new Point(965, 2);
 			this.Button422.Name = "Button422";
 			this.Button422.Size = new Size(84, 23);
-			this.Button422.TabIndex = 83;
+			this.Button422.TabIndex = 73;
 			this.Button422.Text = "Imprimer format";
 			//
 			//Button424
@@ -11103,7 +11080,7 @@ namespace DravaVia
 			this.Panel57.Location = new Point(104, 64);
 			this.Panel57.Name = "Panel57";
 			this.Panel57.Size = new Size(496, 486);
-			this.Panel57.TabIndex = 84;
+			this.Panel57.TabIndex = 74;
 			this.Panel57.Visible = false;
 			//
 			//Button428
@@ -11261,7 +11238,7 @@ namespace DravaVia
 			this.GroupBox113.Controls.Add(this.Button435);
 			this.GroupBox113.Controls.Add(this.Button436);
 			this.GroupBox113.Controls.Add(this.Button437);
-			this.GroupBox113.Location = new Point(88, 256);
+			this.GroupBox113.Location = new Point(8, 364);
 			this.GroupBox113.Name = "GroupBox113";
 			this.GroupBox113.Size = new Size(278, 105);
 			this.GroupBox113.TabIndex = 8;
@@ -11361,7 +11338,7 @@ namespace DravaVia
 			this.GroupBox114.Controls.Add(this.Button438);
 			this.GroupBox114.Controls.Add(this.Button440);
 			this.GroupBox114.Controls.Add(this.Button441);
-			this.GroupBox114.Location = new Point(8, 365);
+			this.GroupBox114.Location = new Point(8, 473);
 			this.GroupBox114.Name = "GroupBox114";
 			this.GroupBox114.Size = new Size(340, 178);
 			this.GroupBox114.TabIndex = 9;
@@ -11389,7 +11366,7 @@ namespace DravaVia
 			this.GroupBox115.Controls.Add(this.Label281);
 			this.GroupBox115.Controls.Add(this.Label282);
 			this.GroupBox115.Controls.Add(this.Button442);
-			this.GroupBox115.Location = new Point(8, 305);
+			this.GroupBox115.Location = new Point(320, 370);
 			this.GroupBox115.Name = "GroupBox115";
 			this.GroupBox115.Size = new Size(236, 51);
 			this.GroupBox115.TabIndex = 6;
@@ -11435,7 +11412,7 @@ namespace DravaVia
 			//
 			//GroupBox116
 			//
-			this.GroupBox116.Location = new Point(248, 305);
+			this.GroupBox116.Location = new Point(560, 370);
 			this.GroupBox116.Name = "GroupBox116";
 			this.GroupBox116.Size = new Size(68, 28);
 			this.GroupBox116.TabIndex = 7;
@@ -11495,7 +11472,7 @@ namespace DravaVia
 			//GroupBox118
 			//
 			this.GroupBox118.Controls.Add(this.Button443);
-			this.GroupBox118.Location = new Point(320, 305);
+			this.GroupBox118.Location = new Point(8, 425);
 			this.GroupBox118.Name = "GroupBox118";
 			this.GroupBox118.Size = new Size(88, 51);
 			this.GroupBox118.TabIndex = 9;
@@ -11525,7 +11502,7 @@ namespace DravaVia
 			this.Panel58.Location = new Point(104, 64);
 			this.Panel58.Name = "Panel58";
 			this.Panel58.Size = new Size(432, 196);
-			this.Panel58.TabIndex = 85;
+			this.Panel58.TabIndex = 75;
 			this.Panel58.Visible = false;
 			//
 			//Label285
@@ -11619,7 +11596,7 @@ namespace DravaVia
 			this.Panel32.Location = new Point(104, 64);
 			this.Panel32.Name = "Panel32";
 			this.Panel32.Size = new Size(684, 244);
-			this.Panel32.TabIndex = 86;
+			this.Panel32.TabIndex = 76;
 			this.Panel32.Visible = false;
 			//
 			//Label88
@@ -12053,10 +12030,10 @@ namespace DravaVia
 			//
 			//CheckBox58
 			//
-			this.CheckBox58.Location = new Point(554, 195);
+			this.CheckBox58.Location = new Point(554, 270);
 			this.CheckBox58.Name = "CheckBox58";
 			this.CheckBox58.Size = new Size(89, 20);
-			this.CheckBox58.TabIndex = 23;
+			this.CheckBox58.TabIndex = 24;
 			this.CheckBox58.Text = "CheckBox58";
 			//
 			//Button483
@@ -12109,10 +12086,10 @@ namespace DravaVia
 			this.GroupBox124.Controls.Add(this.NumericUpDown21);
 			this.GroupBox124.Controls.Add(this.NumericUpDown22);
 			this.GroupBox124.Controls.Add(this.NumericUpDown23);
-			this.GroupBox124.Location = new Point(1136, 424);
+			this.GroupBox124.Location = new Point(1136, 348);
 			this.GroupBox124.Name = "GroupBox124";
-			this.GroupBox124.Size = new Size(112, 322);
-			this.GroupBox124.TabIndex = 87;
+			this.GroupBox124.Size = new Size(112, 308);
+			this.GroupBox124.TabIndex = 77;
 			this.GroupBox124.Text = "Export 3D";
 			//
 			//Label308
@@ -12125,7 +12102,7 @@ namespace DravaVia
 			//
 			//Label309
 			//
-			this.Label309.Location = new Point(4, 41);
+			this.Label309.Location = new Point(4, 40);
 			this.Label309.Name = "Label309";
 			this.Label309.Size = new Size(52, 20);
 			this.Label309.TabIndex = 2;
@@ -12133,7 +12110,7 @@ namespace DravaVia
 			//
 			//Label310
 			//
-			this.Label310.Location = new Point(58, 41);
+			this.Label310.Location = new Point(58, 40);
 			this.Label310.Name = "Label310";
 			this.Label310.Size = new Size(52, 20);
 			this.Label310.TabIndex = 3;
@@ -12141,7 +12118,7 @@ namespace DravaVia
 			//
 			//Label311
 			//
-			this.Label311.Location = new Point(4, 66);
+			this.Label311.Location = new Point(4, 64);
 			this.Label311.Name = "Label311";
 			this.Label311.Size = new Size(52, 20);
 			this.Label311.TabIndex = 4;
@@ -12149,7 +12126,7 @@ namespace DravaVia
 			//
 			//Label312
 			//
-			this.Label312.Location = new Point(58, 66);
+			this.Label312.Location = new Point(58, 64);
 			this.Label312.Name = "Label312";
 			this.Label312.Size = new Size(52, 20);
 			this.Label312.TabIndex = 5;
@@ -12157,7 +12134,7 @@ namespace DravaVia
 			//
 			//Label313
 			//
-			this.Label313.Location = new Point(4, 91);
+			this.Label313.Location = new Point(4, 88);
 			this.Label313.Name = "Label313";
 			this.Label313.Size = new Size(52, 20);
 			this.Label313.TabIndex = 6;
@@ -12165,7 +12142,7 @@ namespace DravaVia
 			//
 			//Label314
 			//
-			this.Label314.Location = new Point(58, 91);
+			this.Label314.Location = new Point(58, 88);
 			this.Label314.Name = "Label314";
 			this.Label314.Size = new Size(52, 20);
 			this.Label314.TabIndex = 7;
@@ -12173,7 +12150,7 @@ namespace DravaVia
 			//
 			//Label315
 			//
-			this.Label315.Location = new Point(4, 116);
+			this.Label315.Location = new Point(4, 112);
 			this.Label315.Name = "Label315";
 			this.Label315.Size = new Size(52, 20);
 			this.Label315.TabIndex = 8;
@@ -12181,7 +12158,7 @@ namespace DravaVia
 			//
 			//Label316
 			//
-			this.Label316.Location = new Point(58, 116);
+			this.Label316.Location = new Point(58, 112);
 			this.Label316.Name = "Label316";
 			this.Label316.Size = new Size(52, 20);
 			this.Label316.TabIndex = 9;
@@ -12197,7 +12174,7 @@ namespace DravaVia
 			//
 			//Button484
 			//
-			this.Button484.Location = new Point(410, 464);
+			this.Button484.Location = new Point(192, 471);
 			this.Button484.Name = "Button484";
 			this.Button484.Size = new Size(79, 23);
 			this.Button484.TabIndex = 21;
@@ -12205,7 +12182,7 @@ namespace DravaVia
 			//
 			//Button485
 			//
-			this.Button485.Location = new Point(4, 141);
+			this.Button485.Location = new Point(4, 136);
 			this.Button485.Name = "Button485";
 			this.Button485.Size = new Size(52, 23);
 			this.Button485.TabIndex = 10;
@@ -12213,7 +12190,7 @@ namespace DravaVia
 			//
 			//Button486
 			//
-			this.Button486.Location = new Point(58, 141);
+			this.Button486.Location = new Point(58, 136);
 			this.Button486.Name = "Button486";
 			this.Button486.Size = new Size(52, 23);
 			this.Button486.TabIndex = 11;
@@ -12222,7 +12199,7 @@ namespace DravaVia
 			//PictureBox90
 			//
 			this.PictureBox90.BorderStyle = BorderStyle.FixedSingle;
-			this.PictureBox90.Location = new Point(4, 166);
+			this.PictureBox90.Location = new Point(4, 160);
 			this.PictureBox90.Name = "PictureBox90";
 			this.PictureBox90.Size = new Size(52, 20);
 			this.PictureBox90.TabIndex = 12;
@@ -12230,14 +12207,14 @@ namespace DravaVia
 			//PictureBox89
 			//
 			this.PictureBox89.BorderStyle = BorderStyle.FixedSingle;
-			this.PictureBox89.Location = new Point(58, 166);
+			this.PictureBox89.Location = new Point(58, 160);
 			this.PictureBox89.Name = "PictureBox89";
 			this.PictureBox89.Size = new Size(52, 20);
 			this.PictureBox89.TabIndex = 13;
 			//
 			//RadioButton141
 			//
-			this.RadioButton141.Location = new Point(4, 191);
+			this.RadioButton141.Location = new Point(4, 184);
 			this.RadioButton141.Name = "RadioButton141";
 			this.RadioButton141.Size = new Size(52, 20);
 			this.RadioButton141.TabIndex = 14;
@@ -12246,7 +12223,7 @@ namespace DravaVia
 			//PictureBox91
 			//
 			this.PictureBox91.BorderStyle = BorderStyle.FixedSingle;
-			this.PictureBox91.Location = new Point(58, 191);
+			this.PictureBox91.Location = new Point(58, 184);
 			this.PictureBox91.Name = "PictureBox91";
 			this.PictureBox91.Size = new Size(52, 20);
 			this.PictureBox91.TabIndex = 15;
@@ -12254,17 +12231,17 @@ namespace DravaVia
 			//PictureBox92
 			//
 			this.PictureBox92.BorderStyle = BorderStyle.FixedSingle;
-			this.PictureBox92.Location = new Point(4, 216);
+			this.PictureBox92.Location = new Point(4, 208);
 			this.PictureBox92.Name = "PictureBox92";
 			this.PictureBox92.Size = new Size(52, 20);
 			this.PictureBox92.TabIndex = 16;
 			//
 			//Button224
 			//
-			this.Button224.Location = new Point(416, 8);
+			this.Button224.Location = new Point(308, 8);
 			this.Button224.Name = "Button224";
 			this.Button224.Size = new Size(223, 23);
-			this.Button224.TabIndex = 7;
+			this.Button224.TabIndex = 1;
 			this.Button224.Text = "LIGNE à redécouper selon ligne ou";
 			//
 			//Button225
@@ -12469,7 +12446,7 @@ namespace DravaVia
 			this.Panel33.Location = new Point(104, 64);
 			this.Panel33.Name = "Panel33";
 			this.Panel33.Size = new Size(647, 163);
-			this.Panel33.TabIndex = 88;
+			this.Panel33.TabIndex = 78;
 			this.Panel33.Visible = false;
 			//
 			//NumericUpDown53
@@ -12946,10 +12923,10 @@ namespace DravaVia
 			//Button246
 			//
 			this.Button246.Anchor = AnchorStyles.Top | AnchorStyles.Right;
-			this.Button246.Location = new Point(1136, 255);
+			this.Button246.Location = new Point(1136, 253);
 			this.Button246.Name = "Button246";
 			this.Button246.Size = new Size(112, 23);
-			this.Button246.TabIndex = 89;
+			this.Button246.TabIndex = 79;
 			this.Button246.Text = "Liste des barres";
 			//
 			//CheckBox27
@@ -13121,7 +13098,7 @@ namespace DravaVia
 			this.GroupBox29.Controls.Add(this.TextBox2);
 			this.GroupBox29.Controls.Add(this.ListBox1);
 			this.GroupBox29.Controls.Add(this.Label40);
-			this.GroupBox29.Location = new Point(283, 108);
+			this.GroupBox29.Location = new Point(8, 132);
 			this.GroupBox29.Name = "GroupBox29";
 			this.GroupBox29.Size = new Size(332, 123);
 			this.GroupBox29.TabIndex = 24;
@@ -13142,7 +13119,7 @@ namespace DravaVia
 			this.GroupBox30.Controls.Add(this.Label42);
 			this.GroupBox30.Controls.Add(this.Label43);
 			this.GroupBox30.Controls.Add(this.Label44);
-			this.GroupBox30.Location = new Point(8, 235);
+			this.GroupBox30.Location = new Point(344, 132);
 			this.GroupBox30.Name = "GroupBox30";
 			this.GroupBox30.Size = new Size(220, 44);
 			this.GroupBox30.TabIndex = 25;
@@ -13185,7 +13162,7 @@ namespace DravaVia
 			this.GroupBox31.Controls.Add(this.Label45);
 			this.GroupBox31.Controls.Add(this.Label46);
 			this.GroupBox31.Controls.Add(this.Label47);
-			this.GroupBox31.Location = new Point(232, 235);
+			this.GroupBox31.Location = new Point(8, 259);
 			this.GroupBox31.Name = "GroupBox31";
 			this.GroupBox31.Size = new Size(168, 44);
 			this.GroupBox31.TabIndex = 26;
@@ -13218,7 +13195,7 @@ namespace DravaVia
 			//GroupBox32
 			//
 			this.GroupBox32.Controls.Add(this.Label48);
-			this.GroupBox32.Location = new Point(404, 235);
+			this.GroupBox32.Location = new Point(180, 259);
 			this.GroupBox32.Name = "GroupBox32";
 			this.GroupBox32.Size = new Size(68, 44);
 			this.GroupBox32.TabIndex = 27;
@@ -13238,7 +13215,7 @@ namespace DravaVia
 			this.GroupBox33.Controls.Add(this.Button138);
 			this.GroupBox33.Controls.Add(this.Button139);
 			this.GroupBox33.Controls.Add(this.Button136);
-			this.GroupBox33.Location = new Point(8, 283);
+			this.GroupBox33.Location = new Point(252, 259);
 			this.GroupBox33.Name = "GroupBox33";
 			this.GroupBox33.Size = new Size(297, 78);
 			this.GroupBox33.TabIndex = 28;
@@ -13278,7 +13255,7 @@ namespace DravaVia
 			//
 			//GroupBox34
 			//
-			this.GroupBox34.Location = new Point(309, 283);
+			this.GroupBox34.Location = new Point(553, 259);
 			this.GroupBox34.Name = "GroupBox34";
 			this.GroupBox34.Size = new Size(68, 28);
 			this.GroupBox34.TabIndex = 29;
@@ -13286,7 +13263,7 @@ namespace DravaVia
 			//
 			//GroupBox35
 			//
-			this.GroupBox35.Location = new Point(381, 283);
+			this.GroupBox35.Location = new Point(625, 259);
 			this.GroupBox35.Name = "GroupBox35";
 			this.GroupBox35.Size = new Size(68, 28);
 			this.GroupBox35.TabIndex = 30;
@@ -13302,10 +13279,10 @@ namespace DravaVia
 			//
 			//CheckBox61
 			//
-			this.CheckBox61.Location = new Point(284, 435);
+			this.CheckBox61.Location = new Point(284, 458);
 			this.CheckBox61.Name = "CheckBox61";
 			this.CheckBox61.Size = new Size(89, 20);
-			this.CheckBox61.TabIndex = 35;
+			this.CheckBox61.TabIndex = 32;
 			this.CheckBox61.Text = "DecaBA 1.0";
 			//
 			//Panel61
@@ -13315,8 +13292,8 @@ namespace DravaVia
 			this.Panel61.BorderStyle = BorderStyle.FixedSingle;
 			this.Panel61.Location = new Point(104, 64);
 			this.Panel61.Name = "Panel61";
-			this.Panel61.Size = new Size(653, 145);
-			this.Panel61.TabIndex = 90;
+			this.Panel61.Size = new Size(658, 145);
+			this.Panel61.TabIndex = 80;
 			this.Panel61.Visible = false;
 			//
 			//Button489
@@ -13350,7 +13327,7 @@ namespace DravaVia
 			this.GroupBox130.Controls.Add(this.Button456);
 			this.GroupBox130.Location = new Point(8, 35);
 			this.GroupBox130.Name = "GroupBox130";
-			this.GroupBox130.Size = new Size(637, 102);
+			this.GroupBox130.Size = new Size(642, 102);
 			this.GroupBox130.TabIndex = 1;
 			this.GroupBox130.Text = "GroupBox130";
 			//
@@ -13430,21 +13407,21 @@ namespace DravaVia
 			//
 			this.Button492.Location = new Point(367, 44);
 			this.Button492.Name = "Button492";
-			this.Button492.Size = new Size(129, 23);
+			this.Button492.Size = new Size(85, 23);
 			this.Button492.TabIndex = 9;
-			this.Button492.Text = "isical deversement";
+			this.Button492.Text = "deversement";
 			//
 			//Button494
 			//
-			this.Button494.Location = new Point(500, 44);
+			this.Button494.Location = new Point(456, 44);
 			this.Button494.Name = "Button494";
-			this.Button494.Size = new Size(129, 23);
+			this.Button494.Size = new Size(85, 23);
 			this.Button494.TabIndex = 10;
-			this.Button494.Text = "isical deverse tra";
+			this.Button494.Text = "deverse tra";
 			//
 			//CheckBox62
 			//
-			this.CheckBox62.Location = new Point(8, 71);
+			this.CheckBox62.Location = new Point(545, 44);
 			this.CheckBox62.Name = "CheckBox62";
 			this.CheckBox62.Size = new Size(89, 20);
 			this.CheckBox62.TabIndex = 11;
@@ -13452,7 +13429,7 @@ namespace DravaVia
 			//
 			//CheckBox63
 			//
-			this.CheckBox63.Location = new Point(101, 71);
+			this.CheckBox63.Location = new Point(8, 71);
 			this.CheckBox63.Name = "CheckBox63";
 			this.CheckBox63.Size = new Size(107, 20);
 			this.CheckBox63.TabIndex = 12;
@@ -13460,7 +13437,7 @@ namespace DravaVia
 			//
 			//Label331
 			//
-			this.Label331.Location = new Point(212, 71);
+			this.Label331.Location = new Point(119, 71);
 			this.Label331.Name = "Label331";
 			this.Label331.Size = new Size(54, 16);
 			this.Label331.TabIndex = 13;
@@ -13468,7 +13445,7 @@ namespace DravaVia
 			//
 			//Label330
 			//
-			this.Label330.Location = new Point(270, 71);
+			this.Label330.Location = new Point(177, 71);
 			this.Label330.Name = "Label330";
 			this.Label330.Size = new Size(54, 16);
 			this.Label330.TabIndex = 14;
@@ -13476,7 +13453,7 @@ namespace DravaVia
 			//
 			//Label292
 			//
-			this.Label292.Location = new Point(328, 71);
+			this.Label292.Location = new Point(235, 71);
 			this.Label292.Name = "Label292";
 			this.Label292.Size = new Size(54, 16);
 			this.Label292.TabIndex = 15;
@@ -13484,7 +13461,7 @@ namespace DravaVia
 			//
 			//Label290
 			//
-			this.Label290.Location = new Point(386, 71);
+			this.Label290.Location = new Point(293, 71);
 			this.Label290.Name = "Label290";
 			this.Label290.Size = new Size(54, 16);
 			this.Label290.TabIndex = 16;
@@ -13492,7 +13469,7 @@ namespace DravaVia
 			//
 			//Label332
 			//
-			this.Label332.Location = new Point(444, 71);
+			this.Label332.Location = new Point(351, 71);
 			this.Label332.Name = "Label332";
 			this.Label332.Size = new Size(54, 16);
 			this.Label332.TabIndex = 17;
@@ -13500,7 +13477,7 @@ namespace DravaVia
 			//
 			//Button456
 			//
-			this.Button456.Location = new Point(502, 71);
+			this.Button456.Location = new Point(409, 71);
 			this.Button456.Name = "Button456";
 			this.Button456.Size = new Size(72, 23);
 			this.Button456.TabIndex = 18;
@@ -13527,7 +13504,7 @@ namespace DravaVia
 			this.Panel62.Location = new Point(104, 64);
 			this.Panel62.Name = "Panel62";
 			this.Panel62.Size = new Size(640, 100);
-			this.Panel62.TabIndex = 91;
+			this.Panel62.TabIndex = 81;
 			this.Panel62.Visible = false;
 			//
 			//Label333
@@ -13686,25 +13663,25 @@ namespace DravaVia
 			//
 			this.RadioButton142.Location = new Point(8, 20);
 			this.RadioButton142.Name = "RadioButton142";
-			this.RadioButton142.Size = new Size(70, 20);
+			this.RadioButton142.Size = new Size(183, 20);
 			this.RadioButton142.TabIndex = 0;
-			this.RadioButton142.Text = "panne T";
+			this.RadioButton142.Text = "Haut panne / sur traverse";
 			//
 			//RadioButton144
 			//
-			this.RadioButton144.Location = new Point(82, 20);
+			this.RadioButton144.Location = new Point(195, 20);
 			this.RadioButton144.Name = "RadioButton144";
-			this.RadioButton144.Size = new Size(70, 20);
+			this.RadioButton144.Size = new Size(139, 20);
 			this.RadioButton144.TabIndex = 1;
-			this.RadioButton144.Text = "lisse T";
+			this.RadioButton144.Text = "Position X à l'EST";
 			//
 			//RadioButton143
 			//
-			this.RadioButton143.Location = new Point(156, 20);
+			this.RadioButton143.Location = new Point(338, 20);
 			this.RadioButton143.Name = "RadioButton143";
-			this.RadioButton143.Size = new Size(70, 20);
+			this.RadioButton143.Size = new Size(152, 20);
 			this.RadioButton143.TabIndex = 2;
-			this.RadioButton143.Text = "lisse T";
+			this.RadioButton143.Text = "Position X à l'OUEST";
 			//
 			//GroupBox127
 			//
@@ -13742,7 +13719,7 @@ namespace DravaVia
 			this.GroupBox127.Controls.Add(this.Button261);
 			this.GroupBox127.Location = new Point(8, 8);
 			this.GroupBox127.Name = "GroupBox127";
-			this.GroupBox127.Size = new Size(686, 150);
+			this.GroupBox127.Size = new Size(640, 195);
 			this.GroupBox127.TabIndex = 0;
 			this.GroupBox127.Text = "GroupBox127";
 			//
@@ -13753,7 +13730,7 @@ namespace DravaVia
 			this.GroupBox77.Controls.Add(this.Label319);
 			this.GroupBox77.Controls.Add(this.Label317);
 			this.GroupBox77.Controls.Add(this.Label322);
-			this.GroupBox77.Location = new Point(8, 162);
+			this.GroupBox77.Location = new Point(8, 207);
 			this.GroupBox77.Name = "GroupBox77";
 			this.GroupBox77.Size = new Size(292, 68);
 			this.GroupBox77.TabIndex = 1;
@@ -13761,67 +13738,67 @@ namespace DravaVia
 			//
 			//RadioButton149
 			//
-			this.RadioButton149.Location = new Point(230, 20);
+			this.RadioButton149.Location = new Point(494, 20);
 			this.RadioButton149.Name = "RadioButton149";
-			this.RadioButton149.Size = new Size(70, 20);
+			this.RadioButton149.Size = new Size(133, 20);
 			this.RadioButton149.TabIndex = 3;
-			this.RadioButton149.Text = "porte L";
+			this.RadioButton149.Text = "Position Y au SUD";
 			//
 			//RadioButton150
 			//
-			this.RadioButton150.Location = new Point(304, 20);
+			this.RadioButton150.Location = new Point(8, 44);
 			this.RadioButton150.Name = "RadioButton150";
-			this.RadioButton150.Size = new Size(70, 20);
+			this.RadioButton150.Size = new Size(139, 20);
 			this.RadioButton150.TabIndex = 4;
-			this.RadioButton150.Text = "porte L";
+			this.RadioButton150.Text = "Position Y au NORD";
 			//
 			//RadioButton151
 			//
-			this.RadioButton151.Location = new Point(378, 20);
+			this.RadioButton151.Location = new Point(151, 44);
 			this.RadioButton151.Name = "RadioButton151";
-			this.RadioButton151.Size = new Size(70, 20);
+			this.RadioButton151.Size = new Size(139, 20);
 			this.RadioButton151.TabIndex = 5;
-			this.RadioButton151.Text = "porte T";
+			this.RadioButton151.Text = "Position X à l'EST";
 			//
 			//RadioButton152
 			//
-			this.RadioButton152.Location = new Point(452, 20);
+			this.RadioButton152.Location = new Point(294, 44);
 			this.RadioButton152.Name = "RadioButton152";
-			this.RadioButton152.Size = new Size(70, 20);
+			this.RadioButton152.Size = new Size(152, 20);
 			this.RadioButton152.TabIndex = 6;
-			this.RadioButton152.Text = "porte T";
+			this.RadioButton152.Text = "Position X à l'OUEST";
 			//
 			//RadioButton148
 			//
-			this.RadioButton148.Location = new Point(526, 20);
+			this.RadioButton148.Location = new Point(450, 44);
 			this.RadioButton148.Name = "RadioButton148";
-			this.RadioButton148.Size = new Size(82, 20);
+			this.RadioButton148.Size = new Size(133, 20);
 			this.RadioButton148.TabIndex = 7;
-			this.RadioButton148.Text = "fenetre L";
+			this.RadioButton148.Text = "Position Y au SUD";
 			//
 			//RadioButton147
 			//
-			this.RadioButton147.Location = new Point(8, 44);
+			this.RadioButton147.Location = new Point(8, 68);
 			this.RadioButton147.Name = "RadioButton147";
-			this.RadioButton147.Size = new Size(82, 20);
+			this.RadioButton147.Size = new Size(139, 20);
 			this.RadioButton147.TabIndex = 8;
-			this.RadioButton147.Text = "fenetre L";
+			this.RadioButton147.Text = "Position Y au NORD";
 			//
 			//RadioButton146
 			//
-			this.RadioButton146.Location = new Point(94, 44);
+			this.RadioButton146.Location = new Point(151, 68);
 			this.RadioButton146.Name = "RadioButton146";
-			this.RadioButton146.Size = new Size(82, 20);
+			this.RadioButton146.Size = new Size(139, 20);
 			this.RadioButton146.TabIndex = 9;
-			this.RadioButton146.Text = "fenetre T";
+			this.RadioButton146.Text = "Position X à l'EST";
 			//
 			//RadioButton145
 			//
-			this.RadioButton145.Location = new Point(180, 44);
+			this.RadioButton145.Location = new Point(294, 68);
 			this.RadioButton145.Name = "RadioButton145";
-			this.RadioButton145.Size = new Size(82, 20);
+			this.RadioButton145.Size = new Size(152, 20);
 			this.RadioButton145.TabIndex = 10;
-			this.RadioButton145.Text = "fenetre T";
+			this.RadioButton145.Text = "Position X à l'OUEST";
 			//
 			//RadioButton53
 			//
@@ -13841,19 +13818,19 @@ namespace DravaVia
 			//
 			//RadioButton154
 			//
-			this.RadioButton154.Location = new Point(266, 44);
+			this.RadioButton154.Location = new Point(450, 68);
 			this.RadioButton154.Name = "RadioButton154";
-			this.RadioButton154.Size = new Size(82, 20);
+			this.RadioButton154.Size = new Size(89, 20);
 			this.RadioButton154.TabIndex = 11;
-			this.RadioButton154.Text = "porstab L";
+			this.RadioButton154.Text = "Position Y";
 			//
 			//RadioButton153
 			//
-			this.RadioButton153.Location = new Point(352, 44);
+			this.RadioButton153.Location = new Point(543, 68);
 			this.RadioButton153.Name = "RadioButton153";
-			this.RadioButton153.Size = new Size(76, 20);
+			this.RadioButton153.Size = new Size(89, 20);
 			this.RadioButton153.TabIndex = 12;
-			this.RadioButton153.Text = "croixV L";
+			this.RadioButton153.Text = "Position Y";
 			//
 			//Label319
 			//
@@ -13903,7 +13880,7 @@ namespace DravaVia
 			this.GroupBox129.Controls.Add(this.Label327);
 			this.GroupBox129.Controls.Add(this.Button468);
 			this.GroupBox129.Controls.Add(this.Label321);
-			this.GroupBox129.Location = new Point(8, 547);
+			this.GroupBox129.Location = new Point(8, 655);
 			this.GroupBox129.Name = "GroupBox129";
 			this.GroupBox129.Size = new Size(339, 99);
 			this.GroupBox129.TabIndex = 11;
@@ -13958,19 +13935,19 @@ namespace DravaVia
 			//
 			//RadioButton159
 			//
-			this.RadioButton159.Location = new Point(432, 44);
+			this.RadioButton159.Location = new Point(8, 92);
 			this.RadioButton159.Name = "RadioButton159";
-			this.RadioButton159.Size = new Size(82, 20);
+			this.RadioButton159.Size = new Size(89, 20);
 			this.RadioButton159.TabIndex = 13;
-			this.RadioButton159.Text = "porstab T";
+			this.RadioButton159.Text = "Position X";
 			//
 			//RadioButton158
 			//
-			this.RadioButton158.Location = new Point(518, 44);
+			this.RadioButton158.Location = new Point(101, 92);
 			this.RadioButton158.Name = "RadioButton158";
-			this.RadioButton158.Size = new Size(76, 20);
+			this.RadioButton158.Size = new Size(89, 20);
 			this.RadioButton158.TabIndex = 14;
-			this.RadioButton158.Text = "croixV T";
+			this.RadioButton158.Text = "Position X";
 			//
 			//Button468
 			//
@@ -13991,7 +13968,7 @@ namespace DravaVia
 			//NumericUpDown71
 			//
 			this.NumericUpDown71.DecimalPlaces = 2;
-			this.NumericUpDown71.Location = new Point(598, 44);
+			this.NumericUpDown71.Location = new Point(194, 92);
 			this.NumericUpDown71.Maximum = 1000000000;
 			this.NumericUpDown71.Minimum = -1000000000;
 			this.NumericUpDown71.Name = "NumericUpDown71";
@@ -14001,7 +13978,7 @@ namespace DravaVia
 			//NumericUpDown72
 			//
 			this.NumericUpDown72.DecimalPlaces = 2;
-			this.NumericUpDown72.Location = new Point(8, 68);
+			this.NumericUpDown72.Location = new Point(278, 92);
 			this.NumericUpDown72.Maximum = 1000000000;
 			this.NumericUpDown72.Minimum = -1000000000;
 			this.NumericUpDown72.Name = "NumericUpDown72";
@@ -14011,7 +13988,7 @@ namespace DravaVia
 			//
 			//Label160
 			//
-			this.Label160.Location = new Point(92, 68);
+			this.Label160.Location = new Point(362, 92);
 			this.Label160.Name = "Label160";
 			this.Label160.Size = new Size(167, 16);
 			this.Label160.TabIndex = 17;
@@ -14031,7 +14008,7 @@ namespace DravaVia
 			this.Button2.Location = new Point(402, 2);
 			this.Button2.Name = "Button2";
 			this.Button2.Size = new Size(84, 23);
-			this.Button2.TabIndex = 92;
+			this.Button2.TabIndex = 82;
 			this.Button2.Text = "Rotation 3D";
 			this.Button2.Click += this.Button2_Click;
 			//
@@ -14047,10 +14024,10 @@ namespace DravaVia
 			//RadioButton2
 			//
 			this.RadioButton2.Anchor = AnchorStyles.Top | AnchorStyles.Right;
-			this.RadioButton2.Location = new Point(1193, 927);
+			this.RadioButton2.Location = new Point(1136, 734);
 			this.RadioButton2.Name = "RadioButton2";
 			this.RadioButton2.Size = new Size(55, 20);
-			this.RadioButton2.TabIndex = 93;
+			this.RadioButton2.TabIndex = 83;
 			this.RadioButton2.Text = "PointsVus 0";
 			//
 			//Button3
@@ -14058,7 +14035,7 @@ namespace DravaVia
 			this.Button3.Location = new Point(0, 636);
 			this.Button3.Name = "Button3";
 			this.Button3.Size = new Size(50, 23);
-			this.Button3.TabIndex = 94;
+			this.Button3.TabIndex = 84;
 			this.Button3.Text = "Boîtes";
 			this.ToolTip1.SetToolTip(this.Button3, "Création de BOITES et RECTANGLES");
 			this.Button3.Click += this.Button3_Click;
@@ -14079,7 +14056,7 @@ namespace DravaVia
 			this.Panel4.Location = new Point(104, 64);
 			this.Panel4.Name = "Panel4";
 			this.Panel4.Size = new Size(96, 36);
-			this.Panel4.TabIndex = 95;
+			this.Panel4.TabIndex = 85;
 			this.Panel4.Visible = false;
 			//
 			//PictureBox4
@@ -14088,11 +14065,11 @@ namespace DravaVia
 			this.PictureBox4.Location = new Point(402, 28);
 			this.PictureBox4.Name = "PictureBox4";
 			this.PictureBox4.Size = new Size(24, 20);
-			this.PictureBox4.TabIndex = 96;
+			this.PictureBox4.TabIndex = 86;
 			//
 			//CheckBox5
 			//
-			this.CheckBox5.Location = new Point(58, 216);
+			this.CheckBox5.Location = new Point(58, 208);
 			this.CheckBox5.Name = "CheckBox5";
 			this.CheckBox5.Size = new Size(52, 20);
 			this.CheckBox5.TabIndex = 17;
@@ -14104,18 +14081,12 @@ namespace DravaVia
 			this.Panel5.Controls.Add(this.GroupBox11);
 			this.Panel5.Controls.Add(this.GroupBox12);
 			this.Panel5.Controls.Add(this.NumericUpDown17);
-			this.Panel5.Controls.Add(this.Button63);
-			this.Panel5.Controls.Add(this.Button64);
 			this.Panel5.Controls.Add(this.Button65);
-			this.Panel5.Controls.Add(this.Button68);
-			this.Panel5.Controls.Add(this.Button69);
-			this.Panel5.Controls.Add(this.Button71);
-			this.Panel5.Controls.Add(this.Button72);
 			this.Panel5.BorderStyle = BorderStyle.FixedSingle;
 			this.Panel5.Location = new Point(104, 64);
 			this.Panel5.Name = "Panel5";
-			this.Panel5.Size = new Size(692, 98);
-			this.Panel5.TabIndex = 97;
+			this.Panel5.Size = new Size(590, 230);
+			this.Panel5.TabIndex = 87;
 			this.Panel5.Visible = false;
 			//
 			//PictureBox5
@@ -14150,7 +14121,7 @@ namespace DravaVia
 			this.Panel6.Location = new Point(104, 64);
 			this.Panel6.Name = "Panel6";
 			this.Panel6.Size = new Size(695, 377);
-			this.Panel6.TabIndex = 98;
+			this.Panel6.TabIndex = 88;
 			this.Panel6.Visible = false;
 			//
 			//PictureBox6
@@ -14228,7 +14199,7 @@ namespace DravaVia
 			this.Panel8.Location = new Point(104, 64);
 			this.Panel8.Name = "Panel8";
 			this.Panel8.Size = new Size(684, 60);
-			this.Panel8.TabIndex = 99;
+			this.Panel8.TabIndex = 89;
 			this.Panel8.Visible = false;
 			//
 			//PictureBox8
@@ -14261,7 +14232,7 @@ namespace DravaVia
 			this.Panel9.Location = new Point(104, 64);
 			this.Panel9.Name = "Panel9";
 			this.Panel9.Size = new Size(470, 39);
-			this.Panel9.TabIndex = 100;
+			this.Panel9.TabIndex = 90;
 			this.Panel9.Visible = false;
 			//
 			//PictureBox9
@@ -14283,9 +14254,14 @@ namespace DravaVia
 			//
 			//GroupBox10
 			//
+			this.GroupBox10.Controls.Add(this.NumericUpDown10);
+			this.GroupBox10.Controls.Add(this.NumericUpDown11);
+			this.GroupBox10.Controls.Add(this.Button67);
+			this.GroupBox10.Controls.Add(this.Button63);
+			this.GroupBox10.Controls.Add(this.Button64);
 			this.GroupBox10.Location = new Point(8, 8);
 			this.GroupBox10.Name = "GroupBox10";
-			this.GroupBox10.Size = new Size(68, 28);
+			this.GroupBox10.Size = new Size(322, 78);
 			this.GroupBox10.TabIndex = 0;
 			this.GroupBox10.Text = "GroupBox10";
 			this.GroupBox10.Visible = false;
@@ -14301,9 +14277,14 @@ namespace DravaVia
 			//
 			//GroupBox11
 			//
-			this.GroupBox11.Location = new Point(80, 8);
+			this.GroupBox11.Controls.Add(this.NumericUpDown12);
+			this.GroupBox11.Controls.Add(this.Button70);
+			this.GroupBox11.Controls.Add(this.NumericUpDown13);
+			this.GroupBox11.Controls.Add(this.Button68);
+			this.GroupBox11.Controls.Add(this.Button69);
+			this.GroupBox11.Location = new Point(334, 8);
 			this.GroupBox11.Name = "GroupBox11";
-			this.GroupBox11.Size = new Size(68, 28);
+			this.GroupBox11.Size = new Size(248, 105);
 			this.GroupBox11.TabIndex = 1;
 			this.GroupBox11.Text = "GroupBox11";
 			this.GroupBox11.Visible = false;
@@ -14315,7 +14296,7 @@ namespace DravaVia
 			this.Panel11.Location = new Point(104, 64);
 			this.Panel11.Name = "Panel11";
 			this.Panel11.Size = new Size(221, 39);
-			this.Panel11.TabIndex = 101;
+			this.Panel11.TabIndex = 91;
 			this.Panel11.Visible = false;
 			//
 			//PictureBox11
@@ -14329,9 +14310,14 @@ namespace DravaVia
 			//
 			//GroupBox12
 			//
-			this.GroupBox12.Location = new Point(152, 8);
+			this.GroupBox12.Controls.Add(this.NumericUpDown14);
+			this.GroupBox12.Controls.Add(this.Button73);
+			this.GroupBox12.Controls.Add(this.NumericUpDown16);
+			this.GroupBox12.Controls.Add(this.Button71);
+			this.GroupBox12.Controls.Add(this.Button72);
+			this.GroupBox12.Location = new Point(8, 117);
 			this.GroupBox12.Name = "GroupBox12";
-			this.GroupBox12.Size = new Size(68, 28);
+			this.GroupBox12.Size = new Size(248, 105);
 			this.GroupBox12.TabIndex = 2;
 			this.GroupBox12.Text = "GroupBox12";
 			this.GroupBox12.Visible = false;
@@ -14358,7 +14344,7 @@ namespace DravaVia
 			this.Button13.Location = new Point(0, 211);
 			this.Button13.Name = "Button13";
 			this.Button13.Size = new Size(50, 23);
-			this.Button13.TabIndex = 102;
+			this.Button13.TabIndex = 92;
 			this.Button13.Text = "QXYZ";
 			this.ToolTip1.SetToolTip(this.Button13, "Crée Point");
 			this.Button13.Click += this.Button13_Click;
@@ -14385,7 +14371,7 @@ namespace DravaVia
 			this.Button14.Location = new Point(52, 211);
 			this.Button14.Name = "Button14";
 			this.Button14.Size = new Size(50, 23);
-			this.Button14.TabIndex = 103;
+			this.Button14.TabIndex = 93;
 			this.Button14.Text = "XYZ";
 			this.ToolTip1.SetToolTip(this.Button14, "Dist. X");
 			this.Button14.Click += this.Button14_Click;
@@ -14401,7 +14387,7 @@ namespace DravaVia
 			//
 			//TextBox14
 			//
-			this.TextBox14.Location = new Point(304, 162);
+			this.TextBox14.Location = new Point(304, 207);
 			this.TextBox14.Name = "TextBox14";
 			this.TextBox14.Size = new Size(100, 20);
 			this.TextBox14.TabIndex = 2;
@@ -14411,7 +14397,7 @@ namespace DravaVia
 			this.Button15.Location = new Point(52, 261);
 			this.Button15.Name = "Button15";
 			this.Button15.Size = new Size(50, 23);
-			this.Button15.TabIndex = 104;
+			this.Button15.TabIndex = 94;
 			this.Button15.Text = "Z";
 			this.ToolTip1.SetToolTip(this.Button15, "Dist. Z");
 			this.Button15.Click += this.Button15_Click;
@@ -14440,7 +14426,7 @@ namespace DravaVia
 			this.Button16.Location = new Point(0, 286);
 			this.Button16.Name = "Button16";
 			this.Button16.Size = new Size(50, 23);
-			this.Button16.TabIndex = 105;
+			this.Button16.TabIndex = 95;
 			this.Button16.Text = "Y";
 			this.ToolTip1.SetToolTip(this.Button16, "Dist. Y");
 			this.Button16.Click += this.Button16_Click;
@@ -14450,14 +14436,14 @@ namespace DravaVia
 			this.Button17.Location = new Point(52, 286);
 			this.Button17.Name = "Button17";
 			this.Button17.Size = new Size(50, 23);
-			this.Button17.TabIndex = 106;
+			this.Button17.TabIndex = 96;
 			this.Button17.Text = "X";
 			this.ToolTip1.SetToolTip(this.Button17, "Dist. X");
 			this.Button17.Click += this.Button17_Click;
 			//
 			//NumericUpDown17
 			//
-			this.NumericUpDown17.Location = new Point(224, 8);
+			this.NumericUpDown17.Location = new Point(260, 117);
 			this.NumericUpDown17.Maximum = 1000000000;
 			this.NumericUpDown17.Minimum = -1000000000;
 			this.NumericUpDown17.Name = "NumericUpDown17";
@@ -14486,7 +14472,7 @@ namespace DravaVia
 			this.Button18.Location = new Point(0, 311);
 			this.Button18.Name = "Button18";
 			this.Button18.Size = new Size(50, 23);
-			this.Button18.TabIndex = 107;
+			this.Button18.TabIndex = 97;
 			this.Button18.Text = "LX";
 			this.ToolTip1.SetToolTip(this.Button18, "Dist. X");
 			this.Button18.Click += this.Button18_Click;
@@ -14513,14 +14499,14 @@ namespace DravaVia
 			this.Button19.Location = new Point(52, 311);
 			this.Button19.Name = "Button19";
 			this.Button19.Size = new Size(50, 23);
-			this.Button19.TabIndex = 108;
+			this.Button19.TabIndex = 98;
 			this.Button19.Text = "LY";
 			this.ToolTip1.SetToolTip(this.Button19, "Dist. Y");
 			this.Button19.Click += this.Button19_Click;
 			//
 			//NumericUpDown19
 			//
-			this.NumericUpDown19.Location = new Point(4, 241);
+			this.NumericUpDown19.Location = new Point(4, 232);
 			this.NumericUpDown19.Maximum = 1000000000;
 			this.NumericUpDown19.Minimum = -1000000000;
 			this.NumericUpDown19.Name = "NumericUpDown19";
@@ -14532,7 +14518,7 @@ namespace DravaVia
 			this.Button20.Location = new Point(0, 336);
 			this.Button20.Name = "Button20";
 			this.Button20.Size = new Size(50, 23);
-			this.Button20.TabIndex = 109;
+			this.Button20.TabIndex = 99;
 			this.Button20.Text = "LZ";
 			this.ToolTip1.SetToolTip(this.Button20, "Dist. Z");
 			this.Button20.Click += this.Button20_Click;
@@ -14547,7 +14533,7 @@ namespace DravaVia
 			//
 			//NumericUpDown20
 			//
-			this.NumericUpDown20.Location = new Point(58, 241);
+			this.NumericUpDown20.Location = new Point(58, 232);
 			this.NumericUpDown20.Maximum = 1000000000;
 			this.NumericUpDown20.Minimum = -1000000000;
 			this.NumericUpDown20.Name = "NumericUpDown20";
@@ -14568,7 +14554,7 @@ namespace DravaVia
 			this.Button21.Location = new Point(0, 236);
 			this.Button21.Name = "Button21";
 			this.Button21.Size = new Size(50, 23);
-			this.Button21.TabIndex = 110;
+			this.Button21.TabIndex = 100;
 			this.Button21.Text = "LXYZ";
 			this.ToolTip1.SetToolTip(this.Button21, "Dist. X");
 			this.Button21.Click += this.Button21_Click;
@@ -14583,7 +14569,7 @@ namespace DravaVia
 			//
 			//NumericUpDown21
 			//
-			this.NumericUpDown21.Location = new Point(4, 266);
+			this.NumericUpDown21.Location = new Point(4, 256);
 			this.NumericUpDown21.Maximum = 1000000000;
 			this.NumericUpDown21.Minimum = -1000000000;
 			this.NumericUpDown21.Name = "NumericUpDown21";
@@ -14604,7 +14590,7 @@ namespace DravaVia
 			this.Button22.Location = new Point(518, 28);
 			this.Button22.Name = "Button22";
 			this.Button22.Size = new Size(47, 23);
-			this.Button22.TabIndex = 111;
+			this.Button22.TabIndex = 101;
 			this.Button22.Text = "Trait";
 			//
 			//Label22
@@ -14617,7 +14603,7 @@ namespace DravaVia
 			//
 			//NumericUpDown22
 			//
-			this.NumericUpDown22.Location = new Point(58, 266);
+			this.NumericUpDown22.Location = new Point(58, 256);
 			this.NumericUpDown22.Maximum = 1000000000;
 			this.NumericUpDown22.Minimum = -1000000000;
 			this.NumericUpDown22.Name = "NumericUpDown22";
@@ -14647,7 +14633,7 @@ namespace DravaVia
 			this.Button23.Location = new Point(52, 336);
 			this.Button23.Name = "Button23";
 			this.Button23.Size = new Size(50, 23);
-			this.Button23.TabIndex = 112;
+			this.Button23.TabIndex = 102;
 			this.Button23.Text = "TRL";
 			this.ToolTip1.SetToolTip(this.Button23, "Cliquer sur ORIGINE de la LIGNE");
 			this.Button23.Click += this.Button23_Click;
@@ -14662,7 +14648,7 @@ namespace DravaVia
 			//
 			//NumericUpDown23
 			//
-			this.NumericUpDown23.Location = new Point(4, 291);
+			this.NumericUpDown23.Location = new Point(4, 280);
 			this.NumericUpDown23.Maximum = 1000000000;
 			this.NumericUpDown23.Minimum = -1000000000;
 			this.NumericUpDown23.Name = "NumericUpDown23";
@@ -14683,7 +14669,7 @@ namespace DravaVia
 			this.Button24.Location = new Point(0, 361);
 			this.Button24.Name = "Button24";
 			this.Button24.Size = new Size(50, 23);
-			this.Button24.TabIndex = 113;
+			this.Button24.TabIndex = 103;
 			this.Button24.Text = "DIV";
 			this.ToolTip1.SetToolTip(this.Button24, "Cliquer sur ORIGINE de la LIGNE à diviser");
 			this.Button24.Click += this.Button24_Click;
@@ -14702,7 +14688,7 @@ namespace DravaVia
 			this.Button25.Location = new Point(52, 361);
 			this.Button25.Name = "Button25";
 			this.Button25.Size = new Size(50, 23);
-			this.Button25.TabIndex = 114;
+			this.Button25.TabIndex = 104;
 			this.Button25.Text = "SL";
 			this.ToolTip1.SetToolTip(this.Button25, "Cliquer sur ORIGINE de la LIGNE");
 			this.Button25.Click += this.Button25_Click;
@@ -14721,7 +14707,7 @@ namespace DravaVia
 			this.Button26.Location = new Point(0, 386);
 			this.Button26.Name = "Button26";
 			this.Button26.Size = new Size(50, 23);
-			this.Button26.TabIndex = 115;
+			this.Button26.TabIndex = 105;
 			this.Button26.Text = "CIB";
 			this.ToolTip1.SetToolTip(this.Button26, "Cliquer sur ORIGINE LIGNE à projeter");
 			this.Button26.Click += this.Button26_Click;
@@ -14740,7 +14726,7 @@ namespace DravaVia
 			this.Button27.Location = new Point(52, 386);
 			this.Button27.Name = "Button27";
 			this.Button27.Size = new Size(50, 23);
-			this.Button27.TabIndex = 116;
+			this.Button27.TabIndex = 106;
 			this.Button27.Text = "PSP";
 			this.ToolTip1.SetToolTip(this.Button27, "Cliquer sur 1er point du PLAN CIBLE");
 			this.Button27.Click += this.Button27_Click;
@@ -14759,7 +14745,7 @@ namespace DravaVia
 			this.Button28.Location = new Point(0, 411);
 			this.Button28.Name = "Button28";
 			this.Button28.Size = new Size(50, 23);
-			this.Button28.TabIndex = 117;
+			this.Button28.TabIndex = 107;
 			this.Button28.Text = "PSL";
 			this.ToolTip1.SetToolTip(this.Button28, "Cliquer sur ORIGINE de la LIGNE CIBLE");
 			this.Button28.Click += this.Button28_Click;
@@ -14778,7 +14764,7 @@ namespace DravaVia
 			this.Button29.Location = new Point(52, 411);
 			this.Button29.Name = "Button29";
 			this.Button29.Size = new Size(50, 23);
-			this.Button29.TabIndex = 118;
+			this.Button29.TabIndex = 108;
 			this.Button29.Text = "PHL";
 			this.ToolTip1.SetToolTip(this.Button29, "Cliquer sur ORIGINE de la LIGNE CIBLE");
 			this.Button29.Click += this.Button29_Click;
@@ -14797,7 +14783,7 @@ namespace DravaVia
 			this.Button30.Location = new Point(0, 436);
 			this.Button30.Name = "Button30";
 			this.Button30.Size = new Size(50, 23);
-			this.Button30.TabIndex = 119;
+			this.Button30.TabIndex = 109;
 			this.Button30.Text = "PVL";
 			this.ToolTip1.SetToolTip(this.Button30, "Cliquer sur ORIGINE de la LIGNE CIBLE");
 			this.Button30.Click += this.Button30_Click;
@@ -14816,7 +14802,7 @@ namespace DravaVia
 			this.Button31.Location = new Point(52, 436);
 			this.Button31.Name = "Button31";
 			this.Button31.Size = new Size(50, 23);
-			this.Button31.TabIndex = 120;
+			this.Button31.TabIndex = 110;
 			this.Button31.Text = "IL";
 			this.ToolTip1.SetToolTip(this.Button31, "Cliquer sur ORIGINE 1ère LIGNE");
 			this.Button31.Click += this.Button31_Click;
@@ -14835,7 +14821,7 @@ namespace DravaVia
 			this.Button32.Location = new Point(0, 461);
 			this.Button32.Name = "Button32";
 			this.Button32.Size = new Size(50, 23);
-			this.Button32.TabIndex = 121;
+			this.Button32.TabIndex = 111;
 			this.Button32.Text = "PGP";
 			this.ToolTip1.SetToolTip(this.Button32, "Cliquer sur SOMMET");
 			this.Button32.Click += this.Button32_Click;
@@ -14905,10 +14891,10 @@ namespace DravaVia
 			//
 			//Button36
 			//
-			this.Button36.Location = new Point(8, 40);
+			this.Button36.Location = new Point(535, 8);
 			this.Button36.Name = "Button36";
 			this.Button36.Size = new Size(148, 23);
-			this.Button36.TabIndex = 8;
+			this.Button36.TabIndex = 2;
 			this.Button36.Text = "POINT EPURE à EFFACER";
 			this.Button36.Click += this.Button36_Click;
 			//
@@ -14918,6 +14904,7 @@ namespace DravaVia
 			this.Panel36.Controls.Add(this.GroupBox77);
 			this.Panel36.Controls.Add(this.TextBox14);
 			this.Panel36.Controls.Add(this.GroupBox78);
+			this.Panel36.Controls.Add(this.Button250);
 			this.Panel36.Controls.Add(this.Button253);
 			this.Panel36.Controls.Add(this.Button254);
 			this.Panel36.Controls.Add(this.Button255);
@@ -14926,8 +14913,8 @@ namespace DravaVia
 			this.Panel36.BorderStyle = BorderStyle.FixedSingle;
 			this.Panel36.Location = new Point(104, 64);
 			this.Panel36.Name = "Panel36";
-			this.Panel36.Size = new Size(702, 340);
-			this.Panel36.TabIndex = 122;
+			this.Panel36.Size = new Size(693, 365);
+			this.Panel36.TabIndex = 112;
 			this.Panel36.Visible = false;
 			//
 			//PictureBox36
@@ -14940,10 +14927,10 @@ namespace DravaVia
 			//
 			//Button37
 			//
-			this.Button37.Location = new Point(160, 40);
+			this.Button37.Location = new Point(8, 84);
 			this.Button37.Name = "Button37";
 			this.Button37.Size = new Size(223, 23);
-			this.Button37.TabIndex = 9;
+			this.Button37.TabIndex = 3;
 			this.Button37.Text = "LIGNE, COTE ou POLYGONE à EFFACER";
 			this.Button37.Click += this.Button37_Click;
 			//
@@ -14952,7 +14939,7 @@ namespace DravaVia
 			this.Button38.Location = new Point(52, 461);
 			this.Button38.Name = "Button38";
 			this.Button38.Size = new Size(50, 23);
-			this.Button38.TabIndex = 123;
+			this.Button38.TabIndex = 113;
 			this.Button38.Text = "PL";
 			this.ToolTip1.SetToolTip(this.Button38, "Perpendiculaire à 1 ligne");
 			this.Button38.Click += this.Button38_Click;
@@ -14962,7 +14949,7 @@ namespace DravaVia
 			this.Button39.Location = new Point(0, 486);
 			this.Button39.Name = "Button39";
 			this.Button39.Size = new Size(50, 23);
-			this.Button39.TabIndex = 124;
+			this.Button39.TabIndex = 114;
 			this.Button39.Text = "PLLH";
 			this.ToolTip1.SetToolTip(this.Button39, "Parallèle à 1 ligne");
 			this.Button39.Click += this.Button39_Click;
@@ -14972,14 +14959,14 @@ namespace DravaVia
 			this.Button40.Location = new Point(0, 586);
 			this.Button40.Name = "Button40";
 			this.Button40.Size = new Size(50, 23);
-			this.Button40.TabIndex = 125;
+			this.Button40.TabIndex = 115;
 			this.Button40.Text = "PLA";
 			this.ToolTip1.SetToolTip(this.Button40, "Plaque quelconque");
 			this.Button40.Click += this.Button40_Click;
 			//
 			//CheckBox40
 			//
-			this.CheckBox40.Location = new Point(285, 435);
+			this.CheckBox40.Location = new Point(325, 460);
 			this.CheckBox40.Name = "CheckBox40";
 			this.CheckBox40.Size = new Size(89, 20);
 			this.CheckBox40.TabIndex = 19;
@@ -14990,7 +14977,7 @@ namespace DravaVia
 			this.Button41.Location = new Point(52, 486);
 			this.Button41.Name = "Button41";
 			this.Button41.Size = new Size(50, 23);
-			this.Button41.TabIndex = 126;
+			this.Button41.TabIndex = 116;
 			this.Button41.Text = "PAP";
 			this.ToolTip1.SetToolTip(this.Button41, "Point perpendiculaire/plan");
 			this.Button41.Click += this.Button41_Click;
@@ -15000,14 +14987,14 @@ namespace DravaVia
 			this.Button42.Location = new Point(0, 511);
 			this.Button42.Name = "Button42";
 			this.Button42.Size = new Size(50, 23);
-			this.Button42.TabIndex = 127;
+			this.Button42.TabIndex = 117;
 			this.Button42.Text = "LIGNE à DUPLIQUER";
 			this.ToolTip1.SetToolTip(this.Button42, "Cliquer sur LIGNE à DUPLIQUER");
 			this.Button42.Click += this.Button42_Click;
 			//
 			//CheckBox42
 			//
-			this.CheckBox42.Location = new Point(378, 435);
+			this.CheckBox42.Location = new Point(418, 460);
 			this.CheckBox42.Name = "CheckBox42";
 			this.CheckBox42.Size = new Size(89, 20);
 			this.CheckBox42.TabIndex = 20;
@@ -15018,7 +15005,7 @@ namespace DravaVia
 			this.Button43.Location = new Point(52, 511);
 			this.Button43.Name = "Button43";
 			this.Button43.Size = new Size(50, 23);
-			this.Button43.TabIndex = 128;
+			this.Button43.TabIndex = 118;
 			this.Button43.Text = "P14";
 			this.Button43.Click += this.Button43_Click;
 			//
@@ -15027,7 +15014,7 @@ namespace DravaVia
 			this.Button44.Location = new Point(0, 536);
 			this.Button44.Name = "Button44";
 			this.Button44.Size = new Size(50, 23);
-			this.Button44.TabIndex = 129;
+			this.Button44.TabIndex = 119;
 			this.Button44.Text = "P23";
 			this.Button44.Click += this.Button44_Click;
 			//
@@ -15036,7 +15023,7 @@ namespace DravaVia
 			this.Button45.Location = new Point(52, 536);
 			this.Button45.Name = "Button45";
 			this.Button45.Size = new Size(50, 23);
-			this.Button45.TabIndex = 130;
+			this.Button45.TabIndex = 120;
 			this.Button45.Text = "IN17";
 			this.ToolTip1.SetToolTip(this.Button45, "Cliquer sur ORIGINE de la LIGNE");
 			this.Button45.Click += this.Button45_Click;
@@ -15046,7 +15033,7 @@ namespace DravaVia
 			this.Button46.Location = new Point(0, 561);
 			this.Button46.Name = "Button46";
 			this.Button46.Size = new Size(50, 23);
-			this.Button46.TabIndex = 131;
+			this.Button46.TabIndex = 121;
 			this.Button46.Text = "IN18";
 			this.ToolTip1.SetToolTip(this.Button46, "Cliquer sur CENTRE 1er CERCLE");
 			this.Button46.Click += this.Button46_Click;
@@ -15056,7 +15043,7 @@ namespace DravaVia
 			this.Button47.Location = new Point(52, 561);
 			this.Button47.Name = "Button47";
 			this.Button47.Size = new Size(50, 23);
-			this.Button47.TabIndex = 132;
+			this.Button47.TabIndex = 122;
 			this.Button47.Text = "IN22";
 			this.ToolTip1.SetToolTip(this.Button47, "Cliquer sur POINT DEPART TANGENTE");
 			this.Button47.Click += this.Button47_Click;
@@ -15066,7 +15053,7 @@ namespace DravaVia
 			this.Button49.Location = new Point(52, 636);
 			this.Button49.Name = "Button49";
 			this.Button49.Size = new Size(50, 23);
-			this.Button49.TabIndex = 133;
+			this.Button49.TabIndex = 123;
 			this.Button49.Text = "Cercles";
 			this.Button49.Click += this.Button49_Click;
 			//
@@ -15075,7 +15062,7 @@ namespace DravaVia
 			this.Button50.Location = new Point(0, 692);
 			this.Button50.Name = "Button50";
 			this.Button50.Size = new Size(50, 23);
-			this.Button50.TabIndex = 134;
+			this.Button50.TabIndex = 124;
 			this.Button50.Text = "CE6";
 			this.ToolTip1.SetToolTip(this.Button50, "Cliquer sur CENTRE du CERCLE");
 			this.Button50.Visible = false;
@@ -15085,7 +15072,7 @@ namespace DravaVia
 			this.Button51.Location = new Point(52, 692);
 			this.Button51.Name = "Button51";
 			this.Button51.Size = new Size(50, 23);
-			this.Button51.TabIndex = 135;
+			this.Button51.TabIndex = 125;
 			this.Button51.Text = "CE7";
 			this.ToolTip1.SetToolTip(this.Button51, "Cliquer sur CENTRE du CERCLE");
 			this.Button51.Visible = false;
@@ -15095,7 +15082,7 @@ namespace DravaVia
 			this.Button52.Location = new Point(0, 717);
 			this.Button52.Name = "Button52";
 			this.Button52.Size = new Size(50, 23);
-			this.Button52.TabIndex = 136;
+			this.Button52.TabIndex = 126;
 			this.Button52.Text = "CE8";
 			this.ToolTip1.SetToolTip(this.Button52, "Cliquer sur CENTRE du CERCLE");
 			this.Button52.Visible = false;
@@ -15105,7 +15092,7 @@ namespace DravaVia
 			this.Button53.Location = new Point(52, 717);
 			this.Button53.Name = "Button53";
 			this.Button53.Size = new Size(50, 23);
-			this.Button53.TabIndex = 137;
+			this.Button53.TabIndex = 127;
 			this.Button53.Text = "CE9";
 			this.ToolTip1.SetToolTip(this.Button53, "Cliquer sur ORIGINE ARC");
 			this.Button53.Visible = false;
@@ -15115,79 +15102,79 @@ namespace DravaVia
 			this.Button54.Location = new Point(0, 742);
 			this.Button54.Name = "Button54";
 			this.Button54.Size = new Size(50, 23);
-			this.Button54.TabIndex = 138;
+			this.Button54.TabIndex = 128;
 			this.Button54.Text = "CE10";
 			this.ToolTip1.SetToolTip(this.Button54, "Cliquer sur ORIGINE ARC");
 			this.Button54.Visible = false;
 			//
 			//RadioButton54
 			//
-			this.RadioButton54.Location = new Point(263, 68);
+			this.RadioButton54.Location = new Point(8, 116);
 			this.RadioButton54.Name = "RadioButton54";
-			this.RadioButton54.Size = new Size(70, 20);
+			this.RadioButton54.Size = new Size(183, 20);
 			this.RadioButton54.TabIndex = 18;
-			this.RadioButton54.Text = "panne L";
+			this.RadioButton54.Text = "Haut panne / sur traverse";
 			//
 			//Button55
 			//
 			this.Button55.Location = new Point(52, 742);
 			this.Button55.Name = "Button55";
 			this.Button55.Size = new Size(50, 23);
-			this.Button55.TabIndex = 139;
+			this.Button55.TabIndex = 129;
 			this.Button55.Text = "CE11";
 			this.ToolTip1.SetToolTip(this.Button55, "Cliquer sur ORIGINE ARC");
 			this.Button55.Visible = false;
 			//
 			//RadioButton55
 			//
-			this.RadioButton55.Location = new Point(337, 68);
+			this.RadioButton55.Location = new Point(195, 116);
 			this.RadioButton55.Name = "RadioButton55";
-			this.RadioButton55.Size = new Size(70, 20);
+			this.RadioButton55.Size = new Size(133, 20);
 			this.RadioButton55.TabIndex = 19;
-			this.RadioButton55.Text = "lisse L";
+			this.RadioButton55.Text = "Position Y au SUD";
 			//
 			//Button56
 			//
 			this.Button56.Location = new Point(0, 767);
 			this.Button56.Name = "Button56";
 			this.Button56.Size = new Size(50, 23);
-			this.Button56.TabIndex = 140;
+			this.Button56.TabIndex = 130;
 			this.Button56.Text = "CE12";
 			this.ToolTip1.SetToolTip(this.Button56, "Cliquer sur ORIGINE ARC");
 			this.Button56.Visible = false;
 			//
 			//RadioButton56
 			//
-			this.RadioButton56.Location = new Point(411, 68);
+			this.RadioButton56.Location = new Point(332, 116);
 			this.RadioButton56.Name = "RadioButton56";
-			this.RadioButton56.Size = new Size(70, 20);
+			this.RadioButton56.Size = new Size(139, 20);
 			this.RadioButton56.TabIndex = 20;
-			this.RadioButton56.Text = "lisse L";
+			this.RadioButton56.Text = "Position Y au NORD";
 			//
 			//Button57
 			//
 			this.Button57.Location = new Point(52, 767);
 			this.Button57.Name = "Button57";
 			this.Button57.Size = new Size(50, 23);
-			this.Button57.TabIndex = 141;
+			this.Button57.TabIndex = 131;
 			this.Button57.Text = "CE4";
 			this.ToolTip1.SetToolTip(this.Button57, "Cliquer sur CENTRE ARC");
 			this.Button57.Visible = false;
 			//
 			//RadioButton57
 			//
-			this.RadioButton57.Location = new Point(485, 68);
+			this.RadioButton57.Location = new Point(475, 116);
 			this.RadioButton57.Name = "RadioButton57";
-			this.RadioButton57.Size = new Size(82, 20);
+			this.RadioButton57.Size = new Size(139, 20);
 			this.RadioButton57.TabIndex = 21;
-			this.RadioButton57.Text = "montant L";
+			this.RadioButton57.Text = "Extérieur Y au SUD";
 			//
 			//Button58
 			//
 			this.Button58.Location = new Point(0, 792);
 			this.Button58.Name = "Button58";
 			this.Button58.Size = new Size(50, 23);
-			this.Button58.TabIndex = 142;
+			this.Button58.TabIndex = 132;
 			this.Button58.Text = "CE5";
 			this.ToolTip1.SetToolTip(this.Button58, "Cliquer sur CENTRE du CERCLE");
 			this.Button58.Visible = false;
@@ -15210,18 +15197,18 @@ namespace DravaVia
 			//
 			//RadioButton60
 			//
-			this.RadioButton60.Location = new Point(571, 68);
+			this.RadioButton60.Location = new Point(8, 140);
 			this.RadioButton60.Name = "RadioButton60";
-			this.RadioButton60.Size = new Size(82, 20);
+			this.RadioButton60.Size = new Size(145, 20);
 			this.RadioButton60.TabIndex = 22;
-			this.RadioButton60.Text = "montant L";
+			this.RadioButton60.Text = "Extérieur Y au NORD";
 			//
 			//Button61
 			//
 			this.Button61.Location = new Point(490, 2);
 			this.Button61.Name = "Button61";
 			this.Button61.Size = new Size(66, 23);
-			this.Button61.TabIndex = 143;
+			this.Button61.TabIndex = 133;
 			this.Button61.Text = "Tranches";
 			this.Button61.Click += this.Button61_Click;
 			//
@@ -15230,42 +15217,42 @@ namespace DravaVia
 			this.Button62.Location = new Point(724, 2);
 			this.Button62.Name = "Button62";
 			this.Button62.Size = new Size(66, 23);
-			this.Button62.TabIndex = 144;
+			this.Button62.TabIndex = 134;
 			this.Button62.Text = "Modifier";
 			this.Button62.Click += this.Button62_Click;
 			//
 			//RadioButton62
 			//
-			this.RadioButton62.Location = new Point(8, 92);
+			this.RadioButton62.Location = new Point(157, 140);
 			this.RadioButton62.Name = "RadioButton62";
-			this.RadioButton62.Size = new Size(82, 20);
+			this.RadioButton62.Size = new Size(158, 20);
 			this.RadioButton62.TabIndex = 23;
-			this.RadioButton62.Text = "montant T";
+			this.RadioButton62.Text = "Extérieur X à l'OUEST";
 			//
 			//Button63
 			//
-			this.Button63.Location = new Point(308, 8);
+			this.Button63.Location = new Point(8, 47);
 			this.Button63.Name = "Button63";
 			this.Button63.Size = new Size(167, 23);
-			this.Button63.TabIndex = 4;
+			this.Button63.TabIndex = 3;
 			this.Button63.Text = "POINT de TRANCHE en PLAN";
 			this.Button63.Click += this.Button63_Click;
 			//
 			//Button64
 			//
-			this.Button64.Location = new Point(479, 8);
+			this.Button64.Location = new Point(179, 47);
 			this.Button64.Name = "Button64";
 			this.Button64.Size = new Size(135, 23);
-			this.Button64.TabIndex = 5;
+			this.Button64.TabIndex = 4;
 			this.Button64.Text = "POINT de NIVEAU BAS";
 			this.Button64.Click += this.Button64_Click;
 			//
 			//Button65
 			//
-			this.Button65.Location = new Point(618, 8);
+			this.Button65.Location = new Point(344, 117);
 			this.Button65.Name = "Button65";
 			this.Button65.Size = new Size(66, 23);
-			this.Button65.TabIndex = 6;
+			this.Button65.TabIndex = 4;
 			this.Button65.Text = "Button65";
 			this.Button65.Click += this.Button65_Click;
 			//
@@ -15280,45 +15267,45 @@ namespace DravaVia
 			//
 			//Button68
 			//
-			this.Button68.Location = new Point(8, 40);
+			this.Button68.Location = new Point(8, 47);
 			this.Button68.Name = "Button68";
 			this.Button68.Size = new Size(198, 23);
-			this.Button68.TabIndex = 7;
+			this.Button68.TabIndex = 3;
 			this.Button68.Text = "POINT le PLUS PRET en TRANCHE";
 			this.Button68.Click += this.Button68_Click;
 			//
 			//Button69
 			//
-			this.Button69.Location = new Point(210, 40);
+			this.Button69.Location = new Point(8, 74);
 			this.Button69.Name = "Button69";
 			this.Button69.Size = new Size(205, 23);
-			this.Button69.TabIndex = 8;
+			this.Button69.TabIndex = 4;
 			this.Button69.Text = "POINT de TRANCHE LONGITUDINALE";
 			this.Button69.Click += this.Button69_Click;
 			//
 			//Button71
 			//
-			this.Button71.Location = new Point(419, 40);
+			this.Button71.Location = new Point(8, 47);
 			this.Button71.Name = "Button71";
 			this.Button71.Size = new Size(198, 23);
-			this.Button71.TabIndex = 9;
+			this.Button71.TabIndex = 3;
 			this.Button71.Text = "POINT le PLUS PRET en TRANCHE";
 			this.Button71.Click += this.Button71_Click;
 			//
 			//RadioButton71
 			//
-			this.RadioButton71.Location = new Point(94, 92);
+			this.RadioButton71.Location = new Point(319, 140);
 			this.RadioButton71.Name = "RadioButton71";
-			this.RadioButton71.Size = new Size(82, 20);
+			this.RadioButton71.Size = new Size(145, 20);
 			this.RadioButton71.TabIndex = 24;
-			this.RadioButton71.Text = "montant T";
+			this.RadioButton71.Text = "Extérieur X à l'EST";
 			//
 			//Button72
 			//
-			this.Button72.Location = new Point(8, 67);
+			this.Button72.Location = new Point(8, 74);
 			this.Button72.Name = "Button72";
 			this.Button72.Size = new Size(198, 23);
-			this.Button72.TabIndex = 10;
+			this.Button72.TabIndex = 4;
 			this.Button72.Text = "POINT de TRANCHE TRANSVERSALE";
 			this.Button72.Click += this.Button72_Click;
 			//
@@ -15343,7 +15330,7 @@ namespace DravaVia
 			this.Button74.Location = new Point(648, 2);
 			this.Button74.Name = "Button74";
 			this.Button74.Size = new Size(72, 23);
-			this.Button74.TabIndex = 145;
+			this.Button74.TabIndex = 135;
 			this.Button74.Text = "Affichage";
 			this.Button74.Click += this.Button74_Click;
 			//
@@ -15352,7 +15339,7 @@ namespace DravaVia
 			this.Button76.Location = new Point(794, 2);
 			this.Button76.Name = "Button76";
 			this.Button76.Size = new Size(79, 23);
-			this.Button76.TabIndex = 146;
+			this.Button76.TabIndex = 136;
 			this.Button76.Text = "Impression";
 			this.Button76.Click += this.Button76_Click;
 			//
@@ -15362,9 +15349,9 @@ namespace DravaVia
 			this.GroupBox78.Controls.Add(this.Label156);
 			this.GroupBox78.Controls.Add(this.Button256);
 			this.GroupBox78.Controls.Add(this.Button258);
-			this.GroupBox78.Location = new Point(8, 234);
+			this.GroupBox78.Location = new Point(8, 279);
 			this.GroupBox78.Name = "GroupBox78";
-			this.GroupBox78.Size = new Size(340, 71);
+			this.GroupBox78.Size = new Size(337, 51);
 			this.GroupBox78.TabIndex = 3;
 			this.GroupBox78.Text = "GroupBox78";
 			//
@@ -15373,7 +15360,7 @@ namespace DravaVia
 			this.Button79.Location = new Point(314, 28);
 			this.Button79.Name = "Button79";
 			this.Button79.Size = new Size(84, 23);
-			this.Button79.TabIndex = 147;
+			this.Button79.TabIndex = 137;
 			this.Button79.Text = "Mémorisation de cette vue ?";
 			this.ToolTip1.SetToolTip(this.Button79, "c'est certainement que vous voulez mémoriser définitivement cette vue");
 			this.Button79.Click += this.Button79_Click;
@@ -15383,7 +15370,7 @@ namespace DravaVia
 			this.Button80.Location = new Point(52, 586);
 			this.Button80.Name = "Button80";
 			this.Button80.Size = new Size(50, 23);
-			this.Button80.TabIndex = 148;
+			this.Button80.TabIndex = 138;
 			this.Button80.Text = "POLY";
 			this.ToolTip1.SetToolTip(this.Button80, "Cliquer sur POINT du POLYGONE N°");
 			this.Button80.Click += this.Button80_Click;
@@ -15393,7 +15380,7 @@ namespace DravaVia
 			this.Button81.Location = new Point(560, 2);
 			this.Button81.Name = "Button81";
 			this.Button81.Size = new Size(84, 23);
-			this.Button81.TabIndex = 149;
+			this.Button81.TabIndex = 139;
 			this.Button81.Text = "Plan quelc.";
 			this.ToolTip1.SetToolTip(this.Button81, "Définir un nouveau plan");
 			this.Button81.Click += this.Button81_Click;
@@ -15430,7 +15417,7 @@ namespace DravaVia
 			this.Button85.Location = new Point(0, 661);
 			this.Button85.Name = "Button85";
 			this.Button85.Size = new Size(50, 23);
-			this.Button85.TabIndex = 150;
+			this.Button85.TabIndex = 140;
 			this.Button85.Text = "Murs";
 			this.Button85.Click += this.Button85_Click;
 			//
@@ -15439,7 +15426,7 @@ namespace DravaVia
 			this.Button86.Location = new Point(0, 692);
 			this.Button86.Name = "Button86";
 			this.Button86.Size = new Size(50, 23);
-			this.Button86.TabIndex = 151;
+			this.Button86.TabIndex = 141;
 			this.Button86.Text = "MURPLA";
 			this.ToolTip1.SetToolTip(this.Button86, "Murs à plat");
 			this.Button86.Visible = false;
@@ -15449,7 +15436,7 @@ namespace DravaVia
 			this.Button87.Location = new Point(52, 692);
 			this.Button87.Name = "Button87";
 			this.Button87.Size = new Size(50, 23);
-			this.Button87.TabIndex = 152;
+			this.Button87.TabIndex = 142;
 			this.Button87.Text = "BAIE";
 			this.ToolTip1.SetToolTip(this.Button87, "Baie dans mur");
 			this.Button87.Visible = false;
@@ -15459,7 +15446,7 @@ namespace DravaVia
 			this.Button88.Location = new Point(0, 717);
 			this.Button88.Name = "Button88";
 			this.Button88.Size = new Size(50, 23);
-			this.Button88.TabIndex = 153;
+			this.Button88.TabIndex = 143;
 			this.Button88.Text = "PIG";
 			this.ToolTip1.SetToolTip(this.Button88, "Cliquer sur 1er point du TOIT CIBLE");
 			this.Button88.Visible = false;
@@ -15469,7 +15456,7 @@ namespace DravaVia
 			this.Button89.Location = new Point(52, 717);
 			this.Button89.Name = "Button89";
 			this.Button89.Size = new Size(50, 23);
-			this.Button89.TabIndex = 154;
+			this.Button89.TabIndex = 144;
 			this.Button89.Text = "ARASE";
 			this.ToolTip1.SetToolTip(this.Button89, "Cliquer sur POINT à ARASER");
 			this.Button89.Visible = false;
@@ -15479,7 +15466,7 @@ namespace DravaVia
 			this.Button90.Location = new Point(0, 742);
 			this.Button90.Name = "Button90";
 			this.Button90.Size = new Size(50, 23);
-			this.Button90.TabIndex = 155;
+			this.Button90.TabIndex = 145;
 			this.Button90.Text = "Button90";
 			this.Button90.Visible = false;
 			//
@@ -15596,7 +15583,7 @@ namespace DravaVia
 			this.Button104.Location = new Point(0, 611);
 			this.Button104.Name = "Button104";
 			this.Button104.Size = new Size(50, 23);
-			this.Button104.TabIndex = 156;
+			this.Button104.TabIndex = 146;
 			this.Button104.Text = "PVPQ";
 			this.ToolTip1.SetToolTip(this.Button104, "Cliquer sur 1er point du PLAN CIBLE");
 			this.Button104.Click += this.Button104_Click;
@@ -15615,17 +15602,17 @@ namespace DravaVia
 			this.Button107.Location = new Point(52, 611);
 			this.Button107.Name = "Button107";
 			this.Button107.Size = new Size(50, 23);
-			this.Button107.TabIndex = 157;
+			this.Button107.TabIndex = 147;
 			this.Button107.Text = "CO3D";
 			this.ToolTip1.SetToolTip(this.Button107, "Cliquer sur 1er POINT");
 			this.Button107.Click += this.Button107_Click;
 			//
 			//Button108
 			//
-			this.Button108.Location = new Point(387, 40);
+			this.Button108.Location = new Point(235, 84);
 			this.Button108.Name = "Button108";
 			this.Button108.Size = new Size(72, 23);
-			this.Button108.TabIndex = 10;
+			this.Button108.TabIndex = 4;
 			this.Button108.Text = "Button108";
 			this.Button108.Click += this.Button108_Click;
 			//
@@ -15634,18 +15621,18 @@ namespace DravaVia
 			this.Button109.Location = new Point(430, 28);
 			this.Button109.Name = "Button109";
 			this.Button109.Size = new Size(84, 23);
-			this.Button109.TabIndex = 158;
-			this.Button109.Text = "1 LIGNE ou 1 COTE pour en PRENDRE";
+			this.Button109.TabIndex = 148;
+			this.Button109.Text = "LIGNE ou 1 COTE pour en PRENDRE";
 			this.ToolTip1.SetToolTip(this.Button109, "Cliquer sur 1 LIGNE ou 1 COTE pour en PRENDRE la COULEUR");
 			this.Button109.MouseHover += this.Button109_MouseHover;
 			//
 			//Button113
 			//
 			this.Button113.Anchor = AnchorStyles.Top | AnchorStyles.Right;
-			this.Button113.Location = new Point(1136, 305);
+			this.Button113.Location = new Point(1136, 277);
 			this.Button113.Name = "Button113";
 			this.Button113.Size = new Size(112, 23);
-			this.Button113.TabIndex = 159;
+			this.Button113.TabIndex = 149;
 			this.Button113.Text = "Grille d'axes";
 			this.Button113.Click += this.Button113_Click;
 			//
@@ -15654,8 +15641,8 @@ namespace DravaVia
 			this.Button114.Location = new Point(0, 261);
 			this.Button114.Name = "Button114";
 			this.Button114.Size = new Size(50, 23);
-			this.Button114.TabIndex = 160;
-			this.Button114.Text = "1 EXTREMITE de LIGNE pour y créer";
+			this.Button114.TabIndex = 150;
+			this.Button114.Text = "EXTREMITE de LIGNE pour y créer";
 			this.ToolTip1.SetToolTip(this.Button114, "Cliquer sur 1 EXTREMITE de LIGNE pour y créer un POINT d'épure");
 			this.Button114.Click += this.Button114_Click;
 			//
@@ -15678,7 +15665,7 @@ namespace DravaVia
 			//
 			//Label153
 			//
-			this.Label153.Location = new Point(180, 92);
+			this.Label153.Location = new Point(468, 140);
 			this.Label153.Name = "Label153";
 			this.Label153.Size = new Size(54, 16);
 			this.Label153.TabIndex = 25;
@@ -15688,19 +15675,21 @@ namespace DravaVia
 			//
 			this.Label155.Location = new Point(8, 20);
 			this.Label155.Name = "Label155";
-			this.Label155.Size = new Size(160, 16);
+			this.Label155.Size = new Size(54, 16);
 			this.Label155.TabIndex = 0;
+			this.Label155.Text = "Barre N°";
 			//
 			//Label156
 			//
-			this.Label156.Location = new Point(172, 20);
+			this.Label156.Location = new Point(66, 20);
 			this.Label156.Name = "Label156";
-			this.Label156.Size = new Size(160, 16);
+			this.Label156.Size = new Size(54, 16);
 			this.Label156.TabIndex = 1;
+			this.Label156.Text = "Barre N°";
 			//
 			//Label158
 			//
-			this.Label158.Location = new Point(238, 92);
+			this.Label158.Location = new Point(526, 140);
 			this.Label158.Name = "Label158";
 			this.Label158.Size = new Size(60, 16);
 			this.Label158.TabIndex = 26;
@@ -15708,7 +15697,7 @@ namespace DravaVia
 			//
 			//Label159
 			//
-			this.Label159.Location = new Point(302, 92);
+			this.Label159.Location = new Point(8, 164);
 			this.Label159.Name = "Label159";
 			this.Label159.Size = new Size(161, 16);
 			this.Label159.TabIndex = 27;
@@ -15716,17 +15705,16 @@ namespace DravaVia
 			//
 			//Button250
 			//
-			this.Button250.Anchor = AnchorStyles.Top | AnchorStyles.Right;
-			this.Button250.Location = new Point(1136, 330);
+			this.Button250.Location = new Point(349, 279);
 			this.Button250.Name = "Button250";
-			this.Button250.Size = new Size(112, 23);
-			this.Button250.TabIndex = 161;
+			this.Button250.Size = new Size(64, 23);
+			this.Button250.TabIndex = 4;
 			this.Button250.Text = "Barre";
 			this.Button250.Click += this.Button250_Click;
 			//
 			//Button251
 			//
-			this.Button251.Location = new Point(471, 435);
+			this.Button251.Location = new Point(511, 460);
 			this.Button251.Name = "Button251";
 			this.Button251.Size = new Size(72, 23);
 			this.Button251.TabIndex = 21;
@@ -15735,7 +15723,7 @@ namespace DravaVia
 			//
 			//Button252
 			//
-			this.Button252.Location = new Point(467, 92);
+			this.Button252.Location = new Point(173, 164);
 			this.Button252.Name = "Button252";
 			this.Button252.Size = new Size(91, 23);
 			this.Button252.TabIndex = 28;
@@ -15743,34 +15731,34 @@ namespace DravaVia
 			//
 			//Button253
 			//
-			this.Button253.Location = new Point(352, 234);
+			this.Button253.Location = new Point(417, 279);
 			this.Button253.Name = "Button253";
 			this.Button253.Size = new Size(129, 23);
-			this.Button253.TabIndex = 4;
+			this.Button253.TabIndex = 5;
 			this.Button253.Text = "POINT DEPART BARRE";
 			this.Button253.Click += this.Button253_Click;
 			//
 			//Button254
 			//
-			this.Button254.Location = new Point(485, 234);
+			this.Button254.Location = new Point(550, 279);
 			this.Button254.Name = "Button254";
 			this.Button254.Size = new Size(135, 23);
-			this.Button254.TabIndex = 5;
+			this.Button254.TabIndex = 6;
 			this.Button254.Text = "POINT ARRIVEE BARRE";
 			this.Button254.Click += this.Button254_Click;
 			//
 			//Button255
 			//
-			this.Button255.Location = new Point(8, 309);
+			this.Button255.Location = new Point(8, 334);
 			this.Button255.Name = "Button255";
 			this.Button255.Size = new Size(97, 23);
-			this.Button255.TabIndex = 6;
+			this.Button255.TabIndex = 7;
 			this.Button255.Text = "BARRE ARRIVEE";
 			this.Button255.Click += this.Button255_Click;
 			//
 			//Button256
 			//
-			this.Button256.Location = new Point(8, 40);
+			this.Button256.Location = new Point(124, 20);
 			this.Button256.Name = "Button256";
 			this.Button256.Size = new Size(129, 23);
 			this.Button256.TabIndex = 2;
@@ -15778,7 +15766,7 @@ namespace DravaVia
 			//
 			//Button257
 			//
-			this.Button257.Location = new Point(562, 92);
+			this.Button257.Location = new Point(268, 164);
 			this.Button257.Name = "Button257";
 			this.Button257.Size = new Size(72, 23);
 			this.Button257.TabIndex = 29;
@@ -15786,7 +15774,7 @@ namespace DravaVia
 			//
 			//Button258
 			//
-			this.Button258.Location = new Point(141, 40);
+			this.Button258.Location = new Point(257, 20);
 			this.Button258.Name = "Button258";
 			this.Button258.Size = new Size(72, 23);
 			this.Button258.TabIndex = 3;
@@ -15794,7 +15782,7 @@ namespace DravaVia
 			//
 			//Button259
 			//
-			this.Button259.Location = new Point(8, 119);
+			this.Button259.Location = new Point(344, 164);
 			this.Button259.Name = "Button259";
 			this.Button259.Size = new Size(148, 23);
 			this.Button259.TabIndex = 30;
@@ -15802,16 +15790,16 @@ namespace DravaVia
 			//
 			//Button260
 			//
-			this.Button260.Location = new Point(109, 309);
+			this.Button260.Location = new Point(109, 334);
 			this.Button260.Name = "Button260";
 			this.Button260.Size = new Size(64, 23);
-			this.Button260.TabIndex = 7;
+			this.Button260.TabIndex = 8;
 			this.Button260.Text = "Barres";
 			this.Button260.Click += this.Button260_Click;
 			//
 			//Button261
 			//
-			this.Button261.Location = new Point(160, 119);
+			this.Button261.Location = new Point(496, 164);
 			this.Button261.Name = "Button261";
 			this.Button261.Size = new Size(123, 23);
 			this.Button261.TabIndex = 31;
@@ -15819,10 +15807,10 @@ namespace DravaVia
 			//
 			//Button262
 			//
-			this.Button262.Location = new Point(177, 309);
+			this.Button262.Location = new Point(177, 334);
 			this.Button262.Name = "Button262";
 			this.Button262.Size = new Size(72, 23);
-			this.Button262.TabIndex = 8;
+			this.Button262.TabIndex = 9;
 			this.Button262.Text = "Button262";
 			//
 			//PrintDocument1

@@ -1,0 +1,82 @@
+using System;
+using System.Linq;
+using System.Reflection;
+using System.Windows.Forms;
+using Xunit;
+
+namespace DravaVia.Tests
+{
+    // Form1's designer code: the menu reaches every menu job, and each launcher opens its panel with its controls.
+    [Collection("Form1")]
+    public class DesignerTests
+    {
+        static Form1 Fenetre()
+        {
+            Module1.dossinstal = AppDomain.CurrentDomain.BaseDirectory.TrimEnd('/', '\\');
+            Environment.CurrentDirectory = Module1.dossinstal;
+            Module1.OKbase = 2; Module1.OKisical = 2; Module1.OKeurocode = 2; Module1.OKlaser = 2;   // as Main sets them
+            Module1.OKDATE = new DateTime(2040, 6, 1, 12, 0, 0);
+            var f = new Form1();
+            Prive.Appel(f, "preliminaires");
+            if (fermeur == null)
+            {
+                // A launcher may ask something first: its dialog is closed unanswered.
+                fermeur = new Timer { Interval = 200 };
+                fermeur.Tick += (s, e) => Application.OpenForms.Cast<Form>().LastOrDefault(x => x.Modal && x.Visible)?.Close();
+                fermeur.Start();
+            }
+            return f;
+        }
+        static Timer fermeur;
+
+        // The form is not shown in a test, so Visible reads false everywhere: read the control's own flag.
+        static bool Vu(Control c) => (bool)typeof(Control).GetField("is_visible", BindingFlags.Instance | BindingFlags.NonPublic).GetValue(c);
+
+        [Fact]
+        public void ChaqueMenuTraiteEstSousUnMenuVisible()
+        {
+            using (var f = Fenetre())
+            {
+                var noms = typeof(Form1).GetMethods(BindingFlags.Instance | BindingFlags.NonPublic)
+                    .Select(m => System.Text.RegularExpressions.Regex.Match(m.Name, @"^(MenuItem\d+)_Click")).Where(m => m.Success).Select(m => m.Groups[1].Value).Distinct();
+                foreach (var nom in noms)
+                {
+                    Menu m = (MenuItem)Prive.Lire(f, nom);
+                    Assert.False(string.IsNullOrEmpty(((MenuItem)m).Text), nom);
+                    while (m is MenuItem mi) { Assert.True(mi.Visible, nom); m = mi.Parent; }
+                    Assert.Same(f.Menu, m);
+                }
+            }
+        }
+
+        [Theory]
+        [InlineData("Button2_Click", "Panel11")] [InlineData("Button13_Click", "Panel3")] [InlineData("Button38_Click", "Panel2")]
+        [InlineData("Button61_Click", "Panel5")] [InlineData("Button62_Click", "Panel10")] [InlineData("Button74_Click", "Panel6")]
+        [InlineData("Button76_Click", "Panel7")] [InlineData("Button81_Click", "Panel9")] [InlineData("PictureBox4_Click", "Panel8")]
+        [InlineData("Button115_Click", "Panel13")] [InlineData("Button132_Click", "Panel16")] [InlineData("Button158_Click", "Panel22")]
+        [InlineData("Button246_Click", "Panel35")] [InlineData("Button250_Click", "Panel20")] [InlineData("MenuItem15_Click", "Panel30")]
+        [InlineData("Button277_Click", "Panel37")] [InlineData("Button283_Click", "Panel42")]
+        [InlineData("Button297_Click", "Panel38")] [InlineData("Button298_Click", "Panel43")] [InlineData("Button417_Click", "Panel56")]
+        [InlineData("Button333_Click", "Panel39")] [InlineData("Button334_Click", "Panel47")] [InlineData("Button442_Click", "Panel46")]
+        [InlineData("Button323_Click", "Panel45")] [InlineData("Button351_Click", "Panel49")] [InlineData("Button352_Click", "Panel50")]
+        [InlineData("Button360_Click", "Panel54")] [InlineData("Button366_Click", "Panel60")] [InlineData("Button379_Click", "Panel53")]
+        [InlineData("Button406_Click", "Panel55")]
+        public void LeLanceurOuvreSonPanneauAvecSesControles(string lanceur, string panneau)
+        {
+            using (var f = Fenetre())
+            {
+                var p = (Panel)Prive.Lire(f, panneau);
+                Assert.False(Vu(p));
+                Prive.Appel(f, lanceur, f, EventArgs.Empty);
+                Assert.True(Vu(p));
+                Assert.NotEmpty(p.Controls);
+                var vus = p.Controls.Cast<Control>().Where(Vu).ToList();
+                foreach (var c in vus)
+                {
+                    Assert.True(p.ClientRectangle.Contains(c.Bounds), c.Name + " hors de " + panneau);
+                    Assert.Equal("", string.Join(" ", vus.Where(d => d != c && d.Bounds.IntersectsWith(c.Bounds)).Select(d => c.Name + "/" + d.Name)));
+                }
+            }
+        }
+    }
+}
