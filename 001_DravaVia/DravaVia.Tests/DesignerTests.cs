@@ -8,7 +8,7 @@ namespace DravaVia.Tests
 {
     // Form1's designer code: the menu reaches every menu job, and each launcher opens its panel with its controls.
     [Collection("Form1")]
-    public class DesignerTests
+    public class DesignerTests : IDisposable
     {
         static Form1 Fenetre()
         {
@@ -28,6 +28,8 @@ namespace DravaVia.Tests
             return f;
         }
         static Timer fermeur;
+
+        public void Dispose() { fermeur?.Stop(); fermeur = null; }
 
         // The form is not shown in a test, so Visible reads false everywhere: read the control's own flag.
         static bool Vu(Control c) => (bool)typeof(Control).GetField("is_visible", BindingFlags.Instance | BindingFlags.NonPublic).GetValue(c);

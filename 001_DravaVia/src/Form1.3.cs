@@ -611,6 +611,8 @@ namespace DravaVia
             // setters it triggers attach handlers, and any handler that fires during layout, such
             // as a ValueChanged, can then rely on these fields being non-null.
             InitializeComponent();
+            // Under Mono the print jobs reach the printer and the preview through ImprimanteMono.
+            ImprimanteMono.Pour(PrintDocument1, PrintDocument2, PrintDocument3, PrintDocument4, PrintDocument5, PrintDocument6, PrintDocument7, PrintDocument8, PrintDocument9, PrintDocument10, PrintDocument11, PrintDocument12, PrintDocument13);
         }
 
         /// <summary>

@@ -20,7 +20,7 @@ namespace DravaVia
 		}
 		
 		/// <summary>
-		/// Copies the on-screen contents of PictureBox1 into srcBmp through GDI BitBlt, so that
+		/// Copies the on-screen contents of PictureBox1 into srcBmp, so that
 		/// GLoad can show them again later. srcBmp is kept after this method returns; only the two
 		/// Graphics objects are disposed.
 		/// </summary>
@@ -31,15 +31,9 @@ namespace DravaVia
 			// bitmap is sized to the control, not to the GsX/GsY window.
 			srcBmp = new System.Drawing.Bitmap(PictureBox1.Width, PictureBox1.Height, Gpl);
 			srcMem = System.Drawing.Graphics.FromImage(srcBmp);
-			// Both HDCs must be released before their Graphics objects are disposed or used again.
-			// While an HDC is held, GDI+ calls on that Graphics fail.
-			HDC1 = Gpl.GetHdc();
-			HDC2 = srcMem.GetHdc();
-			// BitBlt reads its 4th and 5th arguments as a width and a height, not as a corner.
-			// They equal the window's extent only because GsX1 and GsY1 are 0 here.
-			Module1.BitBlt(HDC2, GsX1, GsY1, GsX2, GsY2, HDC1, 0, 0, Module1.SRCCOPY);
-			Gpl.ReleaseHdc(HDC1);
-			srcMem.ReleaseHdc(HDC2);
+			// The BitBlt of GDI32 (which Mono has not) copied PictureBox1's screen from (0, 0) to (GsX1, GsY1)
+			// in srcBmp, GsX2 wide and GsY2 high; the screen shows PictureBox1.Image, copied here the same way.
+			srcMem.DrawImage(PictureBox1.Image, new System.Drawing.Rectangle(GsX1, GsY1, GsX2, GsY2), new System.Drawing.Rectangle(0, 0, GsX2, GsY2), System.Drawing.GraphicsUnit.Pixel);
 			Gpl.Dispose();
 			srcMem.Dispose();
 		}
