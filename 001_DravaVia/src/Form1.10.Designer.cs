@@ -3149,10 +3149,11 @@ namespace DravaVia
 			this.Panel35.Controls.Add(this.CheckBox44);
 			this.Panel35.Controls.Add(this.CheckBox59);
 			this.Panel35.Controls.Add(this.CheckBox60);
+			this.Panel35.Controls.Add(this.Button271);
 			this.Panel35.BorderStyle = BorderStyle.FixedSingle;
 			this.Panel35.Location = new Point(104, 64);
 			this.Panel35.Name = "Panel35";
-			this.Panel35.Size = new Size(680, 90);
+			this.Panel35.Size = new Size(680, 118);
 			this.Panel35.TabIndex = 10;
 			this.Panel35.Visible = false;
 			//
@@ -4830,6 +4831,11 @@ namespace DravaVia
 			this.Panel20.Controls.Add(this.CheckBox40);
 			this.Panel20.Controls.Add(this.CheckBox42);
 			this.Panel20.Controls.Add(this.Button251);
+			this.Panel20.Controls.Add(this.Button249);
+			this.Panel20.Controls.Add(this.Button264);
+			this.Panel20.Controls.Add(this.Button533);
+			this.Panel20.Controls.Add(this.Button535);
+			this.Panel20.Controls.Add(this.Label54);
 			this.Panel20.BorderStyle = BorderStyle.FixedSingle;
 			this.Panel20.Location = new Point(104, 64);
 			this.Panel20.Name = "Panel20";
@@ -4899,7 +4905,6 @@ namespace DravaVia
 			this.GroupBox38.Controls.Add(this.Label53);
 			this.GroupBox38.Controls.Add(this.Button148);
 			this.GroupBox38.Controls.Add(this.Button149);
-			this.GroupBox38.Controls.Add(this.Label54);
 			this.GroupBox38.Controls.Add(this.NumericUpDown33);
 			this.GroupBox38.Location = new Point(243, 8);
 			this.GroupBox38.Name = "GroupBox38";
@@ -4980,9 +4985,9 @@ namespace DravaVia
 			//
 			//Label54
 			//
-			this.Label54.Location = new Point(229, 71);
+			this.Label54.Location = new Point(580, 16);
 			this.Label54.Name = "Label54";
-			this.Label54.Size = new Size(98, 16);
+			this.Label54.Size = new Size(200, 16);
 			this.Label54.TabIndex = 8;
 			this.Label54.Text = "Saisie BARRE N°";
 			//
@@ -5063,6 +5068,7 @@ namespace DravaVia
 			this.RadioButton31.Size = new Size(107, 20);
 			this.RadioButton31.TabIndex = 2;
 			this.RadioButton31.Text = "RadioButton31";
+			this.RadioButton31.Checked = true;
 			//
 			//RadioButton32
 			//
@@ -5743,12 +5749,34 @@ namespace DravaVia
 			//
 			//GroupBox138
 			//
+			this.GroupBox138.Controls.Add(this.RadioButton54);
+			this.GroupBox138.Controls.Add(this.RadioButton142);
+			this.GroupBox138.Controls.Add(this.RadioButton55);
+			this.GroupBox138.Controls.Add(this.RadioButton144);
+			this.GroupBox138.Controls.Add(this.RadioButton56);
+			this.GroupBox138.Controls.Add(this.RadioButton143);
+			this.GroupBox138.Controls.Add(this.RadioButton60);
+			this.GroupBox138.Controls.Add(this.RadioButton57);
+			this.GroupBox138.Controls.Add(this.RadioButton62);
+			this.GroupBox138.Controls.Add(this.RadioButton71);
+			this.GroupBox138.Controls.Add(this.RadioButton148);
+			this.GroupBox138.Controls.Add(this.RadioButton147);
+			this.GroupBox138.Controls.Add(this.RadioButton146);
+			this.GroupBox138.Controls.Add(this.RadioButton145);
+			this.GroupBox138.Controls.Add(this.RadioButton149);
+			this.GroupBox138.Controls.Add(this.RadioButton150);
+			this.GroupBox138.Controls.Add(this.RadioButton151);
+			this.GroupBox138.Controls.Add(this.RadioButton152);
+			this.GroupBox138.Controls.Add(this.RadioButton154);
+			this.GroupBox138.Controls.Add(this.RadioButton159);
+			this.GroupBox138.Controls.Add(this.RadioButton153);
+			this.GroupBox138.Controls.Add(this.RadioButton158);
 			this.GroupBox138.Controls.Add(this.Label318);
 			this.GroupBox138.Controls.Add(this.Label320);
 			this.GroupBox138.Controls.Add(this.Button531);
-			this.GroupBox138.Location = new Point(8, 361);
+			this.GroupBox138.Location = new Point(8, 363);
 			this.GroupBox138.Name = "GroupBox138";
-			this.GroupBox138.Size = new Size(217, 51);
+			this.GroupBox138.Size = new Size(640, 195);
 			this.GroupBox138.TabIndex = 7;
 			this.GroupBox138.Text = "GroupBox138";
 			//
@@ -5903,7 +5931,6 @@ namespace DravaVia
 			//GroupBox82
 			//
 			this.GroupBox82.Controls.Add(this.Button270);
-			this.GroupBox82.Controls.Add(this.Button271);
 			this.GroupBox82.Location = new Point(424, 219);
 			this.GroupBox82.Name = "GroupBox82";
 			this.GroupBox82.Size = new Size(227, 51);
@@ -5920,11 +5947,11 @@ namespace DravaVia
 			//
 			//Button271
 			//
-			this.Button271.Location = new Point(147, 20);
+			this.Button271.Location = new Point(8, 90);
 			this.Button271.Name = "Button271";
-			this.Button271.Size = new Size(72, 23);
+			this.Button271.Size = new Size(129, 23);
 			this.Button271.TabIndex = 1;
-			this.Button271.Text = "Button271";
+			this.Button271.Text = "Trier les barres";
 			//
 			//GroupBox83
 			//
@@ -6296,9 +6323,7 @@ namespace DravaVia
 			//
 			//GroupBox140
 			//
-			this.GroupBox140.Controls.Add(this.Button533);
 			this.GroupBox140.Controls.Add(this.Button534);
-			this.GroupBox140.Controls.Add(this.Button535);
 			this.GroupBox140.Controls.Add(this.Button536);
 			this.GroupBox140.Controls.Add(this.Button537);
 			this.GroupBox140.Controls.Add(this.Button538);
@@ -6310,11 +6335,11 @@ namespace DravaVia
 			//
 			//Button533
 			//
-			this.Button533.Location = new Point(8, 20);
+			this.Button533.Location = new Point(543, 512);
 			this.Button533.Name = "Button533";
-			this.Button533.Size = new Size(91, 23);
+			this.Button533.Size = new Size(129, 23);
 			this.Button533.TabIndex = 0;
-			this.Button533.Text = "MacroPotBois";
+			this.Button533.Text = "BARRE par 2 points";
 			//
 			//Button534
 			//
@@ -6326,9 +6351,9 @@ namespace DravaVia
 			//
 			//Button535
 			//
-			this.Button535.Location = new Point(171, 20);
+			this.Button535.Location = new Point(678, 512);
 			this.Button535.Name = "Button535";
-			this.Button535.Size = new Size(123, 23);
+			this.Button535.Size = new Size(150, 23);
 			this.Button535.TabIndex = 2;
 			this.Button535.Text = "BARRE à SUPPRIMER";
 			//
@@ -9935,10 +9960,8 @@ namespace DravaVia
 			//
 			this.GroupBox74.Controls.Add(this.NumericUpDown65);
 			this.GroupBox74.Controls.Add(this.NumericUpDown66);
-			this.GroupBox74.Controls.Add(this.Button249);
 			this.GroupBox74.Controls.Add(this.CheckBox41);
 			this.GroupBox74.Controls.Add(this.Button263);
-			this.GroupBox74.Controls.Add(this.Button264);
 			this.GroupBox74.Location = new Point(8, 460);
 			this.GroupBox74.Name = "GroupBox74";
 			this.GroupBox74.Size = new Size(313, 78);
@@ -9967,7 +9990,7 @@ namespace DravaVia
 			//
 			//Button249
 			//
-			this.Button249.Location = new Point(176, 20);
+			this.Button249.Location = new Point(330, 512);
 			this.Button249.Name = "Button249";
 			this.Button249.Size = new Size(129, 23);
 			this.Button249.TabIndex = 2;
@@ -9994,7 +10017,7 @@ namespace DravaVia
 			//
 			//Button264
 			//
-			this.Button264.Location = new Point(177, 47);
+			this.Button264.Location = new Point(465, 512);
 			this.Button264.Name = "Button264";
 			this.Button264.Size = new Size(72, 23);
 			this.Button264.TabIndex = 5;
@@ -13661,55 +13684,33 @@ namespace DravaVia
 			//
 			//RadioButton142
 			//
-			this.RadioButton142.Location = new Point(8, 20);
+			this.RadioButton142.Location = new Point(8, 48);
 			this.RadioButton142.Name = "RadioButton142";
 			this.RadioButton142.Size = new Size(183, 20);
 			this.RadioButton142.TabIndex = 0;
-			this.RadioButton142.Text = "Haut panne / sur traverse";
+			this.RadioButton142.Text = "Panne trans. Y";
 			//
 			//RadioButton144
 			//
-			this.RadioButton144.Location = new Point(195, 20);
+			this.RadioButton144.Location = new Point(195, 48);
 			this.RadioButton144.Name = "RadioButton144";
 			this.RadioButton144.Size = new Size(139, 20);
 			this.RadioButton144.TabIndex = 1;
-			this.RadioButton144.Text = "Position X à l'EST";
+			this.RadioButton144.Text = "Lisse EST";
 			//
 			//RadioButton143
 			//
-			this.RadioButton143.Location = new Point(338, 20);
+			this.RadioButton143.Location = new Point(338, 48);
 			this.RadioButton143.Name = "RadioButton143";
 			this.RadioButton143.Size = new Size(152, 20);
 			this.RadioButton143.TabIndex = 2;
-			this.RadioButton143.Text = "Position X à l'OUEST";
+			this.RadioButton143.Text = "Lisse OUEST";
 			//
 			//GroupBox127
 			//
-			this.GroupBox127.Controls.Add(this.RadioButton142);
-			this.GroupBox127.Controls.Add(this.RadioButton144);
-			this.GroupBox127.Controls.Add(this.RadioButton143);
-			this.GroupBox127.Controls.Add(this.RadioButton149);
-			this.GroupBox127.Controls.Add(this.RadioButton150);
-			this.GroupBox127.Controls.Add(this.RadioButton151);
-			this.GroupBox127.Controls.Add(this.RadioButton152);
-			this.GroupBox127.Controls.Add(this.RadioButton148);
-			this.GroupBox127.Controls.Add(this.RadioButton147);
-			this.GroupBox127.Controls.Add(this.RadioButton146);
-			this.GroupBox127.Controls.Add(this.RadioButton145);
-			this.GroupBox127.Controls.Add(this.RadioButton154);
-			this.GroupBox127.Controls.Add(this.RadioButton153);
-			this.GroupBox127.Controls.Add(this.RadioButton159);
-			this.GroupBox127.Controls.Add(this.RadioButton158);
 			this.GroupBox127.Controls.Add(this.NumericUpDown71);
 			this.GroupBox127.Controls.Add(this.NumericUpDown72);
 			this.GroupBox127.Controls.Add(this.Label160);
-			this.GroupBox127.Controls.Add(this.RadioButton54);
-			this.GroupBox127.Controls.Add(this.RadioButton55);
-			this.GroupBox127.Controls.Add(this.RadioButton56);
-			this.GroupBox127.Controls.Add(this.RadioButton57);
-			this.GroupBox127.Controls.Add(this.RadioButton60);
-			this.GroupBox127.Controls.Add(this.RadioButton62);
-			this.GroupBox127.Controls.Add(this.RadioButton71);
 			this.GroupBox127.Controls.Add(this.Label153);
 			this.GroupBox127.Controls.Add(this.Label158);
 			this.GroupBox127.Controls.Add(this.Label159);
@@ -13738,67 +13739,67 @@ namespace DravaVia
 			//
 			//RadioButton149
 			//
-			this.RadioButton149.Location = new Point(494, 20);
+			this.RadioButton149.Location = new Point(494, 48);
 			this.RadioButton149.Name = "RadioButton149";
 			this.RadioButton149.Size = new Size(133, 20);
 			this.RadioButton149.TabIndex = 3;
-			this.RadioButton149.Text = "Position Y au SUD";
+			this.RadioButton149.Text = "Porte SUD";
 			//
 			//RadioButton150
 			//
-			this.RadioButton150.Location = new Point(8, 44);
+			this.RadioButton150.Location = new Point(8, 72);
 			this.RadioButton150.Name = "RadioButton150";
 			this.RadioButton150.Size = new Size(139, 20);
 			this.RadioButton150.TabIndex = 4;
-			this.RadioButton150.Text = "Position Y au NORD";
+			this.RadioButton150.Text = "Porte NORD";
 			//
 			//RadioButton151
 			//
-			this.RadioButton151.Location = new Point(151, 44);
+			this.RadioButton151.Location = new Point(151, 72);
 			this.RadioButton151.Name = "RadioButton151";
 			this.RadioButton151.Size = new Size(139, 20);
 			this.RadioButton151.TabIndex = 5;
-			this.RadioButton151.Text = "Position X à l'EST";
+			this.RadioButton151.Text = "Porte EST";
 			//
 			//RadioButton152
 			//
-			this.RadioButton152.Location = new Point(294, 44);
+			this.RadioButton152.Location = new Point(294, 72);
 			this.RadioButton152.Name = "RadioButton152";
 			this.RadioButton152.Size = new Size(152, 20);
 			this.RadioButton152.TabIndex = 6;
-			this.RadioButton152.Text = "Position X à l'OUEST";
+			this.RadioButton152.Text = "Porte OUEST";
 			//
 			//RadioButton148
 			//
-			this.RadioButton148.Location = new Point(450, 44);
+			this.RadioButton148.Location = new Point(450, 72);
 			this.RadioButton148.Name = "RadioButton148";
 			this.RadioButton148.Size = new Size(133, 20);
 			this.RadioButton148.TabIndex = 7;
-			this.RadioButton148.Text = "Position Y au SUD";
+			this.RadioButton148.Text = "Fenêtre SUD";
 			//
 			//RadioButton147
 			//
-			this.RadioButton147.Location = new Point(8, 68);
+			this.RadioButton147.Location = new Point(8, 96);
 			this.RadioButton147.Name = "RadioButton147";
 			this.RadioButton147.Size = new Size(139, 20);
 			this.RadioButton147.TabIndex = 8;
-			this.RadioButton147.Text = "Position Y au NORD";
+			this.RadioButton147.Text = "Fenêtre NORD";
 			//
 			//RadioButton146
 			//
-			this.RadioButton146.Location = new Point(151, 68);
+			this.RadioButton146.Location = new Point(151, 96);
 			this.RadioButton146.Name = "RadioButton146";
 			this.RadioButton146.Size = new Size(139, 20);
 			this.RadioButton146.TabIndex = 9;
-			this.RadioButton146.Text = "Position X à l'EST";
+			this.RadioButton146.Text = "Fenêtre EST";
 			//
 			//RadioButton145
 			//
-			this.RadioButton145.Location = new Point(294, 68);
+			this.RadioButton145.Location = new Point(294, 96);
 			this.RadioButton145.Name = "RadioButton145";
 			this.RadioButton145.Size = new Size(152, 20);
 			this.RadioButton145.TabIndex = 10;
-			this.RadioButton145.Text = "Position X à l'OUEST";
+			this.RadioButton145.Text = "Fenêtre OUEST";
 			//
 			//RadioButton53
 			//
@@ -13818,19 +13819,19 @@ namespace DravaVia
 			//
 			//RadioButton154
 			//
-			this.RadioButton154.Location = new Point(450, 68);
+			this.RadioButton154.Location = new Point(450, 96);
 			this.RadioButton154.Name = "RadioButton154";
 			this.RadioButton154.Size = new Size(89, 20);
 			this.RadioButton154.TabIndex = 11;
-			this.RadioButton154.Text = "Position Y";
+			this.RadioButton154.Text = "Portique stab. X";
 			//
 			//RadioButton153
 			//
-			this.RadioButton153.Location = new Point(543, 68);
+			this.RadioButton153.Location = new Point(543, 96);
 			this.RadioButton153.Name = "RadioButton153";
 			this.RadioButton153.Size = new Size(89, 20);
 			this.RadioButton153.TabIndex = 12;
-			this.RadioButton153.Text = "Position Y";
+			this.RadioButton153.Text = "Croix V X";
 			//
 			//Label319
 			//
@@ -13935,19 +13936,19 @@ namespace DravaVia
 			//
 			//RadioButton159
 			//
-			this.RadioButton159.Location = new Point(8, 92);
+			this.RadioButton159.Location = new Point(8, 120);
 			this.RadioButton159.Name = "RadioButton159";
 			this.RadioButton159.Size = new Size(89, 20);
 			this.RadioButton159.TabIndex = 13;
-			this.RadioButton159.Text = "Position X";
+			this.RadioButton159.Text = "Portique stab. Y";
 			//
 			//RadioButton158
 			//
-			this.RadioButton158.Location = new Point(101, 92);
+			this.RadioButton158.Location = new Point(101, 120);
 			this.RadioButton158.Name = "RadioButton158";
 			this.RadioButton158.Size = new Size(89, 20);
 			this.RadioButton158.TabIndex = 14;
-			this.RadioButton158.Text = "Position X";
+			this.RadioButton158.Text = "Croix V Y";
 			//
 			//Button468
 			//
@@ -14901,6 +14902,7 @@ namespace DravaVia
 			//Panel36
 			//
 			this.Panel36.Controls.Add(this.GroupBox127);
+			this.Panel36.Controls.Add(this.GroupBox138);
 			this.Panel36.Controls.Add(this.GroupBox77);
 			this.Panel36.Controls.Add(this.TextBox14);
 			this.Panel36.Controls.Add(this.GroupBox78);
@@ -14913,7 +14915,7 @@ namespace DravaVia
 			this.Panel36.BorderStyle = BorderStyle.FixedSingle;
 			this.Panel36.Location = new Point(104, 64);
 			this.Panel36.Name = "Panel36";
-			this.Panel36.Size = new Size(693, 365);
+			this.Panel36.Size = new Size(693, 566);
 			this.Panel36.TabIndex = 112;
 			this.Panel36.Visible = false;
 			//
@@ -15109,11 +15111,11 @@ namespace DravaVia
 			//
 			//RadioButton54
 			//
-			this.RadioButton54.Location = new Point(8, 116);
+			this.RadioButton54.Location = new Point(8, 144);
 			this.RadioButton54.Name = "RadioButton54";
 			this.RadioButton54.Size = new Size(183, 20);
 			this.RadioButton54.TabIndex = 18;
-			this.RadioButton54.Text = "Haut panne / sur traverse";
+			this.RadioButton54.Text = "Panne long. X";
 			//
 			//Button55
 			//
@@ -15127,11 +15129,11 @@ namespace DravaVia
 			//
 			//RadioButton55
 			//
-			this.RadioButton55.Location = new Point(195, 116);
+			this.RadioButton55.Location = new Point(195, 144);
 			this.RadioButton55.Name = "RadioButton55";
 			this.RadioButton55.Size = new Size(133, 20);
 			this.RadioButton55.TabIndex = 19;
-			this.RadioButton55.Text = "Position Y au SUD";
+			this.RadioButton55.Text = "Lisse SUD";
 			//
 			//Button56
 			//
@@ -15145,11 +15147,11 @@ namespace DravaVia
 			//
 			//RadioButton56
 			//
-			this.RadioButton56.Location = new Point(332, 116);
+			this.RadioButton56.Location = new Point(332, 144);
 			this.RadioButton56.Name = "RadioButton56";
 			this.RadioButton56.Size = new Size(139, 20);
 			this.RadioButton56.TabIndex = 20;
-			this.RadioButton56.Text = "Position Y au NORD";
+			this.RadioButton56.Text = "Lisse NORD";
 			//
 			//Button57
 			//
@@ -15163,11 +15165,11 @@ namespace DravaVia
 			//
 			//RadioButton57
 			//
-			this.RadioButton57.Location = new Point(475, 116);
+			this.RadioButton57.Location = new Point(475, 144);
 			this.RadioButton57.Name = "RadioButton57";
 			this.RadioButton57.Size = new Size(139, 20);
 			this.RadioButton57.TabIndex = 21;
-			this.RadioButton57.Text = "Extérieur Y au SUD";
+			this.RadioButton57.Text = "Montant SUD";
 			//
 			//Button58
 			//
@@ -15197,11 +15199,11 @@ namespace DravaVia
 			//
 			//RadioButton60
 			//
-			this.RadioButton60.Location = new Point(8, 140);
+			this.RadioButton60.Location = new Point(8, 168);
 			this.RadioButton60.Name = "RadioButton60";
 			this.RadioButton60.Size = new Size(145, 20);
 			this.RadioButton60.TabIndex = 22;
-			this.RadioButton60.Text = "Extérieur Y au NORD";
+			this.RadioButton60.Text = "Montant NORD";
 			//
 			//Button61
 			//
@@ -15223,11 +15225,11 @@ namespace DravaVia
 			//
 			//RadioButton62
 			//
-			this.RadioButton62.Location = new Point(157, 140);
+			this.RadioButton62.Location = new Point(157, 168);
 			this.RadioButton62.Name = "RadioButton62";
 			this.RadioButton62.Size = new Size(158, 20);
 			this.RadioButton62.TabIndex = 23;
-			this.RadioButton62.Text = "Extérieur X à l'OUEST";
+			this.RadioButton62.Text = "Montant OUEST";
 			//
 			//Button63
 			//
@@ -15294,11 +15296,11 @@ namespace DravaVia
 			//
 			//RadioButton71
 			//
-			this.RadioButton71.Location = new Point(319, 140);
+			this.RadioButton71.Location = new Point(319, 168);
 			this.RadioButton71.Name = "RadioButton71";
 			this.RadioButton71.Size = new Size(145, 20);
 			this.RadioButton71.TabIndex = 24;
-			this.RadioButton71.Text = "Extérieur X à l'EST";
+			this.RadioButton71.Text = "Montant EST";
 			//
 			//Button72
 			//

@@ -316,6 +316,7 @@ namespace DravaVia
 						Nepu = n;
 						Qpex = n;
 						LireBarre();
+						Panel20.Visible = true;
 					}
 					if (TypModif == "MODIBA1")
 					{
