@@ -4655,7 +4655,7 @@ namespace DravaVia
 			this.RadioButton1.Name = "RadioButton1";
 			this.RadioButton1.Size = new Size(55, 20);
 			this.RadioButton1.TabIndex = 17;
-			this.RadioButton1.Text = "PointsVus 1";
+			this.RadioButton1.Text = "Points";
 			this.RadioButton1.CheckedChanged += this.RadioButton1_CheckedChanged;
 			//
 			//RadioButton10
@@ -4665,7 +4665,7 @@ namespace DravaVia
 			this.RadioButton10.Name = "RadioButton10";
 			this.RadioButton10.Size = new Size(55, 20);
 			this.RadioButton10.TabIndex = 18;
-			this.RadioButton10.Text = "Cote3dVu 1";
+			this.RadioButton10.Text = "Cotes 3D";
 			this.RadioButton10.CheckedChanged += this.RadioButton10_CheckedChanged;
 			//
 			//RadioButton11
@@ -4675,7 +4675,7 @@ namespace DravaVia
 			this.RadioButton11.Name = "RadioButton11";
 			this.RadioButton11.Size = new Size(55, 20);
 			this.RadioButton11.TabIndex = 19;
-			this.RadioButton11.Text = "Edge2 0";
+			this.RadioButton11.Text = "3D plein";
 			this.RadioButton11.CheckedChanged += this.RadioButton11_CheckedChanged;
 			//
 			//RadioButton14
@@ -4685,7 +4685,7 @@ namespace DravaVia
 			this.RadioButton14.Name = "RadioButton14";
 			this.RadioButton14.Size = new Size(55, 20);
 			this.RadioButton14.TabIndex = 20;
-			this.RadioButton14.Text = "Edge1 0";
+			this.RadioButton14.Text = "2D plein";
 			this.RadioButton14.CheckedChanged += this.RadioButton14_CheckedChanged;
 			//
 			//TextBox3
@@ -4868,7 +4868,7 @@ namespace DravaVia
 			this.GroupBox37.Name = "GroupBox37";
 			this.GroupBox37.Size = new Size(252, 48);
 			this.GroupBox37.TabIndex = 2;
-			this.GroupBox37.Text = "GroupBox37";
+			this.GroupBox37.Text = "Profil du catalogue";
 			this.GroupBox37.Visible = false;
 			//
 			//NumericUpDown2
@@ -5043,7 +5043,7 @@ namespace DravaVia
 			this.GroupBox40.Name = "GroupBox40";
 			this.GroupBox40.Size = new Size(657, 155);
 			this.GroupBox40.TabIndex = 5;
-			this.GroupBox40.Text = "GroupBox40";
+			this.GroupBox40.Text = "Barre";
 			//
 			//Button150
 			//
@@ -5067,7 +5067,7 @@ namespace DravaVia
 			this.RadioButton31.Name = "RadioButton31";
 			this.RadioButton31.Size = new Size(107, 20);
 			this.RadioButton31.TabIndex = 2;
-			this.RadioButton31.Text = "RadioButton31";
+			this.RadioButton31.Text = "Orange";
 			this.RadioButton31.Checked = true;
 			//
 			//RadioButton32
@@ -5076,7 +5076,7 @@ namespace DravaVia
 			this.RadioButton32.Name = "RadioButton32";
 			this.RadioButton32.Size = new Size(107, 20);
 			this.RadioButton32.TabIndex = 3;
-			this.RadioButton32.Text = "RadioButton32";
+			this.RadioButton32.Text = "Vert";
 			//
 			//RadioButton33
 			//
@@ -5084,7 +5084,7 @@ namespace DravaVia
 			this.RadioButton33.Name = "RadioButton33";
 			this.RadioButton33.Size = new Size(107, 20);
 			this.RadioButton33.TabIndex = 4;
-			this.RadioButton33.Text = "RadioButton33";
+			this.RadioButton33.Text = "Cyan";
 			//
 			//RadioButton34
 			//
@@ -5092,7 +5092,7 @@ namespace DravaVia
 			this.RadioButton34.Name = "RadioButton34";
 			this.RadioButton34.Size = new Size(107, 20);
 			this.RadioButton34.TabIndex = 5;
-			this.RadioButton34.Text = "RadioButton34";
+			this.RadioButton34.Text = "Gris";
 			//
 			//RadioButton35
 			//
@@ -5100,7 +5100,7 @@ namespace DravaVia
 			this.RadioButton35.Name = "RadioButton35";
 			this.RadioButton35.Size = new Size(107, 20);
 			this.RadioButton35.TabIndex = 6;
-			this.RadioButton35.Text = "RadioButton35";
+			this.RadioButton35.Text = "Jaune";
 			//
 			//RadioButton36
 			//
@@ -5108,7 +5108,7 @@ namespace DravaVia
 			this.RadioButton36.Name = "RadioButton36";
 			this.RadioButton36.Size = new Size(107, 20);
 			this.RadioButton36.TabIndex = 7;
-			this.RadioButton36.Text = "RadioButton36";
+			this.RadioButton36.Text = "Rouge";
 			//
 			//PictureBox19
 			//
@@ -5215,7 +5215,7 @@ namespace DravaVia
 			this.GroupBox43.Name = "GroupBox43";
 			this.GroupBox43.Size = new Size(327, 48);
 			this.GroupBox43.TabIndex = 6;
-			this.GroupBox43.Text = "GroupBox43";
+			this.GroupBox43.Text = "Affichage des barres";
 			//
 			//RadioButton41
 			//
@@ -5223,7 +5223,7 @@ namespace DravaVia
 			this.RadioButton41.Name = "RadioButton41";
 			this.RadioButton41.Size = new Size(101, 20);
 			this.RadioButton41.TabIndex = 0;
-			this.RadioButton41.Text = "PexFilaire 1";
+			this.RadioButton41.Text = "Filaire";
 			//
 			//RadioButton42
 			//
@@ -5231,7 +5231,7 @@ namespace DravaVia
 			this.RadioButton42.Name = "RadioButton42";
 			this.RadioButton42.Size = new Size(101, 20);
 			this.RadioButton42.TabIndex = 1;
-			this.RadioButton42.Text = "PexFilaire 2";
+			this.RadioButton42.Text = "Volume";
 			//
 			//Panel21
 			//
@@ -5810,7 +5810,7 @@ namespace DravaVia
 			this.Button265.Name = "Button265";
 			this.Button265.Size = new Size(72, 23);
 			this.Button265.TabIndex = 6;
-			this.Button265.Text = "Button265";
+			this.Button265.Text = "Découpes";
 			//
 			//GroupBox81
 			//
@@ -5826,7 +5826,7 @@ namespace DravaVia
 			this.GroupBox81.Name = "GroupBox81";
 			this.GroupBox81.Size = new Size(336, 128);
 			this.GroupBox81.TabIndex = 7;
-			this.GroupBox81.Text = "GroupBox81";
+			this.GroupBox81.Text = "Découpe";
 			//
 			//Button267
 			//
@@ -5834,7 +5834,7 @@ namespace DravaVia
 			this.Button267.Name = "Button267";
 			this.Button267.Size = new Size(72, 23);
 			this.Button267.TabIndex = 0;
-			this.Button267.Text = "Button267";
+			this.Button267.Text = "MODIFIER";
 			//
 			//Button268
 			//
@@ -5842,7 +5842,7 @@ namespace DravaVia
 			this.Button268.Name = "Button268";
 			this.Button268.Size = new Size(72, 23);
 			this.Button268.TabIndex = 1;
-			this.Button268.Text = "Button268";
+			this.Button268.Text = "Nouvelle barre";
 			//
 			//Button266
 			//
@@ -5935,7 +5935,7 @@ namespace DravaVia
 			this.GroupBox82.Name = "GroupBox82";
 			this.GroupBox82.Size = new Size(227, 51);
 			this.GroupBox82.TabIndex = 8;
-			this.GroupBox82.Text = "GroupBox82";
+			this.GroupBox82.Text = "Test";
 			//
 			//Button270
 			//
@@ -5964,7 +5964,7 @@ namespace DravaVia
 			this.GroupBox83.Name = "GroupBox83";
 			this.GroupBox83.Size = new Size(309, 72);
 			this.GroupBox83.TabIndex = 0;
-			this.GroupBox83.Text = "GroupBox83";
+			this.GroupBox83.Text = "Repères des barres";
 			//
 			//RadioButton78
 			//
@@ -5972,7 +5972,7 @@ namespace DravaVia
 			this.RadioButton78.Name = "RadioButton78";
 			this.RadioButton78.Size = new Size(95, 20);
 			this.RadioButton78.TabIndex = 0;
-			this.RadioButton78.Text = "AffiRepBa 0";
+			this.RadioButton78.Text = "Aucun";
 			//
 			//RadioButton79
 			//
@@ -5980,7 +5980,7 @@ namespace DravaVia
 			this.RadioButton79.Name = "RadioButton79";
 			this.RadioButton79.Size = new Size(95, 20);
 			this.RadioButton79.TabIndex = 1;
-			this.RadioButton79.Text = "AffiRepBa 1";
+			this.RadioButton79.Text = "N° barre";
 			//
 			//RadioButton91
 			//
@@ -5988,7 +5988,7 @@ namespace DravaVia
 			this.RadioButton91.Name = "RadioButton91";
 			this.RadioButton91.Size = new Size(95, 20);
 			this.RadioButton91.TabIndex = 2;
-			this.RadioButton91.Text = "AffiRepBa 2";
+			this.RadioButton91.Text = "Profil";
 			//
 			//RadioButton92
 			//
@@ -5996,7 +5996,7 @@ namespace DravaVia
 			this.RadioButton92.Name = "RadioButton92";
 			this.RadioButton92.Size = new Size(95, 20);
 			this.RadioButton92.TabIndex = 3;
-			this.RadioButton92.Text = "AffiRepBa 3";
+			this.RadioButton92.Text = "Repère";
 			//
 			//RadioButton93
 			//
@@ -6004,7 +6004,7 @@ namespace DravaVia
 			this.RadioButton93.Name = "RadioButton93";
 			this.RadioButton93.Size = new Size(95, 20);
 			this.RadioButton93.TabIndex = 4;
-			this.RadioButton93.Text = "AffiRepBa 4";
+			this.RadioButton93.Text = "(pas fait)";
 			//
 			//GroupBox84
 			//
@@ -6331,7 +6331,7 @@ namespace DravaVia
 			this.GroupBox140.Name = "GroupBox140";
 			this.GroupBox140.Size = new Size(302, 78);
 			this.GroupBox140.TabIndex = 10;
-			this.GroupBox140.Text = "GroupBox140";
+			this.GroupBox140.Text = "Modélisation";
 			//
 			//Button533
 			//
@@ -7761,7 +7761,7 @@ namespace DravaVia
 			this.RadioButton58.Name = "RadioButton58";
 			this.RadioButton58.Size = new Size(101, 20);
 			this.RadioButton58.TabIndex = 2;
-			this.RadioButton58.Text = "PexFilaire 0";
+			this.RadioButton58.Text = "Cachées";
 			//
 			//RadioButton61
 			//
@@ -7770,7 +7770,7 @@ namespace DravaVia
 			this.RadioButton61.Name = "RadioButton61";
 			this.RadioButton61.Size = new Size(55, 20);
 			this.RadioButton61.TabIndex = 46;
-			this.RadioButton61.Text = "PointsVus 0";
+			this.RadioButton61.Text = "Rien";
 			//
 			//Button129
 			//
@@ -8523,7 +8523,7 @@ namespace DravaVia
 			this.RadioButton26.Name = "RadioButton26";
 			this.RadioButton26.Size = new Size(107, 20);
 			this.RadioButton26.TabIndex = 8;
-			this.RadioButton26.Text = "RadioButton26";
+			this.RadioButton26.Text = "-90°";
 			//
 			//RadioButton27
 			//
@@ -8531,7 +8531,7 @@ namespace DravaVia
 			this.RadioButton27.Name = "RadioButton27";
 			this.RadioButton27.Size = new Size(107, 20);
 			this.RadioButton27.TabIndex = 9;
-			this.RadioButton27.Text = "RadioButton27";
+			this.RadioButton27.Text = "+90°";
 			//
 			//RadioButton28
 			//
@@ -8539,7 +8539,7 @@ namespace DravaVia
 			this.RadioButton28.Name = "RadioButton28";
 			this.RadioButton28.Size = new Size(107, 20);
 			this.RadioButton28.TabIndex = 10;
-			this.RadioButton28.Text = "RadioButton28";
+			this.RadioButton28.Text = "0°";
 			//
 			//NumericUpDown27
 			//
@@ -8585,7 +8585,7 @@ namespace DravaVia
 			this.CheckBox15.Name = "CheckBox15";
 			this.CheckBox15.Size = new Size(89, 20);
 			this.CheckBox15.TabIndex = 15;
-			this.CheckBox15.Text = "CheckBox15";
+			this.CheckBox15.Text = "Symétrie Z";
 			//
 			//CheckBox12
 			//
@@ -8601,7 +8601,7 @@ namespace DravaVia
 			this.CheckBox13.Name = "CheckBox13";
 			this.CheckBox13.Size = new Size(89, 20);
 			this.CheckBox13.TabIndex = 17;
-			this.CheckBox13.Text = "CheckBox13";
+			this.CheckBox13.Text = "Symétrie Y";
 			//
 			//CheckBox6
 			//
@@ -8617,7 +8617,7 @@ namespace DravaVia
 			this.CheckBox11.Name = "CheckBox11";
 			this.CheckBox11.Size = new Size(89, 20);
 			this.CheckBox11.TabIndex = 19;
-			this.CheckBox11.Text = "CheckBox11";
+			this.CheckBox11.Text = "Symétrie X";
 			//
 			//NumericUpDown30
 			//
@@ -8693,7 +8693,7 @@ namespace DravaVia
 			this.Button237.Name = "Button237";
 			this.Button237.Size = new Size(72, 23);
 			this.Button237.TabIndex = 0;
-			this.Button237.Text = "Button237";
+			this.Button237.Text = "Terminer";
 			//
 			//Button238
 			//
@@ -8701,7 +8701,7 @@ namespace DravaVia
 			this.Button238.Name = "Button238";
 			this.Button238.Size = new Size(72, 23);
 			this.Button238.TabIndex = 1;
-			this.Button238.Text = "Button238";
+			this.Button238.Text = "Déplacer";
 			//
 			//RadioButton67
 			//
@@ -8709,7 +8709,7 @@ namespace DravaVia
 			this.RadioButton67.Name = "RadioButton67";
 			this.RadioButton67.Size = new Size(107, 20);
 			this.RadioButton67.TabIndex = 2;
-			this.RadioButton67.Text = "RadioButton67";
+			this.RadioButton67.Text = "Plan";
 			//
 			//NumericUpDown56
 			//
@@ -8735,7 +8735,7 @@ namespace DravaVia
 			this.GroupBox61.Name = "GroupBox61";
 			this.GroupBox61.Size = new Size(327, 120);
 			this.GroupBox61.TabIndex = 4;
-			this.GroupBox61.Text = "GroupBox61";
+			this.GroupBox61.Text = "Déplacement X Y Z";
 			//
 			//NumericUpDown57
 			//
@@ -10012,7 +10012,7 @@ namespace DravaVia
 			this.Button263.Name = "Button263";
 			this.Button263.Size = new Size(72, 23);
 			this.Button263.TabIndex = 4;
-			this.Button263.Text = "Button263";
+			this.Button263.Text = "Nouvelle barre";
 			this.Button263.Click += this.Button263_Click;
 			//
 			//Button264
@@ -10021,7 +10021,7 @@ namespace DravaVia
 			this.Button264.Name = "Button264";
 			this.Button264.Size = new Size(72, 23);
 			this.Button264.TabIndex = 5;
-			this.Button264.Text = "Button264";
+			this.Button264.Text = "MODIFIER";
 			this.Button264.Click += this.Button264_Click;
 			//
 			//Button361
@@ -12460,8 +12460,8 @@ namespace DravaVia
 			this.Panel33.Controls.Add(this.Button234);
 			this.Panel33.Controls.Add(this.RadioButton66);
 			this.Panel33.Controls.Add(this.Label130);
-			this.Panel33.Controls.Add(this.Button235);
-			this.Panel33.Controls.Add(this.Button236);
+			this.Panel34.Controls.Add(this.Button235);
+			this.Panel34.Controls.Add(this.Button236);
 			this.Panel33.Controls.Add(this.GroupBox58);
 			this.Panel33.Controls.Add(this.GroupBox60);
 			this.Panel33.Controls.Add(this.GroupBox62);
@@ -12576,23 +12576,23 @@ namespace DravaVia
 			//
 			//Button235
 			//
-			this.Button235.Location = new Point(260, 32);
+			this.Button235.Location = new Point(8, 40);
 			this.Button235.Name = "Button235";
 			this.Button235.Size = new Size(72, 23);
 			this.Button235.TabIndex = 12;
-			this.Button235.Text = "Button235";
+			this.Button235.Text = "Lire le DXF";
 			//
 			//Button236
 			//
-			this.Button236.Location = new Point(336, 32);
+			this.Button236.Location = new Point(84, 40);
 			this.Button236.Name = "Button236";
 			this.Button236.Size = new Size(72, 23);
 			this.Button236.TabIndex = 13;
-			this.Button236.Text = "Button236";
+			this.Button236.Text = "Abandon";
 			//
 			//GroupBox58
 			//
-			this.GroupBox58.Controls.Add(this.RadioButton68);
+			this.Panel34.Controls.Add(this.RadioButton68);
 			this.GroupBox58.Location = new Point(412, 32);
 			this.GroupBox58.Name = "GroupBox58";
 			this.GroupBox58.Size = new Size(123, 48);
@@ -12601,11 +12601,11 @@ namespace DravaVia
 			//
 			//RadioButton68
 			//
-			this.RadioButton68.Location = new Point(8, 20);
+			this.RadioButton68.Location = new Point(160, 36);
 			this.RadioButton68.Name = "RadioButton68";
 			this.RadioButton68.Size = new Size(107, 20);
 			this.RadioButton68.TabIndex = 0;
-			this.RadioButton68.Text = "RadioButton68";
+			this.RadioButton68.Text = "Élévation";
 			//
 			//GroupBox60
 			//
@@ -13106,7 +13106,7 @@ namespace DravaVia
 			this.RadioButton23.Name = "RadioButton23";
 			this.RadioButton23.Size = new Size(82, 20);
 			this.RadioButton23.TabIndex = 7;
-			this.RadioButton23.Text = "Degrade 1";
+			this.RadioButton23.Text = "Dégradé";
 			//
 			//Label39
 			//
@@ -14029,7 +14029,7 @@ namespace DravaVia
 			this.RadioButton2.Name = "RadioButton2";
 			this.RadioButton2.Size = new Size(55, 20);
 			this.RadioButton2.TabIndex = 83;
-			this.RadioButton2.Text = "PointsVus 0";
+			this.RadioButton2.Text = "Lignes";
 			//
 			//Button3
 			//
@@ -14251,7 +14251,7 @@ namespace DravaVia
 			this.RadioButton9.Name = "RadioButton9";
 			this.RadioButton9.Size = new Size(89, 20);
 			this.RadioButton9.TabIndex = 8;
-			this.RadioButton9.Text = "Cote3dVu 0";
+			this.RadioButton9.Text = "Sans cotes 3D";
 			//
 			//GroupBox10
 			//
@@ -14338,7 +14338,7 @@ namespace DravaVia
 			this.RadioButton12.Name = "RadioButton12";
 			this.RadioButton12.Size = new Size(70, 20);
 			this.RadioButton12.TabIndex = 9;
-			this.RadioButton12.Text = "Edge2 1";
+			this.RadioButton12.Text = "3D contour";
 			//
 			//Button13
 			//
@@ -14365,7 +14365,7 @@ namespace DravaVia
 			this.RadioButton13.Name = "RadioButton13";
 			this.RadioButton13.Size = new Size(70, 20);
 			this.RadioButton13.TabIndex = 10;
-			this.RadioButton13.Text = "Edge1 1";
+			this.RadioButton13.Text = "2D contour";
 			//
 			//Button14
 			//
@@ -14466,7 +14466,7 @@ namespace DravaVia
 			this.RadioButton17.Name = "RadioButton17";
 			this.RadioButton17.Size = new Size(126, 20);
 			this.RadioButton17.TabIndex = 11;
-			this.RadioButton17.Text = "CotaVue3Dpasvu 0";
+			this.RadioButton17.Text = "Cotes en 3D";
 			//
 			//Button18
 			//
@@ -14493,7 +14493,7 @@ namespace DravaVia
 			this.RadioButton18.Name = "RadioButton18";
 			this.RadioButton18.Size = new Size(126, 20);
 			this.RadioButton18.TabIndex = 12;
-			this.RadioButton18.Text = "CotaVue3Dpasvu 1";
+			this.RadioButton18.Text = "Pas de cotes en 3D";
 			//
 			//Button19
 			//
@@ -14626,7 +14626,7 @@ namespace DravaVia
 			this.RadioButton22.Name = "RadioButton22";
 			this.RadioButton22.Size = new Size(82, 20);
 			this.RadioButton22.TabIndex = 13;
-			this.RadioButton22.Text = "Degrade 0";
+			this.RadioButton22.Text = "Sans dégradé";
 			this.RadioButton22.CheckedChanged += this.RadioButton22_CheckedChanged;
 			//
 			//Button23
@@ -15317,7 +15317,7 @@ namespace DravaVia
 			this.RadioButton72.Name = "RadioButton72";
 			this.RadioButton72.Size = new Size(95, 20);
 			this.RadioButton72.TabIndex = 15;
-			this.RadioButton72.Text = "PasPointi 1";
+			this.RadioButton72.Text = "Sans pointillés";
 			//
 			//RadioButton73
 			//
@@ -15325,7 +15325,7 @@ namespace DravaVia
 			this.RadioButton73.Name = "RadioButton73";
 			this.RadioButton73.Size = new Size(95, 20);
 			this.RadioButton73.TabIndex = 16;
-			this.RadioButton73.Text = "PasPointi 0";
+			this.RadioButton73.Text = "Pointillés";
 			//
 			//Button74
 			//
@@ -15615,7 +15615,7 @@ namespace DravaVia
 			this.Button108.Name = "Button108";
 			this.Button108.Size = new Size(72, 23);
 			this.Button108.TabIndex = 4;
-			this.Button108.Text = "Button108";
+			this.Button108.Text = "Modifier trait";
 			this.Button108.Click += this.Button108_Click;
 			//
 			//Button109
@@ -15720,7 +15720,7 @@ namespace DravaVia
 			this.Button251.Name = "Button251";
 			this.Button251.Size = new Size(72, 23);
 			this.Button251.TabIndex = 21;
-			this.Button251.Text = "Button251";
+			this.Button251.Text = "Aperçu liste";
 			this.Button251.Click += this.Button251_Click;
 			//
 			//Button252
@@ -16129,7 +16129,7 @@ namespace DravaVia
 			//
 			//MenuItem93
 			//
-			this.MenuItem93.Text = "Manuel (93)";
+			this.MenuItem93.Text = "Déversement Eurocode 3";
 			//
 			//MenuItem70
 			//

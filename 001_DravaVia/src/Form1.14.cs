@@ -125,7 +125,7 @@ namespace DravaVia
                     i = lenw - 1;
                     while (i >= 0)
                     {
-                        if (Operators.CompareString(Conversions.ToString(cheminbloc[i]), "\\", false) == 0)
+                        if (Operators.CompareString(Conversions.ToString(cheminbloc[i]), "\\", false) == 0 || cheminbloc[i] == '/')
                         {
                             // BlocNu is the file name after the last backslash, and BlocNunu drops
                             // its last 4 characters, the ".dv3" extension. If the path has no

@@ -98,7 +98,7 @@ public partial class  Form1: System.Windows.Forms.Form{
 				// Scans backwards for the last backslash, so AffaireNu is the bare file name and
 				// AffaireNunu drops its four-character ".dv3" suffix.
 				for (i = lenw - 1; i >= 0; i += -1) {
-					if (String.Compare( Convert.ToString( chemin[i]), "\\", false) == 0) {
+					if (String.Compare( Convert.ToString( chemin[i]), "\\", false) == 0 || chemin[i] == '/') {
 						AffaireNu = chemin.Remove(0, i + 1);
 						AffaireNunu = AffaireNu.Remove( ( AffaireNu.Length) - 4, 4);
 						break;

@@ -27,7 +27,7 @@ namespace DravaVia
                 // no backslash, both keep their old values.
                 for (this.i = this.lenw - 1; this.i >= 0; this.i += -1)
                 {
-                    if (string.Compare(this.chemin[this.i].ToString(), "\\", false) == 0)
+                    if (string.Compare(this.chemin[this.i].ToString(), "\\", false) == 0 || this.chemin[this.i] == '/')
                     {
                         this.AffaireNu = this.chemin.Remove(0, this.i + 1);
                         this.AffaireNunu = this.AffaireNu.Remove(this.AffaireNu.Length - 4, 4);

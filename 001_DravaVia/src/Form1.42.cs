@@ -679,7 +679,7 @@ namespace DravaVia
             for (i = lenw - 1; i >= 0; i += -1)
             {
 
-                if ((Operators.CompareString(Conversions.ToString(chaine[i]), "\\", false) == 0))
+                if ((Operators.CompareString(Conversions.ToString(chaine[i]), "\\", false) == 0) || chaine[i] == '/')
                 {
                     NomNu = chaine.Remove(0, i + 1);
                     break;
