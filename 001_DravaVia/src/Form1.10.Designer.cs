@@ -1896,7 +1896,7 @@ namespace DravaVia
 			this.Label226.Name = "Label226";
 			this.Label226.Size = new Size(54, 16);
 			this.Label226.TabIndex = 5;
-			this.Label226.Text = "Label226";
+			this.Label226.Text = "Echelle";
 			//
 			//NumericUpDown94
 			//
@@ -1944,7 +1944,7 @@ namespace DravaVia
 			this.Button306.Name = "Button306";
 			this.Button306.Size = new Size(72, 23);
 			this.Button306.TabIndex = 7;
-			this.Button306.Text = "Button306";
+			this.Button306.Text = "Numéros";
 			//
 			//Label229
 			//
@@ -2038,7 +2038,7 @@ namespace DravaVia
 			//
 			this.RichTextBox3.Location = new Point(8, 20);
 			this.RichTextBox3.Name = "RichTextBox3";
-			this.RichTextBox3.Size = new Size(300, 150);
+			this.RichTextBox3.Size = new Size(224, 110);
 			this.RichTextBox3.TabIndex = 0;
 			//
 			//GroupBox96
@@ -2055,16 +2055,16 @@ namespace DravaVia
 			this.GroupBox96.Controls.Add(this.Button323);
 			this.GroupBox96.Controls.Add(this.Button324);
 			this.GroupBox96.Controls.Add(this.Label304);
-			this.GroupBox96.Location = new Point(214, 8);
+			this.GroupBox96.Location = new Point(4, 140);
 			this.GroupBox96.Name = "GroupBox96";
-			this.GroupBox96.Size = new Size(316, 303);
+			this.GroupBox96.Size = new Size(240, 300);
 			this.GroupBox96.TabIndex = 3;
 			this.GroupBox96.Text = "GroupBox96";
 			this.GroupBox96.Visible = false;
 			//
 			//Label168
 			//
-			this.Label168.Location = new Point(8, 174);
+			this.Label168.Location = new Point(8, 134);
 			this.Label168.Name = "Label168";
 			this.Label168.Size = new Size(54, 16);
 			this.Label168.TabIndex = 1;
@@ -2073,7 +2073,7 @@ namespace DravaVia
 			//NumericUpDown95
 			//
 			this.NumericUpDown95.DecimalPlaces = 2;
-			this.NumericUpDown95.Location = new Point(66, 174);
+			this.NumericUpDown95.Location = new Point(66, 134);
 			this.NumericUpDown95.Maximum = 1000000000;
 			this.NumericUpDown95.Minimum = -1000000000;
 			this.NumericUpDown95.Name = "NumericUpDown95";
@@ -2083,7 +2083,7 @@ namespace DravaVia
 			//NumericUpDown96
 			//
 			this.NumericUpDown96.DecimalPlaces = 2;
-			this.NumericUpDown96.Location = new Point(150, 174);
+			this.NumericUpDown96.Location = new Point(150, 134);
 			this.NumericUpDown96.Maximum = 1000000000;
 			this.NumericUpDown96.Minimum = -1000000000;
 			this.NumericUpDown96.Name = "NumericUpDown96";
@@ -2092,7 +2092,7 @@ namespace DravaVia
 			//
 			//Label170
 			//
-			this.Label170.Location = new Point(234, 174);
+			this.Label170.Location = new Point(8, 158);
 			this.Label170.Name = "Label170";
 			this.Label170.Size = new Size(54, 16);
 			this.Label170.TabIndex = 4;
@@ -2100,15 +2100,15 @@ namespace DravaVia
 			//
 			//Button318
 			//
-			this.Button318.Location = new Point(8, 198);
+			this.Button318.Location = new Point(8, 178);
 			this.Button318.Name = "Button318";
 			this.Button318.Size = new Size(148, 23);
 			this.Button318.TabIndex = 5;
-			this.Button318.Text = ", MsgBoxStyle.OkOnly,";
+			this.Button318.Text = "Combinaison suivante";
 			//
 			//Button320
 			//
-			this.Button320.Location = new Point(160, 198);
+			this.Button320.Location = new Point(160, 178);
 			this.Button320.Name = "Button320";
 			this.Button320.Size = new Size(64, 23);
 			this.Button320.TabIndex = 6;
@@ -2116,14 +2116,14 @@ namespace DravaVia
 			//
 			//Label230
 			//
-			this.Label230.Location = new Point(8, 225);
+			this.Label230.Location = new Point(8, 205);
 			this.Label230.Name = "Label230";
 			this.Label230.Size = new Size(160, 16);
 			this.Label230.TabIndex = 7;
 			//
 			//Button321
 			//
-			this.Button321.Location = new Point(172, 225);
+			this.Button321.Location = new Point(8, 225);
 			this.Button321.Name = "Button321";
 			this.Button321.Size = new Size(104, 23);
 			this.Button321.TabIndex = 8;
@@ -2139,7 +2139,7 @@ namespace DravaVia
 			//
 			//Button324
 			//
-			this.Button324.Location = new Point(141, 252);
+			this.Button324.Location = new Point(116, 225);
 			this.Button324.Name = "Button324";
 			this.Button324.Size = new Size(72, 23);
 			this.Button324.TabIndex = 10;
@@ -2352,7 +2352,7 @@ namespace DravaVia
 			this.Button322.Name = "Button322";
 			this.Button322.Size = new Size(72, 23);
 			this.Button322.TabIndex = 5;
-			this.Button322.Text = "Button322";
+			this.Button322.Text = "2D / 3D";
 			//
 			//Button326
 			//
@@ -2360,7 +2360,7 @@ namespace DravaVia
 			this.Button326.Name = "Button326";
 			this.Button326.Size = new Size(104, 23);
 			this.Button326.TabIndex = 6;
-			this.Button326.Text = "Calculs ISICAL";
+			this.Button326.Text = "Glisser noeud";
 			//
 			//Button328
 			//
@@ -2376,7 +2376,7 @@ namespace DravaVia
 			this.Button329.Name = "Button329";
 			this.Button329.Size = new Size(104, 23);
 			this.Button329.TabIndex = 8;
-			this.Button329.Text = "Calculs ISICAL";
+			this.Button329.Text = "Déplacer noeuds";
 			//
 			//Button330
 			//
@@ -2476,6 +2476,7 @@ namespace DravaVia
 			//
 			//Panel47
 			//
+			this.Panel47.Controls.Add(this.Button340);
 			this.Panel47.Controls.Add(this.Label237);
 			this.Panel47.Controls.Add(this.Button338);
 			this.Panel47.Controls.Add(this.Label238);
@@ -2522,7 +2523,6 @@ namespace DravaVia
 			this.Panel48.Controls.Add(this.Label239);
 			this.Panel48.Controls.Add(this.Button339);
 			this.Panel48.Controls.Add(this.Label240);
-			this.Panel48.Controls.Add(this.Button340);
 			this.Panel48.Controls.Add(this.Button348);
 			this.Panel48.Controls.Add(this.Button349);
 			this.Panel48.Controls.Add(this.GroupBox104);
@@ -2567,11 +2567,11 @@ namespace DravaVia
 			//
 			//Button340
 			//
-			this.Button340.Location = new Point(396, 8);
+			this.Button340.Location = new Point(8, 40);
 			this.Button340.Name = "Button340";
-			this.Button340.Size = new Size(79, 23);
+			this.Button340.Size = new Size(104, 23);
 			this.Button340.TabIndex = 3;
-			this.Button340.Text = "accuneige1";
+			this.Button340.Text = "Permanentes";
 			//
 			//GroupBox101
 			//
@@ -2713,7 +2713,6 @@ namespace DravaVia
 			//
 			//GroupBox104
 			//
-			this.GroupBox104.Controls.Add(this.RadioButton125);
 			this.GroupBox104.Location = new Point(179, 35);
 			this.GroupBox104.Name = "GroupBox104";
 			this.GroupBox104.Size = new Size(130, 48);
@@ -2722,11 +2721,11 @@ namespace DravaVia
 			//
 			//RadioButton125
 			//
-			this.RadioButton125.Location = new Point(8, 20);
+			this.RadioButton125.Location = new Point(126, 47);
 			this.RadioButton125.Name = "RadioButton125";
 			this.RadioButton125.Size = new Size(114, 20);
 			this.RadioButton125.TabIndex = 0;
-			this.RadioButton125.Text = "RadioButton125";
+			this.RadioButton125.Text = "Profil vertical";
 			//
 			//Panel49
 			//
@@ -2849,7 +2848,6 @@ namespace DravaVia
 			this.Panel51.Name = "Panel51";
 			this.Panel51.Size = new Size(284, 118);
 			this.Panel51.TabIndex = 3;
-			this.Panel51.Visible = false;
 			//
 			//PictureBox88
 			//
@@ -2865,7 +2863,7 @@ namespace DravaVia
 			this.Button353.Name = "Button353";
 			this.Button353.Size = new Size(72, 23);
 			this.Button353.TabIndex = 1;
-			this.Button353.Text = "Button353";
+			this.Button353.Text = "Hypothèses";
 			//
 			//Button355
 			//
@@ -2889,7 +2887,7 @@ namespace DravaVia
 			this.Button357.Name = "Button357";
 			this.Button357.Size = new Size(72, 23);
 			this.Button357.TabIndex = 4;
-			this.Button357.Text = "Button357";
+			this.Button357.Text = "Descentes";
 			//
 			//Button358
 			//
@@ -2897,7 +2895,7 @@ namespace DravaVia
 			this.Button358.Name = "Button358";
 			this.Button358.Size = new Size(72, 23);
 			this.Button358.TabIndex = 5;
-			this.Button358.Text = "Button358";
+			this.Button358.Text = "Efforts";
 			//
 			//Button359
 			//
@@ -2905,7 +2903,7 @@ namespace DravaVia
 			this.Button359.Name = "Button359";
 			this.Button359.Size = new Size(72, 23);
 			this.Button359.TabIndex = 6;
-			this.Button359.Text = "Button359";
+			this.Button359.Text = "Flambement";
 			//
 			//Button360
 			//
@@ -3346,8 +3344,6 @@ namespace DravaVia
 			this.Panel54.Controls.Add(this.Button400);
 			this.Panel54.Controls.Add(this.Button401);
 			this.Panel54.Controls.Add(this.Button402);
-			this.Panel54.Controls.Add(this.Button403);
-			this.Panel54.Controls.Add(this.Button404);
 			this.Panel54.BorderStyle = BorderStyle.FixedSingle;
 			this.Panel54.Location = new Point(104, 64);
 			this.Panel54.Name = "Panel54";
@@ -3541,22 +3537,24 @@ namespace DravaVia
 			//
 			//Button403
 			//
-			this.Button403.Location = new Point(521, 62);
+			this.Button403.Location = new Point(304, 8);
 			this.Button403.Name = "Button403";
 			this.Button403.Size = new Size(72, 23);
 			this.Button403.TabIndex = 23;
-			this.Button403.Text = "Button403";
+			this.Button403.Text = "Imprimer";
 			//
 			//Button404
 			//
-			this.Button404.Location = new Point(597, 62);
+			this.Button404.Location = new Point(380, 8);
 			this.Button404.Name = "Button404";
 			this.Button404.Size = new Size(72, 23);
 			this.Button404.TabIndex = 24;
-			this.Button404.Text = "Button404";
+			this.Button404.Text = "Aperçu";
 			//
 			//Panel55
 			//
+			this.Panel55.Controls.Add(this.Button404);
+			this.Panel55.Controls.Add(this.Button403);
 			this.Panel55.Controls.Add(this.Label262);
 			this.Panel55.Controls.Add(this.Button405);
 			this.Panel55.Controls.Add(this.RichTextBox5);
@@ -3583,7 +3581,7 @@ namespace DravaVia
 			this.Button405.Name = "Button405";
 			this.Button405.Size = new Size(104, 23);
 			this.Button405.TabIndex = 1;
-			this.Button405.Text = "Calculs ISICAL";
+			this.Button405.Text = "Retour";
 			//
 			//Button406
 			//
@@ -3651,7 +3649,7 @@ namespace DravaVia
 			this.Button408.Name = "Button408";
 			this.Button408.Size = new Size(104, 23);
 			this.Button408.TabIndex = 2;
-			this.Button408.Text = "Calculs ISICAL";
+			this.Button408.Text = "Travées";
 			//
 			//Button409
 			//
@@ -3659,7 +3657,7 @@ namespace DravaVia
 			this.Button409.Name = "Button409";
 			this.Button409.Size = new Size(104, 23);
 			this.Button409.TabIndex = 3;
-			this.Button409.Text = "Calculs ISICAL";
+			this.Button409.Text = "Continuité";
 			//
 			//Button410
 			//
@@ -3710,7 +3708,7 @@ namespace DravaVia
 			this.GroupBox109.Name = "GroupBox109";
 			this.GroupBox109.Size = new Size(240, 51);
 			this.GroupBox109.TabIndex = 7;
-			this.GroupBox109.Text = "GroupBox109";
+			this.GroupBox109.Text = "Noeuds au niveau du N° 1";
 			//
 			//Button414
 			//
@@ -3718,7 +3716,7 @@ namespace DravaVia
 			this.Button414.Name = "Button414";
 			this.Button414.Size = new Size(72, 23);
 			this.Button414.TabIndex = 0;
-			this.Button414.Text = "Button414";
+			this.Button414.Text = "Même X";
 			//
 			//Button415
 			//
@@ -3726,7 +3724,7 @@ namespace DravaVia
 			this.Button415.Name = "Button415";
 			this.Button415.Size = new Size(72, 23);
 			this.Button415.TabIndex = 1;
-			this.Button415.Text = "Button415";
+			this.Button415.Text = "Même Y";
 			//
 			//Button416
 			//
@@ -3734,7 +3732,7 @@ namespace DravaVia
 			this.Button416.Name = "Button416";
 			this.Button416.Size = new Size(72, 23);
 			this.Button416.TabIndex = 2;
-			this.Button416.Text = "Button416";
+			this.Button416.Text = "Même Z";
 			//
 			//Button417
 			//
@@ -4544,6 +4542,7 @@ namespace DravaVia
 			this.Panel1.Controls.Add(this.Button107);
 			this.Panel1.Controls.Add(this.Button109);
 			this.Panel1.Controls.Add(this.Button113);
+			this.Panel1.Controls.Add(this.Button424);
 			this.Panel1.Controls.Add(this.Button114);
 			this.Panel1.Controls.Add(this.PictureBox1);
 			this.Panel1.Name = "Panel1";
@@ -6198,7 +6197,6 @@ namespace DravaVia
 			this.Panel37.Controls.Add(this.Button307);
 			this.Panel37.Controls.Add(this.Button312);
 			this.Panel37.Controls.Add(this.Button314);
-			this.Panel37.Controls.Add(this.GroupBox96);
 			this.Panel37.Controls.Add(this.Button410);
 			this.Panel37.Controls.Add(this.Button411);
 			this.Panel37.Controls.Add(this.Button412);
@@ -6988,6 +6986,12 @@ namespace DravaVia
 			this.Panel38.Controls.Add(this.Button287);
 			this.Panel38.Controls.Add(this.PictureBox85);
 			this.Panel38.Controls.Add(this.Label187);
+			this.Panel38.Controls.Add(this.CheckBox45);
+			this.Panel38.Controls.Add(this.CheckBox50);
+			this.Panel38.Controls.Add(this.CheckBox51);
+			this.Panel38.Controls.Add(this.CheckBox46);
+			this.Panel38.Controls.Add(this.NumericUpDown75);
+			this.Panel38.Controls.Add(this.NumericUpDown77);
 			this.Panel38.Controls.Add(this.GroupBox88);
 			this.Panel38.Controls.Add(this.GroupBox89);
 			this.Panel38.Controls.Add(this.GroupBox90);
@@ -7085,20 +7089,20 @@ namespace DravaVia
 			//
 			//CheckBox45
 			//
-			this.CheckBox45.Location = new Point(8, 20);
+			this.CheckBox45.Location = new Point(8, 60);
 			this.CheckBox45.Name = "CheckBox45";
 			this.CheckBox45.Size = new Size(89, 20);
 			this.CheckBox45.TabIndex = 0;
-			this.CheckBox45.Text = "CheckBox45";
+			this.CheckBox45.Text = "Catalogue";
 			this.CheckBox45.CheckedChanged += this.CheckBox45_CheckedChanged;
 			//
 			//CheckBox46
 			//
-			this.CheckBox46.Location = new Point(8, 20);
+			this.CheckBox46.Location = new Point(287, 60);
 			this.CheckBox46.Name = "CheckBox46";
 			this.CheckBox46.Size = new Size(89, 20);
 			this.CheckBox46.TabIndex = 0;
-			this.CheckBox46.Text = "CheckBox46";
+			this.CheckBox46.Text = "Bois";
 			this.CheckBox46.CheckedChanged += this.CheckBox46_CheckedChanged;
 			//
 			//PictureBox85
@@ -7112,7 +7116,7 @@ namespace DravaVia
 			//NumericUpDown75
 			//
 			this.NumericUpDown75.DecimalPlaces = 2;
-			this.NumericUpDown75.Location = new Point(101, 20);
+			this.NumericUpDown75.Location = new Point(380, 60);
 			this.NumericUpDown75.Maximum = 1000000000;
 			this.NumericUpDown75.Minimum = -1000000000;
 			this.NumericUpDown75.Name = "NumericUpDown75";
@@ -7129,13 +7133,12 @@ namespace DravaVia
 			//
 			//GroupBox88
 			//
-			this.GroupBox88.Controls.Add(this.CheckBox46);
-			this.GroupBox88.Controls.Add(this.NumericUpDown75);
 			this.GroupBox88.Controls.Add(this.NumericUpDown76);
 			this.GroupBox88.Controls.Add(this.Label188);
 			this.GroupBox88.Controls.Add(this.TextBox16);
-			this.GroupBox88.Controls.Add(this.CheckBox50);
-			this.GroupBox88.Controls.Add(this.CheckBox51);
+			this.GroupBox88.Controls.Add(this.RadioButton103);
+			this.GroupBox88.Controls.Add(this.RadioButton104);
+			this.GroupBox88.Controls.Add(this.RadioButton105);
 			this.GroupBox88.Location = new Point(8, 112);
 			this.GroupBox88.Name = "GroupBox88";
 			this.GroupBox88.Size = new Size(621, 48);
@@ -7146,7 +7149,7 @@ namespace DravaVia
 			//NumericUpDown76
 			//
 			this.NumericUpDown76.DecimalPlaces = 2;
-			this.NumericUpDown76.Location = new Point(185, 20);
+			this.NumericUpDown76.Location = new Point(8, 20);
 			this.NumericUpDown76.Maximum = 1000000000;
 			this.NumericUpDown76.Minimum = -1000000000;
 			this.NumericUpDown76.Name = "NumericUpDown76";
@@ -7157,7 +7160,7 @@ namespace DravaVia
 			//
 			//Label188
 			//
-			this.Label188.Location = new Point(269, 20);
+			this.Label188.Location = new Point(92, 20);
 			this.Label188.Name = "Label188";
 			this.Label188.Size = new Size(54, 16);
 			this.Label188.TabIndex = 3;
@@ -7165,32 +7168,36 @@ namespace DravaVia
 			//
 			//TextBox16
 			//
-			this.TextBox16.Location = new Point(327, 20);
+			this.TextBox16.Location = new Point(150, 20);
 			this.TextBox16.Name = "TextBox16";
 			this.TextBox16.Size = new Size(100, 20);
 			this.TextBox16.TabIndex = 4;
 			//
 			//CheckBox50
 			//
-			this.CheckBox50.Location = new Point(431, 20);
+			this.CheckBox50.Location = new Point(101, 60);
 			this.CheckBox50.Name = "CheckBox50";
 			this.CheckBox50.Size = new Size(89, 20);
 			this.CheckBox50.TabIndex = 5;
-			this.CheckBox50.Text = "CheckBox50";
+			this.CheckBox50.Text = "Quelconque";
 			this.CheckBox50.CheckedChanged += this.CheckBox50_CheckedChanged;
 			//
 			//CheckBox51
 			//
-			this.CheckBox51.Location = new Point(524, 20);
+			this.CheckBox51.Location = new Point(194, 60);
 			this.CheckBox51.Name = "CheckBox51";
 			this.CheckBox51.Size = new Size(89, 20);
 			this.CheckBox51.TabIndex = 6;
-			this.CheckBox51.Text = "CheckBox51";
+			this.CheckBox51.Text = "Type 2";
 			this.CheckBox51.CheckedChanged += this.CheckBox51_CheckedChanged;
 			//
 			//GroupBox89
 			//
-			this.GroupBox89.Controls.Add(this.CheckBox45);
+			this.GroupBox89.Controls.Add(this.NumericUpDown78);
+			this.GroupBox89.Controls.Add(this.NumericUpDown82);
+			this.GroupBox89.Controls.Add(this.NumericUpDown79);
+			this.GroupBox89.Controls.Add(this.NumericUpDown80);
+			this.GroupBox89.Controls.Add(this.NumericUpDown81);
 			this.GroupBox89.Location = new Point(8, 112);
 			this.GroupBox89.Name = "GroupBox89";
 			this.GroupBox89.Size = new Size(621, 48);
@@ -7209,11 +7216,7 @@ namespace DravaVia
 			//
 			//GroupBox91
 			//
-			this.GroupBox91.Controls.Add(this.NumericUpDown77);
 			this.GroupBox91.Controls.Add(this.Label189);
-			this.GroupBox91.Controls.Add(this.RadioButton103);
-			this.GroupBox91.Controls.Add(this.RadioButton104);
-			this.GroupBox91.Controls.Add(this.RadioButton105);
 			this.GroupBox91.Location = new Point(8, 112);
 			this.GroupBox91.Name = "GroupBox91";
 			this.GroupBox91.Size = new Size(621, 48);
@@ -7224,7 +7227,7 @@ namespace DravaVia
 			//NumericUpDown77
 			//
 			this.NumericUpDown77.DecimalPlaces = 2;
-			this.NumericUpDown77.Location = new Point(8, 20);
+			this.NumericUpDown77.Location = new Point(464, 60);
 			this.NumericUpDown77.Maximum = 1000000000;
 			this.NumericUpDown77.Minimum = -1000000000;
 			this.NumericUpDown77.Name = "NumericUpDown77";
@@ -7242,29 +7245,29 @@ namespace DravaVia
 			//
 			//RadioButton103
 			//
-			this.RadioButton103.Location = new Point(150, 20);
+			this.RadioButton103.Location = new Point(254, 20);
 			this.RadioButton103.Name = "RadioButton103";
 			this.RadioButton103.Size = new Size(114, 20);
 			this.RadioButton103.TabIndex = 2;
-			this.RadioButton103.Text = "RadioButton103";
+			this.RadioButton103.Text = "Axe fort";
 			this.RadioButton103.CheckedChanged += this.RadioButton103_CheckedChanged;
 			//
 			//RadioButton104
 			//
-			this.RadioButton104.Location = new Point(268, 20);
+			this.RadioButton104.Location = new Point(372, 20);
 			this.RadioButton104.Name = "RadioButton104";
 			this.RadioButton104.Size = new Size(114, 20);
 			this.RadioButton104.TabIndex = 3;
-			this.RadioButton104.Text = "RadioButton104";
+			this.RadioButton104.Text = "Axe faible";
 			this.RadioButton104.CheckedChanged += this.RadioButton104_CheckedChanged;
 			//
 			//RadioButton105
 			//
-			this.RadioButton105.Location = new Point(386, 20);
+			this.RadioButton105.Location = new Point(490, 20);
 			this.RadioButton105.Name = "RadioButton105";
 			this.RadioButton105.Size = new Size(114, 20);
 			this.RadioButton105.TabIndex = 4;
-			this.RadioButton105.Text = "RadioButton105";
+			this.RadioButton105.Text = "Composé";
 			this.RadioButton105.CheckedChanged += this.RadioButton105_CheckedChanged;
 			//
 			//Panel39
@@ -7338,7 +7341,6 @@ namespace DravaVia
 			this.Panel40.Name = "Panel40";
 			this.Panel40.Size = new Size(315, 93);
 			this.Panel40.TabIndex = 12;
-			this.Panel40.Visible = false;
 			//
 			//Button288
 			//
@@ -7404,6 +7406,7 @@ namespace DravaVia
 			//
 			//Panel41
 			//
+			this.Panel41.Controls.Add(this.GroupBox96);
 			this.Panel41.Controls.Add(this.Button316);
 			this.Panel41.Controls.Add(this.Button317);
 			this.Panel41.Controls.Add(this.Button319);
@@ -7411,11 +7414,6 @@ namespace DravaVia
 			this.Panel41.Controls.Add(this.Label191);
 			this.Panel41.Controls.Add(this.Button295);
 			this.Panel41.Controls.Add(this.Label194);
-			this.Panel41.Controls.Add(this.NumericUpDown78);
-			this.Panel41.Controls.Add(this.NumericUpDown79);
-			this.Panel41.Controls.Add(this.NumericUpDown80);
-			this.Panel41.Controls.Add(this.NumericUpDown81);
-			this.Panel41.Controls.Add(this.NumericUpDown82);
 			this.Panel41.BorderStyle = BorderStyle.FixedSingle;
 			this.Panel41.Location = new Point(104, 64);
 			this.Panel41.Name = "Panel41";
@@ -7486,7 +7484,7 @@ namespace DravaVia
 			//NumericUpDown78
 			//
 			this.NumericUpDown78.DecimalPlaces = 2;
-			this.NumericUpDown78.Location = new Point(134, 62);
+			this.NumericUpDown78.Location = new Point(8, 20);
 			this.NumericUpDown78.Maximum = 1000000000;
 			this.NumericUpDown78.Minimum = -1000000000;
 			this.NumericUpDown78.Name = "NumericUpDown78";
@@ -7497,7 +7495,7 @@ namespace DravaVia
 			//NumericUpDown79
 			//
 			this.NumericUpDown79.DecimalPlaces = 2;
-			this.NumericUpDown79.Location = new Point(8, 89);
+			this.NumericUpDown79.Location = new Point(176, 20);
 			this.NumericUpDown79.Maximum = 1000000000;
 			this.NumericUpDown79.Minimum = -1000000000;
 			this.NumericUpDown79.Name = "NumericUpDown79";
@@ -7508,7 +7506,7 @@ namespace DravaVia
 			//NumericUpDown80
 			//
 			this.NumericUpDown80.DecimalPlaces = 2;
-			this.NumericUpDown80.Location = new Point(92, 89);
+			this.NumericUpDown80.Location = new Point(260, 20);
 			this.NumericUpDown80.Maximum = 1000000000;
 			this.NumericUpDown80.Minimum = -1000000000;
 			this.NumericUpDown80.Name = "NumericUpDown80";
@@ -7519,7 +7517,7 @@ namespace DravaVia
 			//NumericUpDown81
 			//
 			this.NumericUpDown81.DecimalPlaces = 2;
-			this.NumericUpDown81.Location = new Point(8, 113);
+			this.NumericUpDown81.Location = new Point(344, 20);
 			this.NumericUpDown81.Maximum = 1000000000;
 			this.NumericUpDown81.Minimum = -1000000000;
 			this.NumericUpDown81.Name = "NumericUpDown81";
@@ -7530,7 +7528,7 @@ namespace DravaVia
 			//NumericUpDown82
 			//
 			this.NumericUpDown82.DecimalPlaces = 2;
-			this.NumericUpDown82.Location = new Point(92, 113);
+			this.NumericUpDown82.Location = new Point(92, 20);
 			this.NumericUpDown82.Maximum = 1000000000;
 			this.NumericUpDown82.Minimum = -1000000000;
 			this.NumericUpDown82.Name = "NumericUpDown82";
@@ -8347,6 +8345,11 @@ namespace DravaVia
 			//
 			//Panel43
 			//
+			this.Panel43.Controls.Add(this.Button380);
+			this.Panel43.Controls.Add(this.Button379);
+			this.Panel43.Controls.Add(this.Button299);
+			this.Panel43.Controls.Add(this.Button297);
+			this.Panel43.Controls.Add(this.Button300);
 			this.Panel43.Controls.Add(this.Button305);
 			this.Panel43.Controls.Add(this.Label228);
 			this.Panel43.Controls.Add(this.TextBox18);
@@ -8375,7 +8378,7 @@ namespace DravaVia
 			this.Panel43.BorderStyle = BorderStyle.FixedSingle;
 			this.Panel43.Location = new Point(104, 64);
 			this.Panel43.Name = "Panel43";
-			this.Panel43.Size = new Size(682, 350);
+			this.Panel43.Size = new Size(682, 378);
 			this.Panel43.TabIndex = 55;
 			this.Panel43.Visible = false;
 			//
@@ -9209,11 +9212,8 @@ namespace DravaVia
 			this.Panel42.Controls.Add(this.Label223);
 			this.Panel42.Controls.Add(this.NumericUpDown92);
 			this.Panel42.Controls.Add(this.Label224);
-			this.Panel42.Controls.Add(this.Button299);
 			this.Panel42.Controls.Add(this.Label179);
 			this.Panel42.Controls.Add(this.Label182);
-			this.Panel42.Controls.Add(this.Button297);
-			this.Panel42.Controls.Add(this.Button300);
 			this.Panel42.BorderStyle = BorderStyle.FixedSingle;
 			this.Panel42.Location = new Point(104, 64);
 			this.Panel42.Name = "Panel42";
@@ -9256,11 +9256,11 @@ namespace DravaVia
 			//
 			//Button299
 			//
-			this.Button299.Location = new Point(424, 8);
+			this.Button299.Location = new Point(598, 62);
 			this.Button299.Name = "Button299";
 			this.Button299.Size = new Size(64, 23);
 			this.Button299.TabIndex = 5;
-			this.Button299.Text = "ISICAL";
+			this.Button299.Text = "Retour";
 			//
 			//Label179
 			//
@@ -9289,7 +9289,7 @@ namespace DravaVia
 			//
 			//Button297
 			//
-			this.Button297.Location = new Point(608, 8);
+			this.Button297.Location = new Point(530, 62);
 			this.Button297.Name = "Button297";
 			this.Button297.Size = new Size(64, 23);
 			this.Button297.TabIndex = 8;
@@ -9297,7 +9297,7 @@ namespace DravaVia
 			//
 			//Button300
 			//
-			this.Button300.Location = new Point(8, 35);
+			this.Button300.Location = new Point(462, 62);
 			this.Button300.Name = "Button300";
 			this.Button300.Size = new Size(64, 23);
 			this.Button300.TabIndex = 9;
@@ -9305,15 +9305,18 @@ namespace DravaVia
 			//
 			//GroupBox94
 			//
+			this.GroupBox94.Controls.Add(this.RadioButton131);
+			this.GroupBox94.Controls.Add(this.RadioButton130);
+			this.GroupBox94.Controls.Add(this.RadioButton125);
 			this.GroupBox94.Controls.Add(this.RadioButton109);
 			this.GroupBox94.Controls.Add(this.RadioButton110);
 			this.GroupBox94.Controls.Add(this.Button301);
 			this.GroupBox94.Controls.Add(this.RadioButton111);
 			this.GroupBox94.Location = new Point(8, 164);
 			this.GroupBox94.Name = "GroupBox94";
-			this.GroupBox94.Size = new Size(324, 75);
+			this.GroupBox94.Size = new Size(324, 102);
 			this.GroupBox94.TabIndex = 17;
-			this.GroupBox94.Text = "GroupBox94";
+			this.GroupBox94.Text = "Résultats";
 			//
 			//RadioButton109
 			//
@@ -9321,7 +9324,7 @@ namespace DravaVia
 			this.RadioButton109.Name = "RadioButton109";
 			this.RadioButton109.Size = new Size(114, 20);
 			this.RadioButton109.TabIndex = 0;
-			this.RadioButton109.Text = "RadioButton109";
+			this.RadioButton109.Text = "Contraintes";
 			//
 			//RadioButton110
 			//
@@ -9329,7 +9332,7 @@ namespace DravaVia
 			this.RadioButton110.Name = "RadioButton110";
 			this.RadioButton110.Size = new Size(114, 20);
 			this.RadioButton110.TabIndex = 1;
-			this.RadioButton110.Text = "RadioButton110";
+			this.RadioButton110.Text = "Déplacements";
 			//
 			//Button301
 			//
@@ -9337,7 +9340,7 @@ namespace DravaVia
 			this.Button301.Name = "Button301";
 			this.Button301.Size = new Size(72, 23);
 			this.Button301.TabIndex = 2;
-			this.Button301.Text = "Button301";
+			this.Button301.Text = "Imprimer";
 			//
 			//RadioButton111
 			//
@@ -9345,7 +9348,7 @@ namespace DravaVia
 			this.RadioButton111.Name = "RadioButton111";
 			this.RadioButton111.Size = new Size(114, 20);
 			this.RadioButton111.TabIndex = 3;
-			this.RadioButton111.Text = "RadioButton111";
+			this.RadioButton111.Text = "Géométrie";
 			//
 			//GroupBox95
 			//
@@ -9356,7 +9359,7 @@ namespace DravaVia
 			this.GroupBox95.Name = "GroupBox95";
 			this.GroupBox95.Size = new Size(216, 51);
 			this.GroupBox95.TabIndex = 18;
-			this.GroupBox95.Text = "GroupBox95";
+			this.GroupBox95.Text = "Effacer";
 			//
 			//Button303
 			//
@@ -9364,7 +9367,7 @@ namespace DravaVia
 			this.Button303.Name = "Button303";
 			this.Button303.Size = new Size(64, 23);
 			this.Button303.TabIndex = 0;
-			this.Button303.Text = "ISICAL";
+			this.Button303.Text = "Charges";
 			//
 			//Button304
 			//
@@ -9380,7 +9383,7 @@ namespace DravaVia
 			this.Button302.Name = "Button302";
 			this.Button302.Size = new Size(64, 23);
 			this.Button302.TabIndex = 2;
-			this.Button302.Text = "ISICAL";
+			this.Button302.Text = "Tout";
 			//
 			//Label65
 			//
@@ -10036,37 +10039,37 @@ namespace DravaVia
 			//
 			this.Button362.Location = new Point(8, 130);
 			this.Button362.Name = "Button362";
-			this.Button362.Size = new Size(72, 23);
+			this.Button362.Size = new Size(80, 23);
 			this.Button362.TabIndex = 5;
-			this.Button362.Text = "Button362";
+			this.Button362.Text = "Flambement";
 			//
 			//Button363
 			//
-			this.Button363.Location = new Point(84, 130);
+			this.Button363.Location = new Point(92, 130);
 			this.Button363.Name = "Button363";
-			this.Button363.Size = new Size(72, 23);
+			this.Button363.Size = new Size(100, 23);
 			this.Button363.TabIndex = 6;
-			this.Button363.Text = "Button363";
+			this.Button363.Text = "Flambement XY";
 			//
 			//Button364
 			//
-			this.Button364.Location = new Point(160, 130);
+			this.Button364.Location = new Point(196, 130);
 			this.Button364.Name = "Button364";
-			this.Button364.Size = new Size(72, 23);
+			this.Button364.Size = new Size(110, 23);
 			this.Button364.TabIndex = 7;
-			this.Button364.Text = "Button364";
+			this.Button364.Text = "Déplacer tableau";
 			//
 			//Button365
 			//
-			this.Button365.Location = new Point(236, 130);
+			this.Button365.Location = new Point(310, 130);
 			this.Button365.Name = "Button365";
-			this.Button365.Size = new Size(72, 23);
+			this.Button365.Size = new Size(105, 23);
 			this.Button365.TabIndex = 8;
-			this.Button365.Text = "Button365";
+			this.Button365.Text = "Effacer tableau";
 			//
 			//Button366
 			//
-			this.Button366.Location = new Point(312, 130);
+			this.Button366.Location = new Point(419, 130);
 			this.Button366.Name = "Button366";
 			this.Button366.Size = new Size(85, 23);
 			this.Button366.TabIndex = 9;
@@ -10098,7 +10101,7 @@ namespace DravaVia
 			//
 			//Button368
 			//
-			this.Button368.Location = new Point(8, 243);
+			this.Button368.Location = new Point(8, 270);
 			this.Button368.Name = "Button368";
 			this.Button368.Size = new Size(205, 23);
 			this.Button368.TabIndex = 20;
@@ -10106,7 +10109,7 @@ namespace DravaVia
 			//
 			//Button369
 			//
-			this.Button369.Location = new Point(217, 243);
+			this.Button369.Location = new Point(217, 270);
 			this.Button369.Name = "Button369";
 			this.Button369.Size = new Size(205, 23);
 			this.Button369.TabIndex = 21;
@@ -10158,7 +10161,7 @@ namespace DravaVia
 			this.GroupBox105.Controls.Add(this.RadioButton126);
 			this.GroupBox105.Controls.Add(this.RadioButton127);
 			this.GroupBox105.Controls.Add(this.CheckBox52);
-			this.GroupBox105.Location = new Point(8, 270);
+			this.GroupBox105.Location = new Point(8, 297);
 			this.GroupBox105.Name = "GroupBox105";
 			this.GroupBox105.Size = new Size(332, 72);
 			this.GroupBox105.TabIndex = 22;
@@ -10203,7 +10206,7 @@ namespace DravaVia
 			//
 			this.GroupBox106.Controls.Add(this.RadioButton129);
 			this.GroupBox106.Controls.Add(this.Button375);
-			this.GroupBox106.Location = new Point(344, 270);
+			this.GroupBox106.Location = new Point(344, 297);
 			this.GroupBox106.Name = "GroupBox106";
 			this.GroupBox106.Size = new Size(206, 51);
 			this.GroupBox106.TabIndex = 23;
@@ -10258,10 +10261,6 @@ namespace DravaVia
 			this.GroupBox107.Controls.Add(this.NumericUpDown103);
 			this.GroupBox107.Controls.Add(this.Label250);
 			this.GroupBox107.Controls.Add(this.NumericUpDown104);
-			this.GroupBox107.Controls.Add(this.RadioButton130);
-			this.GroupBox107.Controls.Add(this.RadioButton131);
-			this.GroupBox107.Controls.Add(this.Button379);
-			this.GroupBox107.Controls.Add(this.Button380);
 			this.GroupBox107.Location = new Point(8, 8);
 			this.GroupBox107.Name = "GroupBox107";
 			this.GroupBox107.Size = new Size(647, 105);
@@ -10382,35 +10381,35 @@ namespace DravaVia
 			//
 			//RadioButton130
 			//
-			this.RadioButton130.Location = new Point(150, 74);
+			this.RadioButton130.Location = new Point(8, 74);
 			this.RadioButton130.Name = "RadioButton130";
 			this.RadioButton130.Size = new Size(114, 20);
 			this.RadioButton130.TabIndex = 13;
-			this.RadioButton130.Text = "RadioButton130";
+			this.RadioButton130.Text = "Moments";
 			//
 			//RadioButton131
 			//
-			this.RadioButton131.Location = new Point(268, 74);
+			this.RadioButton131.Location = new Point(126, 74);
 			this.RadioButton131.Name = "RadioButton131";
 			this.RadioButton131.Size = new Size(114, 20);
 			this.RadioButton131.TabIndex = 14;
-			this.RadioButton131.Text = "RadioButton131";
+			this.RadioButton131.Text = "Déformée";
 			//
 			//Button379
 			//
-			this.Button379.Location = new Point(386, 74);
+			this.Button379.Location = new Point(336, 220);
 			this.Button379.Name = "Button379";
 			this.Button379.Size = new Size(79, 23);
 			this.Button379.TabIndex = 15;
-			this.Button379.Text = "Diagrammes";
+			this.Button379.Text = "Moments";
 			//
 			//Button380
 			//
-			this.Button380.Location = new Point(469, 74);
+			this.Button380.Location = new Point(419, 220);
 			this.Button380.Name = "Button380";
 			this.Button380.Size = new Size(79, 23);
 			this.Button380.TabIndex = 16;
-			this.Button380.Text = "Diagrammes";
+			this.Button380.Text = "Déformées";
 			//
 			//Panel53
 			//
@@ -11079,16 +11078,16 @@ namespace DravaVia
 			//
 			//Button424
 			//
-			this.Button424.Location = new Point(92, 8);
+			this.Button424.Anchor = AnchorStyles.Top | AnchorStyles.Right;
+			this.Button424.Location = new Point(1136, 760);
 			this.Button424.Name = "Button424";
-			this.Button424.Size = new Size(72, 23);
+			this.Button424.Size = new Size(112, 23);
 			this.Button424.TabIndex = 1;
-			this.Button424.Text = "Cartouche";
+			this.Button424.Text = "Sismique E8";
 			//
 			//Panel57
 			//
 			this.Panel57.Controls.Add(this.NumericUpDown116);
-			this.Panel57.Controls.Add(this.Button424);
 			this.Panel57.Controls.Add(this.Button428);
 			this.Panel57.Controls.Add(this.Label11);
 			this.Panel57.Controls.Add(this.Label264);
@@ -11261,9 +11260,9 @@ namespace DravaVia
 			this.GroupBox113.Controls.Add(this.Button435);
 			this.GroupBox113.Controls.Add(this.Button436);
 			this.GroupBox113.Controls.Add(this.Button437);
-			this.GroupBox113.Location = new Point(8, 364);
+			this.GroupBox113.Location = new Point(296, 67);
 			this.GroupBox113.Name = "GroupBox113";
-			this.GroupBox113.Size = new Size(278, 105);
+			this.GroupBox113.Size = new Size(192, 105);
 			this.GroupBox113.TabIndex = 8;
 			this.GroupBox113.Text = "GroupBox113";
 			//
@@ -11271,41 +11270,41 @@ namespace DravaVia
 			//
 			this.Button433.Location = new Point(8, 20);
 			this.Button433.Name = "Button433";
-			this.Button433.Size = new Size(129, 23);
+			this.Button433.Size = new Size(80, 23);
 			this.Button433.TabIndex = 0;
-			this.Button433.Text = "Sismique ductilite";
+			this.Button433.Text = "Sol A";
 			//
 			//Button434
 			//
-			this.Button434.Location = new Point(141, 20);
+			this.Button434.Location = new Point(92, 20);
 			this.Button434.Name = "Button434";
-			this.Button434.Size = new Size(129, 23);
+			this.Button434.Size = new Size(80, 23);
 			this.Button434.TabIndex = 1;
-			this.Button434.Text = "Sismique ductilite";
+			this.Button434.Text = "Sol B";
 			//
 			//Button435
 			//
 			this.Button435.Location = new Point(8, 47);
 			this.Button435.Name = "Button435";
-			this.Button435.Size = new Size(129, 23);
+			this.Button435.Size = new Size(80, 23);
 			this.Button435.TabIndex = 2;
-			this.Button435.Text = "Sismique ductilite";
+			this.Button435.Text = "Sol C";
 			//
 			//Button436
 			//
-			this.Button436.Location = new Point(141, 47);
+			this.Button436.Location = new Point(92, 47);
 			this.Button436.Name = "Button436";
-			this.Button436.Size = new Size(129, 23);
+			this.Button436.Size = new Size(80, 23);
 			this.Button436.TabIndex = 3;
-			this.Button436.Text = "Sismique ductilite";
+			this.Button436.Text = "Sol D";
 			//
 			//Button437
 			//
 			this.Button437.Location = new Point(8, 74);
 			this.Button437.Name = "Button437";
-			this.Button437.Size = new Size(129, 23);
+			this.Button437.Size = new Size(80, 23);
 			this.Button437.TabIndex = 4;
-			this.Button437.Text = "Sismique ductilite";
+			this.Button437.Text = "Sol E";
 			//
 			//Label274
 			//
@@ -11361,7 +11360,7 @@ namespace DravaVia
 			this.GroupBox114.Controls.Add(this.Button438);
 			this.GroupBox114.Controls.Add(this.Button440);
 			this.GroupBox114.Controls.Add(this.Button441);
-			this.GroupBox114.Location = new Point(8, 473);
+			this.GroupBox114.Location = new Point(8, 196);
 			this.GroupBox114.Name = "GroupBox114";
 			this.GroupBox114.Size = new Size(340, 178);
 			this.GroupBox114.TabIndex = 9;
@@ -12053,7 +12052,7 @@ namespace DravaVia
 			//
 			//CheckBox58
 			//
-			this.CheckBox58.Location = new Point(554, 270);
+			this.CheckBox58.Location = new Point(554, 297);
 			this.CheckBox58.Name = "CheckBox58";
 			this.CheckBox58.Size = new Size(89, 20);
 			this.CheckBox58.TabIndex = 24;
