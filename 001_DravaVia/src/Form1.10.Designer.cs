@@ -5329,7 +5329,7 @@ namespace DravaVia
 			this.Button509.Name = "Button509";
 			this.Button509.Size = new Size(72, 23);
 			this.Button509.TabIndex = 0;
-			this.Button509.Text = "Button509";
+			this.Button509.Text = "OK";
 			//
 			//Button510
 			//
@@ -5337,7 +5337,7 @@ namespace DravaVia
 			this.Button510.Name = "Button510";
 			this.Button510.Size = new Size(72, 23);
 			this.Button510.TabIndex = 0;
-			this.Button510.Text = "Button510";
+			this.Button510.Text = "OK";
 			//
 			//Button511
 			//
@@ -7816,12 +7816,6 @@ namespace DravaVia
 			this.Panel22.Controls.Add(this.Label38);
 			this.Panel22.Controls.Add(this.Label58);
 			this.Panel22.Controls.Add(this.Button164);
-			this.Panel22.Controls.Add(this.Label65);
-			this.Panel22.Controls.Add(this.Label66);
-			this.Panel22.Controls.Add(this.NumericUpDown38);
-			this.Panel22.Controls.Add(this.NumericUpDown39);
-			this.Panel22.Controls.Add(this.Button167);
-			this.Panel22.Controls.Add(this.Button168);
 			this.Panel22.Controls.Add(this.Button202);
 			this.Panel22.Controls.Add(this.Button203);
 			this.Panel22.Controls.Add(this.Label85);
@@ -7926,7 +7920,7 @@ namespace DravaVia
 			this.Panel24.BorderStyle = BorderStyle.FixedSingle;
 			this.Panel24.Location = new Point(104, 64);
 			this.Panel24.Name = "Panel24";
-			this.Panel24.Size = new Size(635, 233);
+			this.Panel24.Size = new Size(635, 290);
 			this.Panel24.TabIndex = 50;
 			this.Panel24.Visible = false;
 			//
@@ -8054,9 +8048,15 @@ namespace DravaVia
 			//
 			//GroupBox50
 			//
-			this.GroupBox50.Location = new Point(8, 142);
+			this.GroupBox50.Controls.Add(this.Label66);
+			this.GroupBox50.Controls.Add(this.NumericUpDown39);
+			this.GroupBox50.Controls.Add(this.Button167);
+			this.GroupBox50.Controls.Add(this.Label65);
+			this.GroupBox50.Controls.Add(this.NumericUpDown38);
+			this.GroupBox50.Controls.Add(this.Button168);
+			this.GroupBox50.Location = new Point(8, 229);
 			this.GroupBox50.Name = "GroupBox50";
-			this.GroupBox50.Size = new Size(68, 28);
+			this.GroupBox50.Size = new Size(330, 56);
 			this.GroupBox50.TabIndex = 8;
 			this.GroupBox50.Text = "GroupBox50";
 			//
@@ -9387,24 +9387,24 @@ namespace DravaVia
 			//
 			//Label65
 			//
-			this.Label65.Location = new Point(313, 35);
+			this.Label65.Location = new Point(166, 14);
 			this.Label65.Name = "Label65";
-			this.Label65.Size = new Size(98, 16);
+			this.Label65.Size = new Size(150, 16);
 			this.Label65.TabIndex = 9;
 			this.Label65.Text = "X arrivée tôles";
 			//
 			//Label66
 			//
-			this.Label66.Location = new Point(415, 35);
+			this.Label66.Location = new Point(8, 14);
 			this.Label66.Name = "Label66";
-			this.Label66.Size = new Size(92, 16);
+			this.Label66.Size = new Size(150, 16);
 			this.Label66.TabIndex = 10;
 			this.Label66.Text = "X départ tôles";
 			//
 			//NumericUpDown38
 			//
 			this.NumericUpDown38.DecimalPlaces = 2;
-			this.NumericUpDown38.Location = new Point(511, 35);
+			this.NumericUpDown38.Location = new Point(166, 31);
 			this.NumericUpDown38.Maximum = 1000000000;
 			this.NumericUpDown38.Minimum = -1000000000;
 			this.NumericUpDown38.Name = "NumericUpDown38";
@@ -9414,7 +9414,7 @@ namespace DravaVia
 			//NumericUpDown39
 			//
 			this.NumericUpDown39.DecimalPlaces = 2;
-			this.NumericUpDown39.Location = new Point(595, 35);
+			this.NumericUpDown39.Location = new Point(8, 31);
 			this.NumericUpDown39.Maximum = 1000000000;
 			this.NumericUpDown39.Minimum = -1000000000;
 			this.NumericUpDown39.Name = "NumericUpDown39";
@@ -9431,7 +9431,7 @@ namespace DravaVia
 			//
 			//Button167
 			//
-			this.Button167.Location = new Point(8, 62);
+			this.Button167.Location = new Point(92, 30);
 			this.Button167.Name = "Button167";
 			this.Button167.Size = new Size(64, 23);
 			this.Button167.TabIndex = 13;
@@ -9439,7 +9439,7 @@ namespace DravaVia
 			//
 			//Button168
 			//
-			this.Button168.Location = new Point(76, 62);
+			this.Button168.Location = new Point(250, 30);
 			this.Button168.Name = "Button168";
 			this.Button168.Size = new Size(64, 23);
 			this.Button168.TabIndex = 14;
