@@ -2919,6 +2919,7 @@ namespace DravaVia
 			this.PictureBox68.Location = new Point(104, 64);
 			this.PictureBox68.Name = "PictureBox68";
 			this.PictureBox68.Size = new Size(600, 400);
+			this.PictureBox68.SizeMode = PictureBoxSizeMode.AutoSize;
 			this.PictureBox68.TabIndex = 8;
 			this.PictureBox68.Visible = false;
 			//
@@ -3819,10 +3820,11 @@ namespace DravaVia
 			this.GroupBox110.Controls.Add(this.CheckBox53);
 			this.GroupBox110.Controls.Add(this.CheckBox54);
 			this.GroupBox110.Controls.Add(this.CheckBox55);
-			this.GroupBox110.Location = new Point(104, 64);
+			this.GroupBox110.Location = new Point(308, 36);
+			this.GroupBox110.Size = new Size(290, 72);
 			this.GroupBox110.Name = "GroupBox110";
 			this.GroupBox110.TabIndex = 14;
-			this.GroupBox110.Text = "GroupBox110";
+			this.GroupBox110.Text = "Symétrie de la copie";
 			this.GroupBox110.Visible = false;
 			//
 			//CheckBox53
@@ -4452,7 +4454,6 @@ namespace DravaVia
 			this.Panel1.Controls.Add(this.Panel11);
 			this.Panel1.Controls.Add(this.Panel36);
 			this.Panel1.Controls.Add(this.PictureBox68);
-			this.Panel1.Controls.Add(this.GroupBox110);
 			this.Panel1.Controls.Add(this.NumericUpDown1);
 			this.Panel1.Controls.Add(this.RadioButton1);
 			this.Panel1.Controls.Add(this.RadioButton10);
@@ -4475,6 +4476,13 @@ namespace DravaVia
 			this.Panel1.Controls.Add(this.PictureBox60);
 			this.Panel1.Controls.Add(this.GroupBox42);
 			this.Panel1.Controls.Add(this.Button115);
+			this.Panel1.Controls.Add(this.Button116);
+			this.Panel1.Controls.Add(this.Button117);
+			this.Panel1.Controls.Add(this.Button118);
+			this.Panel1.Controls.Add(this.Button119);
+			this.Panel1.Controls.Add(this.Button126);
+			this.Panel1.Controls.Add(this.Button75);
+			this.Panel1.Controls.Add(this.Button127);
 			this.Panel1.Controls.Add(this.Button132);
 			this.Panel1.Controls.Add(this.RichTextBox2);
 			this.Panel1.Controls.Add(this.RichTextBox1);
@@ -6078,7 +6086,6 @@ namespace DravaVia
 			this.GroupBox85.Controls.Add(this.RadioButton100);
 			this.GroupBox85.Controls.Add(this.RadioButton101);
 			this.GroupBox85.Controls.Add(this.RadioButton102);
-			this.GroupBox85.Controls.Add(this.Button75);
 			this.GroupBox85.Controls.Add(this.Button274);
 			this.GroupBox85.Location = new Point(437, 8);
 			this.GroupBox85.Name = "GroupBox85";
@@ -6160,11 +6167,13 @@ namespace DravaVia
 			//
 			//Button75
 			//
-			this.Button75.Location = new Point(126, 116);
+			this.Button75.Anchor = AnchorStyles.Top | AnchorStyles.Right;
+			this.Button75.Location = new Point(1193, 810);
 			this.Button75.Name = "Button75";
-			this.Button75.Size = new Size(116, 23);
+			this.Button75.Size = new Size(55, 23);
 			this.Button75.TabIndex = 9;
-			this.Button75.Text = "COTE à JUSTIFIER";
+			this.Button75.Text = "Justifier";
+			this.Button75.Enabled = false;
 			//
 			//Button274
 			//
@@ -6644,6 +6653,7 @@ namespace DravaVia
 			this.Panel3.Controls.Add(this.Button36);
 			this.Panel3.Controls.Add(this.Button37);
 			this.Panel3.Controls.Add(this.Button108);
+			this.Panel3.Controls.Add(this.GroupBox110);
 			this.Panel3.BorderStyle = BorderStyle.FixedSingle;
 			this.Panel3.Location = new Point(104, 64);
 			this.Panel3.Name = "Panel3";
@@ -6996,8 +7006,6 @@ namespace DravaVia
 			this.Panel38.Controls.Add(this.GroupBox89);
 			this.Panel38.Controls.Add(this.GroupBox90);
 			this.Panel38.Controls.Add(this.GroupBox91);
-			this.Panel38.Controls.Add(this.NumericUpDown24);
-			this.Panel38.Controls.Add(this.Label33);
 			this.Panel38.Controls.Add(this.Label195);
 			this.Panel38.Controls.Add(this.Label196);
 			this.Panel38.Controls.Add(this.Label197);
@@ -8066,6 +8074,7 @@ namespace DravaVia
 			this.Panel12.Controls.Add(this.GroupBox25);
 			this.Panel12.Controls.Add(this.Button111);
 			this.Panel12.Controls.Add(this.Button112);
+			this.Panel12.Controls.Add(this.ListView1);
 			this.Panel12.BorderStyle = BorderStyle.FixedSingle;
 			this.Panel12.Location = new Point(104, 64);
 			this.Panel12.Name = "Panel12";
@@ -8080,12 +8089,11 @@ namespace DravaVia
 			this.GroupBox24.Name = "GroupBox24";
 			this.GroupBox24.Size = new Size(88, 51);
 			this.GroupBox24.TabIndex = 0;
-			this.GroupBox24.Text = "GroupBox24";
-			this.GroupBox24.Visible = false;
+			this.GroupBox24.Text = "Fin";
 			//
 			//NumericUpDown24
 			//
-			this.NumericUpDown24.Location = new Point(66, 87);
+			this.NumericUpDown24.Location = new Point(8, 170);
 			this.NumericUpDown24.Maximum = 1000000000;
 			this.NumericUpDown24.Minimum = -1000000000;
 			this.NumericUpDown24.Name = "NumericUpDown24";
@@ -8098,7 +8106,7 @@ namespace DravaVia
 			this.Button105.Name = "Button105";
 			this.Button105.Size = new Size(72, 23);
 			this.Button105.TabIndex = 0;
-			this.Button105.Text = "Button105";
+			this.Button105.Text = "Liste";
 			this.Button105.Click += this.Button105_Click;
 			//
 			//GroupBox25
@@ -8106,13 +8114,13 @@ namespace DravaVia
 			this.GroupBox25.Controls.Add(this.RadioButton15);
 			this.GroupBox25.Controls.Add(this.RadioButton16);
 			this.GroupBox25.Controls.Add(this.Button110);
-			this.GroupBox25.Controls.Add(this.ListView1);
+			this.GroupBox25.Controls.Add(this.NumericUpDown24);
+			this.GroupBox25.Controls.Add(this.Label33);
 			this.GroupBox25.Location = new Point(220, 8);
 			this.GroupBox25.Name = "GroupBox25";
 			this.GroupBox25.Size = new Size(248, 279);
 			this.GroupBox25.TabIndex = 1;
-			this.GroupBox25.Text = "GroupBox25";
-			this.GroupBox25.Visible = false;
+			this.GroupBox25.Text = "Saisie des points";
 			//
 			//RadioButton15
 			//
@@ -8120,7 +8128,7 @@ namespace DravaVia
 			this.RadioButton15.Name = "RadioButton15";
 			this.RadioButton15.Size = new Size(114, 20);
 			this.RadioButton15.TabIndex = 0;
-			this.RadioButton15.Text = "SaisieTopcon 1";
+			this.RadioButton15.Text = "Fenêtre série";
 			this.RadioButton15.CheckedChanged += this.RadioButton15_CheckedChanged;
 			//
 			//RadioButton16
@@ -8129,14 +8137,15 @@ namespace DravaVia
 			this.RadioButton16.Name = "RadioButton16";
 			this.RadioButton16.Size = new Size(114, 20);
 			this.RadioButton16.TabIndex = 1;
-			this.RadioButton16.Text = "SaisieTopcon 0";
+			this.RadioButton16.Checked = true;
+			this.RadioButton16.Text = "1 par 1";
 			this.RadioButton16.CheckedChanged += this.RadioButton16_CheckedChanged;
 			//
 			//Label33
 			//
-			this.Label33.Location = new Point(150, 87);
+			this.Label33.Location = new Point(100, 172);
 			this.Label33.Name = "Label33";
-			this.Label33.Size = new Size(160, 16);
+			this.Label33.Size = new Size(140, 16);
 			this.Label33.TabIndex = 16;
 			//
 			//Button110
@@ -8145,7 +8154,7 @@ namespace DravaVia
 			this.Button110.Name = "Button110";
 			this.Button110.Size = new Size(205, 23);
 			this.Button110.TabIndex = 2;
-			this.Button110.Text = "POINTS 1 par 1... dans le vide";
+			this.Button110.Text = "SAISIR";
 			this.Button110.Click += this.Button110_Click;
 			//
 			//ListView1
@@ -8153,6 +8162,12 @@ namespace DravaVia
 			this.ListView1.Location = new Point(8, 32);
 			this.ListView1.Name = "ListView1";
 			this.ListView1.Size = new Size(224, 80);
+			this.ListView1.View = View.Details;
+			this.ListView1.Columns.Add("N°", 50);
+			this.ListView1.Columns.Add("X", 55);
+			this.ListView1.Columns.Add("Y", 55);
+			this.ListView1.Columns.Add("Z", 55);
+			this.ListView1.Visible = false;
 			this.ListView1.TabIndex = 3;
 			//
 			//Button111
@@ -8161,7 +8176,8 @@ namespace DravaVia
 			this.Button111.Name = "Button111";
 			this.Button111.Size = new Size(72, 23);
 			this.Button111.TabIndex = 2;
-			this.Button111.Text = "Button111";
+			this.Button111.Text = "Fermer";
+			this.Button111.Visible = false;
 			this.Button111.Click += this.Button111_Click;
 			//
 			//Button112
@@ -8170,7 +8186,8 @@ namespace DravaVia
 			this.Button112.Name = "Button112";
 			this.Button112.Size = new Size(72, 23);
 			this.Button112.TabIndex = 3;
-			this.Button112.Text = "Button112";
+			this.Button112.Text = "Enregistrer";
+			this.Button112.Visible = false;
 			this.Button112.Click += this.Button112_Click;
 			//
 			//Button115
@@ -8186,38 +8203,46 @@ namespace DravaVia
 			//
 			//Button116
 			//
-			this.Button116.Location = new Point(8, 244);
+			this.Button116.Anchor = AnchorStyles.Top | AnchorStyles.Right;
+			this.Button116.Location = new Point(1136, 760);
 			this.Button116.Name = "Button116";
-			this.Button116.Size = new Size(205, 23);
+			this.Button116.Size = new Size(55, 23);
 			this.Button116.TabIndex = 4;
-			this.Button116.Text = "COTE HORIZONTALE : Cliquer sur";
+			this.Button116.Text = "Cote H";
+			this.Button116.Enabled = false;
 			this.Button116.Click += this.Button116_Click;
 			//
 			//Button117
 			//
-			this.Button117.Location = new Point(230, 244);
+			this.Button117.Anchor = AnchorStyles.Top | AnchorStyles.Right;
+			this.Button117.Location = new Point(1193, 760);
 			this.Button117.Name = "Button117";
-			this.Button117.Size = new Size(217, 23);
+			this.Button117.Size = new Size(55, 23);
 			this.Button117.TabIndex = 5;
-			this.Button117.Text = "COTE VERTICALE : Cliquer sur 1er";
+			this.Button117.Text = "Cote V";
+			this.Button117.Enabled = false;
 			this.Button117.Click += this.Button117_Click;
 			//
 			//Button118
 			//
-			this.Button118.Location = new Point(8, 271);
+			this.Button118.Anchor = AnchorStyles.Top | AnchorStyles.Right;
+			this.Button118.Location = new Point(1136, 785);
 			this.Button118.Name = "Button118";
-			this.Button118.Size = new Size(198, 23);
+			this.Button118.Size = new Size(55, 23);
 			this.Button118.TabIndex = 6;
-			this.Button118.Text = "COTE BIAISE : Cliquer sur 1er";
+			this.Button118.Text = "Cote B";
+			this.Button118.Enabled = false;
 			this.Button118.Click += this.Button118_Click;
 			//
 			//Button119
 			//
-			this.Button119.Location = new Point(230, 271);
+			this.Button119.Anchor = AnchorStyles.Top | AnchorStyles.Right;
+			this.Button119.Location = new Point(1193, 785);
 			this.Button119.Name = "Button119";
-			this.Button119.Size = new Size(211, 23);
+			this.Button119.Size = new Size(55, 23);
 			this.Button119.TabIndex = 7;
-			this.Button119.Text = "LABEL avec REPERE : Cliquer sur";
+			this.Button119.Text = "Label";
+			this.Button119.Enabled = false;
 			this.Button119.Click += this.Button119_Click;
 			//
 			//Panel13
@@ -8230,14 +8255,8 @@ namespace DravaVia
 			this.Panel13.Controls.Add(this.Button121);
 			this.Panel13.Controls.Add(this.Button122);
 			this.Panel13.Controls.Add(this.Button123);
-			this.Panel13.Controls.Add(this.Button126);
-			this.Panel13.Controls.Add(this.Button127);
 			this.Panel13.Controls.Add(this.Button124);
 			this.Panel13.Controls.Add(this.Button125);
-			this.Panel13.Controls.Add(this.Button116);
-			this.Panel13.Controls.Add(this.Button117);
-			this.Panel13.Controls.Add(this.Button118);
-			this.Panel13.Controls.Add(this.Button119);
 			this.Panel13.BorderStyle = BorderStyle.FixedSingle;
 			this.Panel13.Location = new Point(104, 64);
 			this.Panel13.Name = "Panel13";
@@ -8260,6 +8279,7 @@ namespace DravaVia
 			this.Button120.Size = new Size(64, 23);
 			this.Button120.TabIndex = 4;
 			this.Button120.Text = "O K";
+			this.Button120.Click += this.Button120_Click;
 			//
 			//Button121
 			//
@@ -8290,20 +8310,24 @@ namespace DravaVia
 			//
 			//Button126
 			//
-			this.Button126.Location = new Point(135, 213);
+			this.Button126.Anchor = AnchorStyles.Top | AnchorStyles.Right;
+			this.Button126.Location = new Point(1136, 810);
 			this.Button126.Name = "Button126";
-			this.Button126.Size = new Size(192, 23);
+			this.Button126.Size = new Size(55, 23);
 			this.Button126.TabIndex = 8;
-			this.Button126.Text = "TEXTE : Cliquer sur POSITION";
+			this.Button126.Text = "Texte";
+			this.Button126.Enabled = false;
 			this.Button126.Click += this.Button126_Click;
 			//
 			//Button127
 			//
-			this.Button127.Location = new Point(331, 213);
+			this.Button127.Anchor = AnchorStyles.Top | AnchorStyles.Right;
+			this.Button127.Location = new Point(1136, 835);
 			this.Button127.Name = "Button127";
-			this.Button127.Size = new Size(104, 23);
+			this.Button127.Size = new Size(112, 23);
 			this.Button127.TabIndex = 9;
-			this.Button127.Text = "Calculs ISICAL";
+			this.Button127.Text = "FIN cotation";
+			this.Button127.Visible = false;
 			this.Button127.Click += this.Button127_Click;
 			//
 			//Panel15

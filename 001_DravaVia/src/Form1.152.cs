@@ -27,6 +27,14 @@ namespace DravaVia
 			{
 				if (PickPoint(e) != 0)
 					mesures();
+				else
+				{
+					// A click on empty space ends the measure, as it ends the other series of clicks.
+					TypMesure = 0;
+					Qec1 = 0;
+					StatusBarPanel1.Text = "";
+					regenere();
+				}
 				return;
 			}
 			// Each group returns true when the mode is one of its own; the groups of the drafting

@@ -200,7 +200,7 @@ namespace DravaVia {
                 ListView1.Visible = true;
                 Button111.Visible = true;
                 Button112.Visible = true;
-                Item = new ListView.ListViewItemCollection(ListView1);
+                Item = ListView1.Items;
                 // Nlistview1 remembers the highest row count already created in ListView1. New
                 // rows are added only when the series has grown past it. Each row gets four extra
                 // subitems, so columns 0 to 3 can be written below.
@@ -413,6 +413,28 @@ namespace DravaVia {
                 Panel43.Visible = true;
                 CotaIsiEnCours = 0;
             }
+        }
+        /// <summary>
+        /// "O K" creates plane N° 1 when there is none; otherwise it attaches the plane whose
+        /// number is asked (1 to Nplancot) to the view, loaded by liCo3s.
+        /// </summary>
+        private void Button120_Click(object sender, EventArgs e)
+        {//ASSOCIER un PLAN de COTATION
+            if (Nplancot == 0)
+            {
+                Button122_Click(sender, e);
+                return;
+            }
+            Plancot = checked((int)Math.Round(Conversion.Val(Interaction.InputBox("N° du PLAN de COTATION (1 à " + Conversions.ToString(Nplancot) + ") ?", "Plan de cotation", Conversions.ToString(Nplancot), -1, -1))));
+            if (Plancot < 1 || Plancot > Nplancot)
+                Plancot = 0;
+            liCo3s();
+            if (Plancot != 0)
+            {
+                BoutonsCotesVus();
+                Panel13.Visible = false;
+            }
+            regenere();
         }
         /// <summary>
         /// A new plane gets number Nplancot + 1. Numbers are never reused, even after a plane is
