@@ -2607,7 +2607,7 @@ namespace DravaVia
 			this.Button341.Name = "Button341";
 			this.Button341.Size = new Size(160, 23);
 			this.Button341.TabIndex = 2;
-			this.Button341.Text = "Catégorie de charges N°";
+			this.Button341.Text = "Vent";
 			//
 			//GroupBox102
 			//
@@ -2653,7 +2653,7 @@ namespace DravaVia
 			this.Button342.Name = "Button342";
 			this.Button342.Size = new Size(72, 23);
 			this.Button342.TabIndex = 0;
-			this.Button342.Text = "Button342";
+			this.Button342.Text = "Fin";
 			//
 			//Button343
 			//
@@ -2661,7 +2661,7 @@ namespace DravaVia
 			this.Button343.Name = "Button343";
 			this.Button343.Size = new Size(72, 23);
 			this.Button343.TabIndex = 1;
-			this.Button343.Text = "Button343";
+			this.Button343.Text = "Autre catégorie";
 			//
 			//Button344
 			//
@@ -2693,7 +2693,7 @@ namespace DravaVia
 			this.Button347.Name = "Button347";
 			this.Button347.Size = new Size(72, 23);
 			this.Button347.TabIndex = 3;
-			this.Button347.Text = "Button347";
+			this.Button347.Text = "Annuler";
 			//
 			//Button348
 			//
@@ -4374,7 +4374,7 @@ namespace DravaVia
 			this.Button479.Name = "Button479";
 			this.Button479.Size = new Size(72, 23);
 			this.Button479.TabIndex = 5;
-			this.Button479.Text = "Button479";
+			this.Button479.Text = "Fin neige";
 			//
 			//Label305
 			//
@@ -11197,7 +11197,7 @@ namespace DravaVia
 			this.Button425.Name = "Button425";
 			this.Button425.Size = new Size(110, 23);
 			this.Button425.TabIndex = 0;
-			this.Button425.Text = "Sismique solAaE";
+			this.Button425.Text = "Catégorie I";
 			//
 			//Button426
 			//
@@ -11205,7 +11205,7 @@ namespace DravaVia
 			this.Button426.Name = "Button426";
 			this.Button426.Size = new Size(110, 23);
 			this.Button426.TabIndex = 1;
-			this.Button426.Text = "Sismique solAaE";
+			this.Button426.Text = "Catégorie II";
 			//
 			//Button427
 			//
@@ -11213,7 +11213,7 @@ namespace DravaVia
 			this.Button427.Name = "Button427";
 			this.Button427.Size = new Size(110, 23);
 			this.Button427.TabIndex = 2;
-			this.Button427.Text = "Sismique solAaE";
+			this.Button427.Text = "Catégorie III";
 			//
 			//Button430
 			//
@@ -11221,7 +11221,7 @@ namespace DravaVia
 			this.Button430.Name = "Button430";
 			this.Button430.Size = new Size(110, 23);
 			this.Button430.TabIndex = 3;
-			this.Button430.Text = "Sismique solAaE";
+			this.Button430.Text = "Catégorie IV";
 			//
 			//Button431
 			//
@@ -11229,7 +11229,7 @@ namespace DravaVia
 			this.Button431.Name = "Button431";
 			this.Button431.Size = new Size(154, 23);
 			this.Button431.TabIndex = 4;
-			this.Button431.Text = "Sismique categories1a4";
+			this.Button431.Text = "Aide catégories";
 			//
 			//Button432
 			//
@@ -11237,7 +11237,7 @@ namespace DravaVia
 			this.Button432.Name = "Button432";
 			this.Button432.Size = new Size(110, 23);
 			this.Button432.TabIndex = 5;
-			this.Button432.Text = "Sismique erp1a5";
+			this.Button432.Text = "Aide ERP";
 			//
 			//Label269
 			//
@@ -11343,7 +11343,7 @@ namespace DravaVia
 			this.Button438.Name = "Button438";
 			this.Button438.Size = new Size(110, 23);
 			this.Button438.TabIndex = 10;
-			this.Button438.Text = "Sismique solAaE";
+			this.Button438.Text = "Aide sols";
 			//
 			//Label275
 			//
@@ -11489,7 +11489,7 @@ namespace DravaVia
 			this.Button445.Name = "Button445";
 			this.Button445.Size = new Size(160, 23);
 			this.Button445.TabIndex = 6;
-			this.Button445.Text = "Catégorie de charges N°";
+			this.Button445.Text = "Neige normale";
 			//
 			//Button446
 			//
@@ -13348,7 +13348,7 @@ namespace DravaVia
 			this.Button489.Name = "Button489";
 			this.Button489.Size = new Size(72, 23);
 			this.Button489.TabIndex = 0;
-			this.Button489.Text = "Button489";
+			this.Button489.Text = "OK";
 			//
 			//GroupBox130
 			//
@@ -13383,7 +13383,7 @@ namespace DravaVia
 			this.RadioButton163.Name = "RadioButton163";
 			this.RadioButton163.Size = new Size(114, 20);
 			this.RadioButton163.TabIndex = 0;
-			this.RadioButton163.Text = "RadioButton163";
+			this.RadioButton163.Text = "Séisme manuel";
 			//
 			//RadioButton162
 			//
@@ -13391,7 +13391,7 @@ namespace DravaVia
 			this.RadioButton162.Name = "RadioButton162";
 			this.RadioButton162.Size = new Size(114, 20);
 			this.RadioButton162.TabIndex = 1;
-			this.RadioButton162.Text = "RadioButton162";
+			this.RadioButton162.Text = "Sans climat";
 			//
 			//RadioButton161
 			//
@@ -13399,7 +13399,7 @@ namespace DravaVia
 			this.RadioButton161.Name = "RadioButton161";
 			this.RadioButton161.Size = new Size(114, 20);
 			this.RadioButton161.TabIndex = 2;
-			this.RadioButton161.Text = "RadioButton161";
+			this.RadioButton161.Text = "Sismique";
 			//
 			//RadioButton160
 			//
@@ -13407,7 +13407,7 @@ namespace DravaVia
 			this.RadioButton160.Name = "RadioButton160";
 			this.RadioButton160.Size = new Size(114, 20);
 			this.RadioButton160.TabIndex = 3;
-			this.RadioButton160.Text = "RadioButton160";
+			this.RadioButton160.Text = "Neige et vent";
 			//
 			//Label328
 			//
@@ -13431,7 +13431,7 @@ namespace DravaVia
 			this.Button490.Name = "Button490";
 			this.Button490.Size = new Size(104, 23);
 			this.Button490.TabIndex = 6;
-			this.Button490.Text = "Cas de charges";
+			this.Button490.Text = "Retour";
 			//
 			//RadioButton167
 			//
@@ -13447,7 +13447,7 @@ namespace DravaVia
 			this.Button491.Name = "Button491";
 			this.Button491.Size = new Size(129, 23);
 			this.Button491.TabIndex = 8;
-			this.Button491.Text = "Sismique ductilite";
+			this.Button491.Text = "Aide ductilité";
 			//
 			//Button492
 			//
@@ -13904,7 +13904,7 @@ namespace DravaVia
 			this.GroupBox129.Controls.Add(this.Label327);
 			this.GroupBox129.Controls.Add(this.Button468);
 			this.GroupBox129.Controls.Add(this.Label321);
-			this.GroupBox129.Location = new Point(8, 655);
+			this.GroupBox129.Location = new Point(8, 380);
 			this.GroupBox129.Name = "GroupBox129";
 			this.GroupBox129.Size = new Size(339, 99);
 			this.GroupBox129.TabIndex = 11;
@@ -13916,7 +13916,7 @@ namespace DravaVia
 			this.RadioButton157.Name = "RadioButton157";
 			this.RadioButton157.Size = new Size(139, 20);
 			this.RadioButton157.TabIndex = 0;
-			this.RadioButton157.Text = "Sismique ductilite";
+			this.RadioButton157.Text = "DCH";
 			//
 			//RadioButton156
 			//
@@ -13924,7 +13924,7 @@ namespace DravaVia
 			this.RadioButton156.Name = "RadioButton156";
 			this.RadioButton156.Size = new Size(139, 20);
 			this.RadioButton156.TabIndex = 1;
-			this.RadioButton156.Text = "Sismique ductilite";
+			this.RadioButton156.Text = "DCM";
 			//
 			//RadioButton155
 			//
@@ -13932,7 +13932,7 @@ namespace DravaVia
 			this.RadioButton155.Name = "RadioButton155";
 			this.RadioButton155.Size = new Size(139, 20);
 			this.RadioButton155.TabIndex = 2;
-			this.RadioButton155.Text = "Sismique ductilite";
+			this.RadioButton155.Text = "DCL";
 			//
 			//Label323
 			//
