@@ -133,6 +133,8 @@ namespace DravaVia
 			if (TypCal == 1)
 			{
 				My.MyProject.Forms.Charges.ShowDialog();
+				// Mono raises no Activated on the owner when a dialog closes: its result is taken here.
+				Form1_activate(this, EventArgs.Empty);
 				return;
 			}
 			else if (TypCal == 2)
@@ -140,6 +142,7 @@ namespace DravaVia
 				if ((Module1.SismiqEnCours == 0) | (Module1.SismiqEnCours == 1))
 				{
 					My.MyProject.Forms.ChargesEC.ShowDialog();
+					Form1_activate(this, EventArgs.Empty);
 					return;
 				}
 				else if (Module1.SismiqEnCours == 2)

@@ -485,6 +485,8 @@ namespace DravaVia
 			// to 0 when the data is saved.
 			Module1.ChargesFait = -2;
 			MyProject.Forms.CarteSismique.ShowDialog();
+			// Mono raises no Activated on the owner when a dialog closes: its result is taken here.
+			Form1_activate(this, EventArgs.Empty);
 		}
                 private void Button429_Click(System.Object sender, System.EventArgs e)
 		{
