@@ -146,6 +146,10 @@ namespace DravaVia.Tests
             var top = (double[,])Prive.Lire(f, "Topcon");
             Assert.Equal(new double[] { 2000, 3000, 500 }, new[] { top[2, 2], top[2, 3], top[2, 4] });
             Assert.Equal("", Prive.Lire(f, "TypSaisie"));
+            // The list of the points, in metres.
+            Bouton(f, "Button105_Click");
+            var l = (ListView)Prive.Lire(f, "ListView1");
+            Assert.Equal(new[] { "2", "2.000", "3.000", "0.500" }, l.Items[1].SubItems.Cast<ListViewItem.ListViewSubItem>().Take(4).Select(s => s.Text));
         }
 
         [Fact]
@@ -188,6 +192,19 @@ namespace DravaVia.Tests
             Clic(f, Pixel(f, 1000, 1000, 0));
             Clic(f, Pixel(f, 4000, 5000, 0));
             Assert.StartsWith(" L=5000 ", ((StatusBarPanel)Prive.Lire(f, "StatusBarPanel2")).Text);
+            // A click in empty space ends the measure.
+            Clic(f, new Point(5, 5));
+            Assert.Equal(0, Prive.Lire(f, "TypMesure"));
+        }
+
+        [Fact]
+        public void PremierPlanDeCotationParOK()
+        {
+            var f = Fenetre();
+            Bouton(f, "Button115_Click");
+            Bouton(f, "Button120_Click");
+            Assert.Equal(1, Prive.Lire(f, "Plancot"));
+            Assert.True(((Button)Prive.Lire(f, "Button116")).Enabled);
         }
     }
 }
