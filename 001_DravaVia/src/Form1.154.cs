@@ -418,6 +418,8 @@ namespace DravaVia
 				case "CE8":
 				case "BAIE":
 				case "DebAcc":
+				case "P14":
+				case "P23":
 					return 2;
 				case "PSL":
 				case "PHL":
@@ -428,6 +430,7 @@ namespace DravaVia
 				case "CE10":
 				case "CE11":
 				case "CE12":
+				case "IN22":
 					return 3;
 				case "PSP":
 				case "PAP":
@@ -435,6 +438,7 @@ namespace DravaVia
 				case "PVPQ":
 				case "IL":
 				case "IN17":
+				case "IN18":
 					return 4;
 				case "CIB":
 					return 5;
@@ -493,6 +497,13 @@ namespace DravaVia
 				case "CE11":
 				case "CE12":
 					return n == 1 ? " Cliquer sur un POINT de l'ARC ... " : " Cliquer sur FIN ARC ... ";
+				case "IN18":
+					return n == 1 ? " Cliquer sur un POINT du 1er CERCLE ... " : (n == 2 ? " Cliquer sur CENTRE 2ème CERCLE ... " : " Cliquer sur un POINT du 2ème CERCLE ... ");
+				case "IN22":
+					return n == 1 ? " Cliquer sur CENTRE du CERCLE ... " : " Cliquer sur un POINT du CERCLE ... ";
+				case "P14":
+				case "P23":
+					return "Cliquer 2ème POINT CONNU (PAS LE CENTRE)...";
 				case "BAIE":
 					return " Cliquer sur 2ème POINT du MUR ... ";
 				case "DebAcc":
@@ -747,6 +758,39 @@ namespace DravaVia
 					PointCons(x4, y4, Cons[3, 3]);
 					PointCons(x5, y5, Cons[3, 3]);
 					return true;
+				case "IN18":
+					// Two circles in plan, at the level of the first centre.
+					a = Math.Sqrt(Math.Pow(Cons[2, 1] - Cons[1, 1], 2.0) + Math.Pow(Cons[2, 2] - Cons[1, 2], 2.0));
+					b = Math.Sqrt(Math.Pow(Cons[4, 1] - Cons[3, 1], 2.0) + Math.Pow(Cons[4, 2] - Cons[3, 2], 2.0));
+					if (!CerclesCons(Cons[1, 1], Cons[1, 2], a, Cons[3, 1], Cons[3, 2], b))
+						return true;
+					PointCons(x4, y4, Cons[1, 3]);
+					PointCons(x5, y5, Cons[1, 3]);
+					return true;
+				case "IN22":
+					// Tangents in plan from the point: their points of contact are where the circle
+					// meets the circle on the point and the centre as diameter.
+					a = Math.Sqrt(Math.Pow(Cons[3, 1] - Cons[2, 1], 2.0) + Math.Pow(Cons[3, 2] - Cons[2, 2], 2.0));
+					b = Math.Sqrt(Math.Pow(Cons[2, 1] - Cons[1, 1], 2.0) + Math.Pow(Cons[2, 2] - Cons[1, 2], 2.0)) / 2.0;
+					if (!CerclesCons(Cons[2, 1], Cons[2, 2], a, (Cons[1, 1] + Cons[2, 1]) / 2.0, (Cons[1, 2] + Cons[2, 2]) / 2.0, b))
+						return true;
+					GX1 = Cons[1, 1];
+					GY1 = Cons[1, 2];
+					GZ1 = Cons[1, 3];
+					GX2 = x4;
+					GY2 = y4;
+					GZ2 = Cons[2, 3];
+					GenppSR2();
+					GX2 = x5;
+					GY2 = y5;
+					GenppSR2();
+					return true;
+				case "P14":
+				case "P23":
+					// The point at 1/4 (P14) or 2/3 (P23) of the way from the first known point.
+					a = mode == "P14" ? 0.25 : 2.0 / 3.0;
+					PointCons(Cons[1, 1] + a * (Cons[2, 1] - Cons[1, 1]), Cons[1, 2] + a * (Cons[2, 2] - Cons[1, 2]), Cons[1, 3] + a * (Cons[2, 3] - Cons[1, 3]));
+					return true;
 				case "BAIE":
 					NMur1 = 2;
 					for (j = 1; j <= 3; j++)
@@ -795,6 +839,23 @@ namespace DravaVia
 					LgVu = Convert.ToDouble(NumericUpDown25.Value);
 					return true;
 			}
+			return true;
+		}
+
+		/// <summary>
+		/// Crossing points (x4, y4) and (x5, y5) of the circles of centre A radius ra and centre B
+		/// radius rb in plan; false when they do not meet.
+		/// </summary>
+		private bool CerclesCons(double xa, double ya, double ra, double xb, double yb, double rb)
+		{
+			double d = Math.Sqrt(Math.Pow(xb - xa, 2.0) + Math.Pow(yb - ya, 2.0));
+			if (d == 0.0 || d > ra + rb || d < Math.Abs(ra - rb))
+				return false;
+			double a = (ra * ra - rb * rb + d * d) / (2.0 * d), h = Math.Sqrt(Math.Max(ra * ra - a * a, 0.0));
+			x4 = xa + (a * (xb - xa) - h * (yb - ya)) / d;
+			y4 = ya + (a * (yb - ya) + h * (xb - xa)) / d;
+			x5 = xa + (a * (xb - xa) + h * (yb - ya)) / d;
+			y5 = ya + (a * (yb - ya) - h * (xb - xa)) / d;
 			return true;
 		}
 
