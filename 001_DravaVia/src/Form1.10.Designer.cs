@@ -4475,6 +4475,7 @@ namespace DravaVia
 			this.Panel1.Controls.Add(this.RadioButton61);
 			this.Panel1.Controls.Add(this.PictureBox60);
 			this.Panel1.Controls.Add(this.GroupBox42);
+			this.Panel1.Controls.Add(this.Button198);
 			this.Panel1.Controls.Add(this.Button115);
 			this.Panel1.Controls.Add(this.Button116);
 			this.Panel1.Controls.Add(this.Button117);
@@ -5400,48 +5401,48 @@ namespace DravaVia
 			//NumericUpDown44
 			//
 			this.NumericUpDown44.DecimalPlaces = 2;
-			this.NumericUpDown44.Location = new Point(8, 8);
+			this.NumericUpDown44.Location = new Point(278, 8);
 			this.NumericUpDown44.Maximum = 1000000000;
 			this.NumericUpDown44.Minimum = -1000000000;
 			this.NumericUpDown44.Name = "NumericUpDown44";
-			this.NumericUpDown44.Size = new Size(80, 20);
+			this.NumericUpDown44.Size = new Size(64, 20);
 			this.NumericUpDown44.TabIndex = 0;
 			//
 			//NumericUpDown34
 			//
 			this.NumericUpDown34.DecimalPlaces = 2;
-			this.NumericUpDown34.Location = new Point(92, 8);
+			this.NumericUpDown34.Location = new Point(178, 8);
 			this.NumericUpDown34.Maximum = 1000000000;
 			this.NumericUpDown34.Minimum = -1000000000;
 			this.NumericUpDown34.Name = "NumericUpDown34";
-			this.NumericUpDown34.Size = new Size(80, 20);
+			this.NumericUpDown34.Size = new Size(64, 20);
 			this.NumericUpDown34.TabIndex = 1;
 			//
 			//Label103
 			//
-			this.Label103.Location = new Point(176, 8);
+			this.Label103.Location = new Point(8, 8);
 			this.Label103.Name = "Label103";
 			this.Label103.Size = new Size(54, 16);
 			this.Label103.TabIndex = 2;
-			this.Label103.Text = "Label103";
+			this.Label103.Text = "Largeur";
 			//
 			//NumericUpDown25
 			//
 			this.NumericUpDown25.DecimalPlaces = 2;
-			this.NumericUpDown25.Location = new Point(234, 8);
+			this.NumericUpDown25.Location = new Point(62, 8);
 			this.NumericUpDown25.Maximum = 1000000000;
 			this.NumericUpDown25.Minimum = -1000000000;
 			this.NumericUpDown25.Name = "NumericUpDown25";
-			this.NumericUpDown25.Size = new Size(80, 20);
+			this.NumericUpDown25.Size = new Size(64, 20);
 			this.NumericUpDown25.TabIndex = 3;
 			//
 			//Label59
 			//
-			this.Label59.Location = new Point(318, 8);
+			this.Label59.Location = new Point(130, 8);
 			this.Label59.Name = "Label59";
 			this.Label59.Size = new Size(48, 16);
 			this.Label59.TabIndex = 4;
-			this.Label59.Text = "Label59";
+			this.Label59.Text = "Début";
 			//
 			//Button515
 			//
@@ -5457,7 +5458,7 @@ namespace DravaVia
 			this.Button514.Name = "Button514";
 			this.Button514.Size = new Size(72, 23);
 			this.Button514.TabIndex = 6;
-			this.Button514.Text = "Button514";
+			this.Button514.Text = "Annuler";
 			//
 			//Button513
 			//
@@ -5469,11 +5470,11 @@ namespace DravaVia
 			//
 			//Label335
 			//
-			this.Label335.Location = new Point(8, 35);
+			this.Label335.Location = new Point(246, 8);
 			this.Label335.Name = "Label335";
-			this.Label335.Size = new Size(54, 16);
+			this.Label335.Size = new Size(30, 16);
 			this.Label335.TabIndex = 8;
-			this.Label335.Text = "Label335";
+			this.Label335.Text = "Fin";
 			//
 			//Label111
 			//
@@ -5497,7 +5498,7 @@ namespace DravaVia
 			this.RadioButton165.Name = "RadioButton165";
 			this.RadioButton165.Size = new Size(114, 20);
 			this.RadioButton165.TabIndex = 11;
-			this.RadioButton165.Text = "RadioButton165";
+			this.RadioButton165.Text = "Centrée";
 			//
 			//RadioButton164
 			//
@@ -5505,7 +5506,7 @@ namespace DravaVia
 			this.RadioButton164.Name = "RadioButton164";
 			this.RadioButton164.Size = new Size(114, 20);
 			this.RadioButton164.TabIndex = 12;
-			this.RadioButton164.Text = "RadioButton164";
+			this.RadioButton164.Text = "D'un côté";
 			//
 			//GroupBox131
 			//
@@ -5532,7 +5533,7 @@ namespace DravaVia
 			this.Button516.Name = "Button516";
 			this.Button516.Size = new Size(72, 23);
 			this.Button516.TabIndex = 0;
-			this.Button516.Text = "Button516";
+			this.Button516.Text = "OK";
 			//
 			//TextBox21
 			//
@@ -5672,7 +5673,7 @@ namespace DravaVia
 			this.Button525.Name = "Button525";
 			this.Button525.Size = new Size(167, 23);
 			this.Button525.TabIndex = 1;
-			this.Button525.Text = "Bibliothèque accessoires";
+			this.Button525.Text = "Copier en biblio. perso";
 			//
 			//Button524
 			//
@@ -5680,7 +5681,7 @@ namespace DravaVia
 			this.Button524.Name = "Button524";
 			this.Button524.Size = new Size(167, 23);
 			this.Button524.TabIndex = 2;
-			this.Button524.Text = "Bibliothèque accessoires";
+			this.Button524.Text = "Corriger la forme";
 			//
 			//Button523
 			//
@@ -5688,7 +5689,7 @@ namespace DravaVia
 			this.Button523.Name = "Button523";
 			this.Button523.Size = new Size(179, 23);
 			this.Button523.TabIndex = 3;
-			this.Button523.Text = "Bibliothèque d'accessoires";
+			this.Button523.Text = "Refaire la forme";
 			//
 			//Button522
 			//
@@ -5696,7 +5697,7 @@ namespace DravaVia
 			this.Button522.Name = "Button522";
 			this.Button522.Size = new Size(179, 23);
 			this.Button522.TabIndex = 4;
-			this.Button522.Text = "Bibliothèque d'accessoires";
+			this.Button522.Text = "Décrire l'accessoire";
 			//
 			//Button521
 			//
@@ -5704,7 +5705,7 @@ namespace DravaVia
 			this.Button521.Name = "Button521";
 			this.Button521.Size = new Size(167, 23);
 			this.Button521.TabIndex = 5;
-			this.Button521.Text = "Bibliothèque accessoires";
+			this.Button521.Text = "Voir l'accessoire";
 			//
 			//Button526
 			//
@@ -5728,7 +5729,7 @@ namespace DravaVia
 			this.Button527.Name = "Button527";
 			this.Button527.Size = new Size(167, 23);
 			this.Button527.TabIndex = 8;
-			this.Button527.Text = "Bibliothèque accessoires";
+			this.Button527.Text = "Nouvel accessoire";
 			//
 			//Button528
 			//
@@ -9846,7 +9847,6 @@ namespace DravaVia
 			this.GroupBox57.Controls.Add(this.Button195);
 			this.GroupBox57.Controls.Add(this.Button196);
 			this.GroupBox57.Controls.Add(this.Button197);
-			this.GroupBox57.Controls.Add(this.Button198);
 			this.GroupBox57.Controls.Add(this.Button199);
 			this.GroupBox57.Controls.Add(this.Button200);
 			this.GroupBox57.Controls.Add(this.Button201);
@@ -9899,11 +9899,12 @@ namespace DravaVia
 			//
 			//Button198
 			//
-			this.Button198.Location = new Point(116, 74);
+			this.Button198.Anchor = AnchorStyles.Top | AnchorStyles.Right;
+			this.Button198.Location = new Point(1136, 862);
 			this.Button198.Name = "Button198";
-			this.Button198.Size = new Size(167, 23);
+			this.Button198.Size = new Size(112, 23);
 			this.Button198.TabIndex = 5;
-			this.Button198.Text = "Bibliothèque accessoires";
+			this.Button198.Text = "Biblio. accessoires";
 			//
 			//Button199
 			//

@@ -350,6 +350,8 @@ namespace DravaVia
 					recalXYaccess();
 					VisuAccessEcran();
 					ModifForme();
+					// The buttons of a described accessory (view, correct, sheet).
+					ButtonCB7();
 					Panel29.Visible = true;
 					ComboBox7.Focus();
 					return true;
