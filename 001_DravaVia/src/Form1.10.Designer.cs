@@ -4433,10 +4433,10 @@ namespace DravaVia
 			this.Panel1.Controls.Add(this.Panel42);
 			this.Panel1.Controls.Add(this.Panel25);
 			this.Panel1.Controls.Add(this.Panel26);
+			this.Panel1.Controls.Add(this.Panel28);
 			this.Panel1.Controls.Add(this.Panel27);
 			this.Panel1.Controls.Add(this.Panel52);
 			this.Panel1.Controls.Add(this.Panel53);
-			this.Panel1.Controls.Add(this.Panel28);
 			this.Panel1.Controls.Add(this.Panel29);
 			this.Panel1.Controls.Add(this.Panel30);
 			this.Panel1.Controls.Add(this.Panel31);
@@ -4462,7 +4462,6 @@ namespace DravaVia
 			this.Panel1.Controls.Add(this.TextBox3);
 			this.Panel1.Controls.Add(this.Button226);
 			this.Panel1.Controls.Add(this.Button227);
-			this.Panel1.Controls.Add(this.Button141);
 			this.Panel1.Controls.Add(this.GroupBox36);
 			this.Panel1.Controls.Add(this.GroupBox87);
 			this.Panel1.Controls.Add(this.Button1);
@@ -4725,11 +4724,11 @@ namespace DravaVia
 			//
 			//Button141
 			//
-			this.Button141.Location = new Point(52, 236);
+			this.Button141.Location = new Point(8, 60);
 			this.Button141.Name = "Button141";
 			this.Button141.Size = new Size(50, 23);
 			this.Button141.TabIndex = 24;
-			this.Button141.Text = "RPTX";
+			this.Button141.Text = "O K";
 			this.ToolTip1.SetToolTip(this.Button141, "Cliquer sur AUTRE POINT de REPETITION");
 			//
 			//GroupBox36
@@ -6615,7 +6614,7 @@ namespace DravaVia
 			this.GroupBox7.Controls.Add(this.NumericUpDown6);
 			this.GroupBox7.Location = new Point(8, 8);
 			this.GroupBox7.Name = "GroupBox7";
-			this.GroupBox7.Size = new Size(129, 48);
+			this.GroupBox7.Size = new Size(166, 48);
 			this.GroupBox7.TabIndex = 0;
 			this.GroupBox7.Text = "Perpendiculaire à 1 ligne";
 			//
@@ -6623,14 +6622,14 @@ namespace DravaVia
 			//
 			this.Label5.Location = new Point(8, 20);
 			this.Label5.Name = "Label5";
-			this.Label5.Size = new Size(29, 16);
+			this.Label5.Size = new Size(66, 16);
 			this.Label5.TabIndex = 0;
 			this.Label5.Text = "Dist";
 			//
 			//NumericUpDown6
 			//
 			this.NumericUpDown6.DecimalPlaces = 2;
-			this.NumericUpDown6.Location = new Point(41, 20);
+			this.NumericUpDown6.Location = new Point(78, 20);
 			this.NumericUpDown6.Maximum = 1000000000;
 			this.NumericUpDown6.Minimum = -1000000000;
 			this.NumericUpDown6.Name = "NumericUpDown6";
@@ -6640,10 +6639,11 @@ namespace DravaVia
 			//Panel2
 			//
 			this.Panel2.Controls.Add(this.GroupBox7);
+			this.Panel2.Controls.Add(this.Button141);
 			this.Panel2.BorderStyle = BorderStyle.FixedSingle;
 			this.Panel2.Location = new Point(104, 64);
 			this.Panel2.Name = "Panel2";
-			this.Panel2.Size = new Size(145, 64);
+			this.Panel2.Size = new Size(182, 90);
 			this.Panel2.TabIndex = 37;
 			this.Panel2.Visible = false;
 			//
