@@ -156,7 +156,7 @@ namespace DravaVia.Tests
             Assert.Matches(@"NOMBRE DE NOEUDS -+ +2[\s\S]*2 +5\.000 +0\.000", Pdf(() => Clic(f, "Button327_Click")));
             Assert.Contains("DEPLACEMENTS MAXI X / Y en Mm", Pdf(() => Clic(f, "Button301_Click")));
             Assert.Contains("Hangar de stockage", Pdf(() => Clic(f, "Button367_Click")));
-            Assert.Contains("ATOMCAD + ISICAL v.Janv2026", Pdf(() => Clic(f, "Button157_Click")));
+            Assert.Contains(" + ISICAL v.Janv2026", Pdf(() => Clic(f, "Button157_Click")));
             Clic(f, "Button440_Click");
             Assert.Contains("Hypothèses SISMIQUES de la commune", Pdf(() => Clic(f, "Button439_Click")));
         }

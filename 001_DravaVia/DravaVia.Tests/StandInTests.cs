@@ -44,7 +44,9 @@ namespace DravaVia.Tests
                 string dossinstal = Dossinstal(AppDomain.CurrentDomain.BaseDirectory.TrimEnd('/'));
                 var f = new Form1();
                 Prive.Appel(f, "MenuItem85_Click", f, EventArgs.Empty);
-                Assert.Equal(dossinstal + "/Documents PDF/Manuel_DorvivelPRO_general_Fevrier15.pdf", File.ReadAllText(Path.Combine(d, "ouvert.txt")).Trim());
+                string ouvert = File.ReadAllText(Path.Combine(d, "ouvert.txt")).Trim();
+                Assert.StartsWith(dossinstal + "/Documents PDF/Manuel_", ouvert);
+                Assert.EndsWith("_general_Fevrier15.pdf", ouvert);
             }
             finally { Environment.SetEnvironmentVariable("PATH", path); Directory.Delete(d, true); }
         }

@@ -475,6 +475,12 @@ namespace DravaVia
 			this.Button270 = new Button();
 			this.Button271 = new Button();
 			this.GroupBox83 = new GroupBox();
+			this.GroupBox5 = new GroupBox();
+			this.GroupBox8 = new GroupBox();
+			this.GroupBox9 = new GroupBox();
+			this.GroupBox13 = new GroupBox();
+			this.GroupBox14 = new GroupBox();
+			this.GroupBox15 = new GroupBox();
 			this.RadioButton78 = new RadioButton();
 			this.RadioButton79 = new RadioButton();
 			this.RadioButton91 = new RadioButton();
@@ -4456,9 +4462,6 @@ namespace DravaVia
 			this.Panel1.Controls.Add(this.PictureBox68);
 			this.Panel1.Controls.Add(this.NumericUpDown1);
 			this.Panel1.Controls.Add(this.RadioButton1);
-			this.Panel1.Controls.Add(this.RadioButton10);
-			this.Panel1.Controls.Add(this.RadioButton11);
-			this.Panel1.Controls.Add(this.RadioButton14);
 			this.Panel1.Controls.Add(this.TextBox3);
 			this.Panel1.Controls.Add(this.Button226);
 			this.Panel1.Controls.Add(this.Button227);
@@ -4667,30 +4670,27 @@ namespace DravaVia
 			//
 			//RadioButton10
 			//
-			this.RadioButton10.Anchor = AnchorStyles.Top | AnchorStyles.Right;
-			this.RadioButton10.Location = new Point(1193, 662);
+			this.RadioButton10.Location = new Point(6, 15);
 			this.RadioButton10.Name = "RadioButton10";
-			this.RadioButton10.Size = new Size(55, 20);
+			this.RadioButton10.Size = new Size(70, 20);
 			this.RadioButton10.TabIndex = 18;
 			this.RadioButton10.Text = "Cotes 3D";
 			this.RadioButton10.CheckedChanged += this.RadioButton10_CheckedChanged;
 			//
 			//RadioButton11
 			//
-			this.RadioButton11.Anchor = AnchorStyles.Top | AnchorStyles.Right;
-			this.RadioButton11.Location = new Point(1136, 686);
+			this.RadioButton11.Location = new Point(6, 15);
 			this.RadioButton11.Name = "RadioButton11";
-			this.RadioButton11.Size = new Size(55, 20);
+			this.RadioButton11.Size = new Size(70, 20);
 			this.RadioButton11.TabIndex = 19;
 			this.RadioButton11.Text = "3D plein";
 			this.RadioButton11.CheckedChanged += this.RadioButton11_CheckedChanged;
 			//
 			//RadioButton14
 			//
-			this.RadioButton14.Anchor = AnchorStyles.Top | AnchorStyles.Right;
-			this.RadioButton14.Location = new Point(1193, 686);
+			this.RadioButton14.Location = new Point(6, 15);
 			this.RadioButton14.Name = "RadioButton14";
-			this.RadioButton14.Size = new Size(55, 20);
+			this.RadioButton14.Size = new Size(70, 20);
 			this.RadioButton14.TabIndex = 20;
 			this.RadioButton14.Text = "2D plein";
 			this.RadioButton14.CheckedChanged += this.RadioButton14_CheckedChanged;
@@ -5959,6 +5959,66 @@ namespace DravaVia
 			this.Button271.Size = new Size(129, 23);
 			this.Button271.TabIndex = 1;
 			this.Button271.Text = "Trier les barres";
+			//
+			//GroupBox5
+			//
+			this.GroupBox5.Controls.Add(this.RadioButton10);
+			this.GroupBox5.Controls.Add(this.RadioButton9);
+			this.GroupBox5.Location = new Point(336, 214);
+			this.GroupBox5.Name = "GroupBox5";
+			this.GroupBox5.Size = new Size(175, 40);
+			this.GroupBox5.TabIndex = 20;
+			this.GroupBox5.Text = "Cotes 3D";
+			//
+			//GroupBox8
+			//
+			this.GroupBox8.Controls.Add(this.RadioButton11);
+			this.GroupBox8.Controls.Add(this.RadioButton12);
+			this.GroupBox8.Location = new Point(515, 214);
+			this.GroupBox8.Name = "GroupBox8";
+			this.GroupBox8.Size = new Size(175, 40);
+			this.GroupBox8.TabIndex = 21;
+			this.GroupBox8.Text = "3D";
+			//
+			//GroupBox9
+			//
+			this.GroupBox9.Controls.Add(this.RadioButton14);
+			this.GroupBox9.Controls.Add(this.RadioButton13);
+			this.GroupBox9.Location = new Point(336, 256);
+			this.GroupBox9.Name = "GroupBox9";
+			this.GroupBox9.Size = new Size(175, 40);
+			this.GroupBox9.TabIndex = 22;
+			this.GroupBox9.Text = "2D";
+			//
+			//GroupBox13
+			//
+			this.GroupBox13.Controls.Add(this.RadioButton23);
+			this.GroupBox13.Controls.Add(this.RadioButton22);
+			this.GroupBox13.Location = new Point(515, 256);
+			this.GroupBox13.Name = "GroupBox13";
+			this.GroupBox13.Size = new Size(175, 40);
+			this.GroupBox13.TabIndex = 23;
+			this.GroupBox13.Text = "Dégradé";
+			//
+			//GroupBox14
+			//
+			this.GroupBox14.Controls.Add(this.RadioButton17);
+			this.GroupBox14.Controls.Add(this.RadioButton18);
+			this.GroupBox14.Location = new Point(8, 346);
+			this.GroupBox14.Name = "GroupBox14";
+			this.GroupBox14.Size = new Size(320, 40);
+			this.GroupBox14.TabIndex = 24;
+			this.GroupBox14.Text = "Cotes en vue 3D";
+			//
+			//GroupBox15
+			//
+			this.GroupBox15.Controls.Add(this.RadioButton73);
+			this.GroupBox15.Controls.Add(this.RadioButton72);
+			this.GroupBox15.Location = new Point(515, 298);
+			this.GroupBox15.Name = "GroupBox15";
+			this.GroupBox15.Size = new Size(175, 40);
+			this.GroupBox15.TabIndex = 25;
+			this.GroupBox15.Text = "Pointillés";
 			//
 			//GroupBox83
 			//
@@ -13126,9 +13186,9 @@ namespace DravaVia
 			//
 			//RadioButton23
 			//
-			this.RadioButton23.Location = new Point(336, 214);
+			this.RadioButton23.Location = new Point(6, 15);
 			this.RadioButton23.Name = "RadioButton23";
-			this.RadioButton23.Size = new Size(82, 20);
+			this.RadioButton23.Size = new Size(70, 20);
 			this.RadioButton23.TabIndex = 7;
 			this.RadioButton23.Text = "Dégradé";
 			//
@@ -14126,26 +14186,23 @@ namespace DravaVia
 			//Panel6
 			//
 			this.Panel6.Controls.Add(this.GroupBox83);
+			this.Panel6.Controls.Add(this.GroupBox5);
+			this.Panel6.Controls.Add(this.GroupBox8);
+			this.Panel6.Controls.Add(this.GroupBox9);
+			this.Panel6.Controls.Add(this.GroupBox13);
+			this.Panel6.Controls.Add(this.GroupBox14);
+			this.Panel6.Controls.Add(this.GroupBox15);
 			this.Panel6.Controls.Add(this.Label140);
 			this.Panel6.Controls.Add(this.GroupBox63);
 			this.Panel6.Controls.Add(this.GroupBox64);
 			this.Panel6.Controls.Add(this.GroupBox65);
 			this.Panel6.Controls.Add(this.GroupBox75);
 			this.Panel6.Controls.Add(this.GroupBox76);
-			this.Panel6.Controls.Add(this.RadioButton23);
-			this.Panel6.Controls.Add(this.RadioButton9);
-			this.Panel6.Controls.Add(this.RadioButton12);
-			this.Panel6.Controls.Add(this.RadioButton13);
-			this.Panel6.Controls.Add(this.RadioButton17);
-			this.Panel6.Controls.Add(this.RadioButton18);
-			this.Panel6.Controls.Add(this.RadioButton22);
 			this.Panel6.Controls.Add(this.Button66);
-			this.Panel6.Controls.Add(this.RadioButton72);
-			this.Panel6.Controls.Add(this.RadioButton73);
 			this.Panel6.BorderStyle = BorderStyle.FixedSingle;
 			this.Panel6.Location = new Point(104, 64);
 			this.Panel6.Name = "Panel6";
-			this.Panel6.Size = new Size(695, 377);
+			this.Panel6.Size = new Size(695, 392);
 			this.Panel6.TabIndex = 88;
 			this.Panel6.Visible = false;
 			//
@@ -14271,9 +14328,9 @@ namespace DravaVia
 			//
 			//RadioButton9
 			//
-			this.RadioButton9.Location = new Point(422, 214);
+			this.RadioButton9.Location = new Point(76, 15);
 			this.RadioButton9.Name = "RadioButton9";
-			this.RadioButton9.Size = new Size(89, 20);
+			this.RadioButton9.Size = new Size(96, 20);
 			this.RadioButton9.TabIndex = 8;
 			this.RadioButton9.Text = "Sans cotes 3D";
 			//
@@ -14358,9 +14415,9 @@ namespace DravaVia
 			//
 			//RadioButton12
 			//
-			this.RadioButton12.Location = new Point(515, 214);
+			this.RadioButton12.Location = new Point(76, 15);
 			this.RadioButton12.Name = "RadioButton12";
-			this.RadioButton12.Size = new Size(70, 20);
+			this.RadioButton12.Size = new Size(96, 20);
 			this.RadioButton12.TabIndex = 9;
 			this.RadioButton12.Text = "3D contour";
 			//
@@ -14385,9 +14442,9 @@ namespace DravaVia
 			//
 			//RadioButton13
 			//
-			this.RadioButton13.Location = new Point(589, 214);
+			this.RadioButton13.Location = new Point(76, 15);
 			this.RadioButton13.Name = "RadioButton13";
-			this.RadioButton13.Size = new Size(70, 20);
+			this.RadioButton13.Size = new Size(96, 20);
 			this.RadioButton13.TabIndex = 10;
 			this.RadioButton13.Text = "2D contour";
 			//
@@ -14486,9 +14543,9 @@ namespace DravaVia
 			//
 			//RadioButton17
 			//
-			this.RadioButton17.Location = new Point(8, 346);
+			this.RadioButton17.Location = new Point(6, 15);
 			this.RadioButton17.Name = "RadioButton17";
-			this.RadioButton17.Size = new Size(126, 20);
+			this.RadioButton17.Size = new Size(120, 20);
 			this.RadioButton17.TabIndex = 11;
 			this.RadioButton17.Text = "Cotes en 3D";
 			//
@@ -14513,9 +14570,9 @@ namespace DravaVia
 			//
 			//RadioButton18
 			//
-			this.RadioButton18.Location = new Point(138, 346);
+			this.RadioButton18.Location = new Point(130, 15);
 			this.RadioButton18.Name = "RadioButton18";
-			this.RadioButton18.Size = new Size(126, 20);
+			this.RadioButton18.Size = new Size(180, 20);
 			this.RadioButton18.TabIndex = 12;
 			this.RadioButton18.Text = "Pas de cotes en 3D";
 			//
@@ -14646,9 +14703,9 @@ namespace DravaVia
 			//
 			//RadioButton22
 			//
-			this.RadioButton22.Location = new Point(268, 346);
+			this.RadioButton22.Location = new Point(76, 15);
 			this.RadioButton22.Name = "RadioButton22";
-			this.RadioButton22.Size = new Size(82, 20);
+			this.RadioButton22.Size = new Size(96, 20);
 			this.RadioButton22.TabIndex = 13;
 			this.RadioButton22.Text = "Sans dégradé";
 			this.RadioButton22.CheckedChanged += this.RadioButton22_CheckedChanged;
@@ -15337,17 +15394,17 @@ namespace DravaVia
 			//
 			//RadioButton72
 			//
-			this.RadioButton72.Location = new Point(422, 346);
+			this.RadioButton72.Location = new Point(76, 15);
 			this.RadioButton72.Name = "RadioButton72";
-			this.RadioButton72.Size = new Size(95, 20);
+			this.RadioButton72.Size = new Size(96, 20);
 			this.RadioButton72.TabIndex = 15;
 			this.RadioButton72.Text = "Sans pointillés";
 			//
 			//RadioButton73
 			//
-			this.RadioButton73.Location = new Point(521, 346);
+			this.RadioButton73.Location = new Point(6, 15);
 			this.RadioButton73.Name = "RadioButton73";
-			this.RadioButton73.Size = new Size(95, 20);
+			this.RadioButton73.Size = new Size(70, 20);
 			this.RadioButton73.TabIndex = 16;
 			this.RadioButton73.Text = "Pointillés";
 			//
@@ -16569,6 +16626,12 @@ namespace DravaVia
 		internal PictureBox PictureBox32;
 		internal PictureBox PictureBox33;
 		internal PictureBox PictureBox34;
+		internal GroupBox GroupBox5;
+		internal GroupBox GroupBox8;
+		internal GroupBox GroupBox9;
+		internal GroupBox GroupBox13;
+		internal GroupBox GroupBox14;
+		internal GroupBox GroupBox15;
 		internal PictureBox PictureBox35;
 	}
 }

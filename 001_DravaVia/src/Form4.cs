@@ -76,7 +76,7 @@ namespace DravaVia
             Label1.Name = "Label1";
             Label1.Size = new Size(368, 32);
             Label1.TabIndex = 0;
-            Label1.Text = "Dorvivel";
+            Label1.Text = "DravaVia";
             Label1.TextAlign = ContentAlignment.MiddleCenter;
             // 
             // Label2

@@ -1886,7 +1886,7 @@ Partial Public Class Form1
         Me.Button39.Name = "Button39"
         Me.Button39.Size = New System.Drawing.Size(156, 24)
         Me.Button39.TabIndex = 0
-        Me.Button39.Text = "Palette atom"
+        Me.Button39.Text = "Palette 1"
         '
         'Button42
         '
@@ -1894,7 +1894,7 @@ Partial Public Class Form1
         Me.Button42.Name = "Button42"
         Me.Button42.Size = New System.Drawing.Size(156, 24)
         Me.Button42.TabIndex = 1
-        Me.Button42.Text = "Palette atomcad"
+        Me.Button42.Text = "Palette 2"
         '
         'Button10
         '
