@@ -51,6 +51,18 @@ namespace DravaVia.Tests
             }
         }
 
+        [Fact]
+        public void LesOptionsDAffichageDuDemarrageRestentCochees()
+        {
+            using (var f = Fenetre())
+            {
+                // MmPix ticks points, 3D dimensions, 3D fill and 2D fill: each option pair excludes only its partner.
+                Prive.Appel(f, "MmPix");
+                Assert.Equal(new object[] { 1, 1, 0, 0 }, new[] { "PointsVus", "Cote3dVu", "Edge2", "Edge1" }.Select(v => Prive.Lire(f, v)));
+                Assert.All(new[] { "RadioButton1", "RadioButton10", "RadioButton11", "RadioButton14" }, r => Assert.True(((RadioButton)Prive.Lire(f, r)).Checked, r));
+            }
+        }
+
         [Theory]
         [InlineData("Button2_Click", "Panel11")] [InlineData("Button13_Click", "Panel3")] [InlineData("Button38_Click", "Panel2")]
         [InlineData("Button61_Click", "Panel5")] [InlineData("Button62_Click", "Panel10")] [InlineData("Button74_Click", "Panel6")]
