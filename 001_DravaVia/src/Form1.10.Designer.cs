@@ -4438,9 +4438,9 @@ namespace DravaVia
 			this.Panel1.Controls.Add(this.Panel34);
 			this.Panel1.Controls.Add(this.Panel42);
 			this.Panel1.Controls.Add(this.Panel25);
-			this.Panel1.Controls.Add(this.Panel26);
 			this.Panel1.Controls.Add(this.Panel28);
 			this.Panel1.Controls.Add(this.Panel27);
+			this.Panel1.Controls.Add(this.Panel26);
 			this.Panel1.Controls.Add(this.Panel52);
 			this.Panel1.Controls.Add(this.Panel53);
 			this.Panel1.Controls.Add(this.Panel29);
@@ -8570,13 +8570,13 @@ namespace DravaVia
 			//
 			this.Button134.Location = new Point(342, 8);
 			this.Button134.Name = "Button134";
-			this.Button134.Size = new Size(66, 23);
+			this.Button134.Size = new Size(104, 23);
 			this.Button134.TabIndex = 4;
 			this.Button134.Text = "MODIFIER";
 			//
 			//Button135
 			//
-			this.Button135.Location = new Point(412, 8);
+			this.Button135.Location = new Point(450, 8);
 			this.Button135.Name = "Button135";
 			this.Button135.Size = new Size(66, 23);
 			this.Button135.TabIndex = 5;
@@ -8591,7 +8591,7 @@ namespace DravaVia
 			//
 			//RadioButton24
 			//
-			this.RadioButton24.Location = new Point(482, 8);
+			this.RadioButton24.Location = new Point(520, 8);
 			this.RadioButton24.Name = "RadioButton24";
 			this.RadioButton24.Size = new Size(107, 20);
 			this.RadioButton24.TabIndex = 6;
