@@ -63,6 +63,17 @@ namespace DravaVia.Tests
             }
         }
 
+        [Fact]
+        public void ChoisirUnFormatDImpressionGardeLaCouleurEtLaGrille()
+        {
+            using (var f = Fenetre())
+            {
+                // Colour, grid and paper format of the print panel are three options: a format leaves the other two as chosen.
+                foreach (var r in new[] { "RadioButton4", "RadioButton7", "RadioButton5" }) ((RadioButton)Prive.Lire(f, r)).Checked = true;
+                Assert.Equal(new object[] { 1.0, 1, "A3" }, new[] { "PrintCouleur", "GrillePrint", "FormatPrint" }.Select(v => Prive.Lire(f, v)));
+            }
+        }
+
         [Theory]
         [InlineData("Button2_Click", "Panel11")] [InlineData("Button13_Click", "Panel3")] [InlineData("Button38_Click", "Panel2")]
         [InlineData("Button61_Click", "Panel5")] [InlineData("Button62_Click", "Panel10")] [InlineData("Button74_Click", "Panel6")]

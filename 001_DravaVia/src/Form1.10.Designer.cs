@@ -481,6 +481,13 @@ namespace DravaVia
 			this.GroupBox13 = new GroupBox();
 			this.GroupBox14 = new GroupBox();
 			this.GroupBox15 = new GroupBox();
+			this.GroupBox16 = new GroupBox();
+			this.GroupBox17 = new GroupBox();
+			this.GroupBox18 = new GroupBox();
+			this.GroupBox19 = new GroupBox();
+			this.GroupBox20 = new GroupBox();
+			this.GroupBox21 = new GroupBox();
+			this.GroupBox22 = new GroupBox();
 			this.RadioButton78 = new RadioButton();
 			this.RadioButton79 = new RadioButton();
 			this.RadioButton91 = new RadioButton();
@@ -2159,7 +2166,6 @@ namespace DravaVia
 			this.Panel45.Controls.Add(this.GroupBox98);
 			this.Panel45.Controls.Add(this.Label234);
 			this.Panel45.Controls.Add(this.GroupBox99);
-			this.Panel45.Controls.Add(this.RadioButton117);
 			this.Panel45.Controls.Add(this.GroupBox100);
 			this.Panel45.BorderStyle = BorderStyle.FixedSingle;
 			this.Panel45.Location = new Point(104, 64);
@@ -2296,9 +2302,10 @@ namespace DravaVia
 			//
 			this.GroupBox99.Controls.Add(this.RadioButton116);
 			this.GroupBox99.Controls.Add(this.RadioButton118);
+			this.GroupBox99.Controls.Add(this.RadioButton117);
 			this.GroupBox99.Location = new Point(8, 139);
 			this.GroupBox99.Name = "GroupBox99";
-			this.GroupBox99.Size = new Size(248, 48);
+			this.GroupBox99.Size = new Size(410, 48);
 			this.GroupBox99.TabIndex = 5;
 			this.GroupBox99.Text = "GroupBox99";
 			//
@@ -2306,25 +2313,25 @@ namespace DravaVia
 			//
 			this.RadioButton116.Location = new Point(8, 20);
 			this.RadioButton116.Name = "RadioButton116";
-			this.RadioButton116.Size = new Size(114, 20);
+			this.RadioButton116.Size = new Size(130, 20);
 			this.RadioButton116.TabIndex = 0;
-			this.RadioButton116.Text = "RadioButton116";
+			this.RadioButton116.Text = "Hypothèses seules";
 			//
 			//RadioButton117
 			//
-			this.RadioButton117.Location = new Point(260, 139);
+			this.RadioButton117.Location = new Point(276, 20);
 			this.RadioButton117.Name = "RadioButton117";
-			this.RadioButton117.Size = new Size(158, 20);
-			this.RadioButton117.TabIndex = 6;
-			this.RadioButton117.Text = ", MsgBoxStyle.OkOnly,";
+			this.RadioButton117.Size = new Size(126, 20);
+			this.RadioButton117.TabIndex = 2;
+			this.RadioButton117.Text = "Tous les résultats";
 			//
 			//RadioButton118
 			//
-			this.RadioButton118.Location = new Point(126, 20);
+			this.RadioButton118.Location = new Point(142, 20);
 			this.RadioButton118.Name = "RadioButton118";
-			this.RadioButton118.Size = new Size(114, 20);
+			this.RadioButton118.Size = new Size(130, 20);
 			this.RadioButton118.TabIndex = 1;
-			this.RadioButton118.Text = "RadioButton118";
+			this.RadioButton118.Text = "Résultats filtrés";
 			//
 			//GroupBox100
 			//
@@ -4160,8 +4167,6 @@ namespace DravaVia
 			//
 			this.GroupBox123.Controls.Add(this.RadioButton134);
 			this.GroupBox123.Controls.Add(this.RadioButton135);
-			this.GroupBox123.Controls.Add(this.RadioButton136);
-			this.GroupBox123.Controls.Add(this.RadioButton137);
 			this.GroupBox123.Controls.Add(this.Button469);
 			this.GroupBox123.Controls.Add(this.Label284);
 			this.GroupBox123.Location = new Point(8, 8);
@@ -4176,7 +4181,7 @@ namespace DravaVia
 			this.RadioButton134.Name = "RadioButton134";
 			this.RadioButton134.Size = new Size(114, 20);
 			this.RadioButton134.TabIndex = 0;
-			this.RadioButton134.Text = "RadioButton134";
+			this.RadioButton134.Text = "Sans pignon";
 			//
 			//RadioButton135
 			//
@@ -4184,23 +4189,23 @@ namespace DravaVia
 			this.RadioButton135.Name = "RadioButton135";
 			this.RadioButton135.Size = new Size(114, 20);
 			this.RadioButton135.TabIndex = 1;
-			this.RadioButton135.Text = "RadioButton135";
+			this.RadioButton135.Text = "Avec pignon";
 			//
 			//RadioButton136
 			//
-			this.RadioButton136.Location = new Point(8, 44);
+			this.RadioButton136.Location = new Point(6, 15);
 			this.RadioButton136.Name = "RadioButton136";
-			this.RadioButton136.Size = new Size(114, 20);
-			this.RadioButton136.TabIndex = 2;
-			this.RadioButton136.Text = "RadioButton136";
+			this.RadioButton136.Size = new Size(110, 20);
+			this.RadioButton136.TabIndex = 0;
+			this.RadioButton136.Text = "Ouvert";
 			//
 			//RadioButton137
 			//
-			this.RadioButton137.Location = new Point(126, 44);
+			this.RadioButton137.Location = new Point(120, 15);
 			this.RadioButton137.Name = "RadioButton137";
-			this.RadioButton137.Size = new Size(114, 20);
-			this.RadioButton137.TabIndex = 3;
-			this.RadioButton137.Text = "RadioButton137";
+			this.RadioButton137.Size = new Size(100, 20);
+			this.RadioButton137.TabIndex = 1;
+			this.RadioButton137.Text = "Fermé";
 			//
 			//Button469
 			//
@@ -4218,9 +4223,20 @@ namespace DravaVia
 			this.Label284.TabIndex = 5;
 			this.Label284.Text = "BATIMENT Hauteur";
 			//
+			//GroupBox22
+			//
+			this.GroupBox22.Controls.Add(this.RadioButton136);
+			this.GroupBox22.Controls.Add(this.RadioButton137);
+			this.GroupBox22.Location = new Point(336, 35);
+			this.GroupBox22.Name = "GroupBox22";
+			this.GroupBox22.Size = new Size(232, 40);
+			this.GroupBox22.TabIndex = 2;
+			this.GroupBox22.Text = "Bâtiment";
+			//
 			//Panel59
 			//
 			this.Panel59.Controls.Add(this.GroupBox123);
+			this.Panel59.Controls.Add(this.GroupBox22);
 			this.Panel59.Controls.Add(this.Button470);
 			this.Panel59.Controls.Add(this.Button474);
 			this.Panel59.Controls.Add(this.Label299);
@@ -6770,33 +6786,56 @@ namespace DravaVia
 			this.Button48.Text = "Aide souris";
 			this.Button48.Click += this.Button48_Click;
 			//
+			//GroupBox16
+			//
+			this.GroupBox16.Controls.Add(this.RadioButton3);
+			this.GroupBox16.Controls.Add(this.RadioButton4);
+			this.GroupBox16.Location = new Point(101, 4);
+			this.GroupBox16.Name = "GroupBox16";
+			this.GroupBox16.Size = new Size(232, 40);
+			this.GroupBox16.TabIndex = 1;
+			this.GroupBox16.Text = "Couleur";
+			//
+			//GroupBox18
+			//
+			this.GroupBox18.Controls.Add(this.RadioButton7);
+			this.GroupBox18.Controls.Add(this.RadioButton8);
+			this.GroupBox18.Location = new Point(337, 4);
+			this.GroupBox18.Name = "GroupBox18";
+			this.GroupBox18.Size = new Size(232, 40);
+			this.GroupBox18.TabIndex = 7;
+			this.GroupBox18.Text = "Grille";
+			//
+			//GroupBox17
+			//
+			this.GroupBox17.Controls.Add(this.RadioButton6);
+			this.GroupBox17.Controls.Add(this.RadioButton5);
+			this.GroupBox17.Controls.Add(this.RadioButton19);
+			this.GroupBox17.Controls.Add(this.RadioButton20);
+			this.GroupBox17.Controls.Add(this.RadioButton21);
+			this.GroupBox17.Location = new Point(101, 48);
+			this.GroupBox17.Name = "GroupBox17";
+			this.GroupBox17.Size = new Size(290, 40);
+			this.GroupBox17.TabIndex = 9;
+			this.GroupBox17.Text = "Format";
+			//
 			//Panel7
 			//
 			this.Panel7.Controls.Add(this.CheckBox64);
-			this.Panel7.Controls.Add(this.RadioButton3);
-			this.Panel7.Controls.Add(this.RadioButton4);
-			this.Panel7.Controls.Add(this.RadioButton5);
-			this.Panel7.Controls.Add(this.RadioButton6);
+			this.Panel7.Controls.Add(this.GroupBox16);
+			this.Panel7.Controls.Add(this.GroupBox17);
+			this.Panel7.Controls.Add(this.GroupBox18);
 			this.Panel7.Controls.Add(this.NumericUpDown18);
 			this.Panel7.Controls.Add(this.Button78);
-			this.Panel7.Controls.Add(this.RadioButton7);
-			this.Panel7.Controls.Add(this.RadioButton8);
-			this.Panel7.Controls.Add(this.RadioButton19);
-			this.Panel7.Controls.Add(this.RadioButton20);
-			this.Panel7.Controls.Add(this.RadioButton21);
 			this.Panel7.Controls.Add(this.NumericUpDown26);
 			this.Panel7.Controls.Add(this.NumericUpDown31);
 			this.Panel7.Controls.Add(this.CheckBox4);
-			this.Panel7.Controls.Add(this.TextBox12);
-			this.Panel7.Controls.Add(this.TextBox13);
-			this.Panel7.Controls.Add(this.NumericUpDown50);
-			this.Panel7.Controls.Add(this.NumericUpDown51);
 			this.Panel7.Controls.Add(this.GroupBox72);
 			this.Panel7.Controls.Add(this.Button157);
 			this.Panel7.BorderStyle = BorderStyle.FixedSingle;
 			this.Panel7.Location = new Point(104, 64);
 			this.Panel7.Name = "Panel7";
-			this.Panel7.Size = new Size(685, 119);
+			this.Panel7.Size = new Size(685, 150);
 			this.Panel7.TabIndex = 41;
 			this.Panel7.Visible = false;
 			//
@@ -6811,38 +6850,38 @@ namespace DravaVia
 			//
 			//RadioButton3
 			//
-			this.RadioButton3.Location = new Point(101, 8);
+			this.RadioButton3.Location = new Point(6, 15);
 			this.RadioButton3.Name = "RadioButton3";
-			this.RadioButton3.Size = new Size(126, 20);
-			this.RadioButton3.TabIndex = 1;
-			this.RadioButton3.Text = "PrintCouleur 0.0";
+			this.RadioButton3.Size = new Size(110, 20);
+			this.RadioButton3.TabIndex = 0;
+			this.RadioButton3.Text = "Noir et blanc";
 			this.RadioButton3.CheckedChanged += this.RadioButton3_CheckedChanged;
 			//
 			//RadioButton4
 			//
-			this.RadioButton4.Location = new Point(231, 8);
+			this.RadioButton4.Location = new Point(120, 15);
 			this.RadioButton4.Name = "RadioButton4";
-			this.RadioButton4.Size = new Size(126, 20);
-			this.RadioButton4.TabIndex = 2;
-			this.RadioButton4.Text = "PrintCouleur 1.0";
+			this.RadioButton4.Size = new Size(100, 20);
+			this.RadioButton4.TabIndex = 1;
+			this.RadioButton4.Text = "Couleur";
 			this.RadioButton4.CheckedChanged += this.RadioButton4_CheckedChanged;
 			//
 			//RadioButton5
 			//
-			this.RadioButton5.Location = new Point(361, 8);
+			this.RadioButton5.Location = new Point(62, 15);
 			this.RadioButton5.Name = "RadioButton5";
-			this.RadioButton5.Size = new Size(114, 20);
-			this.RadioButton5.TabIndex = 3;
-			this.RadioButton5.Text = "FormatPrint A3";
+			this.RadioButton5.Size = new Size(54, 20);
+			this.RadioButton5.TabIndex = 1;
+			this.RadioButton5.Text = "A3";
 			this.RadioButton5.CheckedChanged += this.RadioButton5_CheckedChanged;
 			//
 			//RadioButton6
 			//
-			this.RadioButton6.Location = new Point(479, 8);
+			this.RadioButton6.Location = new Point(6, 15);
 			this.RadioButton6.Name = "RadioButton6";
-			this.RadioButton6.Size = new Size(114, 20);
-			this.RadioButton6.TabIndex = 4;
-			this.RadioButton6.Text = "FormatPrint A4";
+			this.RadioButton6.Size = new Size(54, 20);
+			this.RadioButton6.TabIndex = 0;
+			this.RadioButton6.Text = "A4";
 			this.RadioButton6.CheckedChanged += this.RadioButton6_CheckedChanged;
 			//
 			//NumericUpDown18
@@ -6868,53 +6907,53 @@ namespace DravaVia
 			//
 			//RadioButton7
 			//
-			this.RadioButton7.Location = new Point(78, 32);
+			this.RadioButton7.Location = new Point(6, 15);
 			this.RadioButton7.Name = "RadioButton7";
-			this.RadioButton7.Size = new Size(107, 20);
-			this.RadioButton7.TabIndex = 7;
-			this.RadioButton7.Text = "GrillePrint 1";
+			this.RadioButton7.Size = new Size(110, 20);
+			this.RadioButton7.TabIndex = 0;
+			this.RadioButton7.Text = "Avec grille";
 			this.RadioButton7.CheckedChanged += this.RadioButton7_CheckedChanged;
 			//
 			//RadioButton8
 			//
-			this.RadioButton8.Location = new Point(189, 32);
+			this.RadioButton8.Location = new Point(120, 15);
 			this.RadioButton8.Name = "RadioButton8";
-			this.RadioButton8.Size = new Size(107, 20);
-			this.RadioButton8.TabIndex = 8;
-			this.RadioButton8.Text = "GrillePrint 0";
+			this.RadioButton8.Size = new Size(100, 20);
+			this.RadioButton8.TabIndex = 1;
+			this.RadioButton8.Text = "Sans grille";
 			this.RadioButton8.CheckedChanged += this.RadioButton8_CheckedChanged;
 			//
 			//RadioButton19
 			//
-			this.RadioButton19.Location = new Point(300, 32);
+			this.RadioButton19.Location = new Point(118, 15);
 			this.RadioButton19.Name = "RadioButton19";
-			this.RadioButton19.Size = new Size(114, 20);
-			this.RadioButton19.TabIndex = 9;
-			this.RadioButton19.Text = "FormatPrint A4";
+			this.RadioButton19.Size = new Size(54, 20);
+			this.RadioButton19.TabIndex = 2;
+			this.RadioButton19.Text = "A2";
 			this.RadioButton19.CheckedChanged += this.RadioButton19_CheckedChanged;
 			//
 			//RadioButton20
 			//
-			this.RadioButton20.Location = new Point(418, 32);
+			this.RadioButton20.Location = new Point(174, 15);
 			this.RadioButton20.Name = "RadioButton20";
-			this.RadioButton20.Size = new Size(114, 20);
-			this.RadioButton20.TabIndex = 10;
-			this.RadioButton20.Text = "FormatPrint A4";
+			this.RadioButton20.Size = new Size(54, 20);
+			this.RadioButton20.TabIndex = 3;
+			this.RadioButton20.Text = "A1";
 			this.RadioButton20.CheckedChanged += this.RadioButton20_CheckedChanged;
 			//
 			//RadioButton21
 			//
-			this.RadioButton21.Location = new Point(536, 32);
+			this.RadioButton21.Location = new Point(230, 15);
 			this.RadioButton21.Name = "RadioButton21";
-			this.RadioButton21.Size = new Size(114, 20);
-			this.RadioButton21.TabIndex = 11;
-			this.RadioButton21.Text = "FormatPrint A4";
+			this.RadioButton21.Size = new Size(54, 20);
+			this.RadioButton21.TabIndex = 4;
+			this.RadioButton21.Text = "A0";
 			this.RadioButton21.CheckedChanged += this.RadioButton21_CheckedChanged;
 			//
 			//NumericUpDown26
 			//
 			this.NumericUpDown26.DecimalPlaces = 2;
-			this.NumericUpDown26.Location = new Point(8, 59);
+			this.NumericUpDown26.Location = new Point(8, 96);
 			this.NumericUpDown26.Maximum = 1000000000;
 			this.NumericUpDown26.Minimum = -1000000000;
 			this.NumericUpDown26.Name = "NumericUpDown26";
@@ -6924,7 +6963,7 @@ namespace DravaVia
 			//NumericUpDown31
 			//
 			this.NumericUpDown31.DecimalPlaces = 2;
-			this.NumericUpDown31.Location = new Point(92, 59);
+			this.NumericUpDown31.Location = new Point(92, 96);
 			this.NumericUpDown31.Maximum = 1000000000;
 			this.NumericUpDown31.Minimum = -1000000000;
 			this.NumericUpDown31.Name = "NumericUpDown31";
@@ -6933,7 +6972,7 @@ namespace DravaVia
 			//
 			//CheckBox4
 			//
-			this.CheckBox4.Location = new Point(176, 59);
+			this.CheckBox4.Location = new Point(176, 96);
 			this.CheckBox4.Name = "CheckBox4";
 			this.CheckBox4.Size = new Size(82, 20);
 			this.CheckBox4.TabIndex = 14;
@@ -6941,43 +6980,47 @@ namespace DravaVia
 			//
 			//TextBox12
 			//
-			this.TextBox12.Location = new Point(262, 59);
+			this.TextBox12.Location = new Point(6, 15);
 			this.TextBox12.Name = "TextBox12";
 			this.TextBox12.Size = new Size(100, 20);
-			this.TextBox12.TabIndex = 15;
+			this.TextBox12.TabIndex = 0;
 			//
 			//TextBox13
 			//
-			this.TextBox13.Location = new Point(366, 59);
+			this.TextBox13.Location = new Point(110, 15);
 			this.TextBox13.Name = "TextBox13";
 			this.TextBox13.Size = new Size(100, 20);
-			this.TextBox13.TabIndex = 16;
+			this.TextBox13.TabIndex = 1;
 			//
 			//NumericUpDown50
 			//
-			this.NumericUpDown50.Location = new Point(470, 59);
+			this.NumericUpDown50.Location = new Point(214, 15);
 			this.NumericUpDown50.Maximum = 1000000000;
 			this.NumericUpDown50.Minimum = -1000000000;
 			this.NumericUpDown50.Name = "NumericUpDown50";
 			this.NumericUpDown50.Size = new Size(80, 20);
-			this.NumericUpDown50.TabIndex = 17;
+			this.NumericUpDown50.TabIndex = 2;
 			//
 			//NumericUpDown51
 			//
-			this.NumericUpDown51.Location = new Point(554, 59);
+			this.NumericUpDown51.Location = new Point(298, 15);
 			this.NumericUpDown51.Maximum = 1000000000;
 			this.NumericUpDown51.Minimum = -1000000000;
 			this.NumericUpDown51.Name = "NumericUpDown51";
 			this.NumericUpDown51.Size = new Size(80, 20);
-			this.NumericUpDown51.TabIndex = 18;
+			this.NumericUpDown51.TabIndex = 3;
 			//
 			//GroupBox72
 			//
-			this.GroupBox72.Location = new Point(8, 83);
+			this.GroupBox72.Controls.Add(this.TextBox12);
+			this.GroupBox72.Controls.Add(this.TextBox13);
+			this.GroupBox72.Controls.Add(this.NumericUpDown50);
+			this.GroupBox72.Controls.Add(this.NumericUpDown51);
+			this.GroupBox72.Location = new Point(262, 92);
 			this.GroupBox72.Name = "GroupBox72";
-			this.GroupBox72.Size = new Size(68, 28);
+			this.GroupBox72.Size = new Size(384, 44);
 			this.GroupBox72.TabIndex = 19;
-			this.GroupBox72.Text = "GroupBox72";
+			this.GroupBox72.Text = "Cartouche";
 			//
 			//Label173
 			//
@@ -8467,6 +8510,37 @@ namespace DravaVia
 			this.Panel43.TabIndex = 55;
 			this.Panel43.Visible = false;
 			//
+			//GroupBox19
+			//
+			this.GroupBox19.Controls.Add(this.RadioButton24);
+			this.GroupBox19.Controls.Add(this.RadioButton25);
+			this.GroupBox19.Location = new Point(520, 4);
+			this.GroupBox19.Name = "GroupBox19";
+			this.GroupBox19.Size = new Size(176, 40);
+			this.GroupBox19.TabIndex = 7;
+			this.GroupBox19.Text = "Paramètres";
+			//
+			//GroupBox20
+			//
+			this.GroupBox20.Controls.Add(this.RadioButton28);
+			this.GroupBox20.Controls.Add(this.RadioButton27);
+			this.GroupBox20.Controls.Add(this.RadioButton26);
+			this.GroupBox20.Location = new Point(196, 35);
+			this.GroupBox20.Name = "GroupBox20";
+			this.GroupBox20.Size = new Size(200, 40);
+			this.GroupBox20.TabIndex = 8;
+			this.GroupBox20.Text = "Rotation";
+			//
+			//GroupBox21
+			//
+			this.GroupBox21.Controls.Add(this.RadioButton30);
+			this.GroupBox21.Controls.Add(this.RadioButton29);
+			this.GroupBox21.Location = new Point(344, 180);
+			this.GroupBox21.Name = "GroupBox21";
+			this.GroupBox21.Size = new Size(250, 40);
+			this.GroupBox21.TabIndex = 22;
+			this.GroupBox21.Text = "Redessin";
+			//
 			//Panel16
 			//
 			this.Panel16.Controls.Add(this.Button130);
@@ -8475,11 +8549,8 @@ namespace DravaVia
 			this.Panel16.Controls.Add(this.Button133);
 			this.Panel16.Controls.Add(this.Button134);
 			this.Panel16.Controls.Add(this.Button135);
-			this.Panel16.Controls.Add(this.RadioButton24);
-			this.Panel16.Controls.Add(this.RadioButton25);
-			this.Panel16.Controls.Add(this.RadioButton26);
-			this.Panel16.Controls.Add(this.RadioButton27);
-			this.Panel16.Controls.Add(this.RadioButton28);
+			this.Panel16.Controls.Add(this.GroupBox19);
+			this.Panel16.Controls.Add(this.GroupBox20);
 			this.Panel16.Controls.Add(this.NumericUpDown27);
 			this.Panel16.Controls.Add(this.NumericUpDown28);
 			this.Panel16.Controls.Add(this.NumericUpDown29);
@@ -8490,8 +8561,7 @@ namespace DravaVia
 			this.Panel16.Controls.Add(this.CheckBox6);
 			this.Panel16.Controls.Add(this.CheckBox11);
 			this.Panel16.Controls.Add(this.NumericUpDown30);
-			this.Panel16.Controls.Add(this.RadioButton29);
-			this.Panel16.Controls.Add(this.RadioButton30);
+			this.Panel16.Controls.Add(this.GroupBox21);
 			this.Panel16.Controls.Add(this.Label49);
 			this.Panel16.Controls.Add(this.GroupBox29);
 			this.Panel16.Controls.Add(this.GroupBox30);
@@ -8591,42 +8661,42 @@ namespace DravaVia
 			//
 			//RadioButton24
 			//
-			this.RadioButton24.Location = new Point(520, 8);
+			this.RadioButton24.Location = new Point(6, 15);
 			this.RadioButton24.Name = "RadioButton24";
-			this.RadioButton24.Size = new Size(107, 20);
-			this.RadioButton24.TabIndex = 6;
-			this.RadioButton24.Text = "RadioButton24";
+			this.RadioButton24.Size = new Size(80, 20);
+			this.RadioButton24.TabIndex = 0;
+			this.RadioButton24.Text = "Principaux";
 			//
 			//RadioButton25
 			//
-			this.RadioButton25.Location = new Point(8, 60);
+			this.RadioButton25.Location = new Point(88, 15);
 			this.RadioButton25.Name = "RadioButton25";
-			this.RadioButton25.Size = new Size(107, 20);
-			this.RadioButton25.TabIndex = 7;
-			this.RadioButton25.Text = "RadioButton25";
+			this.RadioButton25.Size = new Size(80, 20);
+			this.RadioButton25.TabIndex = 1;
+			this.RadioButton25.Text = "Tous";
 			//
 			//RadioButton26
 			//
-			this.RadioButton26.Location = new Point(119, 60);
+			this.RadioButton26.Location = new Point(130, 15);
 			this.RadioButton26.Name = "RadioButton26";
-			this.RadioButton26.Size = new Size(107, 20);
-			this.RadioButton26.TabIndex = 8;
+			this.RadioButton26.Size = new Size(60, 20);
+			this.RadioButton26.TabIndex = 2;
 			this.RadioButton26.Text = "-90°";
 			//
 			//RadioButton27
 			//
-			this.RadioButton27.Location = new Point(230, 60);
+			this.RadioButton27.Location = new Point(68, 15);
 			this.RadioButton27.Name = "RadioButton27";
-			this.RadioButton27.Size = new Size(107, 20);
-			this.RadioButton27.TabIndex = 9;
+			this.RadioButton27.Size = new Size(60, 20);
+			this.RadioButton27.TabIndex = 1;
 			this.RadioButton27.Text = "+90°";
 			//
 			//RadioButton28
 			//
-			this.RadioButton28.Location = new Point(341, 60);
+			this.RadioButton28.Location = new Point(6, 15);
 			this.RadioButton28.Name = "RadioButton28";
-			this.RadioButton28.Size = new Size(107, 20);
-			this.RadioButton28.TabIndex = 10;
+			this.RadioButton28.Size = new Size(60, 20);
+			this.RadioButton28.TabIndex = 0;
 			this.RadioButton28.Text = "0°";
 			//
 			//NumericUpDown27
@@ -8719,19 +8789,19 @@ namespace DravaVia
 			//
 			//RadioButton29
 			//
-			this.RadioButton29.Location = new Point(92, 108);
+			this.RadioButton29.Location = new Point(140, 15);
 			this.RadioButton29.Name = "RadioButton29";
-			this.RadioButton29.Size = new Size(107, 20);
-			this.RadioButton29.TabIndex = 21;
-			this.RadioButton29.Text = "RadioButton29";
+			this.RadioButton29.Size = new Size(100, 20);
+			this.RadioButton29.TabIndex = 1;
+			this.RadioButton29.Text = "Non";
 			//
 			//RadioButton30
 			//
-			this.RadioButton30.Location = new Point(203, 108);
+			this.RadioButton30.Location = new Point(6, 15);
 			this.RadioButton30.Name = "RadioButton30";
-			this.RadioButton30.Size = new Size(107, 20);
-			this.RadioButton30.TabIndex = 22;
-			this.RadioButton30.Text = "RadioButton30";
+			this.RadioButton30.Size = new Size(130, 20);
+			this.RadioButton30.TabIndex = 0;
+			this.RadioButton30.Text = "À chaque valeur";
 			//
 			//Label49
 			//
@@ -10178,7 +10248,7 @@ namespace DravaVia
 			//
 			//Button157
 			//
-			this.Button157.Location = new Point(80, 83);
+			this.Button157.Location = new Point(8, 120);
 			this.Button157.Name = "Button157";
 			this.Button157.Size = new Size(72, 23);
 			this.Button157.TabIndex = 20;
@@ -11728,9 +11798,11 @@ namespace DravaVia
 			this.GroupBox70.Controls.Add(this.RadioButton88);
 			this.GroupBox70.Controls.Add(this.RadioButton89);
 			this.GroupBox70.Controls.Add(this.Button218);
+			this.GroupBox70.Controls.Add(this.RadioButton90);
+			this.GroupBox70.Controls.Add(this.RadioButton66);
 			this.GroupBox70.Location = new Point(112, 8);
 			this.GroupBox70.Name = "GroupBox70";
-			this.GroupBox70.Size = new Size(234, 75);
+			this.GroupBox70.Size = new Size(358, 75);
 			this.GroupBox70.TabIndex = 2;
 			this.GroupBox70.Text = "GroupBox70";
 			//
@@ -11740,7 +11812,7 @@ namespace DravaVia
 			this.RadioButton87.Name = "RadioButton87";
 			this.RadioButton87.Size = new Size(107, 20);
 			this.RadioButton87.TabIndex = 0;
-			this.RadioButton87.Text = "RadioButton87";
+			this.RadioButton87.Text = "Nouveau plan";
 			//
 			//RadioButton88
 			//
@@ -11748,7 +11820,7 @@ namespace DravaVia
 			this.RadioButton88.Name = "RadioButton88";
 			this.RadioButton88.Size = new Size(107, 20);
 			this.RadioButton88.TabIndex = 1;
-			this.RadioButton88.Text = "RadioButton88";
+			this.RadioButton88.Text = "Copie long.";
 			//
 			//RadioButton89
 			//
@@ -11756,7 +11828,7 @@ namespace DravaVia
 			this.RadioButton89.Name = "RadioButton89";
 			this.RadioButton89.Size = new Size(107, 20);
 			this.RadioButton89.TabIndex = 2;
-			this.RadioButton89.Text = "RadioButton89";
+			this.RadioButton89.Text = "Copie trans.";
 			//
 			//Button218
 			//
@@ -11768,7 +11840,6 @@ namespace DravaVia
 			//
 			//GroupBox71
 			//
-			this.GroupBox71.Controls.Add(this.RadioButton90);
 			this.GroupBox71.Controls.Add(this.Label90);
 			this.GroupBox71.Controls.Add(this.NumericUpDown46);
 			this.GroupBox71.Controls.Add(this.Label91);
@@ -11815,11 +11886,11 @@ namespace DravaVia
 			//
 			//RadioButton90
 			//
-			this.RadioButton90.Location = new Point(8, 20);
+			this.RadioButton90.Location = new Point(230, 20);
 			this.RadioButton90.Name = "RadioButton90";
-			this.RadioButton90.Size = new Size(107, 20);
-			this.RadioButton90.TabIndex = 0;
-			this.RadioButton90.Text = "RadioButton90";
+			this.RadioButton90.Size = new Size(120, 20);
+			this.RadioButton90.TabIndex = 4;
+			this.RadioButton90.Text = "Copie versant";
 			//
 			//Label90
 			//
@@ -12542,7 +12613,6 @@ namespace DravaVia
 			this.Panel33.Controls.Add(this.NumericUpDown55);
 			this.Panel33.Controls.Add(this.Label129);
 			this.Panel33.Controls.Add(this.Button234);
-			this.Panel33.Controls.Add(this.RadioButton66);
 			this.Panel33.Controls.Add(this.Label130);
 			this.Panel34.Controls.Add(this.Button235);
 			this.Panel34.Controls.Add(this.Button236);
@@ -12644,11 +12714,11 @@ namespace DravaVia
 			//
 			//RadioButton66
 			//
-			this.RadioButton66.Location = new Point(91, 32);
+			this.RadioButton66.Location = new Point(230, 44);
 			this.RadioButton66.Name = "RadioButton66";
-			this.RadioButton66.Size = new Size(107, 20);
-			this.RadioButton66.TabIndex = 10;
-			this.RadioButton66.Text = "RadioButton66";
+			this.RadioButton66.Size = new Size(120, 20);
+			this.RadioButton66.TabIndex = 5;
+			this.RadioButton66.Text = "Copie autre plan";
 			//
 			//Label130
 			//
@@ -16633,5 +16703,12 @@ namespace DravaVia
 		internal GroupBox GroupBox14;
 		internal GroupBox GroupBox15;
 		internal PictureBox PictureBox35;
+		internal GroupBox GroupBox16;
+		internal GroupBox GroupBox17;
+		internal GroupBox GroupBox18;
+		internal GroupBox GroupBox19;
+		internal GroupBox GroupBox20;
+		internal GroupBox GroupBox21;
+		internal GroupBox GroupBox22;
 	}
 }
