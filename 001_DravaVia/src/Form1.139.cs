@@ -271,7 +271,7 @@ namespace DravaVia
         {
             if (Macro[9] < 1.0)
             {
-                Interaction.MsgBox("Pas de bâtiment MACRO avec travées en cours !", MsgBoxStyle.OkOnly, "Dorvivel");
+                Interaction.MsgBox("Pas de bâtiment MACRO avec travées en cours !", MsgBoxStyle.OkOnly, "Macros");
                 return;
             }
             SRmacroCOMP();
@@ -437,7 +437,7 @@ namespace DravaVia
             }
             else
             {
-                Interaction.MsgBox("Absent !", MsgBoxStyle.OkOnly, "Dorvivel");
+                Interaction.MsgBox("Absent !", MsgBoxStyle.OkOnly, "Documents PDF");
             }
         }
 

@@ -116,7 +116,7 @@ namespace DravaVia
             // The ISICAL arrays are started again below.
             if (IsicalEnCours == 1)
             {
-                Interaction.MsgBox("Il faut fermer le programme de calcul ISICAL !", MsgBoxStyle.OkOnly, "Atomcad");
+                Interaction.MsgBox("Il faut fermer le programme de calcul ISICAL !", MsgBoxStyle.OkOnly, "ISICAL");
                 return;
             }
             Module1.MsQuest = "CALCUL RAPIDE d'un PORTIQUE (ISICAL) ?";
