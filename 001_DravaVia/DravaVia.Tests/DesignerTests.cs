@@ -85,7 +85,7 @@ namespace DravaVia.Tests
         [InlineData("Button333_Click", "Panel39")] [InlineData("Button334_Click", "Panel47")] [InlineData("Button442_Click", "Panel46")]
         [InlineData("Button323_Click", "Panel45")] [InlineData("Button351_Click", "Panel49")] [InlineData("Button352_Click", "Panel50")]
         [InlineData("Button360_Click", "Panel54")] [InlineData("Button366_Click", "Panel60")] [InlineData("Button379_Click", "Panel53")]
-        [InlineData("Button406_Click", "Panel55")]
+        [InlineData("Button406_Click", "Panel55")] [InlineData("Button489_Click", "Panel47")]
         public void LeLanceurOuvreSonPanneauAvecSesControles(string lanceur, string panneau)
         {
             using (var f = Fenetre())

@@ -11653,7 +11653,7 @@ namespace DravaVia
 			this.GroupBox118.Name = "GroupBox118";
 			this.GroupBox118.Size = new Size(88, 51);
 			this.GroupBox118.TabIndex = 9;
-			this.GroupBox118.Text = "GroupBox118";
+			this.GroupBox118.Text = "Vent EC";
 			//
 			//Button443
 			//
@@ -11661,7 +11661,7 @@ namespace DravaVia
 			this.Button443.Name = "Button443";
 			this.Button443.Size = new Size(72, 23);
 			this.Button443.TabIndex = 0;
-			this.Button443.Text = "Button443";
+			this.Button443.Text = "Vent";
 			//
 			//Panel58
 			//

@@ -295,6 +295,8 @@ namespace DravaVia
             {
                 Button334_Click(sender, e);
                 Label261.Text = "Selon Eurocodes";
+                // The Eurocode wind (Button443) that the end of the snow enables.
+                GroupBox118.Visible = true;
             }
             TypCal = 2;
             Module1.SismiqEnCours = sismiq;
