@@ -1934,7 +1934,7 @@ namespace DravaVia
 			this.Label227.Name = "Label227";
 			this.Label227.Size = new Size(54, 16);
 			this.Label227.TabIndex = 1;
-			this.Label227.Text = "Label227";
+			this.Label227.Text = "Nom";
 			//
 			//Label228
 			//
@@ -2081,7 +2081,7 @@ namespace DravaVia
 			this.Label168.Name = "Label168";
 			this.Label168.Size = new Size(54, 16);
 			this.Label168.TabIndex = 1;
-			this.Label168.Text = "Label168";
+			this.Label168.Text = "Cas N°";
 			//
 			//NumericUpDown95
 			//
@@ -2777,7 +2777,7 @@ namespace DravaVia
 			this.Label242.Name = "Label242";
 			this.Label242.Size = new Size(54, 16);
 			this.Label242.TabIndex = 2;
-			this.Label242.Text = "Label242";
+			this.Label242.Text = "Feuille";
 			//
 			//Label243
 			//
@@ -4909,7 +4909,7 @@ namespace DravaVia
 			this.Label52.Name = "Label52";
 			this.Label52.Size = new Size(48, 16);
 			this.Label52.TabIndex = 1;
-			this.Label52.Text = "Label52";
+			this.Label52.Text = "Nom";
 			//
 			//TextBox7
 			//
@@ -4950,17 +4950,17 @@ namespace DravaVia
 			//
 			this.Label76.Location = new Point(92, 20);
 			this.Label76.Name = "Label76";
-			this.Label76.Size = new Size(48, 16);
+			this.Label76.Size = new Size(50, 16);
 			this.Label76.TabIndex = 1;
-			this.Label76.Text = "Label76";
+			this.Label76.Text = "Largeur";
 			//
 			//Label77
 			//
 			this.Label77.Location = new Point(144, 20);
 			this.Label77.Name = "Label77";
-			this.Label77.Size = new Size(48, 16);
+			this.Label77.Size = new Size(50, 16);
 			this.Label77.TabIndex = 2;
-			this.Label77.Text = "Label77";
+			this.Label77.Text = "Hauteur";
 			//
 			//NumericUpDown48
 			//
@@ -4986,9 +4986,9 @@ namespace DravaVia
 			//
 			this.Label53.Location = new Point(92, 44);
 			this.Label53.Name = "Label53";
-			this.Label53.Size = new Size(48, 16);
+			this.Label53.Size = new Size(50, 16);
 			this.Label53.TabIndex = 5;
-			this.Label53.Text = "Label53";
+			this.Label53.Text = "Densité";
 			//
 			//Button148
 			//
@@ -6139,7 +6139,7 @@ namespace DravaVia
 			this.Label164.Name = "Label164";
 			this.Label164.Size = new Size(54, 16);
 			this.Label164.TabIndex = 0;
-			this.Label164.Text = "Label164";
+			this.Label164.Text = "Angle";
 			//
 			//NumericUpDown73
 			//
@@ -7276,7 +7276,7 @@ namespace DravaVia
 			this.Label188.Name = "Label188";
 			this.Label188.Size = new Size(54, 16);
 			this.Label188.TabIndex = 3;
-			this.Label188.Text = "Label188";
+			this.Label188.Text = "Nom";
 			//
 			//TextBox16
 			//
@@ -9176,7 +9176,7 @@ namespace DravaVia
 			this.Label208.Name = "Label208";
 			this.Label208.Size = new Size(54, 16);
 			this.Label208.TabIndex = 0;
-			this.Label208.Text = "Label208";
+			this.Label208.Text = "Hauteur";
 			//
 			//PictureBox87
 			//
@@ -9382,7 +9382,7 @@ namespace DravaVia
 			this.Label223.Name = "Label223";
 			this.Label223.Size = new Size(54, 16);
 			this.Label223.TabIndex = 2;
-			this.Label223.Text = "Label223";
+			this.Label223.Text = "Calcul";
 			//
 			//NumericUpDown92
 			//
@@ -10478,7 +10478,7 @@ namespace DravaVia
 			this.Label247.Name = "Label247";
 			this.Label247.Size = new Size(54, 16);
 			this.Label247.TabIndex = 6;
-			this.Label247.Text = "Label247";
+			this.Label247.Text = "V maxi";
 			//
 			//Label248
 			//
@@ -10486,7 +10486,7 @@ namespace DravaVia
 			this.Label248.Name = "Label248";
 			this.Label248.Size = new Size(54, 16);
 			this.Label248.TabIndex = 7;
-			this.Label248.Text = "Label248";
+			this.Label248.Text = "H maxi";
 			//
 			//NumericUpDown102
 			//
@@ -10504,7 +10504,7 @@ namespace DravaVia
 			this.Label249.Name = "Label249";
 			this.Label249.Size = new Size(54, 16);
 			this.Label249.TabIndex = 9;
-			this.Label249.Text = "Label249";
+			this.Label249.Text = "H mini";
 			//
 			//NumericUpDown103
 			//
@@ -10522,7 +10522,7 @@ namespace DravaVia
 			this.Label250.Name = "Label250";
 			this.Label250.Size = new Size(54, 16);
 			this.Label250.TabIndex = 11;
-			this.Label250.Text = "Label250";
+			this.Label250.Text = "V mini";
 			//
 			//NumericUpDown104
 			//
@@ -11016,7 +11016,7 @@ namespace DravaVia
 			this.Label75.Name = "Label75";
 			this.Label75.Size = new Size(48, 16);
 			this.Label75.TabIndex = 1;
-			this.Label75.Text = "Label75";
+			this.Label75.Text = "Affaire";
 			//
 			//TextBox6
 			//
@@ -11038,7 +11038,7 @@ namespace DravaVia
 			this.Label78.Name = "Label78";
 			this.Label78.Size = new Size(48, 16);
 			this.Label78.TabIndex = 4;
-			this.Label78.Text = "Label78";
+			this.Label78.Text = "Nom";
 			//
 			//TextBox9
 			//
@@ -11053,7 +11053,7 @@ namespace DravaVia
 			this.Label79.Name = "Label79";
 			this.Label79.Size = new Size(48, 16);
 			this.Label79.TabIndex = 6;
-			this.Label79.Text = "Label79";
+			this.Label79.Text = "Ville";
 			//
 			//TextBox10
 			//
@@ -11068,7 +11068,7 @@ namespace DravaVia
 			this.Label80.Name = "Label80";
 			this.Label80.Size = new Size(48, 16);
 			this.Label80.TabIndex = 8;
-			this.Label80.Text = "Label80";
+			this.Label80.Text = "Réf.";
 			//
 			//TextBox11
 			//
@@ -11113,9 +11113,9 @@ namespace DravaVia
 			//
 			this.Label82.Location = new Point(569, 32);
 			this.Label82.Name = "Label82";
-			this.Label82.Size = new Size(48, 16);
+			this.Label82.Size = new Size(68, 16);
 			this.Label82.TabIndex = 14;
-			this.Label82.Text = "Label82";
+			this.Label82.Text = "Commune";
 			//
 			//Panel31
 			//
@@ -11644,7 +11644,7 @@ namespace DravaVia
 			this.Label283.Name = "Label283";
 			this.Label283.Size = new Size(54, 16);
 			this.Label283.TabIndex = 9;
-			this.Label283.Text = "Label283";
+			this.Label283.Text = "Toiture";
 			//
 			//GroupBox118
 			//
@@ -11896,9 +11896,9 @@ namespace DravaVia
 			//
 			this.Label90.Location = new Point(119, 20);
 			this.Label90.Name = "Label90";
-			this.Label90.Size = new Size(48, 16);
+			this.Label90.Size = new Size(50, 16);
 			this.Label90.TabIndex = 1;
-			this.Label90.Text = "Label90";
+			this.Label90.Text = "Plan N°";
 			//
 			//NumericUpDown46
 			//
@@ -12650,9 +12650,9 @@ namespace DravaVia
 			//
 			this.Label125.Location = new Point(176, 8);
 			this.Label125.Name = "Label125";
-			this.Label125.Size = new Size(54, 16);
+			this.Label125.Size = new Size(56, 16);
 			this.Label125.TabIndex = 2;
-			this.Label125.Text = "Label125";
+			this.Label125.Text = "Recouvr.";
 			//
 			//Label126
 			//
@@ -12702,7 +12702,7 @@ namespace DravaVia
 			this.Label129.Name = "Label129";
 			this.Label129.Size = new Size(54, 16);
 			this.Label129.TabIndex = 8;
-			this.Label129.Text = "Label129";
+			this.Label129.Text = "Jeu";
 			//
 			//Button234
 			//
@@ -13061,9 +13061,9 @@ namespace DravaVia
 			//
 			this.Label146.Location = new Point(92, 44);
 			this.Label146.Name = "Label146";
-			this.Label146.Size = new Size(54, 16);
+			this.Label146.Size = new Size(56, 16);
 			this.Label146.TabIndex = 4;
-			this.Label146.Text = "Label146";
+			this.Label146.Text = "Rotation";
 			//
 			//Label147
 			//
@@ -13268,7 +13268,7 @@ namespace DravaVia
 			this.Label39.Name = "Label39";
 			this.Label39.Size = new Size(48, 16);
 			this.Label39.TabIndex = 25;
-			this.Label39.Text = "Label39";
+			this.Label39.Text = "Taille";
 			//
 			//GroupBox29
 			//
