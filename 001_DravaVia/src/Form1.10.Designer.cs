@@ -2072,7 +2072,7 @@ namespace DravaVia
 			this.GroupBox96.Name = "GroupBox96";
 			this.GroupBox96.Size = new Size(240, 300);
 			this.GroupBox96.TabIndex = 3;
-			this.GroupBox96.Text = "GroupBox96";
+			this.GroupBox96.Text = "Combinaisons manuelles";
 			this.GroupBox96.Visible = false;
 			//
 			//Label168
@@ -2163,6 +2163,8 @@ namespace DravaVia
 			this.Panel45.Controls.Add(this.Label231);
 			this.Panel45.Controls.Add(this.Label232);
 			this.Panel45.Controls.Add(this.GroupBox97);
+			this.Panel45.Controls.Add(this.Button327);
+			this.Panel45.Controls.Add(this.Button325);
 			this.Panel45.Controls.Add(this.GroupBox98);
 			this.Panel45.Controls.Add(this.Label234);
 			this.Panel45.Controls.Add(this.GroupBox99);
@@ -2192,8 +2194,6 @@ namespace DravaVia
 			//
 			//GroupBox97
 			//
-			this.GroupBox97.Controls.Add(this.Button327);
-			this.GroupBox97.Controls.Add(this.Button325);
 			this.GroupBox97.Controls.Add(this.RadioButton112);
 			this.GroupBox97.Controls.Add(this.RadioButton113);
 			this.GroupBox97.Controls.Add(this.NumericUpDown97);
@@ -2201,23 +2201,23 @@ namespace DravaVia
 			this.GroupBox97.Name = "GroupBox97";
 			this.GroupBox97.Size = new Size(332, 75);
 			this.GroupBox97.TabIndex = 2;
-			this.GroupBox97.Text = "GroupBox97";
+			this.GroupBox97.Text = "Déplacements (mm)";
 			//
 			//Button327
 			//
-			this.Button327.Location = new Point(8, 20);
+			this.Button327.Location = new Point(460, 14);
 			this.Button327.Name = "Button327";
 			this.Button327.Size = new Size(104, 23);
 			this.Button327.TabIndex = 0;
-			this.Button327.Text = "Calculs ISICAL";
+			this.Button327.Text = "Imprimer";
 			//
 			//Button325
 			//
-			this.Button325.Location = new Point(116, 20);
+			this.Button325.Location = new Point(460, 41);
 			this.Button325.Name = "Button325";
 			this.Button325.Size = new Size(104, 23);
 			this.Button325.TabIndex = 1;
-			this.Button325.Text = "Calculs ISICAL";
+			this.Button325.Text = "Retour";
 			//
 			//RadioButton112
 			//
@@ -2225,7 +2225,7 @@ namespace DravaVia
 			this.RadioButton112.Name = "RadioButton112";
 			this.RadioButton112.Size = new Size(114, 20);
 			this.RadioButton112.TabIndex = 2;
-			this.RadioButton112.Text = "RadioButton112";
+			this.RadioButton112.Text = "Tous";
 			//
 			//RadioButton113
 			//
@@ -2233,7 +2233,7 @@ namespace DravaVia
 			this.RadioButton113.Name = "RadioButton113";
 			this.RadioButton113.Size = new Size(114, 20);
 			this.RadioButton113.TabIndex = 3;
-			this.RadioButton113.Text = "RadioButton113";
+			this.RadioButton113.Text = "Supérieurs à";
 			//
 			//NumericUpDown97
 			//
@@ -2254,7 +2254,7 @@ namespace DravaVia
 			this.GroupBox98.Name = "GroupBox98";
 			this.GroupBox98.Size = new Size(306, 48);
 			this.GroupBox98.TabIndex = 3;
-			this.GroupBox98.Text = "GroupBox98";
+			this.GroupBox98.Text = "Contraintes";
 			//
 			//NumericUpDown98
 			//
@@ -2272,7 +2272,7 @@ namespace DravaVia
 			this.RadioButton114.Name = "RadioButton114";
 			this.RadioButton114.Size = new Size(114, 20);
 			this.RadioButton114.TabIndex = 0;
-			this.RadioButton114.Text = "RadioButton114";
+			this.RadioButton114.Text = "Supérieures à";
 			//
 			//RadioButton115
 			//
@@ -2280,7 +2280,7 @@ namespace DravaVia
 			this.RadioButton115.Name = "RadioButton115";
 			this.RadioButton115.Size = new Size(114, 20);
 			this.RadioButton115.TabIndex = 1;
-			this.RadioButton115.Text = "RadioButton115";
+			this.RadioButton115.Text = "Toutes";
 			//
 			//Label233
 			//
@@ -2307,7 +2307,7 @@ namespace DravaVia
 			this.GroupBox99.Name = "GroupBox99";
 			this.GroupBox99.Size = new Size(410, 48);
 			this.GroupBox99.TabIndex = 5;
-			this.GroupBox99.Text = "GroupBox99";
+			this.GroupBox99.Text = "Listing";
 			//
 			//RadioButton116
 			//
@@ -2341,7 +2341,7 @@ namespace DravaVia
 			this.GroupBox100.Name = "GroupBox100";
 			this.GroupBox100.Size = new Size(248, 48);
 			this.GroupBox100.TabIndex = 7;
-			this.GroupBox100.Text = "GroupBox100";
+			this.GroupBox100.Text = "Impression";
 			//
 			//RadioButton119
 			//
@@ -2349,7 +2349,7 @@ namespace DravaVia
 			this.RadioButton119.Name = "RadioButton119";
 			this.RadioButton119.Size = new Size(114, 20);
 			this.RadioButton119.TabIndex = 0;
-			this.RadioButton119.Text = "RadioButton119";
+			this.RadioButton119.Text = "Aperçu";
 			//
 			//RadioButton120
 			//
@@ -2357,7 +2357,7 @@ namespace DravaVia
 			this.RadioButton120.Name = "RadioButton120";
 			this.RadioButton120.Size = new Size(114, 20);
 			this.RadioButton120.TabIndex = 1;
-			this.RadioButton120.Text = "RadioButton120";
+			this.RadioButton120.Text = "Imprimer";
 			//
 			//Button322
 			//
@@ -2595,7 +2595,7 @@ namespace DravaVia
 			this.GroupBox101.Name = "GroupBox101";
 			this.GroupBox101.Size = new Size(248, 75);
 			this.GroupBox101.TabIndex = 3;
-			this.GroupBox101.Text = "GroupBox101";
+			this.GroupBox101.Text = "Vent CM66";
 			this.GroupBox101.Visible = false;
 			//
 			//RadioButton121
@@ -2604,7 +2604,7 @@ namespace DravaVia
 			this.RadioButton121.Name = "RadioButton121";
 			this.RadioButton121.Size = new Size(114, 20);
 			this.RadioButton121.TabIndex = 0;
-			this.RadioButton121.Text = "RadioButton121";
+			this.RadioButton121.Text = "Ouvert";
 			//
 			//RadioButton122
 			//
@@ -2612,7 +2612,7 @@ namespace DravaVia
 			this.RadioButton122.Name = "RadioButton122";
 			this.RadioButton122.Size = new Size(114, 20);
 			this.RadioButton122.TabIndex = 1;
-			this.RadioButton122.Text = "RadioButton122";
+			this.RadioButton122.Text = "Fermé";
 			//
 			//Button341
 			//
@@ -2630,7 +2630,7 @@ namespace DravaVia
 			this.GroupBox102.Name = "GroupBox102";
 			this.GroupBox102.Size = new Size(248, 48);
 			this.GroupBox102.TabIndex = 4;
-			this.GroupBox102.Text = "GroupBox102";
+			this.GroupBox102.Text = "Pignon";
 			//
 			//RadioButton123
 			//
@@ -2638,7 +2638,7 @@ namespace DravaVia
 			this.RadioButton123.Name = "RadioButton123";
 			this.RadioButton123.Size = new Size(114, 20);
 			this.RadioButton123.TabIndex = 0;
-			this.RadioButton123.Text = "RadioButton123";
+			this.RadioButton123.Text = "Sans pignon";
 			//
 			//RadioButton124
 			//
@@ -2646,7 +2646,7 @@ namespace DravaVia
 			this.RadioButton124.Name = "RadioButton124";
 			this.RadioButton124.Size = new Size(114, 20);
 			this.RadioButton124.TabIndex = 1;
-			this.RadioButton124.Text = "RadioButton124";
+			this.RadioButton124.Text = "Avec pignon";
 			//
 			//GroupBox103
 			//
@@ -2658,7 +2658,7 @@ namespace DravaVia
 			this.GroupBox103.Name = "GroupBox103";
 			this.GroupBox103.Size = new Size(308, 51);
 			this.GroupBox103.TabIndex = 5;
-			this.GroupBox103.Text = "GroupBox103";
+			this.GroupBox103.Text = "Catégories de charges";
 			//
 			//Button342
 			//
@@ -3022,7 +3022,7 @@ namespace DravaVia
 			this.RadioButton138.Name = "RadioButton138";
 			this.RadioButton138.Size = new Size(114, 20);
 			this.RadioButton138.TabIndex = 0;
-			this.RadioButton138.Text = "RadioButton138";
+			this.RadioButton138.Text = "Cisaillement";
 			//
 			//RadioButton139
 			//
@@ -3030,7 +3030,7 @@ namespace DravaVia
 			this.RadioButton139.Name = "RadioButton139";
 			this.RadioButton139.Size = new Size(114, 20);
 			this.RadioButton139.TabIndex = 1;
-			this.RadioButton139.Text = "RadioButton139";
+			this.RadioButton139.Text = "Traction";
 			//
 			//RadioButton140
 			//
@@ -3038,7 +3038,7 @@ namespace DravaVia
 			this.RadioButton140.Name = "RadioButton140";
 			this.RadioButton140.Size = new Size(114, 20);
 			this.RadioButton140.TabIndex = 2;
-			this.RadioButton140.Text = "RadioButton140";
+			this.RadioButton140.Text = "Ancrage";
 			//
 			//ComboBox5
 			//
@@ -3059,7 +3059,7 @@ namespace DravaVia
 			this.GroupBox125.Name = "GroupBox125";
 			this.GroupBox125.Size = new Size(264, 72);
 			this.GroupBox125.TabIndex = 4;
-			this.GroupBox125.Text = "GroupBox125";
+			this.GroupBox125.Text = "Canne d'ancrage";
 			//
 			//NumericUpDown110
 			//
@@ -3119,7 +3119,7 @@ namespace DravaVia
 			this.GroupBox126.Name = "GroupBox126";
 			this.GroupBox126.Size = new Size(221, 49);
 			this.GroupBox126.TabIndex = 5;
-			this.GroupBox126.Text = "GroupBox126";
+			this.GroupBox126.Text = "Boulon";
 			//
 			//ComboBox4
 			//
@@ -3639,7 +3639,7 @@ namespace DravaVia
 			this.GroupBox108.Name = "GroupBox108";
 			this.GroupBox108.Size = new Size(464, 71);
 			this.GroupBox108.TabIndex = 14;
-			this.GroupBox108.Text = "GroupBox108";
+			this.GroupBox108.Text = "Chargement";
 			//
 			//RadioButton132
 			//
@@ -3647,7 +3647,7 @@ namespace DravaVia
 			this.RadioButton132.Name = "RadioButton132";
 			this.RadioButton132.Size = new Size(114, 20);
 			this.RadioButton132.TabIndex = 0;
-			this.RadioButton132.Text = "RadioButton132";
+			this.RadioButton132.Text = "Listing normal";
 			//
 			//RadioButton133
 			//
@@ -3655,7 +3655,7 @@ namespace DravaVia
 			this.RadioButton133.Name = "RadioButton133";
 			this.RadioButton133.Size = new Size(114, 20);
 			this.RadioButton133.TabIndex = 1;
-			this.RadioButton133.Text = "RadioButton133";
+			this.RadioButton133.Text = "Listing compact";
 			//
 			//Button408
 			//
@@ -3854,7 +3854,7 @@ namespace DravaVia
 			this.RadioButton128.Name = "RadioButton128";
 			this.RadioButton128.Size = new Size(114, 20);
 			this.RadioButton128.TabIndex = 15;
-			this.RadioButton128.Text = "RadioButton128";
+			this.RadioButton128.Text = "Impr. couleur";
 			//
 			//Button447
 			//
@@ -4014,7 +4014,7 @@ namespace DravaVia
 			this.GroupBox122.Name = "GroupBox122";
 			this.GroupBox122.Size = new Size(419, 125);
 			this.GroupBox122.TabIndex = 2;
-			this.GroupBox122.Text = "GroupBox122";
+			this.GroupBox122.Text = "Coefficients neige";
 			this.GroupBox122.Visible = false;
 			//
 			//NumericUpDown109
@@ -4173,7 +4173,7 @@ namespace DravaVia
 			this.GroupBox123.Name = "GroupBox123";
 			this.GroupBox123.Size = new Size(324, 95);
 			this.GroupBox123.TabIndex = 0;
-			this.GroupBox123.Text = "GroupBox123";
+			this.GroupBox123.Text = "Pignon";
 			//
 			//RadioButton134
 			//
@@ -4933,7 +4933,7 @@ namespace DravaVia
 			this.GroupBox38.Name = "GroupBox38";
 			this.GroupBox38.Size = new Size(335, 126);
 			this.GroupBox38.TabIndex = 3;
-			this.GroupBox38.Text = "GroupBox38";
+			this.GroupBox38.Text = "Profil autre matière";
 			this.GroupBox38.Visible = false;
 			//
 			//NumericUpDown47
@@ -5321,7 +5321,7 @@ namespace DravaVia
 			this.GroupBox44.Name = "GroupBox44";
 			this.GroupBox44.Size = new Size(140, 48);
 			this.GroupBox44.TabIndex = 4;
-			this.GroupBox44.Text = "GroupBox44";
+			this.GroupBox44.Text = "Extrémité";
 			//
 			//RadioButton43
 			//
@@ -5378,7 +5378,7 @@ namespace DravaVia
 			this.GroupBox59.Name = "GroupBox59";
 			this.GroupBox59.Size = new Size(132, 51);
 			this.GroupBox59.TabIndex = 1;
-			this.GroupBox59.Text = "GroupBox59";
+			this.GroupBox59.Text = "Plateaux";
 			//
 			//Button512
 			//
@@ -5540,7 +5540,7 @@ namespace DravaVia
 			this.GroupBox133.Name = "GroupBox133";
 			this.GroupBox133.Size = new Size(317, 51);
 			this.GroupBox133.TabIndex = 14;
-			this.GroupBox133.Text = "GroupBox133";
+			this.GroupBox133.Text = "Accessoire";
 			//
 			//Button516
 			//
@@ -5613,7 +5613,7 @@ namespace DravaVia
 			this.GroupBox134.Name = "GroupBox134";
 			this.GroupBox134.Size = new Size(176, 51);
 			this.GroupBox134.TabIndex = 2;
-			this.GroupBox134.Text = "GroupBox134";
+			this.GroupBox134.Text = "Impression";
 			//
 			//Button519
 			//
@@ -5637,7 +5637,7 @@ namespace DravaVia
 			this.GroupBox136.Name = "GroupBox136";
 			this.GroupBox136.Size = new Size(183, 51);
 			this.GroupBox136.TabIndex = 4;
-			this.GroupBox136.Text = "GroupBox136";
+			this.GroupBox136.Text = "Visualisation";
 			//
 			//Button518
 			//
@@ -5672,7 +5672,7 @@ namespace DravaVia
 			this.GroupBox137.Name = "GroupBox137";
 			this.GroupBox137.Size = new Size(271, 294);
 			this.GroupBox137.TabIndex = 6;
-			this.GroupBox137.Text = "GroupBox137";
+			this.GroupBox137.Text = "Bibliothèque d'accessoires";
 			//
 			//Button520
 			//
@@ -5801,7 +5801,7 @@ namespace DravaVia
 			this.GroupBox138.Name = "GroupBox138";
 			this.GroupBox138.Size = new Size(640, 195);
 			this.GroupBox138.TabIndex = 7;
-			this.GroupBox138.Text = "GroupBox138";
+			this.GroupBox138.Text = "Type d'élément";
 			//
 			//Label318
 			//
@@ -5899,7 +5899,7 @@ namespace DravaVia
 			this.RadioButton74.Name = "RadioButton74";
 			this.RadioButton74.Size = new Size(107, 20);
 			this.RadioButton74.TabIndex = 5;
-			this.RadioButton74.Text = "RadioButton74";
+			this.RadioButton74.Text = "Horiz. 1 point";
 			//
 			//RadioButton75
 			//
@@ -5907,7 +5907,7 @@ namespace DravaVia
 			this.RadioButton75.Name = "RadioButton75";
 			this.RadioButton75.Size = new Size(107, 20);
 			this.RadioButton75.TabIndex = 6;
-			this.RadioButton75.Text = "RadioButton75";
+			this.RadioButton75.Text = "Vert. 1 point";
 			//
 			//PictureBox83
 			//
@@ -5924,7 +5924,7 @@ namespace DravaVia
 			this.RadioButton76.Name = "RadioButton76";
 			this.RadioButton76.Size = new Size(107, 20);
 			this.RadioButton76.TabIndex = 7;
-			this.RadioButton76.Text = "RadioButton76";
+			this.RadioButton76.Text = "En 2 barres";
 			//
 			//PictureBox84
 			//
@@ -5941,7 +5941,7 @@ namespace DravaVia
 			this.RadioButton77.Name = "RadioButton77";
 			this.RadioButton77.Size = new Size(107, 20);
 			this.RadioButton77.TabIndex = 8;
-			this.RadioButton77.Text = "RadioButton77";
+			this.RadioButton77.Text = "Poteau 1 point";
 			//
 			//Label162
 			//
@@ -6098,7 +6098,7 @@ namespace DravaVia
 			this.GroupBox84.Name = "GroupBox84";
 			this.GroupBox84.Size = new Size(267, 48);
 			this.GroupBox84.TabIndex = 0;
-			this.GroupBox84.Text = "GroupBox84";
+			this.GroupBox84.Text = "Repère";
 			//
 			//TextBox15
 			//
@@ -6131,7 +6131,7 @@ namespace DravaVia
 			this.GroupBox86.Name = "GroupBox86";
 			this.GroupBox86.Size = new Size(154, 48);
 			this.GroupBox86.TabIndex = 1;
-			this.GroupBox86.Text = "GroupBox86";
+			this.GroupBox86.Text = "Angle du texte";
 			//
 			//Label164
 			//
@@ -7255,7 +7255,7 @@ namespace DravaVia
 			this.GroupBox88.Name = "GroupBox88";
 			this.GroupBox88.Size = new Size(621, 48);
 			this.GroupBox88.TabIndex = 11;
-			this.GroupBox88.Text = "GroupBox88";
+			this.GroupBox88.Text = "Profil du catalogue";
 			this.GroupBox88.Visible = false;
 			//
 			//NumericUpDown76
@@ -7314,7 +7314,7 @@ namespace DravaVia
 			this.GroupBox89.Name = "GroupBox89";
 			this.GroupBox89.Size = new Size(621, 48);
 			this.GroupBox89.TabIndex = 12;
-			this.GroupBox89.Text = "GroupBox89";
+			this.GroupBox89.Text = "Profil quelconque";
 			this.GroupBox89.Visible = false;
 			//
 			//GroupBox90
@@ -7668,7 +7668,7 @@ namespace DravaVia
 			this.GroupBox45.Name = "GroupBox45";
 			this.GroupBox45.Size = new Size(331, 128);
 			this.GroupBox45.TabIndex = 9;
-			this.GroupBox45.Text = "GroupBox45";
+			this.GroupBox45.Text = "Types de découpe";
 			//
 			//RadioButton45
 			//
@@ -7676,7 +7676,7 @@ namespace DravaVia
 			this.RadioButton45.Name = "RadioButton45";
 			this.RadioButton45.Size = new Size(107, 20);
 			this.RadioButton45.TabIndex = 10;
-			this.RadioButton45.Text = "RadioButton45";
+			this.RadioButton45.Text = "Verticale";
 			//
 			//RadioButton46
 			//
@@ -7684,7 +7684,7 @@ namespace DravaVia
 			this.RadioButton46.Name = "RadioButton46";
 			this.RadioButton46.Size = new Size(107, 20);
 			this.RadioButton46.TabIndex = 11;
-			this.RadioButton46.Text = "RadioButton46";
+			this.RadioButton46.Text = "Horizontale";
 			//
 			//RadioButton47
 			//
@@ -7692,7 +7692,7 @@ namespace DravaVia
 			this.RadioButton47.Name = "RadioButton47";
 			this.RadioButton47.Size = new Size(107, 20);
 			this.RadioButton47.TabIndex = 12;
-			this.RadioButton47.Text = "RadioButton47";
+			this.RadioButton47.Text = "Bissectrice";
 			//
 			//RadioButton49
 			//
@@ -7700,7 +7700,7 @@ namespace DravaVia
 			this.RadioButton49.Name = "RadioButton49";
 			this.RadioButton49.Size = new Size(107, 20);
 			this.RadioButton49.TabIndex = 13;
-			this.RadioButton49.Text = "RadioButton49";
+			this.RadioButton49.Text = "Par 1 plan";
 			//
 			//RadioButton50
 			//
@@ -7708,7 +7708,7 @@ namespace DravaVia
 			this.RadioButton50.Name = "RadioButton50";
 			this.RadioButton50.Size = new Size(107, 20);
 			this.RadioButton50.TabIndex = 0;
-			this.RadioButton50.Text = "RadioButton50";
+			this.RadioButton50.Text = "Les 2 côtés";
 			//
 			//PictureBox51
 			//
@@ -7752,7 +7752,7 @@ namespace DravaVia
 			this.RadioButton51.Name = "RadioButton51";
 			this.RadioButton51.Size = new Size(107, 20);
 			this.RadioButton51.TabIndex = 14;
-			this.RadioButton51.Text = "RadioButton51";
+			this.RadioButton51.Text = "Ligne toiture";
 			//
 			//PictureBox56
 			//
@@ -7770,7 +7770,7 @@ namespace DravaVia
 			this.GroupBox46.Name = "GroupBox46";
 			this.GroupBox46.Size = new Size(68, 76);
 			this.GroupBox46.TabIndex = 12;
-			this.GroupBox46.Text = "GroupBox46";
+			this.GroupBox46.Text = "Profil";
 			this.GroupBox46.Visible = false;
 			//
 			//PictureBox55
@@ -7796,7 +7796,7 @@ namespace DravaVia
 			this.GroupBox47.Name = "GroupBox47";
 			this.GroupBox47.Size = new Size(319, 155);
 			this.GroupBox47.TabIndex = 13;
-			this.GroupBox47.Text = "GroupBox47";
+			this.GroupBox47.Text = "Position du profil";
 			this.GroupBox47.Visible = false;
 			//
 			//RadioButton52
@@ -7805,7 +7805,7 @@ namespace DravaVia
 			this.RadioButton52.Name = "RadioButton52";
 			this.RadioButton52.Size = new Size(107, 20);
 			this.RadioButton52.TabIndex = 0;
-			this.RadioButton52.Text = "RadioButton52";
+			this.RadioButton52.Text = "Vertical";
 			//
 			//RadioButton59
 			//
@@ -7813,7 +7813,7 @@ namespace DravaVia
 			this.RadioButton59.Name = "RadioButton59";
 			this.RadioButton59.Size = new Size(107, 20);
 			this.RadioButton59.TabIndex = 1;
-			this.RadioButton59.Text = "RadioButton59";
+			this.RadioButton59.Text = "Horizontal";
 			//
 			//PictureBox57
 			//
@@ -7837,7 +7837,7 @@ namespace DravaVia
 			this.RadioButton39.Name = "RadioButton39";
 			this.RadioButton39.Size = new Size(107, 20);
 			this.RadioButton39.TabIndex = 15;
-			this.RadioButton39.Text = "RadioButton39";
+			this.RadioButton39.Text = "Contre poteau";
 			//
 			//RadioButton40
 			//
@@ -7845,7 +7845,7 @@ namespace DravaVia
 			this.RadioButton40.Name = "RadioButton40";
 			this.RadioButton40.Size = new Size(107, 20);
 			this.RadioButton40.TabIndex = 16;
-			this.RadioButton40.Text = "RadioButton40";
+			this.RadioButton40.Text = "Sur poteau";
 			//
 			//PictureBox50
 			//
@@ -8063,7 +8063,7 @@ namespace DravaVia
 			this.GroupBox48.Name = "GroupBox48";
 			this.GroupBox48.Size = new Size(310, 78);
 			this.GroupBox48.TabIndex = 3;
-			this.GroupBox48.Text = "GroupBox48";
+			this.GroupBox48.Text = "Sens de pose";
 			//
 			//RadioButton63
 			//
@@ -8079,7 +8079,7 @@ namespace DravaVia
 			this.RadioButton64.Name = "RadioButton64";
 			this.RadioButton64.Size = new Size(107, 20);
 			this.RadioButton64.TabIndex = 2;
-			this.RadioButton64.Text = "RadioButton64";
+			this.RadioButton64.Text = "Horizontale";
 			//
 			//RadioButton65
 			//
@@ -8087,7 +8087,7 @@ namespace DravaVia
 			this.RadioButton65.Name = "RadioButton65";
 			this.RadioButton65.Size = new Size(107, 20);
 			this.RadioButton65.TabIndex = 3;
-			this.RadioButton65.Text = "RadioButton65";
+			this.RadioButton65.Text = "Verticale";
 			//
 			//Button165
 			//
@@ -8106,7 +8106,7 @@ namespace DravaVia
 			this.GroupBox49.Name = "GroupBox49";
 			this.GroupBox49.Size = new Size(306, 48);
 			this.GroupBox49.TabIndex = 4;
-			this.GroupBox49.Text = "GroupBox49";
+			this.GroupBox49.Text = "Position tôle";
 			//
 			//ComboBox2
 			//
@@ -8170,7 +8170,7 @@ namespace DravaVia
 			this.GroupBox50.Name = "GroupBox50";
 			this.GroupBox50.Size = new Size(330, 56);
 			this.GroupBox50.TabIndex = 8;
-			this.GroupBox50.Text = "GroupBox50";
+			this.GroupBox50.Text = "Série de tôles";
 			//
 			//Panel12
 			//
@@ -8947,7 +8947,7 @@ namespace DravaVia
 			this.RadioButton69.Name = "RadioButton69";
 			this.RadioButton69.Size = new Size(107, 20);
 			this.RadioButton69.TabIndex = 5;
-			this.RadioButton69.Text = "RadioButton69";
+			this.RadioButton69.Text = "Complet";
 			//
 			//RadioButton70
 			//
@@ -8955,7 +8955,7 @@ namespace DravaVia
 			this.RadioButton70.Name = "RadioButton70";
 			this.RadioButton70.Size = new Size(107, 20);
 			this.RadioButton70.TabIndex = 6;
-			this.RadioButton70.Text = "RadioButton70";
+			this.RadioButton70.Text = "Simplifié";
 			//
 			//CheckBox21
 			//
@@ -9195,7 +9195,7 @@ namespace DravaVia
 			this.GroupBox92.Name = "GroupBox92";
 			this.GroupBox92.Size = new Size(306, 48);
 			this.GroupBox92.TabIndex = 31;
-			this.GroupBox92.Text = "GroupBox92";
+			this.GroupBox92.Text = "Hauteur du composé";
 			//
 			//RadioButton106
 			//
@@ -9203,7 +9203,7 @@ namespace DravaVia
 			this.RadioButton106.Name = "RadioButton106";
 			this.RadioButton106.Size = new Size(114, 20);
 			this.RadioButton106.TabIndex = 1;
-			this.RadioButton106.Text = "RadioButton106";
+			this.RadioButton106.Text = "Du profil";
 			//
 			//RadioButton107
 			//
@@ -9211,7 +9211,7 @@ namespace DravaVia
 			this.RadioButton107.Name = "RadioButton107";
 			this.RadioButton107.Size = new Size(114, 20);
 			this.RadioButton107.TabIndex = 2;
-			this.RadioButton107.Text = "RadioButton107";
+			this.RadioButton107.Text = "Autre";
 			//
 			//GroupBox93
 			//
@@ -9358,7 +9358,7 @@ namespace DravaVia
 			this.RadioButton108.Name = "RadioButton108";
 			this.RadioButton108.Size = new Size(114, 20);
 			this.RadioButton108.TabIndex = 23;
-			this.RadioButton108.Text = "RadioButton108";
+			this.RadioButton108.Text = "Doublé";
 			//
 			//Panel42
 			//
@@ -9641,7 +9641,7 @@ namespace DravaVia
 			this.GroupBox51.Name = "GroupBox51";
 			this.GroupBox51.Size = new Size(232, 51);
 			this.GroupBox51.TabIndex = 14;
-			this.GroupBox51.Text = "GroupBox51";
+			this.GroupBox51.Text = "Début / fin tôle";
 			//
 			//NumericUpDown36
 			//
@@ -9724,7 +9724,7 @@ namespace DravaVia
 			this.GroupBox52.Name = "GroupBox52";
 			this.GroupBox52.Size = new Size(252, 51);
 			this.GroupBox52.TabIndex = 3;
-			this.GroupBox52.Text = "GroupBox52";
+			this.GroupBox52.Text = "Couleurs";
 			//
 			//Button176
 			//
@@ -9763,7 +9763,7 @@ namespace DravaVia
 			this.GroupBox54.Name = "GroupBox54";
 			this.GroupBox54.Size = new Size(341, 132);
 			this.GroupBox54.TabIndex = 5;
-			this.GroupBox54.Text = "GroupBox54";
+			this.GroupBox54.Text = "Modifications";
 			//
 			//Button178
 			//
@@ -9846,7 +9846,7 @@ namespace DravaVia
 			this.GroupBox55.Name = "GroupBox55";
 			this.GroupBox55.Size = new Size(330, 186);
 			this.GroupBox55.TabIndex = 0;
-			this.GroupBox55.Text = "GroupBox55";
+			this.GroupBox55.Text = "Crénelage";
 			//
 			//NumericUpDown40
 			//
@@ -9984,7 +9984,7 @@ namespace DravaVia
 			this.GroupBox57.Name = "GroupBox57";
 			this.GroupBox57.Size = new Size(341, 186);
 			this.GroupBox57.TabIndex = 2;
-			this.GroupBox57.Text = "GroupBox57";
+			this.GroupBox57.Text = "Tôles réelles";
 			//
 			//NumericUpDown43
 			//
@@ -10124,7 +10124,7 @@ namespace DravaVia
 			this.GroupBox74.Name = "GroupBox74";
 			this.GroupBox74.Size = new Size(313, 78);
 			this.GroupBox74.TabIndex = 18;
-			this.GroupBox74.Text = "GroupBox74";
+			this.GroupBox74.Text = "Accourcissement / Allongement";
 			//
 			//NumericUpDown65
 			//
@@ -10320,7 +10320,7 @@ namespace DravaVia
 			this.GroupBox105.Name = "GroupBox105";
 			this.GroupBox105.Size = new Size(332, 72);
 			this.GroupBox105.TabIndex = 22;
-			this.GroupBox105.Text = "GroupBox105";
+			this.GroupBox105.Text = "Distance au noeud 1 (m)";
 			this.GroupBox105.Visible = false;
 			//
 			//NumericUpDown99
@@ -10365,7 +10365,7 @@ namespace DravaVia
 			this.GroupBox106.Name = "GroupBox106";
 			this.GroupBox106.Size = new Size(206, 51);
 			this.GroupBox106.TabIndex = 23;
-			this.GroupBox106.Text = "GroupBox106";
+			this.GroupBox106.Text = "Impression";
 			//
 			//RadioButton129
 			//
@@ -10420,7 +10420,7 @@ namespace DravaVia
 			this.GroupBox107.Name = "GroupBox107";
 			this.GroupBox107.Size = new Size(647, 105);
 			this.GroupBox107.TabIndex = 0;
-			this.GroupBox107.Text = "GroupBox107";
+			this.GroupBox107.Text = "Pont";
 			//
 			//Button377
 			//
@@ -10836,7 +10836,7 @@ namespace DravaVia
 			this.GroupBox66.Name = "GroupBox66";
 			this.GroupBox66.Size = new Size(318, 75);
 			this.GroupBox66.TabIndex = 10;
-			this.GroupBox66.Text = "GroupBox66";
+			this.GroupBox66.Text = "Colis";
 			//
 			//RadioButton80
 			//
@@ -10844,7 +10844,7 @@ namespace DravaVia
 			this.RadioButton80.Name = "RadioButton80";
 			this.RadioButton80.Size = new Size(107, 20);
 			this.RadioButton80.TabIndex = 0;
-			this.RadioButton80.Text = "RadioButton80";
+			this.RadioButton80.Text = "Avec ossature";
 			//
 			//RadioButton81
 			//
@@ -10852,7 +10852,7 @@ namespace DravaVia
 			this.RadioButton81.Name = "RadioButton81";
 			this.RadioButton81.Size = new Size(107, 20);
 			this.RadioButton81.TabIndex = 1;
-			this.RadioButton81.Text = "RadioButton81";
+			this.RadioButton81.Text = "Tôles seules";
 			//
 			//Button208
 			//
@@ -10911,7 +10911,7 @@ namespace DravaVia
 			this.GroupBox67.Name = "GroupBox67";
 			this.GroupBox67.Size = new Size(176, 44);
 			this.GroupBox67.TabIndex = 15;
-			this.GroupBox67.Text = "GroupBox67";
+			this.GroupBox67.Text = "Colis";
 			//
 			//Label71
 			//
@@ -10935,7 +10935,7 @@ namespace DravaVia
 			this.GroupBox68.Name = "GroupBox68";
 			this.GroupBox68.Size = new Size(214, 51);
 			this.GroupBox68.TabIndex = 17;
-			this.GroupBox68.Text = "GroupBox68";
+			this.GroupBox68.Text = "Nom des couleurs";
 			//
 			//PictureBox67
 			//
@@ -11165,7 +11165,7 @@ namespace DravaVia
 			this.GroupBox69.Name = "GroupBox69";
 			this.GroupBox69.Size = new Size(234, 96);
 			this.GroupBox69.TabIndex = 3;
-			this.GroupBox69.Text = "GroupBox69";
+			this.GroupBox69.Text = "Face orientée";
 			//
 			//RadioButton82
 			//
@@ -11173,7 +11173,7 @@ namespace DravaVia
 			this.RadioButton82.Name = "RadioButton82";
 			this.RadioButton82.Size = new Size(107, 20);
 			this.RadioButton82.TabIndex = 0;
-			this.RadioButton82.Text = "RadioButton82";
+			this.RadioButton82.Text = "OUEST";
 			//
 			//RadioButton83
 			//
@@ -11181,7 +11181,7 @@ namespace DravaVia
 			this.RadioButton83.Name = "RadioButton83";
 			this.RadioButton83.Size = new Size(107, 20);
 			this.RadioButton83.TabIndex = 1;
-			this.RadioButton83.Text = "RadioButton83";
+			this.RadioButton83.Text = "EST";
 			//
 			//RadioButton84
 			//
@@ -11189,7 +11189,7 @@ namespace DravaVia
 			this.RadioButton84.Name = "RadioButton84";
 			this.RadioButton84.Size = new Size(107, 20);
 			this.RadioButton84.TabIndex = 2;
-			this.RadioButton84.Text = "RadioButton84";
+			this.RadioButton84.Text = "NORD";
 			//
 			//RadioButton85
 			//
@@ -11197,7 +11197,7 @@ namespace DravaVia
 			this.RadioButton85.Name = "RadioButton85";
 			this.RadioButton85.Size = new Size(107, 20);
 			this.RadioButton85.TabIndex = 3;
-			this.RadioButton85.Text = "RadioButton85";
+			this.RadioButton85.Text = "SUD";
 			//
 			//RadioButton86
 			//
@@ -11205,7 +11205,7 @@ namespace DravaVia
 			this.RadioButton86.Name = "RadioButton86";
 			this.RadioButton86.Size = new Size(107, 20);
 			this.RadioButton86.TabIndex = 4;
-			this.RadioButton86.Text = "RadioButton86";
+			this.RadioButton86.Text = "Versant";
 			//
 			//CheckBox54
 			//
@@ -11313,7 +11313,7 @@ namespace DravaVia
 			this.GroupBox112.Name = "GroupBox112";
 			this.GroupBox112.Size = new Size(284, 125);
 			this.GroupBox112.TabIndex = 7;
-			this.GroupBox112.Text = "GroupBox112";
+			this.GroupBox112.Text = "Catégorie";
 			//
 			//Label268
 			//
@@ -11419,7 +11419,7 @@ namespace DravaVia
 			this.GroupBox113.Name = "GroupBox113";
 			this.GroupBox113.Size = new Size(192, 105);
 			this.GroupBox113.TabIndex = 8;
-			this.GroupBox113.Text = "GroupBox113";
+			this.GroupBox113.Text = "Sol";
 			//
 			//Button433
 			//
@@ -11519,7 +11519,7 @@ namespace DravaVia
 			this.GroupBox114.Name = "GroupBox114";
 			this.GroupBox114.Size = new Size(340, 178);
 			this.GroupBox114.TabIndex = 9;
-			this.GroupBox114.Text = "GroupBox114";
+			this.GroupBox114.Text = "Spectre";
 			this.GroupBox114.Visible = false;
 			//
 			//Button440
@@ -11611,7 +11611,7 @@ namespace DravaVia
 			this.GroupBox117.Name = "GroupBox117";
 			this.GroupBox117.Size = new Size(681, 205);
 			this.GroupBox117.TabIndex = 8;
-			this.GroupBox117.Text = "GroupBox117";
+			this.GroupBox117.Text = "Neige";
 			this.GroupBox117.Visible = false;
 			//
 			//Button445
@@ -11804,7 +11804,7 @@ namespace DravaVia
 			this.GroupBox70.Name = "GroupBox70";
 			this.GroupBox70.Size = new Size(358, 75);
 			this.GroupBox70.TabIndex = 2;
-			this.GroupBox70.Text = "GroupBox70";
+			this.GroupBox70.Text = "Nouveau plan ou copie";
 			//
 			//RadioButton87
 			//
@@ -12396,7 +12396,7 @@ namespace DravaVia
 			this.RadioButton141.Name = "RadioButton141";
 			this.RadioButton141.Size = new Size(52, 20);
 			this.RadioButton141.TabIndex = 14;
-			this.RadioButton141.Text = "RadioButton141";
+			this.RadioButton141.Text = "Rose";
 			//
 			//PictureBox91
 			//
@@ -12495,7 +12495,7 @@ namespace DravaVia
 			this.GroupBox73.Name = "GroupBox73";
 			this.GroupBox73.Size = new Size(328, 129);
 			this.GroupBox73.TabIndex = 11;
-			this.GroupBox73.Text = "GroupBox73";
+			this.GroupBox73.Text = "Sélection";
 			//
 			//Button229
 			//
@@ -12896,7 +12896,7 @@ namespace DravaVia
 			this.GroupBox63.Name = "GroupBox63";
 			this.GroupBox63.Size = new Size(234, 44);
 			this.GroupBox63.TabIndex = 2;
-			this.GroupBox63.Text = "GroupBox63";
+			this.GroupBox63.Text = "Dimensions du profil";
 			//
 			//Label141
 			//
@@ -12942,7 +12942,7 @@ namespace DravaVia
 			this.GroupBox65.Name = "GroupBox65";
 			this.GroupBox65.Size = new Size(320, 75);
 			this.GroupBox65.TabIndex = 4;
-			this.GroupBox65.Text = "GroupBox65";
+			this.GroupBox65.Text = "Perspective";
 			//
 			//Label144
 			//
@@ -13019,7 +13019,7 @@ namespace DravaVia
 			this.GroupBox75.Name = "GroupBox75";
 			this.GroupBox75.Size = new Size(328, 126);
 			this.GroupBox75.TabIndex = 5;
-			this.GroupBox75.Text = "GroupBox75";
+			this.GroupBox75.Text = "Position de l'oeil";
 			//
 			//NumericUpDown67
 			//
@@ -13279,7 +13279,7 @@ namespace DravaVia
 			this.GroupBox29.Name = "GroupBox29";
 			this.GroupBox29.Size = new Size(332, 123);
 			this.GroupBox29.TabIndex = 24;
-			this.GroupBox29.Text = "GroupBox29";
+			this.GroupBox29.Text = "Paramètres secondaires";
 			this.GroupBox29.Visible = false;
 			//
 			//Label40
@@ -13396,7 +13396,7 @@ namespace DravaVia
 			this.GroupBox33.Name = "GroupBox33";
 			this.GroupBox33.Size = new Size(297, 78);
 			this.GroupBox33.TabIndex = 28;
-			this.GroupBox33.Text = "GroupBox33";
+			this.GroupBox33.Text = "Objet 3D";
 			//
 			//Button137
 			//
@@ -13506,7 +13506,7 @@ namespace DravaVia
 			this.GroupBox130.Name = "GroupBox130";
 			this.GroupBox130.Size = new Size(642, 102);
 			this.GroupBox130.TabIndex = 1;
-			this.GroupBox130.Text = "GroupBox130";
+			this.GroupBox130.Text = "Chargement Eurocode";
 			//
 			//RadioButton163
 			//
@@ -13876,7 +13876,7 @@ namespace DravaVia
 			this.GroupBox127.Name = "GroupBox127";
 			this.GroupBox127.Size = new Size(640, 195);
 			this.GroupBox127.TabIndex = 0;
-			this.GroupBox127.Text = "GroupBox127";
+			this.GroupBox127.Text = "Série";
 			//
 			//GroupBox77
 			//
@@ -14023,7 +14023,7 @@ namespace DravaVia
 			this.GroupBox128.Name = "GroupBox128";
 			this.GroupBox128.Size = new Size(443, 71);
 			this.GroupBox128.TabIndex = 10;
-			this.GroupBox128.Text = "GroupBox128";
+			this.GroupBox128.Text = "Spectre";
 			this.GroupBox128.Visible = false;
 			//
 			//GroupBox129
@@ -14039,7 +14039,7 @@ namespace DravaVia
 			this.GroupBox129.Name = "GroupBox129";
 			this.GroupBox129.Size = new Size(339, 99);
 			this.GroupBox129.TabIndex = 11;
-			this.GroupBox129.Text = "GroupBox129";
+			this.GroupBox129.Text = "Ductilité";
 			//
 			//RadioButton157
 			//
@@ -14415,7 +14415,7 @@ namespace DravaVia
 			this.GroupBox10.Name = "GroupBox10";
 			this.GroupBox10.Size = new Size(322, 78);
 			this.GroupBox10.TabIndex = 0;
-			this.GroupBox10.Text = "GroupBox10";
+			this.GroupBox10.Text = "Tranche en plan";
 			this.GroupBox10.Visible = false;
 			//
 			//PictureBox10
@@ -14438,7 +14438,7 @@ namespace DravaVia
 			this.GroupBox11.Name = "GroupBox11";
 			this.GroupBox11.Size = new Size(248, 105);
 			this.GroupBox11.TabIndex = 1;
-			this.GroupBox11.Text = "GroupBox11";
+			this.GroupBox11.Text = "Tranche longitudinale";
 			this.GroupBox11.Visible = false;
 			//
 			//Panel11
@@ -14471,7 +14471,7 @@ namespace DravaVia
 			this.GroupBox12.Name = "GroupBox12";
 			this.GroupBox12.Size = new Size(248, 105);
 			this.GroupBox12.TabIndex = 2;
-			this.GroupBox12.Text = "GroupBox12";
+			this.GroupBox12.Text = "Tranche transversale";
 			this.GroupBox12.Visible = false;
 			//
 			//PictureBox12
@@ -15506,7 +15506,7 @@ namespace DravaVia
 			this.GroupBox78.Name = "GroupBox78";
 			this.GroupBox78.Size = new Size(337, 51);
 			this.GroupBox78.TabIndex = 3;
-			this.GroupBox78.Text = "GroupBox78";
+			this.GroupBox78.Text = "Saisie";
 			//
 			//Button79
 			//
