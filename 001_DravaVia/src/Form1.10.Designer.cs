@@ -1997,7 +1997,7 @@ namespace DravaVia
 			this.CheckBox47.Name = "CheckBox47";
 			this.CheckBox47.Size = new Size(89, 20);
 			this.CheckBox47.TabIndex = 8;
-			this.CheckBox47.Text = "CheckBox47";
+			this.CheckBox47.Text = "Tout le DXF";
 			//
 			//CheckBox48
 			//
@@ -2156,7 +2156,7 @@ namespace DravaVia
 			this.Button324.Name = "Button324";
 			this.Button324.Size = new Size(72, 23);
 			this.Button324.TabIndex = 10;
-			this.Button324.Text = "Button324";
+			this.Button324.Text = "Aperçu";
 			//
 			//Panel45
 			//
@@ -3175,7 +3175,7 @@ namespace DravaVia
 			this.CheckBox28.Name = "CheckBox28";
 			this.CheckBox28.Size = new Size(89, 20);
 			this.CheckBox28.TabIndex = 0;
-			this.CheckBox28.Text = "CheckBox28";
+			this.CheckBox28.Text = "Pèse brun";
 			//
 			//CheckBox29
 			//
@@ -3183,7 +3183,7 @@ namespace DravaVia
 			this.CheckBox29.Name = "CheckBox29";
 			this.CheckBox29.Size = new Size(89, 20);
 			this.CheckBox29.TabIndex = 1;
-			this.CheckBox29.Text = "CheckBox29";
+			this.CheckBox29.Text = "Pèse vert";
 			//
 			//CheckBox30
 			//
@@ -3191,7 +3191,7 @@ namespace DravaVia
 			this.CheckBox30.Name = "CheckBox30";
 			this.CheckBox30.Size = new Size(89, 20);
 			this.CheckBox30.TabIndex = 2;
-			this.CheckBox30.Text = "CheckBox30";
+			this.CheckBox30.Text = "Pèse bleu";
 			this.CheckBox30.CheckedChanged += this.CheckBox30_CheckedChanged;
 			//
 			//CheckBox31
@@ -3200,7 +3200,7 @@ namespace DravaVia
 			this.CheckBox31.Name = "CheckBox31";
 			this.CheckBox31.Size = new Size(89, 20);
 			this.CheckBox31.TabIndex = 3;
-			this.CheckBox31.Text = "CheckBox31";
+			this.CheckBox31.Text = "Pèse gris";
 			this.CheckBox31.CheckedChanged += this.CheckBox31_CheckedChanged;
 			//
 			//CheckBox32
@@ -3209,7 +3209,7 @@ namespace DravaVia
 			this.CheckBox32.Name = "CheckBox32";
 			this.CheckBox32.Size = new Size(89, 20);
 			this.CheckBox32.TabIndex = 4;
-			this.CheckBox32.Text = "CheckBox32";
+			this.CheckBox32.Text = "Pèse jaune";
 			this.CheckBox32.CheckedChanged += this.CheckBox32_CheckedChanged;
 			//
 			//CheckBox33
@@ -3218,7 +3218,7 @@ namespace DravaVia
 			this.CheckBox33.Name = "CheckBox33";
 			this.CheckBox33.Size = new Size(89, 20);
 			this.CheckBox33.TabIndex = 5;
-			this.CheckBox33.Text = "CheckBox33";
+			this.CheckBox33.Text = "Pèse rouge";
 			this.CheckBox33.CheckedChanged += this.CheckBox33_CheckedChanged;
 			//
 			//CheckBox34
@@ -3227,7 +3227,7 @@ namespace DravaVia
 			this.CheckBox34.Name = "CheckBox34";
 			this.CheckBox34.Size = new Size(89, 20);
 			this.CheckBox34.TabIndex = 6;
-			this.CheckBox34.Text = "CheckBox34";
+			this.CheckBox34.Text = "Peint brun";
 			//
 			//CheckBox35
 			//
@@ -3235,7 +3235,7 @@ namespace DravaVia
 			this.CheckBox35.Name = "CheckBox35";
 			this.CheckBox35.Size = new Size(89, 20);
 			this.CheckBox35.TabIndex = 7;
-			this.CheckBox35.Text = "CheckBox35";
+			this.CheckBox35.Text = "Peint vert";
 			//
 			//CheckBox36
 			//
@@ -3243,7 +3243,7 @@ namespace DravaVia
 			this.CheckBox36.Name = "CheckBox36";
 			this.CheckBox36.Size = new Size(89, 20);
 			this.CheckBox36.TabIndex = 8;
-			this.CheckBox36.Text = "CheckBox36";
+			this.CheckBox36.Text = "Peint bleu";
 			//
 			//CheckBox37
 			//
@@ -3251,7 +3251,7 @@ namespace DravaVia
 			this.CheckBox37.Name = "CheckBox37";
 			this.CheckBox37.Size = new Size(89, 20);
 			this.CheckBox37.TabIndex = 9;
-			this.CheckBox37.Text = "CheckBox37";
+			this.CheckBox37.Text = "Peint gris";
 			//
 			//CheckBox38
 			//
@@ -3259,7 +3259,7 @@ namespace DravaVia
 			this.CheckBox38.Name = "CheckBox38";
 			this.CheckBox38.Size = new Size(89, 20);
 			this.CheckBox38.TabIndex = 10;
-			this.CheckBox38.Text = "CheckBox38";
+			this.CheckBox38.Text = "Peint jaune";
 			//
 			//CheckBox39
 			//
@@ -3267,7 +3267,7 @@ namespace DravaVia
 			this.CheckBox39.Name = "CheckBox39";
 			this.CheckBox39.Size = new Size(89, 20);
 			this.CheckBox39.TabIndex = 11;
-			this.CheckBox39.Text = "CheckBox39";
+			this.CheckBox39.Text = "Peint rouge";
 			//
 			//Button269
 			//
@@ -3299,7 +3299,7 @@ namespace DravaVia
 			this.Button275.Name = "Button275";
 			this.Button275.Size = new Size(72, 23);
 			this.Button275.TabIndex = 15;
-			this.Button275.Text = "Button275";
+			this.Button275.Text = "Imprimer";
 			//
 			//Button276
 			//
@@ -3307,7 +3307,7 @@ namespace DravaVia
 			this.Button276.Name = "Button276";
 			this.Button276.Size = new Size(72, 23);
 			this.Button276.TabIndex = 16;
-			this.Button276.Text = "Button276";
+			this.Button276.Text = "Impr. plan";
 			//
 			//CheckBox44
 			//
@@ -3315,7 +3315,7 @@ namespace DravaVia
 			this.CheckBox44.Name = "CheckBox44";
 			this.CheckBox44.Size = new Size(89, 20);
 			this.CheckBox44.TabIndex = 17;
-			this.CheckBox44.Text = "CheckBox44";
+			this.CheckBox44.Text = "En couleur";
 			//
 			//CheckBox59
 			//
@@ -3323,7 +3323,7 @@ namespace DravaVia
 			this.CheckBox59.Name = "CheckBox59";
 			this.CheckBox59.Size = new Size(89, 20);
 			this.CheckBox59.TabIndex = 18;
-			this.CheckBox59.Text = "CheckBox59";
+			this.CheckBox59.Text = "Peint mauve";
 			//
 			//CheckBox60
 			//
@@ -3331,7 +3331,7 @@ namespace DravaVia
 			this.CheckBox60.Name = "CheckBox60";
 			this.CheckBox60.Size = new Size(89, 20);
 			this.CheckBox60.TabIndex = 19;
-			this.CheckBox60.Text = "CheckBox60";
+			this.CheckBox60.Text = "Pèse mauve";
 			//
 			//Panel54
 			//
@@ -3371,7 +3371,7 @@ namespace DravaVia
 			this.Button381.Name = "Button381";
 			this.Button381.Size = new Size(72, 23);
 			this.Button381.TabIndex = 0;
-			this.Button381.Text = "Button381";
+			this.Button381.Text = "Largeur +";
 			//
 			//Button382
 			//
@@ -3379,7 +3379,7 @@ namespace DravaVia
 			this.Button382.Name = "Button382";
 			this.Button382.Size = new Size(72, 23);
 			this.Button382.TabIndex = 1;
-			this.Button382.Text = "Button382";
+			this.Button382.Text = "Position";
 			//
 			//Button389
 			//
@@ -3387,7 +3387,7 @@ namespace DravaVia
 			this.Button389.Name = "Button389";
 			this.Button389.Size = new Size(72, 23);
 			this.Button389.TabIndex = 2;
-			this.Button389.Text = "Button389";
+			this.Button389.Text = "Espace +";
 			//
 			//Label254
 			//
@@ -3403,7 +3403,7 @@ namespace DravaVia
 			this.Button390.Name = "Button390";
 			this.Button390.Size = new Size(72, 23);
 			this.Button390.TabIndex = 4;
-			this.Button390.Text = "Button390";
+			this.Button390.Text = "Echelle +";
 			//
 			//Button391
 			//
@@ -3411,7 +3411,7 @@ namespace DravaVia
 			this.Button391.Name = "Button391";
 			this.Button391.Size = new Size(72, 23);
 			this.Button391.TabIndex = 5;
-			this.Button391.Text = "Button391";
+			this.Button391.Text = "Espace -";
 			//
 			//Button392
 			//
@@ -3435,7 +3435,7 @@ namespace DravaVia
 			this.Button393.Name = "Button393";
 			this.Button393.Size = new Size(72, 23);
 			this.Button393.TabIndex = 8;
-			this.Button393.Text = "Button393";
+			this.Button393.Text = "Largeur -";
 			//
 			//Label255
 			//
@@ -3459,7 +3459,7 @@ namespace DravaVia
 			this.Button394.Name = "Button394";
 			this.Button394.Size = new Size(72, 23);
 			this.Button394.TabIndex = 11;
-			this.Button394.Text = "Button394";
+			this.Button394.Text = "Echelle -";
 			//
 			//Label258
 			//
@@ -3475,7 +3475,7 @@ namespace DravaVia
 			this.Button395.Name = "Button395";
 			this.Button395.Size = new Size(72, 23);
 			this.Button395.TabIndex = 13;
-			this.Button395.Text = "Button395";
+			this.Button395.Text = "2 rangs";
 			//
 			//Button396
 			//
@@ -3483,7 +3483,7 @@ namespace DravaVia
 			this.Button396.Name = "Button396";
 			this.Button396.Size = new Size(72, 23);
 			this.Button396.TabIndex = 14;
-			this.Button396.Text = "Button396";
+			this.Button396.Text = "1 rang";
 			//
 			//Label259
 			//
@@ -3499,7 +3499,7 @@ namespace DravaVia
 			this.Button397.Name = "Button397";
 			this.Button397.Size = new Size(72, 23);
 			this.Button397.TabIndex = 16;
-			this.Button397.Text = "Button397";
+			this.Button397.Text = "Rangs -";
 			//
 			//Button398
 			//
@@ -3507,7 +3507,7 @@ namespace DravaVia
 			this.Button398.Name = "Button398";
 			this.Button398.Size = new Size(72, 23);
 			this.Button398.TabIndex = 17;
-			this.Button398.Text = "Button398";
+			this.Button398.Text = "Rangs +";
 			//
 			//Label260
 			//
@@ -3523,7 +3523,7 @@ namespace DravaVia
 			this.Button399.Name = "Button399";
 			this.Button399.Size = new Size(72, 23);
 			this.Button399.TabIndex = 19;
-			this.Button399.Text = "Button399";
+			this.Button399.Text = "Valeur";
 			//
 			//Button400
 			//
@@ -3531,7 +3531,7 @@ namespace DravaVia
 			this.Button400.Name = "Button400";
 			this.Button400.Size = new Size(72, 23);
 			this.Button400.TabIndex = 20;
-			this.Button400.Text = "Button400";
+			this.Button400.Text = "Ce / Ci";
 			//
 			//Button401
 			//
@@ -4213,7 +4213,7 @@ namespace DravaVia
 			this.Button469.Name = "Button469";
 			this.Button469.Size = new Size(72, 23);
 			this.Button469.TabIndex = 4;
-			this.Button469.Text = "Button469";
+			this.Button469.Text = "Aide";
 			//
 			//Label284
 			//
@@ -4333,7 +4333,7 @@ namespace DravaVia
 			this.Button471.Name = "Button471";
 			this.Button471.Size = new Size(72, 23);
 			this.Button471.TabIndex = 7;
-			this.Button471.Text = "Button471";
+			this.Button471.Text = "Supprimer";
 			//
 			//Label304
 			//
@@ -4348,7 +4348,7 @@ namespace DravaVia
 			this.Button472.Name = "Button472";
 			this.Button472.Size = new Size(72, 23);
 			this.Button472.TabIndex = 8;
-			this.Button472.Text = "Button472";
+			this.Button472.Text = "JARRET";
 			//
 			//Button473
 			//
@@ -4356,7 +4356,7 @@ namespace DravaVia
 			this.Button473.Name = "Button473";
 			this.Button473.Size = new Size(72, 23);
 			this.Button473.TabIndex = 9;
-			this.Button473.Text = "Button473";
+			this.Button473.Text = "CLE";
 			//
 			//Button475
 			//
@@ -4364,7 +4364,7 @@ namespace DravaVia
 			this.Button475.Name = "Button475";
 			this.Button475.Size = new Size(72, 23);
 			this.Button475.TabIndex = 10;
-			this.Button475.Text = "Button475";
+			this.Button475.Text = "CONTREV.";
 			//
 			//Button476
 			//
@@ -4372,7 +4372,7 @@ namespace DravaVia
 			this.Button476.Name = "Button476";
 			this.Button476.Size = new Size(72, 23);
 			this.Button476.TabIndex = 11;
-			this.Button476.Text = "Button476";
+			this.Button476.Text = "PIEDS";
 			//
 			//Button477
 			//
@@ -4996,7 +4996,7 @@ namespace DravaVia
 			this.Button148.Name = "Button148";
 			this.Button148.Size = new Size(72, 23);
 			this.Button148.TabIndex = 6;
-			this.Button148.Text = "Button148";
+			this.Button148.Text = "QUITTER";
 			//
 			//Button149
 			//
@@ -5296,7 +5296,7 @@ namespace DravaVia
 			this.Button152.Name = "Button152";
 			this.Button152.Size = new Size(72, 23);
 			this.Button152.TabIndex = 1;
-			this.Button152.Text = "Button152";
+			this.Button152.Text = "QUITTER";
 			//
 			//Label57
 			//
@@ -5577,9 +5577,9 @@ namespace DravaVia
 			//
 			this.CheckBox65.Location = new Point(8, 20);
 			this.CheckBox65.Name = "CheckBox65";
-			this.CheckBox65.Size = new Size(89, 20);
+			this.CheckBox65.Size = new Size(95, 20);
 			this.CheckBox65.TabIndex = 0;
-			this.CheckBox65.Text = "CheckBox65";
+			this.CheckBox65.Text = "Insert en bloc";
 			//
 			//GroupBox135
 			//
@@ -5728,7 +5728,7 @@ namespace DravaVia
 			this.Button526.Name = "Button526";
 			this.Button526.Size = new Size(72, 23);
 			this.Button526.TabIndex = 6;
-			this.Button526.Text = "Button526";
+			this.Button526.Text = "Monter";
 			//
 			//Button517
 			//
@@ -5760,7 +5760,7 @@ namespace DravaVia
 			this.Button529.Name = "Button529";
 			this.Button529.Size = new Size(72, 23);
 			this.Button529.TabIndex = 10;
-			this.Button529.Text = "Button529";
+			this.Button529.Text = "Descendre";
 			//
 			//Button530
 			//
@@ -6113,7 +6113,7 @@ namespace DravaVia
 			this.CheckBox43.Name = "CheckBox43";
 			this.CheckBox43.Size = new Size(89, 20);
 			this.CheckBox43.TabIndex = 1;
-			this.CheckBox43.Text = "CheckBox43";
+			this.CheckBox43.Text = "Repère";
 			//
 			//Label163
 			//
@@ -6775,7 +6775,7 @@ namespace DravaVia
 			this.CheckBox64.Name = "CheckBox64";
 			this.CheckBox64.Size = new Size(89, 20);
 			this.CheckBox64.TabIndex = 0;
-			this.CheckBox64.Text = "CheckBox64";
+			this.CheckBox64.Text = "Mémoriser";
 			//
 			//Button48
 			//
@@ -6900,9 +6900,9 @@ namespace DravaVia
 			//
 			this.Button78.Location = new Point(8, 32);
 			this.Button78.Name = "Button78";
-			this.Button78.Size = new Size(66, 23);
+			this.Button78.Size = new Size(89, 23);
 			this.Button78.TabIndex = 6;
-			this.Button78.Text = "Button78";
+			this.Button78.Text = "Mise en page";
 			this.Button78.Click += this.Button78_Click;
 			//
 			//RadioButton7
@@ -6976,7 +6976,7 @@ namespace DravaVia
 			this.CheckBox4.Name = "CheckBox4";
 			this.CheckBox4.Size = new Size(82, 20);
 			this.CheckBox4.TabIndex = 14;
-			this.CheckBox4.Text = "CheckBox4";
+			this.CheckBox4.Text = "Cartouche";
 			//
 			//TextBox12
 			//
@@ -8735,7 +8735,7 @@ namespace DravaVia
 			this.CheckBox14.Name = "CheckBox14";
 			this.CheckBox14.Size = new Size(89, 20);
 			this.CheckBox14.TabIndex = 14;
-			this.CheckBox14.Text = "CheckBox14";
+			this.CheckBox14.Text = "Sans sym. Z";
 			//
 			//CheckBox15
 			//
@@ -8751,7 +8751,7 @@ namespace DravaVia
 			this.CheckBox12.Name = "CheckBox12";
 			this.CheckBox12.Size = new Size(89, 20);
 			this.CheckBox12.TabIndex = 16;
-			this.CheckBox12.Text = "CheckBox12";
+			this.CheckBox12.Text = "Sans sym. Y";
 			//
 			//CheckBox13
 			//
@@ -8765,9 +8765,9 @@ namespace DravaVia
 			//
 			this.CheckBox6.Location = new Point(464, 84);
 			this.CheckBox6.Name = "CheckBox6";
-			this.CheckBox6.Size = new Size(82, 20);
+			this.CheckBox6.Size = new Size(85, 20);
 			this.CheckBox6.TabIndex = 18;
-			this.CheckBox6.Text = "CheckBox6";
+			this.CheckBox6.Text = "Sans sym. X";
 			//
 			//CheckBox11
 			//
@@ -8961,9 +8961,9 @@ namespace DravaVia
 			//
 			this.CheckBox21.Location = new Point(230, 68);
 			this.CheckBox21.Name = "CheckBox21";
-			this.CheckBox21.Size = new Size(89, 20);
+			this.CheckBox21.Size = new Size(95, 20);
 			this.CheckBox21.TabIndex = 7;
-			this.CheckBox21.Text = "CheckBox21";
+			this.CheckBox21.Text = "Sans cornières";
 			//
 			//NumericUpDown61
 			//
@@ -10102,7 +10102,7 @@ namespace DravaVia
 			this.CheckBox22.Name = "CheckBox22";
 			this.CheckBox22.Size = new Size(89, 20);
 			this.CheckBox22.TabIndex = 16;
-			this.CheckBox22.Text = "CheckBox22";
+			this.CheckBox22.Text = "Couleur";
 			//
 			//NumericUpDown64
 			//
@@ -10244,7 +10244,7 @@ namespace DravaVia
 			this.Button367.Name = "Button367";
 			this.Button367.Size = new Size(72, 23);
 			this.Button367.TabIndex = 19;
-			this.Button367.Text = "Button367";
+			this.Button367.Text = "Imprimer";
 			//
 			//Button157
 			//
@@ -10252,7 +10252,7 @@ namespace DravaVia
 			this.Button157.Name = "Button157";
 			this.Button157.Size = new Size(72, 23);
 			this.Button157.TabIndex = 20;
-			this.Button157.Text = "Button157";
+			this.Button157.Text = "Imp. écran";
 			//
 			//Button368
 			//
@@ -10353,9 +10353,9 @@ namespace DravaVia
 			//
 			this.CheckBox52.Location = new Point(8, 44);
 			this.CheckBox52.Name = "CheckBox52";
-			this.CheckBox52.Size = new Size(89, 20);
+			this.CheckBox52.Size = new Size(140, 20);
 			this.CheckBox52.TabIndex = 3;
-			this.CheckBox52.Text = "CheckBox52";
+			this.CheckBox52.Text = "Tableaux d'analyses";
 			//
 			//GroupBox106
 			//
@@ -10381,7 +10381,7 @@ namespace DravaVia
 			this.Button375.Name = "Button375";
 			this.Button375.Size = new Size(72, 23);
 			this.Button375.TabIndex = 1;
-			this.Button375.Text = "Button375";
+			this.Button375.Text = "Aperçu";
 			//
 			//Button313
 			//
@@ -10428,7 +10428,7 @@ namespace DravaVia
 			this.Button377.Name = "Button377";
 			this.Button377.Size = new Size(72, 23);
 			this.Button377.TabIndex = 0;
-			this.Button377.Text = "Button377";
+			this.Button377.Text = "Pont";
 			//
 			//Button378
 			//
@@ -10645,7 +10645,7 @@ namespace DravaVia
 			this.Button387.Name = "Button387";
 			this.Button387.Size = new Size(72, 23);
 			this.Button387.TabIndex = 7;
-			this.Button387.Text = "Button387";
+			this.Button387.Text = "Agrandir";
 			//
 			//Button388
 			//
@@ -10653,7 +10653,7 @@ namespace DravaVia
 			this.Button388.Name = "Button388";
 			this.Button388.Size = new Size(72, 23);
 			this.Button388.TabIndex = 8;
-			this.Button388.Text = "Button388";
+			this.Button388.Text = "Réduire";
 			//
 			//Button202
 			//
@@ -10759,7 +10759,7 @@ namespace DravaVia
 			this.Button205.Name = "Button205";
 			this.Button205.Size = new Size(72, 23);
 			this.Button205.TabIndex = 10;
-			this.Button205.Text = "Button205";
+			this.Button205.Text = "Enregistrer";
 			//
 			//Label70
 			//
@@ -10775,7 +10775,7 @@ namespace DravaVia
 			this.Button207.Name = "Button207";
 			this.Button207.Size = new Size(72, 23);
 			this.Button207.TabIndex = 11;
-			this.Button207.Text = "Button207";
+			this.Button207.Text = "Voir";
 			//
 			//PictureBox61
 			//
@@ -10860,7 +10860,7 @@ namespace DravaVia
 			this.Button208.Name = "Button208";
 			this.Button208.Size = new Size(72, 23);
 			this.Button208.TabIndex = 12;
-			this.Button208.Text = "Button208";
+			this.Button208.Text = "Valider";
 			//
 			//Button209
 			//
@@ -11091,7 +11091,7 @@ namespace DravaVia
 			this.Button215.Name = "Button215";
 			this.Button215.Size = new Size(72, 23);
 			this.Button215.TabIndex = 11;
-			this.Button215.Text = "Button215";
+			this.Button215.Text = "O K";
 			//
 			//Button93
 			//
@@ -11498,7 +11498,7 @@ namespace DravaVia
 			this.Button439.Name = "Button439";
 			this.Button439.Size = new Size(72, 23);
 			this.Button439.TabIndex = 4;
-			this.Button439.Text = "Button439";
+			this.Button439.Text = "Imprimer";
 			//
 			//GroupBox114
 			//
@@ -11528,7 +11528,7 @@ namespace DravaVia
 			this.Button440.Name = "Button440";
 			this.Button440.Size = new Size(72, 23);
 			this.Button440.TabIndex = 11;
-			this.Button440.Text = "Button440";
+			this.Button440.Text = "Aperçu";
 			//
 			//Button441
 			//
@@ -12210,9 +12210,9 @@ namespace DravaVia
 			//
 			this.CheckBox58.Location = new Point(554, 297);
 			this.CheckBox58.Name = "CheckBox58";
-			this.CheckBox58.Size = new Size(89, 20);
+			this.CheckBox58.Size = new Size(110, 20);
 			this.CheckBox58.TabIndex = 24;
-			this.CheckBox58.Text = "CheckBox58";
+			this.CheckBox58.Text = "Valeurs flèches";
 			//
 			//Button483
 			//
@@ -12220,7 +12220,7 @@ namespace DravaVia
 			this.Button483.Name = "Button483";
 			this.Button483.Size = new Size(72, 23);
 			this.Button483.TabIndex = 6;
-			this.Button483.Text = "Button483";
+			this.Button483.Text = "Tableau";
 			//
 			//Label306
 			//
@@ -12372,7 +12372,7 @@ namespace DravaVia
 			this.Button486.Name = "Button486";
 			this.Button486.Size = new Size(52, 23);
 			this.Button486.TabIndex = 11;
-			this.Button486.Text = "Button486";
+			this.Button486.Text = "Compl.";
 			//
 			//PictureBox90
 			//
@@ -12511,7 +12511,7 @@ namespace DravaVia
 			this.Button230.Name = "Button230";
 			this.Button230.Size = new Size(72, 23);
 			this.Button230.TabIndex = 0;
-			this.Button230.Text = "Button230";
+			this.Button230.Text = "Sélection";
 			//
 			//Label124
 			//
@@ -12535,15 +12535,15 @@ namespace DravaVia
 			this.CheckBox8.Name = "CheckBox8";
 			this.CheckBox8.Size = new Size(82, 20);
 			this.CheckBox8.TabIndex = 2;
-			this.CheckBox8.Text = "CheckBox8";
+			this.CheckBox8.Text = "Tôles";
 			//
 			//CheckBox9
 			//
 			this.CheckBox9.Location = new Point(238, 20);
 			this.CheckBox9.Name = "CheckBox9";
-			this.CheckBox9.Size = new Size(82, 20);
+			this.CheckBox9.Size = new Size(88, 20);
 			this.CheckBox9.TabIndex = 3;
-			this.CheckBox9.Text = "CheckBox9";
+			this.CheckBox9.Text = "Bords tôles";
 			//
 			//CheckBox10
 			//
@@ -12551,7 +12551,7 @@ namespace DravaVia
 			this.CheckBox10.Name = "CheckBox10";
 			this.CheckBox10.Size = new Size(89, 20);
 			this.CheckBox10.TabIndex = 4;
-			this.CheckBox10.Text = "CheckBox10";
+			this.CheckBox10.Text = "Contour";
 			//
 			//CheckBox16
 			//
@@ -12559,15 +12559,15 @@ namespace DravaVia
 			this.CheckBox16.Name = "CheckBox16";
 			this.CheckBox16.Size = new Size(89, 20);
 			this.CheckBox16.TabIndex = 5;
-			this.CheckBox16.Text = "CheckBox16";
+			this.CheckBox16.Text = "Ouvertures";
 			//
 			//CheckBox17
 			//
 			this.CheckBox17.Location = new Point(194, 47);
 			this.CheckBox17.Name = "CheckBox17";
-			this.CheckBox17.Size = new Size(89, 20);
+			this.CheckBox17.Size = new Size(100, 20);
 			this.CheckBox17.TabIndex = 6;
-			this.CheckBox17.Text = "CheckBox17";
+			this.CheckBox17.Text = "Contour ouv.";
 			//
 			//CheckBox18
 			//
@@ -12575,7 +12575,7 @@ namespace DravaVia
 			this.CheckBox18.Name = "CheckBox18";
 			this.CheckBox18.Size = new Size(89, 20);
 			this.CheckBox18.TabIndex = 7;
-			this.CheckBox18.Text = "CheckBox18";
+			this.CheckBox18.Text = "Cotes";
 			//
 			//CheckBox19
 			//
@@ -12591,7 +12591,7 @@ namespace DravaVia
 			this.Button232.Name = "Button232";
 			this.Button232.Size = new Size(72, 23);
 			this.Button232.TabIndex = 9;
-			this.Button232.Text = "Button232";
+			this.Button232.Text = "Capturer";
 			//
 			//Button233
 			//
@@ -12599,7 +12599,7 @@ namespace DravaVia
 			this.Button233.Name = "Button233";
 			this.Button233.Size = new Size(72, 23);
 			this.Button233.TabIndex = 10;
-			this.Button233.Text = "Button233";
+			this.Button233.Text = "Rappeler";
 			//
 			//Panel33
 			//
@@ -12684,7 +12684,7 @@ namespace DravaVia
 			this.CheckBox20.Name = "CheckBox20";
 			this.CheckBox20.Size = new Size(89, 20);
 			this.CheckBox20.TabIndex = 6;
-			this.CheckBox20.Text = "CheckBox20";
+			this.CheckBox20.Text = "Alterné";
 			//
 			//NumericUpDown55
 			//
@@ -12821,7 +12821,7 @@ namespace DravaVia
 			this.Button239.Name = "Button239";
 			this.Button239.Size = new Size(72, 23);
 			this.Button239.TabIndex = 5;
-			this.Button239.Text = "Button239";
+			this.Button239.Text = "TEKLA 3D";
 			//
 			//GroupBox62
 			//
@@ -12870,7 +12870,7 @@ namespace DravaVia
 			this.Button240.Name = "Button240";
 			this.Button240.Size = new Size(72, 23);
 			this.Button240.TabIndex = 1;
-			this.Button240.Text = "Button240";
+			this.Button240.Text = "Couleur";
 			//
 			//Button241
 			//
@@ -12878,7 +12878,7 @@ namespace DravaVia
 			this.Button241.Name = "Button241";
 			this.Button241.Size = new Size(72, 23);
 			this.Button241.TabIndex = 2;
-			this.Button241.Text = "Button241";
+			this.Button241.Text = "Coul. extr.";
 			//
 			//Button242
 			//
@@ -12886,7 +12886,7 @@ namespace DravaVia
 			this.Button242.Name = "Button242";
 			this.Button242.Size = new Size(72, 23);
 			this.Button242.TabIndex = 3;
-			this.Button242.Text = "Button242";
+			this.Button242.Text = "QUITTER";
 			//
 			//GroupBox63
 			//
@@ -12974,7 +12974,7 @@ namespace DravaVia
 			this.CheckBox25.Name = "CheckBox25";
 			this.CheckBox25.Size = new Size(89, 20);
 			this.CheckBox25.TabIndex = 2;
-			this.CheckBox25.Text = "CheckBox25";
+			this.CheckBox25.Text = "Fond blanc";
 			//
 			//CheckBox26
 			//
@@ -12990,7 +12990,7 @@ namespace DravaVia
 			this.Button244.Name = "Button244";
 			this.Button244.Size = new Size(72, 23);
 			this.Button244.TabIndex = 4;
-			this.Button244.Text = "Button244";
+			this.Button244.Text = "Parallèle";
 			//
 			//Button245
 			//
@@ -12998,7 +12998,7 @@ namespace DravaVia
 			this.Button245.Name = "Button245";
 			this.Button245.Size = new Size(72, 23);
 			this.Button245.TabIndex = 5;
-			this.Button245.Text = "Button245";
+			this.Button245.Text = "Conique";
 			//
 			//GroupBox75
 			//
@@ -13128,7 +13128,7 @@ namespace DravaVia
 			this.Button247.Name = "Button247";
 			this.Button247.Size = new Size(72, 23);
 			this.Button247.TabIndex = 11;
-			this.Button247.Text = "Button247";
+			this.Button247.Text = "Retour";
 			//
 			//Button248
 			//
@@ -13136,7 +13136,7 @@ namespace DravaVia
 			this.Button248.Name = "Button248";
 			this.Button248.Size = new Size(72, 23);
 			this.Button248.TabIndex = 12;
-			this.Button248.Text = "Button248";
+			this.Button248.Text = "Imprimer";
 			//
 			//GroupBox76
 			//
@@ -13404,7 +13404,7 @@ namespace DravaVia
 			this.Button137.Name = "Button137";
 			this.Button137.Size = new Size(72, 23);
 			this.Button137.TabIndex = 0;
-			this.Button137.Text = "Button137";
+			this.Button137.Text = "Remise à 0";
 			//
 			//Button138
 			//
@@ -13428,7 +13428,7 @@ namespace DravaVia
 			this.Button136.Name = "Button136";
 			this.Button136.Size = new Size(72, 23);
 			this.Button136.TabIndex = 3;
-			this.Button136.Text = "Button136";
+			this.Button136.Text = "Taille";
 			//
 			//GroupBox34
 			//
@@ -13452,7 +13452,7 @@ namespace DravaVia
 			this.Button488.Name = "Button488";
 			this.Button488.Size = new Size(72, 23);
 			this.Button488.TabIndex = 33;
-			this.Button488.Text = "Button488";
+			this.Button488.Text = "Profils";
 			//
 			//CheckBox61
 			//
@@ -13658,7 +13658,7 @@ namespace DravaVia
 			this.Button456.Name = "Button456";
 			this.Button456.Size = new Size(72, 23);
 			this.Button456.TabIndex = 18;
-			this.Button456.Text = "Button456";
+			this.Button456.Text = "Mémoriser";
 			//
 			//Panel62
 			//
@@ -14228,7 +14228,7 @@ namespace DravaVia
 			this.CheckBox5.Name = "CheckBox5";
 			this.CheckBox5.Size = new Size(52, 20);
 			this.CheckBox5.TabIndex = 17;
-			this.CheckBox5.Text = "CheckBox5";
+			this.CheckBox5.Text = "Centre";
 			//
 			//Panel5
 			//
@@ -15123,7 +15123,7 @@ namespace DravaVia
 			this.CheckBox40.Name = "CheckBox40";
 			this.CheckBox40.Size = new Size(89, 20);
 			this.CheckBox40.TabIndex = 19;
-			this.CheckBox40.Text = "CheckBox40";
+			this.CheckBox40.Text = "Traits fins";
 			//
 			//Button41
 			//
@@ -15338,7 +15338,7 @@ namespace DravaVia
 			this.Button59.Name = "Button59";
 			this.Button59.Size = new Size(66, 23);
 			this.Button59.TabIndex = 1;
-			this.Button59.Text = "Button59";
+			this.Button59.Text = "< Rotation";
 			//
 			//Button60
 			//
@@ -15346,7 +15346,7 @@ namespace DravaVia
 			this.Button60.Name = "Button60";
 			this.Button60.Size = new Size(66, 23);
 			this.Button60.TabIndex = 2;
-			this.Button60.Text = "Button60";
+			this.Button60.Text = "Rotation >";
 			//
 			//RadioButton60
 			//
@@ -15406,7 +15406,7 @@ namespace DravaVia
 			this.Button65.Name = "Button65";
 			this.Button65.Size = new Size(66, 23);
 			this.Button65.TabIndex = 4;
-			this.Button65.Text = "Button65";
+			this.Button65.Text = "O K";
 			this.Button65.Click += this.Button65_Click;
 			//
 			//Button66
@@ -15544,7 +15544,7 @@ namespace DravaVia
 			this.Button82.Name = "Button82";
 			this.Button82.Size = new Size(66, 23);
 			this.Button82.TabIndex = 3;
-			this.Button82.Text = "Button82";
+			this.Button82.Text = "O K";
 			this.Button82.Click += this.Button82_Click;
 			//
 			//Button83
@@ -15647,7 +15647,7 @@ namespace DravaVia
 			this.Button94.Name = "Button94";
 			this.Button94.Size = new Size(66, 23);
 			this.Button94.TabIndex = 11;
-			this.Button94.Text = "Button94";
+			this.Button94.Text = "Appliquer";
 			this.Button94.Click += this.Button94_Click;
 			//
 			//Button95
@@ -15656,7 +15656,7 @@ namespace DravaVia
 			this.Button95.Name = "Button95";
 			this.Button95.Size = new Size(66, 23);
 			this.Button95.TabIndex = 12;
-			this.Button95.Text = "Button95";
+			this.Button95.Text = "Appl. extr.";
 			this.Button95.Click += this.Button95_Click;
 			//
 			//Button96
@@ -15692,7 +15692,7 @@ namespace DravaVia
 			this.Button99.Name = "Button99";
 			this.Button99.Size = new Size(66, 23);
 			this.Button99.TabIndex = 16;
-			this.Button99.Text = "Button99";
+			this.Button99.Text = "Extrémités";
 			this.Button99.Click += this.Button99_Click;
 			//
 			//Button100
@@ -15923,7 +15923,7 @@ namespace DravaVia
 			this.Button257.Name = "Button257";
 			this.Button257.Size = new Size(72, 23);
 			this.Button257.TabIndex = 29;
-			this.Button257.Text = "Button257";
+			this.Button257.Text = "Annuler";
 			//
 			//Button258
 			//
@@ -15931,7 +15931,7 @@ namespace DravaVia
 			this.Button258.Name = "Button258";
 			this.Button258.Size = new Size(72, 23);
 			this.Button258.TabIndex = 3;
-			this.Button258.Text = "Button258";
+			this.Button258.Text = "Inverser";
 			//
 			//Button259
 			//
