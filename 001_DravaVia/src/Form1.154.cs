@@ -677,7 +677,7 @@ namespace DravaVia
 					return true;
 				case "PLLH":
 					// Parallel at Qecar in plan, on the left of the line (right when negative).
-					d = Math.Sqrt(Math.Pow(Cons[2, 1] - Cons[1, 1], 2.0) + Math.Pow(Cons[2, 2] - Cons[1, 2], 2.0));
+					d = EcartCons(1, 2);
 					if (d == 0.0)
 						return true;
 					a = -(Cons[2, 2] - Cons[1, 2]) / d * Qecar;
@@ -753,7 +753,7 @@ namespace DravaVia
 					LigneCons(1, 2);
 					x3 = Cons[3, 1];
 					y3 = Cons[3, 2];
-					R = Math.Sqrt(Math.Pow(Cons[4, 1] - x3, 2.0) + Math.Pow(Cons[4, 2] - y3, 2.0));
+					R = EcartCons(3, 4);
 					Ilc();
 					if (Ilc1 != 1.0)
 						return true;
@@ -762,8 +762,8 @@ namespace DravaVia
 					return true;
 				case "IN18":
 					// Two circles in plan, at the level of the first centre.
-					a = Math.Sqrt(Math.Pow(Cons[2, 1] - Cons[1, 1], 2.0) + Math.Pow(Cons[2, 2] - Cons[1, 2], 2.0));
-					b = Math.Sqrt(Math.Pow(Cons[4, 1] - Cons[3, 1], 2.0) + Math.Pow(Cons[4, 2] - Cons[3, 2], 2.0));
+					a = EcartCons(1, 2);
+					b = EcartCons(3, 4);
 					if (!CerclesCons(Cons[1, 1], Cons[1, 2], a, Cons[3, 1], Cons[3, 2], b))
 						return true;
 					PointCons(x4, y4, Cons[1, 3]);
@@ -772,8 +772,8 @@ namespace DravaVia
 				case "IN22":
 					// Tangents in plan from the point: their points of contact are where the circle
 					// meets the circle on the point and the centre as diameter.
-					a = Math.Sqrt(Math.Pow(Cons[3, 1] - Cons[2, 1], 2.0) + Math.Pow(Cons[3, 2] - Cons[2, 2], 2.0));
-					b = Math.Sqrt(Math.Pow(Cons[2, 1] - Cons[1, 1], 2.0) + Math.Pow(Cons[2, 2] - Cons[1, 2], 2.0)) / 2.0;
+					a = EcartCons(2, 3);
+					b = EcartCons(1, 2) / 2.0;
 					if (!CerclesCons(Cons[2, 1], Cons[2, 2], a, (Cons[1, 1] + Cons[2, 1]) / 2.0, (Cons[1, 2] + Cons[2, 2]) / 2.0, b))
 						return true;
 					GX1 = Cons[1, 1];
@@ -859,6 +859,14 @@ namespace DravaVia
 			x5 = xa + (a * (xb - xa) + h * (yb - ya)) / d;
 			y5 = ya + (a * (yb - ya) - h * (xb - xa)) / d;
 			return true;
+		}
+
+		/// <summary>
+		/// Distance in plan between the picked points p and q.
+		/// </summary>
+		private double EcartCons(int p, int q)
+		{
+			return Math.Sqrt(Math.Pow(Cons[q, 1] - Cons[p, 1], 2.0) + Math.Pow(Cons[q, 2] - Cons[p, 2], 2.0));
 		}
 
 		/// <summary>
