@@ -15,6 +15,7 @@ Partial Public Class Form1
             ' DialogResult, whose Yes, No and Cancel share its values.
             If a = DialogResult.Yes Then
                 enregistrersous()
+                If fermer Then e.Cancel = True : Exit Sub
                 End
             End If
             If a = DialogResult.No Then End
@@ -33,7 +34,7 @@ Partial Public Class Form1
         ' Read before the dialog opens, so it keeps the proposed name even if the user
         ' picks another or cancels.
         nomdufichier = b.FileName
-        ' Dismissing this dialog writes nothing, yet the End below still ends the program.
+        ' Dismissing this dialog writes nothing and leaves fermer set, so the closing is cancelled.
         If b.ShowDialog() = DialogResult.OK Then
             RichTextBox1.SaveFile(b.FileName, RichTextBoxStreamType.PlainText)
             StatusBar1.Panels(1).Text = b.FileName

@@ -10,7 +10,8 @@ Partial Public Class Form1
     Private Sub MenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem2.Click
         OpenFileDialog1.InitialDirectory = dossinstal & "\CreationObjets3D"
         If OpenFileDialog1.ShowDialog() = DialogResult.OK Then
-            RichTextBox1.LoadFile(OpenFileDialog1.FileName, RichTextBoxStreamType.PlainText)
+            ' Read whole, so that the text keeps its last line break (LoadFile drops it under Mono).
+            RichTextBox1.Text = IO.File.ReadAllText(OpenFileDialog1.FileName, System.Text.Encoding.Default)
             StatusBar1.Panels(1).Text = OpenFileDialog1.FileName
             fichier = OpenFileDialog1.FileName
             chemin = OpenFileDialog1.FileName

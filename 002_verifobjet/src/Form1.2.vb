@@ -150,6 +150,7 @@ Partial Public Class Form1
             Try
                 ligne = RichTextBox1.Lines(syb1)
             Catch ex As Exception
+                ligne = ""
             End Try
             ' In VB a String compared with = Nothing is also True for "", so a blank line and a
             ' missing one both count toward the five-in-a-row stop.
@@ -168,6 +169,7 @@ Partial Public Class Form1
             Try
                 ligne = RichTextBox1.Lines(compte)
             Catch ex As Exception
+                ligne = ""
             End Try
             compte = compte + 1
             If ligne = Nothing Then
@@ -258,7 +260,7 @@ Partial Public Class Form1
                     Exit Sub
                 End If
                 cmparse = cmparse + ligne.Length + 1
-                ligne = RichTextBox1.Lines(compte)
+                If compte < RichTextBox1.Lines.Length Then ligne = RichTextBox1.Lines(compte) Else ligne = ""
                 compte = compte + 1
                 non = ligne
                 ' A group is exactly five lines followed by an empty one. Any text on the sixth

@@ -163,8 +163,7 @@ Partial Public Class Form1
             Catch ex As Exception
             End Try
         Else
-            ' A newly created file is not read back in this run, so the settings keep the values
-            ' they had before loading.
+            ' The defaults written here are then read back as above, so they apply in this run.
             fs = New StreamWriter(File.Create(strpath))
 
             With fs
@@ -189,6 +188,7 @@ Partial Public Class Form1
                 .Close()
             End With
             fs = Nothing
+            Form1_Load(sender, e)
         End If
 
 

@@ -11,10 +11,9 @@ Partial Public Class Form1
             Dim lecteur As System.IO.StreamReader = New System.IO.StreamReader(file_source, System.Text.Encoding.UTF8)
             texte = lecteur.ReadToEnd()
             lecteur.Close()
-            ' Append mode keeps any existing destination content. WriteLine adds one extra line
-            ' break after the text. Encoding.Default is the system ANSI code page.
-            ecrivain = New System.IO.StreamWriter(file_destination, True, System.Text.Encoding.GetEncoding(1252))
-            ecrivain.WriteLine(texte)
+            ' The destination is written anew with the text alone, in the ANSI code page 1252.
+            ecrivain = New System.IO.StreamWriter(file_destination, False, System.Text.Encoding.GetEncoding(1252))
+            ecrivain.Write(texte)
             ecrivain.Close()
         Catch ex As Exception
             ' Errors only show a message box, so the caller cannot tell the conversion failed.
@@ -25,13 +24,15 @@ Partial Public Class Form1
     Public Sub ANSI_to_UTF8(ByVal file_source As String, ByVal file_destination As String)
         Try
             Dim texte As String
-            ' The UTF-8 encoding writes a byte order mark when the file is new.
-            Dim ecrivain As System.IO.StreamWriter = New System.IO.StreamWriter(file_destination, True, System.Text.Encoding.UTF8)
+            ' The source is read before the destination, which may be the same file, is written anew
+            ' with the text alone; the UTF-8 encoding writes a byte order mark first.
+            Dim ecrivain As System.IO.StreamWriter
             Dim lecteur As System.IO.StreamReader = New System.IO.StreamReader(file_source, System.Text.Encoding.GetEncoding(1252))
             texte = lecteur.ReadToEnd()
-            ecrivain.WriteLine(texte)
-            ecrivain.Close()
             lecteur.Close()
+            ecrivain = New System.IO.StreamWriter(file_destination, False, System.Text.Encoding.UTF8)
+            ecrivain.Write(texte)
+            ecrivain.Close()
         Catch ex As Exception
             MsgBox("Erreur : " & vbCrLf & ex.ToString(), MsgBoxStyle.Critical, "CvrtFileFormat.dll")
         End Try
@@ -53,11 +54,10 @@ Partial Public Class Form1
         Dim sec As String = Now.Second
         dossiersauve = dossinstal & "/temp/"
         Dim fichiersauve As String
-        ' Parts are not zero-padded, so 9 h 5 m 7 s gives "9h5m7s". File.Copy does not overwrite
-        ' and throws if that name already exists. There is no Try here, so errors reach the
-        ' caller.
+        ' Parts are not zero-padded, so 9 h 5 m 7 s gives "9h5m7s". A second save within the same
+        ' second replaces that second's copy. There is no Try here, so errors reach the caller.
         fichiersauve = dossinstal & "/temp/" & an & mois & jour & " " & heu & "h" & min & "m" & sec & "s" & ".txt"
-        System.IO.File.Copy(chemin, fichiersauve)
+        System.IO.File.Copy(chemin, fichiersauve, True)
     End Sub
 #End Region
 #Region "menuaid"

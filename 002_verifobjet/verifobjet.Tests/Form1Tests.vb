@@ -55,6 +55,27 @@ Public Class Form1Tests
         Return texte
     End Function
 
+    ' Runs action, answering each dialog it opens with the button of the next caption.
+    Private Shared Sub Repondre(ByVal action As Action, ByVal ParamArray boutons() As String)
+        Dim n As Integer = 0
+        Dim t As New Timer With {.Interval = 300}
+        AddHandler t.Tick, Sub()
+                               For Each b As Form In Application.OpenForms
+                                   If Not TypeOf b Is Form1 And n < boutons.Length Then
+                                       Dim c As Control = b.GetNextControl(Nothing, True)
+                                       While c IsNot Nothing AndAlso Not (TypeOf c Is Button And c.Text.Replace("&", "") = boutons(n))
+                                           c = b.GetNextControl(c, True)
+                                       End While
+                                       If c IsNot Nothing Then n += 1 : CType(c, Button).PerformClick()
+                                       Exit For
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+        action()
+        t.Dispose()
+    End Sub
+
     <Fact>
     Public Sub Demarrage_charge_le_catalogue()
         Dim t As New Timer With {.Interval = 1000}
@@ -83,6 +104,38 @@ Public Class Form1Tests
             Assert.Equal(CStr(Math.Round(Math.Sqrt(1000 ^ 2 + (2 * Module1.TableauDeStruct(2).hauteur) ^ 2), 3)), f.TextBox28.Text)
             Assert.Equal(Module1.TableauDeStruct(2).nom, f.TextBox33.Text)
             Assert.Equal("pht1 = " & CStr(Module1.TableauDeStruct(2).hauteur), f.TextBox12.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Verifier_sans_ligne_vide_apres_le_dernier_groupe()
+        Using f As Form1 = Fenetre(Cadre.TrimEnd(vbLf))
+            File.Delete(Path.Combine(Module1.dossinstal, "poutres.txt"))
+            f.Button1.PerformClick()
+            Assert.Equal(11, f.ListView1.Items.Count)
+            Assert.True(File.Exists(Path.Combine(Module1.dossinstal, "poutres.txt")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Rouvrir_garde_la_derniere_fin_de_ligne_et_se_verifie()
+        Using f As Form1 = Fenetre(Cadre)
+            f.MenuItem3.PerformClick()
+            f.RichTextBox1.Text = ""
+            f.OpenFileDialog1.FileName = Path.Combine(Module1.dossinstal, "CreationObjets3D", "essai.txt")
+            Repondre(Sub() f.MenuItem2.PerformClick(), "Open")
+            Assert.Equal(Cadre, f.RichTextBox1.Text)
+            f.Button1.PerformClick()
+            Assert.Equal(11, f.ListView1.Items.Count)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Quitter_puis_annuler_l_enregistrement_garde_la_fenetre()
+        Using f As Form1 = Fenetre(Cadre)
+            f.RichTextBox1.AppendText("!")
+            Repondre(Sub() f.MenuItem9.PerformClick(), "Yes", "Cancel")
+            Assert.True(f.Visible)
         End Using
     End Sub
 
@@ -121,11 +174,25 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
-    Public Sub Enregistrer_ecrit_le_texte_et_sa_copie_datee()
+    Public Sub Premier_demarrage_exporte_la_grille_par_defaut()
+        File.Delete(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "vbpara3D.dvy"))
+        Module1.grille3D = False
+        Using f As Form1 = Fenetre(Cadre)
+            f.MenuItem13.PerformClick()
+            Dim l() As String = File.ReadAllLines(Path.Combine(Module1.dossinstal, "poutres.txt"))
+            Assert.Equal({"2", "51", "51", "51", "300", "200", "100", "1"}, l.Skip(23).Take(8))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Enregistrer_deux_fois_ecrit_le_texte_et_sa_copie_datee()
         Using f As Form1 = Fenetre("")
-            f.RichTextBox1.Text = Cadre
+            f.RichTextBox1.Text = "!"
             Dim temp As String = Path.Combine(Module1.dossinstal, "temp")
             If Directory.Exists(temp) Then Directory.Delete(temp, True)
+            Threading.Thread.Sleep(1000 - Now.Millisecond)
+            f.MenuItem3.PerformClick()
+            f.RichTextBox1.Text = Cadre
             f.MenuItem3.PerformClick()
             Assert.Equal(Cadre, File.ReadAllText(Path.Combine(Module1.dossinstal, "CreationObjets3D", "essai.txt")).Replace(vbCr, ""))
             Dim copie As String = Assert.Single(Directory.GetFiles(temp))
@@ -135,16 +202,18 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
-    Public Sub Conversion_aller_retour_garde_les_accents()
+    Public Sub Conversion_sur_des_fichiers_existants_donne_le_texte_seul()
         Dim dossier As String = Path.Combine(Path.GetTempPath(), "verifobjet_conv")
         If Directory.Exists(dossier) Then Directory.Delete(dossier, True)
         Directory.CreateDirectory(dossier)
         File.WriteAllText(Path.Combine(dossier, "utf8.txt"), "! poutre élévation à 45°", System.Text.Encoding.UTF8)
+        File.WriteAllText(Path.Combine(dossier, "ansi.txt"), "ancien")
+        File.WriteAllText(Path.Combine(dossier, "retour.txt"), "ancien")
         Using f As New Form1
             f.UTF8_to_ANSI(Path.Combine(dossier, "utf8.txt"), Path.Combine(dossier, "ansi.txt"))
             f.ANSI_to_UTF8(Path.Combine(dossier, "ansi.txt"), Path.Combine(dossier, "retour.txt"))
         End Using
-        Assert.Contains(CByte(&HE9), File.ReadAllBytes(Path.Combine(dossier, "ansi.txt")))
-        Assert.StartsWith("! poutre élévation à 45°", File.ReadAllText(Path.Combine(dossier, "retour.txt")))
+        Assert.Equal(System.Text.Encoding.GetEncoding(1252).GetBytes("! poutre élévation à 45°"), File.ReadAllBytes(Path.Combine(dossier, "ansi.txt")))
+        Assert.Equal(File.ReadAllBytes(Path.Combine(dossier, "utf8.txt")), File.ReadAllBytes(Path.Combine(dossier, "retour.txt")))
     End Sub
 End Class
