@@ -758,7 +758,7 @@ namespace DravaVia
 			this.Button133 = new Button();
 			this.Button134 = new Button();
 			this.Button135 = new Button();
-			this.RichTextBox2 = new RichTextBox();
+			this.RichTextBox2 = new EditeurTexte();
 			this.RadioButton24 = new RadioButton();
 			this.RadioButton25 = new RadioButton();
 			this.RadioButton26 = new RadioButton();
@@ -779,7 +779,7 @@ namespace DravaVia
 			this.Label49 = new Label();
 			this.TextBox2 = new TextBox();
 			this.ListBox1 = new ListBox();
-			this.RichTextBox1 = new RichTextBox();
+			this.RichTextBox1 = new EditeurTexte();
 			this.Panel34 = new Panel();
 			this.Button237 = new Button();
 			this.Button238 = new Button();

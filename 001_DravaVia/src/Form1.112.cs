@@ -398,9 +398,9 @@ namespace DravaVia
                     NplRd = AEc3 * fyEc3 / GM0 / 1000.0;
                     CoNed = Math.Round(Math.Abs(Ned) / NplRd, 2);
                     q = 0.5 * hwEc3 * twEc3 * fyEc3 / GM0 / 1000.0;
-                    // Axial force is ignored in bending when below both 0.25 Npl and half the
-                    // web's plastic resistance. A compression value below zero always meets this.
-                    if (Ned < 0.25 * NplRd & Ned < q)
+                    // Axial force is ignored in bending when its size is below both 0.25 Npl and
+                    // half the web's plastic resistance.
+                    if (Math.Abs(Ned) < 0.25 * NplRd & Math.Abs(Ned) < q)
                         Ned2 = 0.0;
                 }
                 if (Med != 0.0)

@@ -119,7 +119,7 @@ namespace DravaVia
             if (this.IsicalEnCours == 1)
             {
                 // The Yes button means "go and close the calculation", so it stops the shutdown
-                // and returns. Cancel also stops the shutdown, but still goes on to the save
+                // and returns. Cancel also stops the shutdown there; No goes on to the save
                 // prompt below.
                 this.result = Microsoft.VisualBasic.Interaction.MsgBox("Un calcul ISICAL n'a pas été fermé complètement... OUI  il faut aller le fermer", Microsoft.VisualBasic.MsgBoxStyle.YesNoCancel, "Fermeture de ATOMCAD :");
                 if (Microsoft.VisualBasic.CompilerServices.Operators.ConditionalCompareObjectEqual(this.result, System.Windows.Forms.DialogResult.Yes, false))
@@ -130,6 +130,7 @@ namespace DravaVia
                 if (Microsoft.VisualBasic.CompilerServices.Operators.ConditionalCompareObjectEqual(this.result, System.Windows.Forms.DialogResult.Cancel, false))
                 {
                     e.Cancel = true;
+                    return;
                 }
             }
             if (this.IlyaDesModifs == 1)
@@ -145,8 +146,8 @@ namespace DravaVia
                     saveDialog.FilterIndex = 1;
                     saveDialog.RestoreDirectory = true;
                     saveDialog.FileName = this.chemin;
-                    // If the user cancels the dialog, the method returns without setting e.Cancel,
-                    // so the form still closes without saving.
+                    // If the user cancels the dialog, the method sets e.Cancel and returns, so the
+                    // form stays open, unsaved.
                     if (saveDialog.ShowDialog() == System.Windows.Forms.DialogResult.OK)
                     {
                         this.chemin = saveDialog.FileName;
@@ -158,6 +159,7 @@ namespace DravaVia
                     }
                     else
                     {
+                        e.Cancel = true;
                         return;
                     }
                     // EndApp stops the application at once. Any close handling that comes after

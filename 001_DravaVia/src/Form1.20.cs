@@ -56,12 +56,12 @@ namespace DravaVia
                 if (Co3s[i1 + 2] != 0)
                 {
                     // A nonzero view code that doesn't match the current drawing type ends the
-                    // whole method, not just this record. Records after it are never drawn, and
-                    // DesacTranche stays at 1 because the reset at the end is skipped.
-                    if (typdess == "PLAN" & Co3s[i1 + 2] != 1) return;
-                    if (typdess == "LONG" & Co3s[i1 + 2] != 2) return;
-                    if (typdess == "TRANS" & Co3s[i1 + 2] != 3) return;
-                    if (typdess == "QQ" & Co3s[i1 + 2] != 4) return;
+                    // whole loop, not just this record. Records after it are never drawn, and
+                    // DesacTranche is put back to 0 by the reset at the end.
+                    if (typdess == "PLAN" & Co3s[i1 + 2] != 1) break;
+                    if (typdess == "LONG" & Co3s[i1 + 2] != 2) break;
+                    if (typdess == "TRANS" & Co3s[i1 + 2] != 3) break;
+                    if (typdess == "QQ" & Co3s[i1 + 2] != 4) break;
                 }
                 // Record type 6 is a graduation line. Its record is 20 slots long: endpoints at
                 // +3..+8, colour index at +9 and line type at +10.
@@ -662,8 +662,7 @@ namespace DravaVia
                     }
                 }
             }
-            // Reached only when the loop runs to the end; an early return for a view mismatch
-            // leaves DesacTranche at 1.
+            // Reached when the loop runs to the end and when it stops at a view mismatch.
             DesacTranche = 0;
         }
     }

@@ -261,9 +261,9 @@ namespace DravaVia
 										// degrees. For example, R = 1000 and A = 90 give ≈ 1570.8.
 										Larc = 3.141592653589793 * L1 * A / 180.0;
 										Corde = L3;
-										// Math.Cos takes radians, but A is in degrees here, so the
-										// sagitta uses A/2 as given.
-										Fleche = L1 * (1.0 - Math.Cos(A / 2.0));
+										// Math.Cos takes radians and A is in degrees, so the half
+										// angle is turned to radians: R = 1000, A = 90 give ≈ 292.9.
+										Fleche = L1 * (1.0 - Math.Cos(A / 2.0 * 3.141592653589793 / 180.0));
 										StatusBarPanel2.Text = "Angle=" + Conversions.ToString(Math.Round(A, 1)) + " Rayon=" + Conversions.ToString(Conversion.Int(L1 * 10.0) / 10.0)
 
 										+ " Arc=" + Conversions.ToString(Conversion.Int(Larc * 10.0) / 10.0) + " Corde=" + Conversions.ToString(Conversion.Int(Corde * 10.0) / 10.0)

@@ -1993,10 +1993,10 @@ namespace DravaVia
                             }
                             else
                             {
-                                // Types 4 and 5 have a variable length. Slot i1+15 gives the extra
-                                // count q, and the record takes 15 + q slots. Type 5 has only one
-                                // anchor point, while type 4 has two.
-                                if (Co3s[checked(i1 + 1)] == 4d | Co3s[checked(i1 + 1)] == 5d)
+                                // Types 4, 5 and 7 have a variable length. Slot i1+15 gives the extra
+                                // count q, and the record takes 15 + q slots. Types 5 and 7 have only
+                                // one anchor point, while type 4 has two.
+                                if (Co3s[checked(i1 + 1)] == 4d | Co3s[checked(i1 + 1)] == 5d | Co3s[checked(i1 + 1)] == 7d)
                                 {
                                     q = Co3s[checked(i1 + 15)];
                                     if (!(Co3s[checked(i1 + 2)] == 0d))
@@ -2084,7 +2084,7 @@ namespace DravaVia
                                     }
                                     // Skips the 15 + q slots of this record, less the 1 that the
                                     // loop adds. Example: q = 5 gives i1 + 19, so the next record
-                                    // starts at i1 + 20. A record type other than 0 to 6 advances
+                                    // starts at i1 + 20. A record type other than 0 to 7 advances
                                     // only one slot.
                                     i1 = checked((int)System.Math.Round(i1 + 15 + q - 1d));
                                 }

@@ -143,8 +143,7 @@ namespace DravaVia
         }
 
         /// <summary>
-        /// Same as f655 but it takes the endpoints already set in Rx1..Rz2 and leaves column 12
-        /// unset.
+        /// Same as f655 but it takes the endpoints already set in Rx1..Rz2.
         /// </summary>
         private void f655bis()
         {
@@ -161,6 +160,7 @@ namespace DravaVia
             rapiL[rapiL1, 9] = rb3;
             rapiL[rapiL1, 10] = EpLigne;
             rapiL[rapiL1, 11] = TypeLigne;
+            rapiL[rapiL1, 12] = peno;
         }
 
         /// <summary>

@@ -485,13 +485,13 @@ namespace DravaVia
 			{
 				// si la derniere combi est composée...
 				bool trouve = true;
-				// Each pass clears the first row still tagged with combination C2i and lowers C5i
+				// Each pass clears the last row still tagged with combination C2i and lowers C5i
 				// once, so the loop repeats until none is left. Example: rows 7 and 8 belong to
 				// combination 4, so two passes clear them and C5i goes from 8 to 6.
 				while (trouve)
 				{
 					trouve = false;
-					for (i = 1; i <= C5i; i += 1)
+					for (i = C5i; i >= 1; i -= 1)
 					{
 						if (CB1[i, 1] == C2i)
 						{
@@ -505,9 +505,6 @@ namespace DravaVia
 						}
 					}
 				}
-				// A further decrement on top of the one per cleared row, as the file's own note
-				// explains; C5i ends one below the rows removed.
-				C5i -= 1; // il y a un ligne d'ecart en comparaison de Ce car ici C5i commance a 0
 				C2i -= 1;
 				Reactu_combi();
 			}

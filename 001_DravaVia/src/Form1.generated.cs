@@ -779,14 +779,14 @@ namespace DravaVia
                     bEC = Conversion.Val(Module1.Hypodo[0x3f]);
                     AgVG = Conversion.Val(Module1.Hypodo[0x48]);
                     AgVD = Conversion.Val(Module1.Hypodo[0x4a]);
-                    // Gable wind uses e = min(2h, d) for the walls. For example, h=8 and d=20 give
-                    // 16, so e/5=3.2. The roof still uses min(2h, b).
+                    // Gable wind uses e = min(2h, d) for the walls and the roof. For example, h=8 and
+                    // d=20 give 16, so e/5=3.2 and e/4=4.
                     eB2Hpig = Math.Min(hEC * 2.0, dEC);
                     Esur5 = Math.Round(eB2Hpig / 5.0, 1);
                     Cpe10A = 0.0;
                     Cpe10B = 0.0;
                     Cpe10C = 0.0;
-                    eB2H = Math.Min(hEC * 2.0, bEC);
+                    eB2H = Math.Min(hEC * 2.0, dEC);
                     Esur4 = Math.Round(eB2H / 4.0, 1);
                     Esur10 = Math.Round(eB2H / 10.0, 1);
                     Esur2 = Math.Round(eB2H / 2.0, 1);

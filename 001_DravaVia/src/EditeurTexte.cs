@@ -1,0 +1,15 @@
+namespace DravaVia
+{
+    /// <summary>
+    /// RichTextBox1 and RichTextBox2, the release notes and the project status. Their lines end with
+    /// "\r"; under Mono a carriage return alone is no line break, so it is given as one here.
+    /// </summary>
+    internal class EditeurTexte : System.Windows.Forms.RichTextBox
+    {
+        public override string Text
+        {
+            get { return base.Text; }
+            set { base.Text = value.Replace("\r", "\n"); }
+        }
+    }
+}
