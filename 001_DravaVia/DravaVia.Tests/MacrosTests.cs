@@ -83,5 +83,41 @@ namespace DravaVia.Tests
                 Assert.Contains(n, noeuds);
             Assert.StartsWith("TRAVERSES  IPE 300", (string)Prive.Lire(f, "QdoMacro"));
         }
+
+        // A click on the marker of bar n, as the drawing's click handler takes it.
+        static void ClicBarre(Form1 f, int n)
+        {
+            var axym = (double[,])Prive.Lire(f, "axym");
+            int k = (int)Prive.Lire(f, "axy1m");
+            while (axym[k, 3] != 996 || axym[k, 6] != n) k--;
+            Prive.Appel(f, "picturebox1_MouseDown", f, new MouseEventArgs(MouseButtons.Left, 1, (int)axym[k, 1], (int)axym[k, 2], 0));
+        }
+
+        [Fact]
+        public void FenetreDesAidesEntreDeuxPoteauxAuxDimensionsRepondues()
+        {
+            var f = Demarre();
+            Reponses.Pendant(() => Prive.Appel(f, "MenuItem61_Click", f, EventArgs.Empty), Et(("AXES", 2), ("PANNES ?", 2), ("MASSIFS", 2)));
+            var pex = (double[,])Prive.Lire(f, "Pex");
+            // The south columns (Y 0, IPE 300) of the first two frames, at X 0 and 6000.
+            var poteaux = Enumerable.Range(1, (int)Prive.Lire(f, "Pex1")).Where(r => pex[r, 1] == 1 && pex[r, 16] == 0 && pex[r, 15] <= 6000).OrderBy(r => pex[r, 15]).ToArray();
+            ((TextBox)Prive.Lire(f, "TextBox7")).Text = "IPE 300";
+            Prive.Appel(f, "Button249_Click", f, EventArgs.Empty);
+            // "Fenêtre SUD": a UPN 80 (code 101) frame on 1000, 1200 high, one window 2000 wide
+            // whose first jamb is 1000 from the column.
+            Reponses.Pendant(() => ((RadioButton)Prive.Lire(f, "RadioButton148")).Checked = true, ("chassis", 101.0), ("LETTRES", "F"),
+                ("APPUIS BAS", 1000.0), ("Hauteur", 1200.0), ("1ère", 2000.0), ("1er montant", 1000.0), ("2ème", 0.0));
+            int avant = (int)Prive.Lire(f, "Pex1");
+            Prive.Appel(f, "Button252_Click", f, EventArgs.Empty);
+            ClicBarre(f, poteaux[0]);
+            Prive.Appel(f, "Button255_Click", f, EventArgs.Empty);
+            ClicBarre(f, poteaux[1]);
+            Reponses.Pendant(() => Prive.Appel(f, "Button256_Click", f, EventArgs.Empty));
+            // The top and bottom rails between the columns' flanges (half of 150 in from each axis),
+            // then the two jambs; each as profile, start X and Z, end X and Z.
+            pex = (double[,])Prive.Lire(f, "Pex");
+            var barres = Enumerable.Range(avant + 1, (int)Prive.Lire(f, "Pex1") - avant).Select(r => (pex[r, 2], pex[r, 15], pex[r, 17], pex[r, 18], pex[r, 20]));
+            Assert.Equal(new[] { (101.0, 75.0, 2200.0, 5925.0, 2200.0), (101, 75, 1000, 5925, 1000), (101, 1000, 1000, 1000, 2200), (101, 3000, 1000, 3000, 2200) }, barres);
+        }
     }
 }

@@ -132,6 +132,21 @@ namespace DravaVia
 		}
 
 		/// <summary>
+		/// Styles 8 to 19 (windows, doors, portal frames, crosses): their dimensions are asked
+		/// once the style is chosen, with MacroIndep 1, and SRbutton256 places the piece between
+		/// the two members picked.
+		/// </summary>
+		private void SRdimAides()
+		{
+			MacroIndep = 1.0;
+			if (StyleBar < 12) SRdimFENETRE();
+			else if (StyleBar < 16) SRdimPORTE();
+			else if (StyleBar < 18) SRdimPORSTAB();
+			else SRdimCROIXVER();
+			Button256.Enabled = true;
+		}
+
+		/// <summary>
 		/// Each type handler below sets StyleBar (element kind), SensBar (1 = extent along X, 2 =
 		/// along Y) and PotOuPou (2 for horizontal members). It also relabels the inputs to match.
 		/// </summary>
@@ -227,6 +242,7 @@ namespace DravaVia
 				GroupBox127.Enabled = true;
 				Label153.Text = "Départ X";
 				Label158.Text = "Arrivée X";
+				SRdimAides();
 			}
 			SerieBar1 = 0;
 			Button257.Enabled = false;
@@ -250,6 +266,7 @@ namespace DravaVia
 				GroupBox127.Enabled = true;
 				Label153.Text = "Départ Y";
 				Label158.Text = "Arrivée Y";
+				SRdimAides();
 			}
 			SerieBar1 = 0;
 			Button257.Enabled = false;
@@ -273,6 +290,7 @@ namespace DravaVia
 				GroupBox127.Enabled = true;
 				Label153.Text = "Départ X";
 				Label158.Text = "Arrivée X";
+				SRdimAides();
 			}
 			SerieBar1 = 0;
 			Button257.Enabled = false;
@@ -296,6 +314,7 @@ namespace DravaVia
 				GroupBox127.Enabled = true;
 				Label153.Text = "Départ Y";
 				Label158.Text = "Arrivée Y";
+				SRdimAides();
 			}
 			SerieBar1 = 0;
 			Button257.Enabled = false;
@@ -319,6 +338,7 @@ namespace DravaVia
 				GroupBox127.Enabled = true;
 				Label153.Text = "Départ X";
 				Label158.Text = "Arrivée X";
+				SRdimAides();
 			}
 			SerieBar1 = 0;
 			Button257.Enabled = false;
@@ -342,6 +362,7 @@ namespace DravaVia
 				GroupBox127.Enabled = true;
 				Label153.Text = "Départ Y";
 				Label158.Text = "Arrivée Y";
+				SRdimAides();
 			}
 			SerieBar1 = 0;
 			Button257.Enabled = false;
@@ -365,6 +386,7 @@ namespace DravaVia
 				GroupBox127.Enabled = true;
 				Label153.Text = "Départ X";
 				Label158.Text = "Arrivée X";
+				SRdimAides();
 			}
 			SerieBar1 = 0;
 			Button257.Enabled = false;
@@ -388,6 +410,7 @@ namespace DravaVia
 				GroupBox127.Enabled = true;
 				Label153.Text = "Départ Y";
 				Label158.Text = "Arrivée Y";
+				SRdimAides();
 			}
 			SerieBar1 = 0;
 			Button257.Enabled = false;
@@ -461,6 +484,7 @@ namespace DravaVia
 				GroupBox127.Enabled = true;
 				Label153.Text = "Départ X";
 				Label158.Text = "Arrivée X";
+				SRdimAides();
 			}
 			SerieBar1 = 0;
 			Button257.Enabled = false;
@@ -484,6 +508,7 @@ namespace DravaVia
 				GroupBox127.Enabled = true;
 				Label153.Text = "Départ Y";
 				Label158.Text = "Arrivée Y";
+				SRdimAides();
 			}
 			SerieBar1 = 0;
 			Button257.Enabled = false;
@@ -507,6 +532,7 @@ namespace DravaVia
 				GroupBox127.Enabled = true;
 				Label153.Text = "Départ X";
 				Label158.Text = "Arrivée X";
+				SRdimAides();
 			}
 			SerieBar1 = 0;
 			Button257.Enabled = false;
@@ -530,6 +556,7 @@ namespace DravaVia
 				GroupBox127.Enabled = true;
 				Label153.Text = "Départ Y";
 				Label158.Text = "Arrivée Y";
+				SRdimAides();
 			}
 			SerieBar1 = 0;
 			Button257.Enabled = false;

@@ -47,6 +47,7 @@ namespace DravaVia
 			{
 				if (MacroIndep == 1.0)
 				{
+					Pex1sos = Pex1;
 					if (StyleBar == 8 | StyleBar == 9)
 					{
 						XpotD2 = Bx1;
