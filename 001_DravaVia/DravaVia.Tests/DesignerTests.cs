@@ -74,6 +74,17 @@ namespace DravaVia.Tests
             }
         }
 
+        [Fact]
+        public void AucunControleVisibleNAfficheSonNom()
+        {
+            using (var f = Fenetre())
+            {
+                Func<Control, System.Collections.Generic.IEnumerable<Control>> tous = null;
+                tous = c => c.Controls.Cast<Control>().SelectMany(d => new[] { d }.Concat(tous(d)));
+                Assert.Equal("", string.Join(" ", tous(f).Where(c => Vu(c) && c.Name != "" && c.Text == c.Name).Select(c => c.Name)));
+            }
+        }
+
         [Theory]
         [InlineData("Button2_Click", "Panel11")] [InlineData("Button13_Click", "Panel3")] [InlineData("Button38_Click", "Panel2")]
         [InlineData("Button61_Click", "Panel5")] [InlineData("Button62_Click", "Panel10")] [InlineData("Button74_Click", "Panel6")]

@@ -1,4 +1,4 @@
-using System.Drawing;
+﻿using System.Drawing;
 using System.Drawing.Drawing2D;
 using System.Diagnostics;
 using System.Windows.Forms;
@@ -1869,7 +1869,7 @@ namespace DravaVia
 			this.Label225.Name = "Label225";
 			this.Label225.Size = new Size(54, 16);
 			this.Label225.TabIndex = 0;
-			this.Label225.Text = "Label225";
+			this.Label225.Text = "";
 			//
 			//Button308
 			//
@@ -2006,6 +2006,7 @@ namespace DravaVia
 			this.CheckBox48.Size = new Size(89, 20);
 			this.CheckBox48.TabIndex = 9;
 			this.CheckBox48.Text = "CheckBox48";
+			this.CheckBox48.Visible = false;
 			//
 			//Button315
 			//
@@ -2109,7 +2110,7 @@ namespace DravaVia
 			this.Label170.Name = "Label170";
 			this.Label170.Size = new Size(54, 16);
 			this.Label170.TabIndex = 4;
-			this.Label170.Text = "Label170";
+			this.Label170.Text = "";
 			//
 			//Button318
 			//
@@ -2182,7 +2183,7 @@ namespace DravaVia
 			this.Label231.Name = "Label231";
 			this.Label231.Size = new Size(54, 16);
 			this.Label231.TabIndex = 0;
-			this.Label231.Text = "Label231";
+			this.Label231.Text = "";
 			//
 			//Label232
 			//
@@ -2190,7 +2191,7 @@ namespace DravaVia
 			this.Label232.Name = "Label232";
 			this.Label232.Size = new Size(54, 16);
 			this.Label232.TabIndex = 1;
-			this.Label232.Text = "Label232";
+			this.Label232.Text = "";
 			//
 			//GroupBox97
 			//
@@ -2288,7 +2289,7 @@ namespace DravaVia
 			this.Label233.Name = "Label233";
 			this.Label233.Size = new Size(54, 16);
 			this.Label233.TabIndex = 2;
-			this.Label233.Text = "Label233";
+			this.Label233.Text = "";
 			//
 			//Label234
 			//
@@ -2437,7 +2438,7 @@ namespace DravaVia
 			this.Label235.Name = "Label235";
 			this.Label235.Size = new Size(54, 16);
 			this.Label235.TabIndex = 0;
-			this.Label235.Text = "Label235";
+			this.Label235.Text = "";
 			//
 			//Label236
 			//
@@ -2445,7 +2446,7 @@ namespace DravaVia
 			this.Label236.Name = "Label236";
 			this.Label236.Size = new Size(54, 16);
 			this.Label236.TabIndex = 1;
-			this.Label236.Text = "Label236";
+			this.Label236.Text = "";
 			//
 			//Button333
 			//
@@ -2513,7 +2514,7 @@ namespace DravaVia
 			this.Label237.Name = "Label237";
 			this.Label237.Size = new Size(54, 16);
 			this.Label237.TabIndex = 0;
-			this.Label237.Text = "Label237";
+			this.Label237.Text = "";
 			//
 			//Button338
 			//
@@ -2529,7 +2530,7 @@ namespace DravaVia
 			this.Label238.Name = "Label238";
 			this.Label238.Size = new Size(54, 16);
 			this.Label238.TabIndex = 2;
-			this.Label238.Text = "Label238";
+			this.Label238.Text = "";
 			//
 			//Panel48
 			//
@@ -2553,7 +2554,7 @@ namespace DravaVia
 			this.Label239.Name = "Label239";
 			this.Label239.Size = new Size(54, 16);
 			this.Label239.TabIndex = 0;
-			this.Label239.Text = "Label239";
+			this.Label239.Text = "";
 			//
 			//Button339
 			//
@@ -2730,7 +2731,7 @@ namespace DravaVia
 			this.GroupBox104.Name = "GroupBox104";
 			this.GroupBox104.Size = new Size(130, 48);
 			this.GroupBox104.TabIndex = 6;
-			this.GroupBox104.Text = "GroupBox104";
+			this.GroupBox104.Text = "";
 			//
 			//RadioButton125
 			//
@@ -2785,7 +2786,7 @@ namespace DravaVia
 			this.Label243.Name = "Label243";
 			this.Label243.Size = new Size(54, 16);
 			this.Label243.TabIndex = 3;
-			this.Label243.Text = "Label243";
+			this.Label243.Text = "";
 			//
 			//Button351
 			//
@@ -2844,7 +2845,7 @@ namespace DravaVia
 			this.Label244.Name = "Label244";
 			this.Label244.Size = new Size(54, 16);
 			this.Label244.TabIndex = 2;
-			this.Label244.Text = "Label244";
+			this.Label244.Text = "";
 			//
 			//Panel51
 			//
@@ -3395,7 +3396,7 @@ namespace DravaVia
 			this.Label254.Name = "Label254";
 			this.Label254.Size = new Size(54, 16);
 			this.Label254.TabIndex = 3;
-			this.Label254.Text = "Label254";
+			this.Label254.Text = "";
 			//
 			//Button390
 			//
@@ -3427,7 +3428,7 @@ namespace DravaVia
 			this.Label256.Name = "Label256";
 			this.Label256.Size = new Size(54, 16);
 			this.Label256.TabIndex = 7;
-			this.Label256.Text = "Label256";
+			this.Label256.Text = "";
 			//
 			//Button393
 			//
@@ -3443,7 +3444,7 @@ namespace DravaVia
 			this.Label255.Name = "Label255";
 			this.Label255.Size = new Size(54, 16);
 			this.Label255.TabIndex = 9;
-			this.Label255.Text = "Label255";
+			this.Label255.Text = "";
 			//
 			//Label257
 			//
@@ -3451,7 +3452,7 @@ namespace DravaVia
 			this.Label257.Name = "Label257";
 			this.Label257.Size = new Size(54, 16);
 			this.Label257.TabIndex = 10;
-			this.Label257.Text = "Label257";
+			this.Label257.Text = "";
 			//
 			//Button394
 			//
@@ -3467,7 +3468,7 @@ namespace DravaVia
 			this.Label258.Name = "Label258";
 			this.Label258.Size = new Size(54, 16);
 			this.Label258.TabIndex = 12;
-			this.Label258.Text = "Label258";
+			this.Label258.Text = "";
 			//
 			//Button395
 			//
@@ -3491,7 +3492,7 @@ namespace DravaVia
 			this.Label259.Name = "Label259";
 			this.Label259.Size = new Size(54, 16);
 			this.Label259.TabIndex = 15;
-			this.Label259.Text = "Label259";
+			this.Label259.Text = "";
 			//
 			//Button397
 			//
@@ -3515,7 +3516,7 @@ namespace DravaVia
 			this.Label260.Name = "Label260";
 			this.Label260.Size = new Size(54, 16);
 			this.Label260.TabIndex = 18;
-			this.Label260.Text = "Label260";
+			this.Label260.Text = "";
 			//
 			//Button399
 			//
@@ -3540,6 +3541,7 @@ namespace DravaVia
 			this.Button401.Size = new Size(72, 23);
 			this.Button401.TabIndex = 21;
 			this.Button401.Text = "Button401";
+			this.Button401.Visible = false;
 			//
 			//Button402
 			//
@@ -3587,7 +3589,7 @@ namespace DravaVia
 			this.Label262.Name = "Label262";
 			this.Label262.Size = new Size(54, 16);
 			this.Label262.TabIndex = 0;
-			this.Label262.Text = "Label262";
+			this.Label262.Text = "";
 			//
 			//Button405
 			//
@@ -3618,7 +3620,7 @@ namespace DravaVia
 			this.Label263.Name = "Label263";
 			this.Label263.Size = new Size(54, 16);
 			this.Label263.TabIndex = 3;
-			this.Label263.Text = "Label263";
+			this.Label263.Text = "";
 			//
 			//Button407
 			//
@@ -3786,7 +3788,7 @@ namespace DravaVia
 			this.Label265.Name = "Label265";
 			this.Label265.Size = new Size(54, 16);
 			this.Label265.TabIndex = 1;
-			this.Label265.Text = "Label265";
+			this.Label265.Text = "";
 			//
 			//Label266
 			//
@@ -3794,7 +3796,7 @@ namespace DravaVia
 			this.Label266.Name = "Label266";
 			this.Label266.Size = new Size(54, 16);
 			this.Label266.TabIndex = 2;
-			this.Label266.Text = "Label266";
+			this.Label266.Text = "";
 			//
 			//Button418
 			//
@@ -3914,7 +3916,7 @@ namespace DravaVia
 			this.GroupBox120.Name = "GroupBox120";
 			this.GroupBox120.Size = new Size(419, 125);
 			this.GroupBox120.TabIndex = 0;
-			this.GroupBox120.Text = "GroupBox120";
+			this.GroupBox120.Text = "";
 			//
 			//NumericUpDown106
 			//
@@ -3947,7 +3949,7 @@ namespace DravaVia
 			this.GroupBox121.Name = "GroupBox121";
 			this.GroupBox121.Size = new Size(419, 125);
 			this.GroupBox121.TabIndex = 1;
-			this.GroupBox121.Text = "GroupBox121";
+			this.GroupBox121.Text = "";
 			//
 			//NumericUpDown108
 			//
@@ -3966,6 +3968,7 @@ namespace DravaVia
 			this.Button455.Size = new Size(72, 23);
 			this.Button455.TabIndex = 1;
 			this.Button455.Text = "Button455";
+			this.Button455.Visible = false;
 			//
 			//Label291
 			//
@@ -3973,7 +3976,7 @@ namespace DravaVia
 			this.Label291.Name = "Label291";
 			this.Label291.Size = new Size(54, 16);
 			this.Label291.TabIndex = 2;
-			this.Label291.Text = "Label291";
+			this.Label291.Text = "";
 			//
 			//Label293
 			//
@@ -3981,7 +3984,7 @@ namespace DravaVia
 			this.Label293.Name = "Label293";
 			this.Label293.Size = new Size(54, 16);
 			this.Label293.TabIndex = 3;
-			this.Label293.Text = "Label293";
+			this.Label293.Text = "";
 			//
 			//Label294
 			//
@@ -4074,6 +4077,7 @@ namespace DravaVia
 			this.Button460.Size = new Size(72, 23);
 			this.Button460.TabIndex = 6;
 			this.Button460.Text = "Button460";
+			this.Button460.Visible = false;
 			//
 			//Button461
 			//
@@ -4082,6 +4086,7 @@ namespace DravaVia
 			this.Button461.Size = new Size(72, 23);
 			this.Button461.TabIndex = 7;
 			this.Button461.Text = "Button461";
+			this.Button461.Visible = false;
 			//
 			//Button462
 			//
@@ -4090,6 +4095,7 @@ namespace DravaVia
 			this.Button462.Size = new Size(72, 23);
 			this.Button462.TabIndex = 8;
 			this.Button462.Text = "Button462";
+			this.Button462.Visible = false;
 			//
 			//Button463
 			//
@@ -4279,7 +4285,7 @@ namespace DravaVia
 			this.Label299.Name = "Label299";
 			this.Label299.Size = new Size(54, 16);
 			this.Label299.TabIndex = 3;
-			this.Label299.Text = "Label299";
+			this.Label299.Text = "";
 			//
 			//Label300
 			//
@@ -4287,7 +4293,7 @@ namespace DravaVia
 			this.Label300.Name = "Label300";
 			this.Label300.Size = new Size(54, 16);
 			this.Label300.TabIndex = 4;
-			this.Label300.Text = "Label300";
+			this.Label300.Text = "";
 			//
 			//CheckBox56
 			//
@@ -4404,7 +4410,7 @@ namespace DravaVia
 			this.Label305.Name = "Label305";
 			this.Label305.Size = new Size(54, 16);
 			this.Label305.TabIndex = 12;
-			this.Label305.Text = "Label305";
+			this.Label305.Text = "";
 			//
 			//Button480
 			//
@@ -4788,7 +4794,7 @@ namespace DravaVia
 			this.Label51.Name = "Label51";
 			this.Label51.Size = new Size(48, 16);
 			this.Label51.TabIndex = 0;
-			this.Label51.Text = "Label51";
+			this.Label51.Text = "";
 			//
 			//Button143
 			//
@@ -5031,7 +5037,7 @@ namespace DravaVia
 			this.GroupBox39.Name = "GroupBox39";
 			this.GroupBox39.Size = new Size(68, 44);
 			this.GroupBox39.TabIndex = 4;
-			this.GroupBox39.Text = "GroupBox39";
+			this.GroupBox39.Text = "";
 			//
 			//Label55
 			//
@@ -5039,7 +5045,7 @@ namespace DravaVia
 			this.Label55.Name = "Label55";
 			this.Label55.Size = new Size(48, 16);
 			this.Label55.TabIndex = 0;
-			this.Label55.Text = "Label55";
+			this.Label55.Text = "";
 			//
 			//GroupBox40
 			//
@@ -5497,7 +5503,7 @@ namespace DravaVia
 			this.Label111.Name = "Label111";
 			this.Label111.Size = new Size(54, 16);
 			this.Label111.TabIndex = 9;
-			this.Label111.Text = "Label111";
+			this.Label111.Text = "";
 			//
 			//Label337
 			//
@@ -5505,7 +5511,7 @@ namespace DravaVia
 			this.Label337.Name = "Label337";
 			this.Label337.Size = new Size(54, 16);
 			this.Label337.TabIndex = 10;
-			this.Label337.Text = "Label337";
+			this.Label337.Text = "";
 			//
 			//RadioButton165
 			//
@@ -5529,7 +5535,7 @@ namespace DravaVia
 			this.GroupBox131.Name = "GroupBox131";
 			this.GroupBox131.Size = new Size(68, 28);
 			this.GroupBox131.TabIndex = 13;
-			this.GroupBox131.Text = "GroupBox131";
+			this.GroupBox131.Text = "";
 			//
 			//GroupBox133
 			//
@@ -5571,7 +5577,7 @@ namespace DravaVia
 			this.GroupBox132.Name = "GroupBox132";
 			this.GroupBox132.Size = new Size(105, 48);
 			this.GroupBox132.TabIndex = 15;
-			this.GroupBox132.Text = "GroupBox132";
+			this.GroupBox132.Text = "";
 			//
 			//CheckBox65
 			//
@@ -5588,7 +5594,7 @@ namespace DravaVia
 			this.GroupBox135.Name = "GroupBox135";
 			this.GroupBox135.Size = new Size(70, 44);
 			this.GroupBox135.TabIndex = 0;
-			this.GroupBox135.Text = "GroupBox135";
+			this.GroupBox135.Text = "Accessoires";
 			//
 			//Label338
 			//
@@ -5604,7 +5610,7 @@ namespace DravaVia
 			this.Label336.Name = "Label336";
 			this.Label336.Size = new Size(54, 16);
 			this.Label336.TabIndex = 0;
-			this.Label336.Text = "Label336";
+			this.Label336.Text = "";
 			//
 			//GroupBox134
 			//
@@ -5645,7 +5651,7 @@ namespace DravaVia
 			this.Button518.Name = "Button518";
 			this.Button518.Size = new Size(167, 23);
 			this.Button518.TabIndex = 0;
-			this.Button518.Text = "Bibliothèque accessoires";
+			this.Button518.Text = "Aperçu fiche fabrication";
 			//
 			//ComboBox8
 			//
@@ -5680,7 +5686,7 @@ namespace DravaVia
 			this.Button520.Name = "Button520";
 			this.Button520.Size = new Size(167, 23);
 			this.Button520.TabIndex = 0;
-			this.Button520.Text = "Bibliothèque accessoires";
+			this.Button520.Text = "Voir accessoire perso";
 			//
 			//Button525
 			//
@@ -5736,7 +5742,7 @@ namespace DravaVia
 			this.Button517.Name = "Button517";
 			this.Button517.Size = new Size(179, 23);
 			this.Button517.TabIndex = 7;
-			this.Button517.Text = "Bibliothèque d'accessoires";
+			this.Button517.Text = "Supprimer accessoire perso";
 			//
 			//Button527
 			//
@@ -5752,7 +5758,7 @@ namespace DravaVia
 			this.Button528.Name = "Button528";
 			this.Button528.Size = new Size(179, 23);
 			this.Button528.TabIndex = 9;
-			this.Button528.Text = "Bibliothèque d'accessoires";
+			this.Button528.Text = "Renommer accessoire perso";
 			//
 			//Button529
 			//
@@ -5768,7 +5774,7 @@ namespace DravaVia
 			this.Button530.Name = "Button530";
 			this.Button530.Size = new Size(167, 23);
 			this.Button530.TabIndex = 11;
-			this.Button530.Text = "Bibliothèque accessoires";
+			this.Button530.Text = "Corriger accessoire perso";
 			//
 			//GroupBox138
 			//
@@ -5809,7 +5815,7 @@ namespace DravaVia
 			this.Label318.Name = "Label318";
 			this.Label318.Size = new Size(54, 16);
 			this.Label318.TabIndex = 0;
-			this.Label318.Text = "Label318";
+			this.Label318.Text = "";
 			//
 			//Label320
 			//
@@ -5817,7 +5823,7 @@ namespace DravaVia
 			this.Label320.Name = "Label320";
 			this.Label320.Size = new Size(54, 16);
 			this.Label320.TabIndex = 1;
-			this.Label320.Text = "Label320";
+			this.Label320.Text = "";
 			//
 			//Button531
 			//
@@ -5949,7 +5955,7 @@ namespace DravaVia
 			this.Label162.Name = "Label162";
 			this.Label162.Size = new Size(54, 16);
 			this.Label162.TabIndex = 7;
-			this.Label162.Text = "Label162";
+			this.Label162.Text = "";
 			//
 			//GroupBox82
 			//
@@ -6121,7 +6127,7 @@ namespace DravaVia
 			this.Label163.Name = "Label163";
 			this.Label163.Size = new Size(54, 16);
 			this.Label163.TabIndex = 2;
-			this.Label163.Text = "Label163";
+			this.Label163.Text = "";
 			//
 			//GroupBox86
 			//
@@ -6167,7 +6173,7 @@ namespace DravaVia
 			this.GroupBox85.Name = "GroupBox85";
 			this.GroupBox85.Size = new Size(250, 174);
 			this.GroupBox85.TabIndex = 2;
-			this.GroupBox85.Text = "GroupBox85";
+			this.GroupBox85.Text = "Justification";
 			//
 			//RadioButton94
 			//
@@ -6175,7 +6181,7 @@ namespace DravaVia
 			this.RadioButton94.Name = "RadioButton94";
 			this.RadioButton94.Size = new Size(107, 20);
 			this.RadioButton94.TabIndex = 0;
-			this.RadioButton94.Text = "RadioButton94";
+			this.RadioButton94.Text = "Justification 1";
 			//
 			//RadioButton95
 			//
@@ -6184,6 +6190,7 @@ namespace DravaVia
 			this.RadioButton95.Size = new Size(107, 20);
 			this.RadioButton95.TabIndex = 1;
 			this.RadioButton95.Text = "RadioButton95";
+			this.RadioButton95.Visible = false;
 			//
 			//RadioButton96
 			//
@@ -6192,6 +6199,7 @@ namespace DravaVia
 			this.RadioButton96.Size = new Size(107, 20);
 			this.RadioButton96.TabIndex = 2;
 			this.RadioButton96.Text = "RadioButton96";
+			this.RadioButton96.Visible = false;
 			//
 			//RadioButton97
 			//
@@ -6200,6 +6208,7 @@ namespace DravaVia
 			this.RadioButton97.Size = new Size(107, 20);
 			this.RadioButton97.TabIndex = 3;
 			this.RadioButton97.Text = "RadioButton97";
+			this.RadioButton97.Visible = false;
 			//
 			//RadioButton98
 			//
@@ -6208,6 +6217,7 @@ namespace DravaVia
 			this.RadioButton98.Size = new Size(107, 20);
 			this.RadioButton98.TabIndex = 4;
 			this.RadioButton98.Text = "RadioButton98";
+			this.RadioButton98.Visible = false;
 			//
 			//RadioButton99
 			//
@@ -6215,7 +6225,7 @@ namespace DravaVia
 			this.RadioButton99.Name = "RadioButton99";
 			this.RadioButton99.Size = new Size(107, 20);
 			this.RadioButton99.TabIndex = 5;
-			this.RadioButton99.Text = "RadioButton99";
+			this.RadioButton99.Text = "Justification 5";
 			//
 			//RadioButton100
 			//
@@ -6224,6 +6234,7 @@ namespace DravaVia
 			this.RadioButton100.Size = new Size(114, 20);
 			this.RadioButton100.TabIndex = 6;
 			this.RadioButton100.Text = "RadioButton100";
+			this.RadioButton100.Visible = false;
 			//
 			//RadioButton101
 			//
@@ -6232,6 +6243,7 @@ namespace DravaVia
 			this.RadioButton101.Size = new Size(114, 20);
 			this.RadioButton101.TabIndex = 7;
 			this.RadioButton101.Text = "RadioButton101";
+			this.RadioButton101.Visible = false;
 			//
 			//RadioButton102
 			//
@@ -6240,6 +6252,7 @@ namespace DravaVia
 			this.RadioButton102.Size = new Size(114, 20);
 			this.RadioButton102.TabIndex = 8;
 			this.RadioButton102.Text = "RadioButton102";
+			this.RadioButton102.Visible = false;
 			//
 			//Button75
 			//
@@ -6324,7 +6337,7 @@ namespace DravaVia
 			this.Label165.Name = "Label165";
 			this.Label165.Size = new Size(54, 16);
 			this.Label165.TabIndex = 9;
-			this.Label165.Text = "Label165";
+			this.Label165.Text = "";
 			//
 			//Button279
 			//
@@ -6487,7 +6500,7 @@ namespace DravaVia
 			this.GroupBox1.Name = "GroupBox1";
 			this.GroupBox1.Size = new Size(55, 20);
 			this.GroupBox1.TabIndex = 33;
-			this.GroupBox1.Text = "GroupBox1";
+			this.GroupBox1.Text = "";
 			//
 			//GroupBox2
 			//
@@ -6497,7 +6510,7 @@ namespace DravaVia
 			this.GroupBox2.Name = "GroupBox2";
 			this.GroupBox2.Size = new Size(55, 45);
 			this.GroupBox2.TabIndex = 34;
-			this.GroupBox2.Text = "GroupBox2";
+			this.GroupBox2.Text = "";
 			//
 			//Label1
 			//
@@ -6505,7 +6518,7 @@ namespace DravaVia
 			this.Label1.Name = "Label1";
 			this.Label1.Size = new Size(104, 16);
 			this.Label1.TabIndex = 0;
-			this.Label1.Text = "Label1";
+			this.Label1.Text = "";
 			//
 			//GroupBox3
 			//
@@ -7044,7 +7057,7 @@ namespace DravaVia
 			this.Label175.Name = "Label175";
 			this.Label175.Size = new Size(54, 16);
 			this.Label175.TabIndex = 22;
-			this.Label175.Text = "Label175";
+			this.Label175.Text = "";
 			//
 			//Label176
 			//
@@ -7059,7 +7072,7 @@ namespace DravaVia
 			this.Label177.Name = "Label177";
 			this.Label177.Size = new Size(54, 16);
 			this.Label177.TabIndex = 24;
-			this.Label177.Text = "Label177";
+			this.Label177.Text = "";
 			//
 			//Label178
 			//
@@ -7067,7 +7080,7 @@ namespace DravaVia
 			this.Label178.Name = "Label178";
 			this.Label178.Size = new Size(54, 16);
 			this.Label178.TabIndex = 25;
-			this.Label178.Text = "Label178";
+			this.Label178.Text = "";
 			//
 			//Button278
 			//
@@ -7140,7 +7153,7 @@ namespace DravaVia
 			this.Label181.Name = "Label181";
 			this.Label181.Size = new Size(54, 16);
 			this.Label181.TabIndex = 1;
-			this.Label181.Text = "Label181";
+			this.Label181.Text = "";
 			//
 			//Button285
 			//
@@ -7180,7 +7193,7 @@ namespace DravaVia
 			this.Label184.Name = "Label184";
 			this.Label184.Size = new Size(54, 16);
 			this.Label184.TabIndex = 6;
-			this.Label184.Text = "Label184";
+			this.Label184.Text = "";
 			//
 			//Label185
 			//
@@ -7188,7 +7201,7 @@ namespace DravaVia
 			this.Label185.Name = "Label185";
 			this.Label185.Size = new Size(54, 16);
 			this.Label185.TabIndex = 7;
-			this.Label185.Text = "Label185";
+			this.Label185.Text = "";
 			//
 			//Button287
 			//
@@ -7241,7 +7254,7 @@ namespace DravaVia
 			this.Label187.Name = "Label187";
 			this.Label187.Size = new Size(54, 16);
 			this.Label187.TabIndex = 10;
-			this.Label187.Text = "Label187";
+			this.Label187.Text = "";
 			//
 			//GroupBox88
 			//
@@ -7323,7 +7336,7 @@ namespace DravaVia
 			this.GroupBox90.Name = "GroupBox90";
 			this.GroupBox90.Size = new Size(621, 48);
 			this.GroupBox90.TabIndex = 13;
-			this.GroupBox90.Text = "GroupBox90";
+			this.GroupBox90.Text = "Profil bois";
 			this.GroupBox90.Visible = false;
 			//
 			//GroupBox91
@@ -7333,7 +7346,7 @@ namespace DravaVia
 			this.GroupBox91.Name = "GroupBox91";
 			this.GroupBox91.Size = new Size(621, 48);
 			this.GroupBox91.TabIndex = 14;
-			this.GroupBox91.Text = "GroupBox91";
+			this.GroupBox91.Text = "Profil type 2";
 			this.GroupBox91.Visible = false;
 			//
 			//NumericUpDown77
@@ -7353,7 +7366,7 @@ namespace DravaVia
 			this.Label189.Name = "Label189";
 			this.Label189.Size = new Size(54, 16);
 			this.Label189.TabIndex = 1;
-			this.Label189.Text = "Label189";
+			this.Label189.Text = "";
 			//
 			//RadioButton103
 			//
@@ -7422,7 +7435,7 @@ namespace DravaVia
 			this.Label186.Name = "Label186";
 			this.Label186.Size = new Size(54, 16);
 			this.Label186.TabIndex = 9;
-			this.Label186.Text = "Label186";
+			this.Label186.Text = "";
 			//
 			//PictureBox86
 			//
@@ -7539,7 +7552,7 @@ namespace DravaVia
 			this.Label191.Name = "Label191";
 			this.Label191.Size = new Size(54, 16);
 			this.Label191.TabIndex = 4;
-			this.Label191.Text = "Label191";
+			this.Label191.Text = "";
 			//
 			//Button295
 			//
@@ -7591,7 +7604,7 @@ namespace DravaVia
 			this.Label194.Name = "Label194";
 			this.Label194.Size = new Size(54, 16);
 			this.Label194.TabIndex = 6;
-			this.Label194.Text = "Label194";
+			this.Label194.Text = "";
 			//
 			//NumericUpDown78
 			//
@@ -7993,7 +8006,7 @@ namespace DravaVia
 			this.Label38.Name = "Label38";
 			this.Label38.Size = new Size(48, 16);
 			this.Label38.TabIndex = 6;
-			this.Label38.Text = "Label38";
+			this.Label38.Text = "";
 			//
 			//Label58
 			//
@@ -8072,6 +8085,7 @@ namespace DravaVia
 			this.RadioButton63.Size = new Size(107, 20);
 			this.RadioButton63.TabIndex = 1;
 			this.RadioButton63.Text = "RadioButton63";
+			this.RadioButton63.Visible = false;
 			//
 			//RadioButton64
 			//
@@ -8992,7 +9006,7 @@ namespace DravaVia
 			this.Label195.Name = "Label195";
 			this.Label195.Size = new Size(54, 16);
 			this.Label195.TabIndex = 17;
-			this.Label195.Text = "Label195";
+			this.Label195.Text = "";
 			//
 			//Label196
 			//
@@ -9000,7 +9014,7 @@ namespace DravaVia
 			this.Label196.Name = "Label196";
 			this.Label196.Size = new Size(54, 16);
 			this.Label196.TabIndex = 18;
-			this.Label196.Text = "Label196";
+			this.Label196.Text = "E kg/cm²";
 			//
 			//Label197
 			//
@@ -9008,15 +9022,15 @@ namespace DravaVia
 			this.Label197.Name = "Label197";
 			this.Label197.Size = new Size(54, 16);
 			this.Label197.TabIndex = 19;
-			this.Label197.Text = "Label197";
+			this.Label197.Text = "";
 			//
 			//Label198
 			//
 			this.Label198.Location = new Point(488, 87);
 			this.Label198.Name = "Label198";
-			this.Label198.Size = new Size(54, 16);
+			this.Label198.Size = new Size(58, 16);
 			this.Label198.TabIndex = 20;
-			this.Label198.Text = "Label198";
+			this.Label198.Text = "Se kg/mm²";
 			//
 			//Label199
 			//
@@ -9024,7 +9038,7 @@ namespace DravaVia
 			this.Label199.Name = "Label199";
 			this.Label199.Size = new Size(54, 16);
 			this.Label199.TabIndex = 21;
-			this.Label199.Text = "Label199";
+			this.Label199.Text = "";
 			//
 			//Label200
 			//
@@ -9032,7 +9046,7 @@ namespace DravaVia
 			this.Label200.Name = "Label200";
 			this.Label200.Size = new Size(54, 16);
 			this.Label200.TabIndex = 22;
-			this.Label200.Text = "Label200";
+			this.Label200.Text = "";
 			//
 			//NumericUpDown84
 			//
@@ -9050,7 +9064,7 @@ namespace DravaVia
 			this.Label201.Name = "Label201";
 			this.Label201.Size = new Size(54, 16);
 			this.Label201.TabIndex = 23;
-			this.Label201.Text = "Label201";
+			this.Label201.Text = "";
 			//
 			//NumericUpDown85
 			//
@@ -9068,7 +9082,7 @@ namespace DravaVia
 			this.Label202.Name = "Label202";
 			this.Label202.Size = new Size(54, 16);
 			this.Label202.TabIndex = 24;
-			this.Label202.Text = "Label202";
+			this.Label202.Text = "";
 			//
 			//Label203
 			//
@@ -9076,7 +9090,7 @@ namespace DravaVia
 			this.Label203.Name = "Label203";
 			this.Label203.Size = new Size(54, 16);
 			this.Label203.TabIndex = 25;
-			this.Label203.Text = "Label203";
+			this.Label203.Text = "";
 			//
 			//NumericUpDown86
 			//
@@ -9104,7 +9118,7 @@ namespace DravaVia
 			this.Label204.Name = "Label204";
 			this.Label204.Size = new Size(54, 16);
 			this.Label204.TabIndex = 26;
-			this.Label204.Text = "Label204";
+			this.Label204.Text = "";
 			//
 			//NumericUpDown88
 			//
@@ -9122,7 +9136,7 @@ namespace DravaVia
 			this.Label205.Name = "Label205";
 			this.Label205.Size = new Size(54, 16);
 			this.Label205.TabIndex = 27;
-			this.Label205.Text = "Label205";
+			this.Label205.Text = "";
 			//
 			//Label206
 			//
@@ -9130,7 +9144,7 @@ namespace DravaVia
 			this.Label206.Name = "Label206";
 			this.Label206.Size = new Size(54, 16);
 			this.Label206.TabIndex = 28;
-			this.Label206.Text = "Label206";
+			this.Label206.Text = "";
 			//
 			//NumericUpDown89
 			//
@@ -9158,7 +9172,7 @@ namespace DravaVia
 			this.Label207.Name = "Label207";
 			this.Label207.Size = new Size(54, 16);
 			this.Label207.TabIndex = 29;
-			this.Label207.Text = "Label207";
+			this.Label207.Text = "";
 			//
 			//NumericUpDown91
 			//
@@ -9252,7 +9266,7 @@ namespace DravaVia
 			this.Label209.Name = "Label209";
 			this.Label209.Size = new Size(54, 16);
 			this.Label209.TabIndex = 9;
-			this.Label209.Text = "Label209";
+			this.Label209.Text = "";
 			//
 			//Label210
 			//
@@ -9268,7 +9282,7 @@ namespace DravaVia
 			this.Label211.Name = "Label211";
 			this.Label211.Size = new Size(54, 16);
 			this.Label211.TabIndex = 11;
-			this.Label211.Text = "Label211";
+			this.Label211.Text = "";
 			//
 			//Label212
 			//
@@ -9290,7 +9304,7 @@ namespace DravaVia
 			this.Label214.Name = "Label214";
 			this.Label214.Size = new Size(54, 16);
 			this.Label214.TabIndex = 14;
-			this.Label214.Text = "Label214";
+			this.Label214.Text = "";
 			//
 			//Label215
 			//
@@ -9305,7 +9319,7 @@ namespace DravaVia
 			this.Label216.Name = "Label216";
 			this.Label216.Size = new Size(54, 16);
 			this.Label216.TabIndex = 16;
-			this.Label216.Text = "Label216";
+			this.Label216.Text = "";
 			//
 			//Label217
 			//
@@ -9320,7 +9334,7 @@ namespace DravaVia
 			this.Label218.Name = "Label218";
 			this.Label218.Size = new Size(54, 16);
 			this.Label218.TabIndex = 18;
-			this.Label218.Text = "Label218";
+			this.Label218.Text = "";
 			//
 			//Label219
 			//
@@ -9335,7 +9349,7 @@ namespace DravaVia
 			this.Label220.Name = "Label220";
 			this.Label220.Size = new Size(54, 16);
 			this.Label220.TabIndex = 20;
-			this.Label220.Text = "Label220";
+			this.Label220.Text = "";
 			//
 			//Label221
 			//
@@ -9350,7 +9364,7 @@ namespace DravaVia
 			this.Label222.Name = "Label222";
 			this.Label222.Size = new Size(54, 16);
 			this.Label222.TabIndex = 22;
-			this.Label222.Text = "Label222";
+			this.Label222.Text = "";
 			//
 			//RadioButton108
 			//
@@ -9423,7 +9437,7 @@ namespace DravaVia
 			this.Label179.Name = "Label179";
 			this.Label179.Size = new Size(54, 16);
 			this.Label179.TabIndex = 6;
-			this.Label179.Text = "Label179";
+			this.Label179.Text = "";
 			//
 			//NumericUpDown93
 			//
@@ -9440,7 +9454,7 @@ namespace DravaVia
 			this.Label182.Name = "Label182";
 			this.Label182.Size = new Size(54, 16);
 			this.Label182.TabIndex = 7;
-			this.Label182.Text = "Label182";
+			this.Label182.Text = "";
 			//
 			//Button297
 			//
@@ -9578,11 +9592,11 @@ namespace DravaVia
 			//
 			//Button166
 			//
-			this.Button166.Location = new Point(80, 142);
+			this.Button166.Location = new Point(8, 142);
 			this.Button166.Name = "Button166";
-			this.Button166.Size = new Size(79, 23);
+			this.Button166.Size = new Size(151, 23);
 			this.Button166.TabIndex = 9;
-			this.Button166.Text = "Calepinage";
+			this.Button166.Text = "Enregistrer série";
 			//
 			//Button167
 			//
@@ -9606,7 +9620,7 @@ namespace DravaVia
 			this.Button169.Name = "Button169";
 			this.Button169.Size = new Size(104, 23);
 			this.Button169.TabIndex = 10;
-			this.Button169.Text = "Saisie tôle N°";
+			this.Button169.Text = "Rajouter tôle";
 			//
 			//Button170
 			//
@@ -9614,7 +9628,7 @@ namespace DravaVia
 			this.Button170.Name = "Button170";
 			this.Button170.Size = new Size(104, 23);
 			this.Button170.TabIndex = 11;
-			this.Button170.Text = "Saisie tôle N°";
+			this.Button170.Text = "Enlever dernière";
 			//
 			//Button171
 			//
@@ -9622,7 +9636,7 @@ namespace DravaVia
 			this.Button171.Name = "Button171";
 			this.Button171.Size = new Size(104, 23);
 			this.Button171.TabIndex = 12;
-			this.Button171.Text = "Saisie tôle N°";
+			this.Button171.Text = "Annuler série";
 			//
 			//Button172
 			//
@@ -9630,7 +9644,7 @@ namespace DravaVia
 			this.Button172.Name = "Button172";
 			this.Button172.Size = new Size(104, 23);
 			this.Button172.TabIndex = 13;
-			this.Button172.Text = "Saisie tôle N°";
+			this.Button172.Text = "Nouvelle série";
 			//
 			//GroupBox51
 			//
@@ -9748,7 +9762,7 @@ namespace DravaVia
 			this.GroupBox53.Name = "GroupBox53";
 			this.GroupBox53.Size = new Size(68, 28);
 			this.GroupBox53.TabIndex = 4;
-			this.GroupBox53.Text = "GroupBox53";
+			this.GroupBox53.Text = "";
 			//
 			//GroupBox54
 			//
@@ -9793,9 +9807,9 @@ namespace DravaVia
 			//
 			this.Button181.Location = new Point(229, 47);
 			this.Button181.Name = "Button181";
-			this.Button181.Size = new Size(79, 23);
+			this.Button181.Size = new Size(106, 23);
 			this.Button181.TabIndex = 3;
-			this.Button181.Text = "Calepinage";
+			this.Button181.Text = "Supprimer le plan";
 			//
 			//Button182
 			//
@@ -9863,7 +9877,7 @@ namespace DravaVia
 			this.Button185.Name = "Button185";
 			this.Button185.Size = new Size(230, 23);
 			this.Button185.TabIndex = 1;
-			this.Button185.Text = "1er POINT de la LIGNE de CRENELAGE";
+			this.Button185.Text = "LIGNE de CRENELAGE en HAUT";
 			//
 			//Button186
 			//
@@ -9871,7 +9885,7 @@ namespace DravaVia
 			this.Button186.Name = "Button186";
 			this.Button186.Size = new Size(230, 23);
 			this.Button186.TabIndex = 2;
-			this.Button186.Text = "1er POINT de la LIGNE de CRENELAGE";
+			this.Button186.Text = "LIGNE de CRENELAGE en BAS";
 			//
 			//Button187
 			//
@@ -9879,7 +9893,7 @@ namespace DravaVia
 			this.Button187.Name = "Button187";
 			this.Button187.Size = new Size(230, 23);
 			this.Button187.TabIndex = 3;
-			this.Button187.Text = "1er POINT de la LIGNE de CRENELAGE";
+			this.Button187.Text = "LIGNE de CRENELAGE au DEBUT";
 			//
 			//Button188
 			//
@@ -9887,7 +9901,7 @@ namespace DravaVia
 			this.Button188.Name = "Button188";
 			this.Button188.Size = new Size(230, 23);
 			this.Button188.TabIndex = 4;
-			this.Button188.Text = "1er POINT de la LIGNE de CRENELAGE";
+			this.Button188.Text = "LIGNE de CRENELAGE à la FIN";
 			//
 			//NumericUpDown41
 			//
@@ -10161,7 +10175,7 @@ namespace DravaVia
 			this.CheckBox41.Name = "CheckBox41";
 			this.CheckBox41.Size = new Size(89, 20);
 			this.CheckBox41.TabIndex = 3;
-			this.CheckBox41.Text = "CheckBox41";
+			this.CheckBox41.Text = "Sans déversées";
 			this.CheckBox41.CheckedChanged += this.CheckBox41_CheckedChanged;
 			//
 			//Button263
@@ -10340,6 +10354,7 @@ namespace DravaVia
 			this.RadioButton126.Size = new Size(114, 20);
 			this.RadioButton126.TabIndex = 1;
 			this.RadioButton126.Text = "RadioButton126";
+			this.RadioButton126.Visible = false;
 			//
 			//RadioButton127
 			//
@@ -10348,6 +10363,7 @@ namespace DravaVia
 			this.RadioButton127.Size = new Size(114, 20);
 			this.RadioButton127.TabIndex = 2;
 			this.RadioButton127.Text = "RadioButton127";
+			this.RadioButton127.Visible = false;
 			//
 			//CheckBox52
 			//
@@ -10374,6 +10390,7 @@ namespace DravaVia
 			this.RadioButton129.Size = new Size(114, 20);
 			this.RadioButton129.TabIndex = 0;
 			this.RadioButton129.Text = "RadioButton129";
+			this.RadioButton129.Visible = false;
 			//
 			//Button375
 			//
@@ -10452,7 +10469,7 @@ namespace DravaVia
 			this.Label246.Name = "Label246";
 			this.Label246.Size = new Size(54, 16);
 			this.Label246.TabIndex = 3;
-			this.Label246.Text = "Label246";
+			this.Label246.Text = "";
 			//
 			//Button376
 			//
@@ -10614,7 +10631,7 @@ namespace DravaVia
 			this.Label252.Name = "Label252";
 			this.Label252.Size = new Size(54, 16);
 			this.Label252.TabIndex = 3;
-			this.Label252.Text = "Label252";
+			this.Label252.Text = "";
 			//
 			//Button385
 			//
@@ -10743,7 +10760,7 @@ namespace DravaVia
 			this.Label69.Name = "Label69";
 			this.Label69.Size = new Size(48, 16);
 			this.Label69.TabIndex = 8;
-			this.Label69.Text = "Label69";
+			this.Label69.Text = "";
 			//
 			//Button204
 			//
@@ -10751,7 +10768,7 @@ namespace DravaVia
 			this.Button204.Name = "Button204";
 			this.Button204.Size = new Size(79, 23);
 			this.Button204.TabIndex = 9;
-			this.Button204.Text = "Calepinage";
+			this.Button204.Text = "Continuer";
 			//
 			//Button205
 			//
@@ -10868,7 +10885,7 @@ namespace DravaVia
 			this.Button209.Name = "Button209";
 			this.Button209.Size = new Size(79, 23);
 			this.Button209.TabIndex = 13;
-			this.Button209.Text = "Calepinage";
+			this.Button209.Text = "Débit tôles";
 			//
 			//Button210
 			//
@@ -11008,7 +11025,7 @@ namespace DravaVia
 			this.Label73.Name = "Label73";
 			this.Label73.Size = new Size(48, 16);
 			this.Label73.TabIndex = 0;
-			this.Label73.Text = "Label73";
+			this.Label73.Text = "";
 			//
 			//Label75
 			//
@@ -11083,7 +11100,7 @@ namespace DravaVia
 			this.Label81.Name = "Label81";
 			this.Label81.Size = new Size(48, 16);
 			this.Label81.TabIndex = 10;
-			this.Label81.Text = "Label81";
+			this.Label81.Text = "";
 			//
 			//Button215
 			//
@@ -11274,7 +11291,7 @@ namespace DravaVia
 			this.Label11.Name = "Label11";
 			this.Label11.Size = new Size(48, 16);
 			this.Label11.TabIndex = 3;
-			this.Label11.Text = "Label11";
+			this.Label11.Text = "";
 			//
 			//Label264
 			//
@@ -11282,7 +11299,7 @@ namespace DravaVia
 			this.Label264.Name = "Label264";
 			this.Label264.Size = new Size(54, 16);
 			this.Label264.TabIndex = 4;
-			this.Label264.Text = "Label264";
+			this.Label264.Text = "";
 			//
 			//Label267
 			//
@@ -11297,7 +11314,7 @@ namespace DravaVia
 			this.GroupBox111.Name = "GroupBox111";
 			this.GroupBox111.Size = new Size(68, 28);
 			this.GroupBox111.TabIndex = 6;
-			this.GroupBox111.Text = "GroupBox111";
+			this.GroupBox111.Text = "";
 			//
 			//GroupBox112
 			//
@@ -11406,7 +11423,7 @@ namespace DravaVia
 			this.Label273.Name = "Label273";
 			this.Label273.Size = new Size(54, 16);
 			this.Label273.TabIndex = 7;
-			this.Label273.Text = "Label273";
+			this.Label273.Text = "";
 			//
 			//GroupBox113
 			//
@@ -11547,7 +11564,7 @@ namespace DravaVia
 			this.GroupBox115.Name = "GroupBox115";
 			this.GroupBox115.Size = new Size(236, 51);
 			this.GroupBox115.TabIndex = 6;
-			this.GroupBox115.Text = "GroupBox115";
+			this.GroupBox115.Text = "";
 			//
 			//TextBox19
 			//
@@ -11562,7 +11579,7 @@ namespace DravaVia
 			this.Label281.Name = "Label281";
 			this.Label281.Size = new Size(54, 16);
 			this.Label281.TabIndex = 0;
-			this.Label281.Text = "Label281";
+			this.Label281.Text = "";
 			//
 			//TextBox20
 			//
@@ -11577,7 +11594,7 @@ namespace DravaVia
 			this.Label282.Name = "Label282";
 			this.Label282.Size = new Size(54, 16);
 			this.Label282.TabIndex = 1;
-			this.Label282.Text = "Label282";
+			this.Label282.Text = "";
 			//
 			//Button442
 			//
@@ -11593,7 +11610,7 @@ namespace DravaVia
 			this.GroupBox116.Name = "GroupBox116";
 			this.GroupBox116.Size = new Size(68, 28);
 			this.GroupBox116.TabIndex = 7;
-			this.GroupBox116.Text = "GroupBox116";
+			this.GroupBox116.Text = "";
 			//
 			//GroupBox117
 			//
@@ -11696,7 +11713,7 @@ namespace DravaVia
 			this.Label286.Name = "Label286";
 			this.Label286.Size = new Size(54, 16);
 			this.Label286.TabIndex = 4;
-			this.Label286.Text = "Label286";
+			this.Label286.Text = "";
 			//
 			//Label287
 			//
@@ -11736,7 +11753,7 @@ namespace DravaVia
 			this.GroupBox119.Name = "GroupBox119";
 			this.GroupBox119.Size = new Size(68, 28);
 			this.GroupBox119.TabIndex = 9;
-			this.GroupBox119.Text = "GroupBox119";
+			this.GroupBox119.Text = "";
 			this.GroupBox119.Visible = false;
 			//
 			//Label85
@@ -11745,7 +11762,7 @@ namespace DravaVia
 			this.Label85.Name = "Label85";
 			this.Label85.Size = new Size(48, 16);
 			this.Label85.TabIndex = 17;
-			this.Label85.Text = "Label85";
+			this.Label85.Text = "";
 			//
 			//Label86
 			//
@@ -11753,7 +11770,7 @@ namespace DravaVia
 			this.Label86.Name = "Label86";
 			this.Label86.Size = new Size(48, 16);
 			this.Label86.TabIndex = 18;
-			this.Label86.Text = "Label86";
+			this.Label86.Text = "";
 			//
 			//Label87
 			//
@@ -11761,7 +11778,7 @@ namespace DravaVia
 			this.Label87.Name = "Label87";
 			this.Label87.Size = new Size(48, 16);
 			this.Label87.TabIndex = 19;
-			this.Label87.Text = "Label87";
+			this.Label87.Text = "";
 			//
 			//Panel32
 			//
@@ -11782,7 +11799,7 @@ namespace DravaVia
 			this.Label88.Name = "Label88";
 			this.Label88.Size = new Size(48, 16);
 			this.Label88.TabIndex = 0;
-			this.Label88.Text = "Label88";
+			this.Label88.Text = "";
 			//
 			//Label89
 			//
@@ -11790,7 +11807,7 @@ namespace DravaVia
 			this.Label89.Name = "Label89";
 			this.Label89.Size = new Size(48, 16);
 			this.Label89.TabIndex = 1;
-			this.Label89.Text = "Label89";
+			this.Label89.Text = "";
 			//
 			//GroupBox70
 			//
@@ -11834,9 +11851,9 @@ namespace DravaVia
 			//
 			this.Button218.Location = new Point(119, 44);
 			this.Button218.Name = "Button218";
-			this.Button218.Size = new Size(79, 23);
+			this.Button218.Size = new Size(107, 23);
 			this.Button218.TabIndex = 3;
-			this.Button218.Text = "Calepinage";
+			this.Button218.Text = "Créer / copier";
 			//
 			//GroupBox71
 			//
@@ -11938,9 +11955,9 @@ namespace DravaVia
 			//
 			this.Button219.Location = new Point(524, 20);
 			this.Button219.Name = "Button219";
-			this.Button219.Size = new Size(79, 23);
+			this.Button219.Size = new Size(104, 23);
 			this.Button219.TabIndex = 6;
-			this.Button219.Text = "Calepinage";
+			this.Button219.Text = "Copier le plan";
 			//
 			//Button220
 			//
@@ -11948,7 +11965,7 @@ namespace DravaVia
 			this.Button220.Name = "Button220";
 			this.Button220.Size = new Size(79, 23);
 			this.Button220.TabIndex = 7;
-			this.Button220.Text = "Calepinage";
+			this.Button220.Text = "Retour";
 			//
 			//Button221
 			//
@@ -11972,7 +11989,7 @@ namespace DravaVia
 			this.Label94.Name = "Label94";
 			this.Label94.Size = new Size(48, 16);
 			this.Label94.TabIndex = 10;
-			this.Label94.Text = "Label94";
+			this.Label94.Text = "";
 			//
 			//Label95
 			//
@@ -11980,7 +11997,7 @@ namespace DravaVia
 			this.Label95.Name = "Label95";
 			this.Label95.Size = new Size(48, 16);
 			this.Label95.TabIndex = 11;
-			this.Label95.Text = "Label95";
+			this.Label95.Text = "";
 			//
 			//Label96
 			//
@@ -11988,7 +12005,7 @@ namespace DravaVia
 			this.Label96.Name = "Label96";
 			this.Label96.Size = new Size(48, 16);
 			this.Label96.TabIndex = 12;
-			this.Label96.Text = "Label96";
+			this.Label96.Text = "";
 			//
 			//Label97
 			//
@@ -11996,7 +12013,7 @@ namespace DravaVia
 			this.Label97.Name = "Label97";
 			this.Label97.Size = new Size(48, 16);
 			this.Label97.TabIndex = 13;
-			this.Label97.Text = "Label97";
+			this.Label97.Text = "";
 			//
 			//Label98
 			//
@@ -12004,7 +12021,7 @@ namespace DravaVia
 			this.Label98.Name = "Label98";
 			this.Label98.Size = new Size(48, 16);
 			this.Label98.TabIndex = 14;
-			this.Label98.Text = "Label98";
+			this.Label98.Text = "";
 			//
 			//Label99
 			//
@@ -12012,7 +12029,7 @@ namespace DravaVia
 			this.Label99.Name = "Label99";
 			this.Label99.Size = new Size(48, 16);
 			this.Label99.TabIndex = 15;
-			this.Label99.Text = "Label99";
+			this.Label99.Text = "";
 			//
 			//Label100
 			//
@@ -12020,7 +12037,7 @@ namespace DravaVia
 			this.Label100.Name = "Label100";
 			this.Label100.Size = new Size(54, 16);
 			this.Label100.TabIndex = 16;
-			this.Label100.Text = "Label100";
+			this.Label100.Text = "";
 			//
 			//Label101
 			//
@@ -12028,7 +12045,7 @@ namespace DravaVia
 			this.Label101.Name = "Label101";
 			this.Label101.Size = new Size(54, 16);
 			this.Label101.TabIndex = 17;
-			this.Label101.Text = "Label101";
+			this.Label101.Text = "";
 			//
 			//Label102
 			//
@@ -12036,7 +12053,7 @@ namespace DravaVia
 			this.Label102.Name = "Label102";
 			this.Label102.Size = new Size(54, 16);
 			this.Label102.TabIndex = 18;
-			this.Label102.Text = "Label102";
+			this.Label102.Text = "";
 			//
 			//Label104
 			//
@@ -12044,7 +12061,7 @@ namespace DravaVia
 			this.Label104.Name = "Label104";
 			this.Label104.Size = new Size(54, 16);
 			this.Label104.TabIndex = 19;
-			this.Label104.Text = "Label104";
+			this.Label104.Text = "";
 			//
 			//Label105
 			//
@@ -12052,7 +12069,7 @@ namespace DravaVia
 			this.Label105.Name = "Label105";
 			this.Label105.Size = new Size(54, 16);
 			this.Label105.TabIndex = 20;
-			this.Label105.Text = "Label105";
+			this.Label105.Text = "";
 			//
 			//Label106
 			//
@@ -12060,7 +12077,7 @@ namespace DravaVia
 			this.Label106.Name = "Label106";
 			this.Label106.Size = new Size(54, 16);
 			this.Label106.TabIndex = 21;
-			this.Label106.Text = "Label106";
+			this.Label106.Text = "";
 			//
 			//Label107
 			//
@@ -12068,7 +12085,7 @@ namespace DravaVia
 			this.Label107.Name = "Label107";
 			this.Label107.Size = new Size(54, 16);
 			this.Label107.TabIndex = 22;
-			this.Label107.Text = "Label107";
+			this.Label107.Text = "";
 			//
 			//Label108
 			//
@@ -12076,7 +12093,7 @@ namespace DravaVia
 			this.Label108.Name = "Label108";
 			this.Label108.Size = new Size(54, 16);
 			this.Label108.TabIndex = 23;
-			this.Label108.Text = "Label108";
+			this.Label108.Text = "";
 			//
 			//Label109
 			//
@@ -12084,7 +12101,7 @@ namespace DravaVia
 			this.Label109.Name = "Label109";
 			this.Label109.Size = new Size(54, 16);
 			this.Label109.TabIndex = 24;
-			this.Label109.Text = "Label109";
+			this.Label109.Text = "";
 			//
 			//Label110
 			//
@@ -12092,7 +12109,7 @@ namespace DravaVia
 			this.Label110.Name = "Label110";
 			this.Label110.Size = new Size(54, 16);
 			this.Label110.TabIndex = 25;
-			this.Label110.Text = "Label110";
+			this.Label110.Text = "";
 			//
 			//Label112
 			//
@@ -12100,7 +12117,7 @@ namespace DravaVia
 			this.Label112.Name = "Label112";
 			this.Label112.Size = new Size(54, 16);
 			this.Label112.TabIndex = 26;
-			this.Label112.Text = "Label112";
+			this.Label112.Text = "";
 			//
 			//Label113
 			//
@@ -12108,7 +12125,7 @@ namespace DravaVia
 			this.Label113.Name = "Label113";
 			this.Label113.Size = new Size(54, 16);
 			this.Label113.TabIndex = 27;
-			this.Label113.Text = "Label113";
+			this.Label113.Text = "";
 			//
 			//Label114
 			//
@@ -12116,7 +12133,7 @@ namespace DravaVia
 			this.Label114.Name = "Label114";
 			this.Label114.Size = new Size(54, 16);
 			this.Label114.TabIndex = 28;
-			this.Label114.Text = "Label114";
+			this.Label114.Text = "";
 			//
 			//Label115
 			//
@@ -12124,7 +12141,7 @@ namespace DravaVia
 			this.Label115.Name = "Label115";
 			this.Label115.Size = new Size(54, 16);
 			this.Label115.TabIndex = 29;
-			this.Label115.Text = "Label115";
+			this.Label115.Text = "";
 			//
 			//Label116
 			//
@@ -12132,7 +12149,7 @@ namespace DravaVia
 			this.Label116.Name = "Label116";
 			this.Label116.Size = new Size(54, 16);
 			this.Label116.TabIndex = 30;
-			this.Label116.Text = "Label116";
+			this.Label116.Text = "";
 			//
 			//CheckBox3
 			//
@@ -12141,6 +12158,7 @@ namespace DravaVia
 			this.CheckBox3.Size = new Size(82, 20);
 			this.CheckBox3.TabIndex = 31;
 			this.CheckBox3.Text = "CheckBox3";
+			this.CheckBox3.Visible = false;
 			//
 			//CheckBox7
 			//
@@ -12149,6 +12167,7 @@ namespace DravaVia
 			this.CheckBox7.Size = new Size(82, 20);
 			this.CheckBox7.TabIndex = 32;
 			this.CheckBox7.Text = "CheckBox7";
+			this.CheckBox7.Visible = false;
 			//
 			//Label117
 			//
@@ -12156,7 +12175,7 @@ namespace DravaVia
 			this.Label117.Name = "Label117";
 			this.Label117.Size = new Size(54, 16);
 			this.Label117.TabIndex = 33;
-			this.Label117.Text = "Label117";
+			this.Label117.Text = "";
 			//
 			//Label50
 			//
@@ -12164,7 +12183,7 @@ namespace DravaVia
 			this.Label50.Name = "Label50";
 			this.Label50.Size = new Size(48, 16);
 			this.Label50.TabIndex = 34;
-			this.Label50.Text = "Label50";
+			this.Label50.Text = "";
 			//
 			//Label118
 			//
@@ -12172,7 +12191,7 @@ namespace DravaVia
 			this.Label118.Name = "Label118";
 			this.Label118.Size = new Size(54, 16);
 			this.Label118.TabIndex = 35;
-			this.Label118.Text = "Label118";
+			this.Label118.Text = "";
 			//
 			//Label119
 			//
@@ -12180,7 +12199,7 @@ namespace DravaVia
 			this.Label119.Name = "Label119";
 			this.Label119.Size = new Size(54, 16);
 			this.Label119.TabIndex = 36;
-			this.Label119.Text = "Label119";
+			this.Label119.Text = "";
 			//
 			//Button222
 			//
@@ -12228,7 +12247,7 @@ namespace DravaVia
 			this.Label306.Name = "Label306";
 			this.Label306.Size = new Size(54, 16);
 			this.Label306.TabIndex = 24;
-			this.Label306.Text = "Label306";
+			this.Label306.Text = "";
 			//
 			//Label307
 			//
@@ -12236,7 +12255,7 @@ namespace DravaVia
 			this.Label307.Name = "Label307";
 			this.Label307.Size = new Size(52, 20);
 			this.Label307.TabIndex = 0;
-			this.Label307.Text = "Label307";
+			this.Label307.Text = "H pip";
 			//
 			//GroupBox124
 			//
@@ -12276,7 +12295,7 @@ namespace DravaVia
 			this.Label308.Name = "Label308";
 			this.Label308.Size = new Size(52, 20);
 			this.Label308.TabIndex = 1;
-			this.Label308.Text = "Label308";
+			this.Label308.Text = "H tot";
 			//
 			//Label309
 			//
@@ -12284,7 +12303,7 @@ namespace DravaVia
 			this.Label309.Name = "Label309";
 			this.Label309.Size = new Size(52, 20);
 			this.Label309.TabIndex = 2;
-			this.Label309.Text = "Label309";
+			this.Label309.Text = "L tot";
 			//
 			//Label310
 			//
@@ -12292,7 +12311,7 @@ namespace DravaVia
 			this.Label310.Name = "Label310";
 			this.Label310.Size = new Size(52, 20);
 			this.Label310.TabIndex = 3;
-			this.Label310.Text = "Label310";
+			this.Label310.Text = "Puiss.";
 			//
 			//Label311
 			//
@@ -12300,7 +12319,7 @@ namespace DravaVia
 			this.Label311.Name = "Label311";
 			this.Label311.Size = new Size(52, 20);
 			this.Label311.TabIndex = 4;
-			this.Label311.Text = "Label311";
+			this.Label311.Text = "Attache";
 			//
 			//Label312
 			//
@@ -12308,7 +12327,7 @@ namespace DravaVia
 			this.Label312.Name = "Label312";
 			this.Label312.Size = new Size(52, 20);
 			this.Label312.TabIndex = 5;
-			this.Label312.Text = "Label312";
+			this.Label312.Text = "";
 			//
 			//Label313
 			//
@@ -12316,7 +12335,7 @@ namespace DravaVia
 			this.Label313.Name = "Label313";
 			this.Label313.Size = new Size(52, 20);
 			this.Label313.TabIndex = 6;
-			this.Label313.Text = "Label313";
+			this.Label313.Text = "";
 			//
 			//Label314
 			//
@@ -12324,7 +12343,7 @@ namespace DravaVia
 			this.Label314.Name = "Label314";
 			this.Label314.Size = new Size(52, 20);
 			this.Label314.TabIndex = 7;
-			this.Label314.Text = "Label314";
+			this.Label314.Text = "";
 			//
 			//Label315
 			//
@@ -12332,7 +12351,7 @@ namespace DravaVia
 			this.Label315.Name = "Label315";
 			this.Label315.Size = new Size(52, 20);
 			this.Label315.TabIndex = 8;
-			this.Label315.Text = "Label315";
+			this.Label315.Text = "";
 			//
 			//Label316
 			//
@@ -12340,15 +12359,15 @@ namespace DravaVia
 			this.Label316.Name = "Label316";
 			this.Label316.Size = new Size(52, 20);
 			this.Label316.TabIndex = 9;
-			this.Label316.Text = "Label316";
+			this.Label316.Text = "";
 			//
 			//Button482
 			//
 			this.Button482.Location = new Point(244, 174);
 			this.Button482.Name = "Button482";
-			this.Button482.Size = new Size(79, 23);
+			this.Button482.Size = new Size(104, 23);
 			this.Button482.TabIndex = 15;
-			this.Button482.Text = "Calepinage";
+			this.Button482.Text = "Série suivante";
 			//
 			//Button484
 			//
@@ -12436,7 +12455,7 @@ namespace DravaVia
 			this.Label120.Name = "Label120";
 			this.Label120.Size = new Size(54, 16);
 			this.Label120.TabIndex = 20;
-			this.Label120.Text = "Label120";
+			this.Label120.Text = "";
 			//
 			//Label121
 			//
@@ -12444,7 +12463,7 @@ namespace DravaVia
 			this.Label121.Name = "Label121";
 			this.Label121.Size = new Size(54, 16);
 			this.Label121.TabIndex = 21;
-			this.Label121.Text = "Label121";
+			this.Label121.Text = "";
 			//
 			//Button228
 			//
@@ -12476,7 +12495,7 @@ namespace DravaVia
 			this.Label123.Name = "Label123";
 			this.Label123.Size = new Size(54, 16);
 			this.Label123.TabIndex = 22;
-			this.Label123.Text = "Label123";
+			this.Label123.Text = "";
 			//
 			//GroupBox73
 			//
@@ -12583,7 +12602,7 @@ namespace DravaVia
 			this.CheckBox19.Name = "CheckBox19";
 			this.CheckBox19.Size = new Size(89, 20);
 			this.CheckBox19.TabIndex = 8;
-			this.CheckBox19.Text = "CheckBox19";
+			this.CheckBox19.Text = "Contour plan";
 			//
 			//Button232
 			//
@@ -12660,7 +12679,7 @@ namespace DravaVia
 			this.Label126.Name = "Label126";
 			this.Label126.Size = new Size(54, 16);
 			this.Label126.TabIndex = 3;
-			this.Label126.Text = "Label126";
+			this.Label126.Text = "";
 			//
 			//Label127
 			//
@@ -12668,7 +12687,7 @@ namespace DravaVia
 			this.Label127.Name = "Label127";
 			this.Label127.Size = new Size(54, 16);
 			this.Label127.TabIndex = 4;
-			this.Label127.Text = "Label127";
+			this.Label127.Text = "";
 			//
 			//Label128
 			//
@@ -12676,7 +12695,7 @@ namespace DravaVia
 			this.Label128.Name = "Label128";
 			this.Label128.Size = new Size(54, 16);
 			this.Label128.TabIndex = 5;
-			this.Label128.Text = "Label128";
+			this.Label128.Text = "";
 			//
 			//CheckBox20
 			//
@@ -12726,7 +12745,7 @@ namespace DravaVia
 			this.Label130.Name = "Label130";
 			this.Label130.Size = new Size(54, 16);
 			this.Label130.TabIndex = 11;
-			this.Label130.Text = "Label130";
+			this.Label130.Text = "";
 			//
 			//Button235
 			//
@@ -12751,7 +12770,7 @@ namespace DravaVia
 			this.GroupBox58.Name = "GroupBox58";
 			this.GroupBox58.Size = new Size(123, 48);
 			this.GroupBox58.TabIndex = 14;
-			this.GroupBox58.Text = "GroupBox58";
+			this.GroupBox58.Text = "";
 			//
 			//RadioButton68
 			//
@@ -12773,7 +12792,7 @@ namespace DravaVia
 			this.GroupBox60.Name = "GroupBox60";
 			this.GroupBox60.Size = new Size(302, 71);
 			this.GroupBox60.TabIndex = 15;
-			this.GroupBox60.Text = "GroupBox60";
+			this.GroupBox60.Text = "";
 			//
 			//Label131
 			//
@@ -12781,7 +12800,7 @@ namespace DravaVia
 			this.Label131.Name = "Label131";
 			this.Label131.Size = new Size(54, 16);
 			this.Label131.TabIndex = 0;
-			this.Label131.Text = "Label131";
+			this.Label131.Text = "";
 			//
 			//Label132
 			//
@@ -12789,7 +12808,7 @@ namespace DravaVia
 			this.Label132.Name = "Label132";
 			this.Label132.Size = new Size(54, 16);
 			this.Label132.TabIndex = 1;
-			this.Label132.Text = "Label132";
+			this.Label132.Text = "";
 			//
 			//Label133
 			//
@@ -12797,7 +12816,7 @@ namespace DravaVia
 			this.Label133.Name = "Label133";
 			this.Label133.Size = new Size(54, 16);
 			this.Label133.TabIndex = 2;
-			this.Label133.Text = "Label133";
+			this.Label133.Text = "";
 			//
 			//Label134
 			//
@@ -12805,7 +12824,7 @@ namespace DravaVia
 			this.Label134.Name = "Label134";
 			this.Label134.Size = new Size(54, 16);
 			this.Label134.TabIndex = 3;
-			this.Label134.Text = "Label134";
+			this.Label134.Text = "";
 			//
 			//Label136
 			//
@@ -12813,7 +12832,7 @@ namespace DravaVia
 			this.Label136.Name = "Label136";
 			this.Label136.Size = new Size(54, 16);
 			this.Label136.TabIndex = 4;
-			this.Label136.Text = "Label136";
+			this.Label136.Text = "";
 			//
 			//Button239
 			//
@@ -12830,7 +12849,7 @@ namespace DravaVia
 			this.GroupBox62.Name = "GroupBox62";
 			this.GroupBox62.Size = new Size(70, 44);
 			this.GroupBox62.TabIndex = 16;
-			this.GroupBox62.Text = "GroupBox62";
+			this.GroupBox62.Text = "";
 			//
 			//Label137
 			//
@@ -12838,7 +12857,7 @@ namespace DravaVia
 			this.Label137.Name = "Label137";
 			this.Label137.Size = new Size(54, 16);
 			this.Label137.TabIndex = 0;
-			this.Label137.Text = "Label137";
+			this.Label137.Text = "";
 			//
 			//Label138
 			//
@@ -12846,7 +12865,7 @@ namespace DravaVia
 			this.Label138.Name = "Label138";
 			this.Label138.Size = new Size(54, 16);
 			this.Label138.TabIndex = 23;
-			this.Label138.Text = "Label138";
+			this.Label138.Text = "";
 			//
 			//Label139
 			//
@@ -12854,7 +12873,7 @@ namespace DravaVia
 			this.Label139.Name = "Label139";
 			this.Label139.Size = new Size(54, 16);
 			this.Label139.TabIndex = 24;
-			this.Label139.Text = "Label139";
+			this.Label139.Text = "";
 			//
 			//Label140
 			//
@@ -12862,7 +12881,7 @@ namespace DravaVia
 			this.Label140.Name = "Label140";
 			this.Label140.Size = new Size(54, 16);
 			this.Label140.TabIndex = 1;
-			this.Label140.Text = "Label140";
+			this.Label140.Text = "";
 			//
 			//Button240
 			//
@@ -12904,7 +12923,7 @@ namespace DravaVia
 			this.Label141.Name = "Label141";
 			this.Label141.Size = new Size(54, 16);
 			this.Label141.TabIndex = 0;
-			this.Label141.Text = "Label141";
+			this.Label141.Text = "";
 			//
 			//Label142
 			//
@@ -12920,7 +12939,7 @@ namespace DravaVia
 			this.GroupBox64.Name = "GroupBox64";
 			this.GroupBox64.Size = new Size(70, 44);
 			this.GroupBox64.TabIndex = 3;
-			this.GroupBox64.Text = "GroupBox64";
+			this.GroupBox64.Text = "";
 			//
 			//Label143
 			//
@@ -12928,7 +12947,7 @@ namespace DravaVia
 			this.Label143.Name = "Label143";
 			this.Label143.Size = new Size(54, 16);
 			this.Label143.TabIndex = 0;
-			this.Label143.Text = "Label143";
+			this.Label143.Text = "";
 			//
 			//GroupBox65
 			//
@@ -12950,7 +12969,7 @@ namespace DravaVia
 			this.Label144.Name = "Label144";
 			this.Label144.Size = new Size(54, 16);
 			this.Label144.TabIndex = 0;
-			this.Label144.Text = "Label144";
+			this.Label144.Text = "";
 			//
 			//Label145
 			//
@@ -12958,7 +12977,7 @@ namespace DravaVia
 			this.Label145.Name = "Label145";
 			this.Label145.Size = new Size(54, 16);
 			this.Label145.TabIndex = 1;
-			this.Label145.Text = "Label145";
+			this.Label145.Text = "";
 			//
 			//CheckBox24
 			//
@@ -12982,7 +13001,7 @@ namespace DravaVia
 			this.CheckBox26.Name = "CheckBox26";
 			this.CheckBox26.Size = new Size(95, 20);
 			this.CheckBox26.TabIndex = 3;
-			this.CheckBox26.Text = "PolygVisu 0";
+			this.CheckBox26.Text = "Polygones";
 			//
 			//Button244
 			//
@@ -13069,9 +13088,9 @@ namespace DravaVia
 			//
 			this.Label147.Location = new Point(150, 44);
 			this.Label147.Name = "Label147";
-			this.Label147.Size = new Size(54, 16);
+			this.Label147.Size = new Size(170, 16);
 			this.Label147.TabIndex = 5;
-			this.Label147.Text = "Label147";
+			this.Label147.Text = "Dist. / Haut. / Angle";
 			//
 			//Label148
 			//
@@ -13079,7 +13098,8 @@ namespace DravaVia
 			this.Label148.Name = "Label148";
 			this.Label148.Size = new Size(54, 16);
 			this.Label148.TabIndex = 6;
-			this.Label148.Text = "Label148";
+			this.Label148.Text = "";
+			this.Label148.Visible = false;
 			//
 			//Label149
 			//
@@ -13087,7 +13107,8 @@ namespace DravaVia
 			this.Label149.Name = "Label149";
 			this.Label149.Size = new Size(54, 16);
 			this.Label149.TabIndex = 7;
-			this.Label149.Text = "Label149";
+			this.Label149.Text = "";
+			this.Label149.Visible = false;
 			//
 			//Label150
 			//
@@ -13095,7 +13116,7 @@ namespace DravaVia
 			this.Label150.Name = "Label150";
 			this.Label150.Size = new Size(54, 16);
 			this.Label150.TabIndex = 8;
-			this.Label150.Text = "Label150";
+			this.Label150.Text = "";
 			//
 			//Button246
 			//
@@ -13113,6 +13134,7 @@ namespace DravaVia
 			this.CheckBox27.Size = new Size(89, 20);
 			this.CheckBox27.TabIndex = 9;
 			this.CheckBox27.Text = "CheckBox27";
+			this.CheckBox27.Visible = false;
 			//
 			//Label151
 			//
@@ -13120,7 +13142,7 @@ namespace DravaVia
 			this.Label151.Name = "Label151";
 			this.Label151.Size = new Size(54, 16);
 			this.Label151.TabIndex = 10;
-			this.Label151.Text = "Label151";
+			this.Label151.Text = "";
 			//
 			//Button247
 			//
@@ -13156,7 +13178,7 @@ namespace DravaVia
 			this.GroupBox76.Name = "GroupBox76";
 			this.GroupBox76.Size = new Size(324, 128);
 			this.GroupBox76.TabIndex = 6;
-			this.GroupBox76.Text = "GroupBox76";
+			this.GroupBox76.Text = "";
 			//
 			//PictureBox58
 			//
@@ -13288,7 +13310,7 @@ namespace DravaVia
 			this.Label40.Name = "Label40";
 			this.Label40.Size = new Size(48, 16);
 			this.Label40.TabIndex = 2;
-			this.Label40.Text = "Label40";
+			this.Label40.Text = "";
 			//
 			//GroupBox30
 			//
@@ -13300,7 +13322,7 @@ namespace DravaVia
 			this.GroupBox30.Name = "GroupBox30";
 			this.GroupBox30.Size = new Size(220, 44);
 			this.GroupBox30.TabIndex = 25;
-			this.GroupBox30.Text = "GroupBox30";
+			this.GroupBox30.Text = "";
 			//
 			//Label41
 			//
@@ -13308,7 +13330,7 @@ namespace DravaVia
 			this.Label41.Name = "Label41";
 			this.Label41.Size = new Size(48, 16);
 			this.Label41.TabIndex = 0;
-			this.Label41.Text = "Label41";
+			this.Label41.Text = "";
 			//
 			//Label42
 			//
@@ -13316,7 +13338,7 @@ namespace DravaVia
 			this.Label42.Name = "Label42";
 			this.Label42.Size = new Size(48, 16);
 			this.Label42.TabIndex = 1;
-			this.Label42.Text = "Label42";
+			this.Label42.Text = "";
 			//
 			//Label43
 			//
@@ -13324,7 +13346,7 @@ namespace DravaVia
 			this.Label43.Name = "Label43";
 			this.Label43.Size = new Size(48, 16);
 			this.Label43.TabIndex = 2;
-			this.Label43.Text = "Label43";
+			this.Label43.Text = "";
 			//
 			//Label44
 			//
@@ -13332,7 +13354,7 @@ namespace DravaVia
 			this.Label44.Name = "Label44";
 			this.Label44.Size = new Size(48, 16);
 			this.Label44.TabIndex = 3;
-			this.Label44.Text = "Label44";
+			this.Label44.Text = "";
 			//
 			//GroupBox31
 			//
@@ -13343,7 +13365,7 @@ namespace DravaVia
 			this.GroupBox31.Name = "GroupBox31";
 			this.GroupBox31.Size = new Size(168, 44);
 			this.GroupBox31.TabIndex = 26;
-			this.GroupBox31.Text = "GroupBox31";
+			this.GroupBox31.Text = "";
 			//
 			//Label45
 			//
@@ -13351,7 +13373,7 @@ namespace DravaVia
 			this.Label45.Name = "Label45";
 			this.Label45.Size = new Size(48, 16);
 			this.Label45.TabIndex = 0;
-			this.Label45.Text = "Label45";
+			this.Label45.Text = "";
 			//
 			//Label46
 			//
@@ -13359,7 +13381,7 @@ namespace DravaVia
 			this.Label46.Name = "Label46";
 			this.Label46.Size = new Size(48, 16);
 			this.Label46.TabIndex = 1;
-			this.Label46.Text = "Label46";
+			this.Label46.Text = "";
 			//
 			//Label47
 			//
@@ -13367,7 +13389,7 @@ namespace DravaVia
 			this.Label47.Name = "Label47";
 			this.Label47.Size = new Size(48, 16);
 			this.Label47.TabIndex = 2;
-			this.Label47.Text = "Label47";
+			this.Label47.Text = "";
 			//
 			//GroupBox32
 			//
@@ -13376,7 +13398,7 @@ namespace DravaVia
 			this.GroupBox32.Name = "GroupBox32";
 			this.GroupBox32.Size = new Size(68, 44);
 			this.GroupBox32.TabIndex = 27;
-			this.GroupBox32.Text = "GroupBox32";
+			this.GroupBox32.Text = "";
 			//
 			//Label48
 			//
@@ -13384,7 +13406,7 @@ namespace DravaVia
 			this.Label48.Name = "Label48";
 			this.Label48.Size = new Size(48, 16);
 			this.Label48.TabIndex = 0;
-			this.Label48.Text = "Label48";
+			this.Label48.Text = "";
 			//
 			//GroupBox33
 			//
@@ -13436,7 +13458,7 @@ namespace DravaVia
 			this.GroupBox34.Name = "GroupBox34";
 			this.GroupBox34.Size = new Size(68, 28);
 			this.GroupBox34.TabIndex = 29;
-			this.GroupBox34.Text = "GroupBox34";
+			this.GroupBox34.Text = "";
 			//
 			//GroupBox35
 			//
@@ -13444,7 +13466,7 @@ namespace DravaVia
 			this.GroupBox35.Name = "GroupBox35";
 			this.GroupBox35.Size = new Size(68, 28);
 			this.GroupBox35.TabIndex = 30;
-			this.GroupBox35.Text = "GroupBox35";
+			this.GroupBox35.Text = "";
 			//
 			//Button488
 			//
@@ -13546,7 +13568,7 @@ namespace DravaVia
 			this.Label328.Name = "Label328";
 			this.Label328.Size = new Size(54, 16);
 			this.Label328.TabIndex = 4;
-			this.Label328.Text = "Label328";
+			this.Label328.Text = "";
 			//
 			//Label329
 			//
@@ -13554,7 +13576,7 @@ namespace DravaVia
 			this.Label329.Name = "Label329";
 			this.Label329.Size = new Size(54, 16);
 			this.Label329.TabIndex = 5;
-			this.Label329.Text = "Label329";
+			this.Label329.Text = "";
 			//
 			//Button490
 			//
@@ -13571,6 +13593,7 @@ namespace DravaVia
 			this.RadioButton167.Size = new Size(114, 20);
 			this.RadioButton167.TabIndex = 7;
 			this.RadioButton167.Text = "RadioButton167";
+			this.RadioButton167.Visible = false;
 			//
 			//Button491
 			//
@@ -13602,7 +13625,7 @@ namespace DravaVia
 			this.CheckBox62.Name = "CheckBox62";
 			this.CheckBox62.Size = new Size(89, 20);
 			this.CheckBox62.TabIndex = 11;
-			this.CheckBox62.Text = "CheckBox62";
+			this.CheckBox62.Text = "Sections dét.";
 			//
 			//CheckBox63
 			//
@@ -13618,7 +13641,7 @@ namespace DravaVia
 			this.Label331.Name = "Label331";
 			this.Label331.Size = new Size(54, 16);
 			this.Label331.TabIndex = 13;
-			this.Label331.Text = "Label331";
+			this.Label331.Text = "";
 			//
 			//Label330
 			//
@@ -13626,7 +13649,7 @@ namespace DravaVia
 			this.Label330.Name = "Label330";
 			this.Label330.Size = new Size(54, 16);
 			this.Label330.TabIndex = 14;
-			this.Label330.Text = "Label330";
+			this.Label330.Text = "";
 			//
 			//Label292
 			//
@@ -13634,7 +13657,7 @@ namespace DravaVia
 			this.Label292.Name = "Label292";
 			this.Label292.Size = new Size(54, 16);
 			this.Label292.TabIndex = 15;
-			this.Label292.Text = "Label292";
+			this.Label292.Text = "";
 			//
 			//Label290
 			//
@@ -13642,7 +13665,7 @@ namespace DravaVia
 			this.Label290.Name = "Label290";
 			this.Label290.Size = new Size(54, 16);
 			this.Label290.TabIndex = 16;
-			this.Label290.Text = "Label290";
+			this.Label290.Text = "";
 			//
 			//Label332
 			//
@@ -13650,7 +13673,7 @@ namespace DravaVia
 			this.Label332.Name = "Label332";
 			this.Label332.Size = new Size(54, 16);
 			this.Label332.TabIndex = 17;
-			this.Label332.Text = "Label332";
+			this.Label332.Text = "";
 			//
 			//Button456
 			//
@@ -13690,7 +13713,7 @@ namespace DravaVia
 			this.Label333.Name = "Label333";
 			this.Label333.Size = new Size(54, 16);
 			this.Label333.TabIndex = 0;
-			this.Label333.Text = "Label333";
+			this.Label333.Text = "";
 			//
 			//Button493
 			//
@@ -13802,7 +13825,7 @@ namespace DravaVia
 			this.Label35.Name = "Label35";
 			this.Label35.Size = new Size(48, 16);
 			this.Label35.TabIndex = 10;
-			this.Label35.Text = "Label35";
+			this.Label35.Text = "";
 			//
 			//Button504
 			//
@@ -13889,7 +13912,7 @@ namespace DravaVia
 			this.GroupBox77.Name = "GroupBox77";
 			this.GroupBox77.Size = new Size(292, 68);
 			this.GroupBox77.TabIndex = 1;
-			this.GroupBox77.Text = "GroupBox77";
+			this.GroupBox77.Text = "";
 			//
 			//RadioButton149
 			//
@@ -13962,6 +13985,7 @@ namespace DravaVia
 			this.RadioButton53.Size = new Size(107, 20);
 			this.RadioButton53.TabIndex = 0;
 			this.RadioButton53.Text = "RadioButton53";
+			this.RadioButton53.Visible = false;
 			//
 			//RadioButton48
 			//
@@ -13970,6 +13994,7 @@ namespace DravaVia
 			this.RadioButton48.Size = new Size(107, 20);
 			this.RadioButton48.TabIndex = 1;
 			this.RadioButton48.Text = "RadioButton48";
+			this.RadioButton48.Visible = false;
 			//
 			//RadioButton154
 			//
@@ -13993,7 +14018,7 @@ namespace DravaVia
 			this.Label319.Name = "Label319";
 			this.Label319.Size = new Size(54, 16);
 			this.Label319.TabIndex = 2;
-			this.Label319.Text = "Label319";
+			this.Label319.Text = "";
 			//
 			//Label317
 			//
@@ -14001,7 +14026,7 @@ namespace DravaVia
 			this.Label317.Name = "Label317";
 			this.Label317.Size = new Size(54, 16);
 			this.Label317.TabIndex = 3;
-			this.Label317.Text = "Label317";
+			this.Label317.Text = "";
 			//
 			//Label322
 			//
@@ -14009,7 +14034,7 @@ namespace DravaVia
 			this.Label322.Name = "Label322";
 			this.Label322.Size = new Size(54, 16);
 			this.Label322.TabIndex = 4;
-			this.Label322.Text = "Label322";
+			this.Label322.Text = "";
 			//
 			//GroupBox128
 			//
@@ -14086,7 +14111,7 @@ namespace DravaVia
 			this.Label327.Name = "Label327";
 			this.Label327.Size = new Size(54, 16);
 			this.Label327.TabIndex = 4;
-			this.Label327.Text = "Label327";
+			this.Label327.Text = "Sismique";
 			//
 			//RadioButton159
 			//
@@ -14118,7 +14143,7 @@ namespace DravaVia
 			this.Label321.Name = "Label321";
 			this.Label321.Size = new Size(54, 16);
 			this.Label321.TabIndex = 6;
-			this.Label321.Text = "Label321";
+			this.Label321.Text = "";
 			//
 			//NumericUpDown71
 			//
@@ -15151,7 +15176,7 @@ namespace DravaVia
 			this.CheckBox42.Name = "CheckBox42";
 			this.CheckBox42.Size = new Size(89, 20);
 			this.CheckBox42.TabIndex = 20;
-			this.CheckBox42.Text = "CheckBox42";
+			this.CheckBox42.Text = "Couleurs 3D";
 			//
 			//Button43
 			//
@@ -15630,6 +15655,7 @@ namespace DravaVia
 			this.Button91.Size = new Size(66, 23);
 			this.Button91.TabIndex = 9;
 			this.Button91.Text = "Button91";
+			this.Button91.Visible = false;
 			this.Button91.Click += this.Button91_Click;
 			//
 			//Button92
@@ -15639,6 +15665,7 @@ namespace DravaVia
 			this.Button92.Size = new Size(66, 23);
 			this.Button92.TabIndex = 10;
 			this.Button92.Text = "Button92";
+			this.Button92.Visible = false;
 			this.Button92.Click += this.Button92_Click;
 			//
 			//Button94
@@ -15666,6 +15693,7 @@ namespace DravaVia
 			this.Button96.Size = new Size(66, 23);
 			this.Button96.TabIndex = 13;
 			this.Button96.Text = "Button96";
+			this.Button96.Visible = false;
 			this.Button96.Click += this.Button96_Click;
 			//
 			//Button97
@@ -15675,6 +15703,7 @@ namespace DravaVia
 			this.Button97.Size = new Size(66, 23);
 			this.Button97.TabIndex = 14;
 			this.Button97.Text = "Button97";
+			this.Button97.Visible = false;
 			this.Button97.Click += this.Button97_Click;
 			//
 			//Button98
@@ -15814,6 +15843,7 @@ namespace DravaVia
 			this.Button125.Size = new Size(72, 23);
 			this.Button125.TabIndex = 11;
 			this.Button125.Text = "Button125";
+			this.Button125.Visible = false;
 			this.Button125.Click += this.Button125_Click;
 			//
 			//Label153
@@ -15964,7 +15994,7 @@ namespace DravaVia
 			this.Button262.Name = "Button262";
 			this.Button262.Size = new Size(72, 23);
 			this.Button262.TabIndex = 9;
-			this.Button262.Text = "Button262";
+			this.Button262.Text = "Vue pleine";
 			//
 			//PrintDocument1
 			//
