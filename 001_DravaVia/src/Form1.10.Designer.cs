@@ -5594,7 +5594,7 @@ namespace DravaVia
 			this.GroupBox135.Name = "GroupBox135";
 			this.GroupBox135.Size = new Size(70, 44);
 			this.GroupBox135.TabIndex = 0;
-			this.GroupBox135.Text = "Accessoires";
+			this.GroupBox135.Text = "";
 			//
 			//Label338
 			//
@@ -9028,9 +9028,9 @@ namespace DravaVia
 			//
 			this.Label198.Location = new Point(488, 87);
 			this.Label198.Name = "Label198";
-			this.Label198.Size = new Size(58, 16);
+			this.Label198.Size = new Size(54, 16);
 			this.Label198.TabIndex = 20;
-			this.Label198.Text = "Se kg/mm²";
+			this.Label198.Text = "Lim. él.";
 			//
 			//Label199
 			//
@@ -9793,7 +9793,7 @@ namespace DravaVia
 			this.Button179.Name = "Button179";
 			this.Button179.Size = new Size(135, 23);
 			this.Button179.TabIndex = 1;
-			this.Button179.Text = "OUVERTURE à EFFACER";
+			this.Button179.Text = "EFFACER OUVERTURE";
 			//
 			//Button180
 			//
@@ -9809,7 +9809,7 @@ namespace DravaVia
 			this.Button181.Name = "Button181";
 			this.Button181.Size = new Size(106, 23);
 			this.Button181.TabIndex = 3;
-			this.Button181.Text = "Supprimer le plan";
+			this.Button181.Text = "Supprimer plan";
 			//
 			//Button182
 			//
@@ -9917,7 +9917,7 @@ namespace DravaVia
 			//
 			this.Button189.Location = new Point(8, 128);
 			this.Button189.Name = "Button189";
-			this.Button189.Size = new Size(148, 23);
+			this.Button189.Size = new Size(230, 23);
 			this.Button189.TabIndex = 6;
 			this.Button189.Text = "OUVERTURE à TRAVERSER";
 			//
@@ -10171,11 +10171,11 @@ namespace DravaVia
 			//
 			//CheckBox41
 			//
-			this.CheckBox41.Location = new Point(8, 47);
+			this.CheckBox41.Location = new Point(177, 47);
 			this.CheckBox41.Name = "CheckBox41";
-			this.CheckBox41.Size = new Size(89, 20);
+			this.CheckBox41.Size = new Size(130, 20);
 			this.CheckBox41.TabIndex = 3;
-			this.CheckBox41.Text = "Sans déversées";
+			this.CheckBox41.Text = "Sans dévers";
 			this.CheckBox41.CheckedChanged += this.CheckBox41_CheckedChanged;
 			//
 			//Button263
@@ -13625,7 +13625,7 @@ namespace DravaVia
 			this.CheckBox62.Name = "CheckBox62";
 			this.CheckBox62.Size = new Size(89, 20);
 			this.CheckBox62.TabIndex = 11;
-			this.CheckBox62.Text = "Sections dét.";
+			this.CheckBox62.Text = "Raccourci";
 			//
 			//CheckBox63
 			//
@@ -15174,7 +15174,7 @@ namespace DravaVia
 			//
 			this.CheckBox42.Location = new Point(418, 460);
 			this.CheckBox42.Name = "CheckBox42";
-			this.CheckBox42.Size = new Size(89, 20);
+			this.CheckBox42.Size = new Size(92, 20);
 			this.CheckBox42.TabIndex = 20;
 			this.CheckBox42.Text = "Couleurs 3D";
 			//
