@@ -77,10 +77,27 @@ namespace DravaVia.Tests
 
         static void Vide(Form1 f) => Clic(f, 1200, 1000);
 
+        // The form is not shown in a test, so Visible reads false everywhere: read the control's own flag.
+        static bool Vu(Control c) => (bool)typeof(Control).GetField("is_visible", BindingFlags.Instance | BindingFlags.NonPublic).GetValue(c);
+
         // An L frame drawn in the épure (column A-B 3 m, beam B-C 4 m, ground A-D), made an
         // ISICAL frame node by node and bar by bar, with its 2D base A-D, A pinned and C on a
         // roller, IPE 200 bars, 1000 kg pushing B along the beam, calculated.
         static Form1 Portique(Action<Form1> charges = null)
+        {
+            var f = Profils();
+            Bouton(f, "Button333");
+            (charges ?? (g => Charge(g, "Button291", 1000, 992, Noeud(g, 0, 3000))))(f);
+            Bouton(f, "Button294");
+            Bouton(f, "Button295");
+            Bouton(f, "Button298");
+            Bouton(f, "Button300");
+            return f;
+        }
+
+        // The frame of Portique up to its profiles, then Calculs clicked (its Click event) and
+        // the load cases asked for.
+        static Form1 Profils()
         {
             string d = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../bin/Debug/net48"));
             Module1.dossinstal = d;
@@ -125,14 +142,7 @@ namespace DravaVia.Tests
             ClicMarque(f, 991, 1);
             ClicMarque(f, 991, 2);
             Vide(f);
-            Bouton(f, "Button285");
-
-            Bouton(f, "Button333");
-            (charges ?? (g => Charge(g, "Button291", 1000, 992, Noeud(g, 0, 3000))))(f);
-            Bouton(f, "Button294");
-            Bouton(f, "Button295");
-            Bouton(f, "Button298");
-            Bouton(f, "Button300");
+            Repond(() => Prive.Appel(f.Button285, "OnClick", EventArgs.Empty));
             return f;
         }
 
@@ -144,6 +154,30 @@ namespace DravaVia.Tests
             Prive.Appel(f, "NumericUpDown74_KeyPress", f, new KeyPressEventArgs('\r'));
             ClicMarque(f, genre, n);
             Vide(f);
+        }
+
+        [Fact]
+        public void CalculsCliqueUneFoisOuvreLaSaisieDesCasDeCharges()
+        {
+            var f = Profils();
+            Assert.True(Vu(f.Panel46));
+            Assert.False(Vu(f.Panel43));
+        }
+
+        [Fact]
+        public void UneChargeSaisieLaissePasserAuCasSuivant()
+        {
+            int b = 0;
+            var f = Portique(g =>
+            {
+                b = Noeud(g, 0, 3000);
+                Charge(g, "Button291", 1000, 992, b);
+                Assert.True(g.Button296.Enabled);
+                Bouton(g, "Button296");
+                Charge(g, "Button288", -500, 992, b);
+            });
+            var ch = (double[])Prive.Lire(f, "CH1");
+            Assert.Equal(new[] { 1.0, 1, b, 1000, 2, 2, b, -500 }, new[] { ch[1], ch[2], ch[3], ch[4], ch[7], ch[8], ch[9], ch[10] });
         }
 
         [Fact]
@@ -179,6 +213,8 @@ namespace DravaVia.Tests
             int b = Noeud(f, 0, 3000);
             Assert.Equal(new[] { 1.0, 1, 2, b }, new[] { ana[1, 1, 1], ana[1, 1, 2], ana[1, 1, 4], ana[1, 1, 5] });
             Assert.Equal(new[] { 600.0, 300 }, new[] { boite[1, 1], boite[1, 2] });
+            // Back to the sheet's panel for the next table.
+            Assert.True(Vu(f.Panel50));
             // Buckling of the column A-B (bar 1), factor typed 0.7, placed below.
             Bouton(f, "Button362");
             ClicMarque(f, 992, Noeud(f, 0, 0));
@@ -193,6 +229,7 @@ namespace DravaVia.Tests
             Assert.Equal(900, T(f, "PosiAna")[1, 1], 0);
             Bouton(f, "Button365");
             Clic(f, 900, 300);
+            Assert.True(Vu(f.Panel50));
             Assert.Equal(9, ana[1, 1, 2]);
             Assert.Equal(0, ana[1, 2, 1]);
         }

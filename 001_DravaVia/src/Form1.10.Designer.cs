@@ -7076,7 +7076,6 @@ namespace DravaVia
 			this.Button278.Size = new Size(64, 23);
 			this.Button278.TabIndex = 26;
 			this.Button278.Text = "BARRE";
-			this.Button278.Click += this.Button278_Click;
 			//
 			//Button284
 			//
@@ -7085,7 +7084,6 @@ namespace DravaVia
 			this.Button284.Size = new Size(64, 23);
 			this.Button284.TabIndex = 27;
 			this.Button284.Text = "NOEUD";
-			this.Button284.Click += this.Button284_Click;
 			//
 			//Panel38
 			//
@@ -7149,7 +7147,6 @@ namespace DravaVia
 			this.Button285.Size = new Size(160, 23);
 			this.Button285.TabIndex = 2;
 			this.Button285.Text = "ISICAL / Calculs ISICAL";
-			this.Button285.Click += this.Button285_Click;
 			//
 			//Button286
 			//
@@ -7158,7 +7155,6 @@ namespace DravaVia
 			this.Button286.Size = new Size(135, 23);
 			this.Button286.TabIndex = 3;
 			this.Button286.Text = "BARRES de profil N°";
-			this.Button286.Click += this.Button286_Click;
 			//
 			//Label180
 			//
@@ -7197,7 +7193,6 @@ namespace DravaVia
 			this.Button287.Size = new Size(154, 23);
 			this.Button287.TabIndex = 8;
 			this.Button287.Text = "Il faut un code profil";
-			this.Button287.Click += this.Button287_Click;
 			//
 			//CheckBox45
 			//
@@ -7206,7 +7201,6 @@ namespace DravaVia
 			this.CheckBox45.Size = new Size(89, 20);
 			this.CheckBox45.TabIndex = 0;
 			this.CheckBox45.Text = "Catalogue";
-			this.CheckBox45.CheckedChanged += this.CheckBox45_CheckedChanged;
 			//
 			//CheckBox46
 			//
@@ -7215,7 +7209,6 @@ namespace DravaVia
 			this.CheckBox46.Size = new Size(89, 20);
 			this.CheckBox46.TabIndex = 0;
 			this.CheckBox46.Text = "Bois";
-			this.CheckBox46.CheckedChanged += this.CheckBox46_CheckedChanged;
 			//
 			//PictureBox85
 			//
@@ -7267,8 +7260,6 @@ namespace DravaVia
 			this.NumericUpDown76.Name = "NumericUpDown76";
 			this.NumericUpDown76.Size = new Size(80, 20);
 			this.NumericUpDown76.TabIndex = 2;
-			this.NumericUpDown76.KeyPress += this.NumericUpDown76_KeyPress;
-			this.NumericUpDown76.ValueChanged += this.NumericUpDown76_ValueChanged;
 			//
 			//Label188
 			//
@@ -7292,7 +7283,6 @@ namespace DravaVia
 			this.CheckBox50.Size = new Size(89, 20);
 			this.CheckBox50.TabIndex = 5;
 			this.CheckBox50.Text = "Quelconque";
-			this.CheckBox50.CheckedChanged += this.CheckBox50_CheckedChanged;
 			//
 			//CheckBox51
 			//
@@ -7301,7 +7291,6 @@ namespace DravaVia
 			this.CheckBox51.Size = new Size(89, 20);
 			this.CheckBox51.TabIndex = 6;
 			this.CheckBox51.Text = "Type 2";
-			this.CheckBox51.CheckedChanged += this.CheckBox51_CheckedChanged;
 			//
 			//GroupBox89
 			//
@@ -7345,7 +7334,6 @@ namespace DravaVia
 			this.NumericUpDown77.Name = "NumericUpDown77";
 			this.NumericUpDown77.Size = new Size(80, 20);
 			this.NumericUpDown77.TabIndex = 0;
-			this.NumericUpDown77.KeyPress += this.NumericUpDown77_KeyPress;
 			//
 			//Label189
 			//
@@ -7362,7 +7350,6 @@ namespace DravaVia
 			this.RadioButton103.Size = new Size(114, 20);
 			this.RadioButton103.TabIndex = 2;
 			this.RadioButton103.Text = "Axe fort";
-			this.RadioButton103.CheckedChanged += this.RadioButton103_CheckedChanged;
 			//
 			//RadioButton104
 			//
@@ -7371,7 +7358,6 @@ namespace DravaVia
 			this.RadioButton104.Size = new Size(114, 20);
 			this.RadioButton104.TabIndex = 3;
 			this.RadioButton104.Text = "Axe faible";
-			this.RadioButton104.CheckedChanged += this.RadioButton104_CheckedChanged;
 			//
 			//RadioButton105
 			//
@@ -7380,7 +7366,6 @@ namespace DravaVia
 			this.RadioButton105.Size = new Size(114, 20);
 			this.RadioButton105.TabIndex = 4;
 			this.RadioButton105.Text = "Composé";
-			this.RadioButton105.CheckedChanged += this.RadioButton105_CheckedChanged;
 			//
 			//Panel39
 			//
@@ -7439,7 +7424,6 @@ namespace DravaVia
 			this.Button289.Size = new Size(160, 23);
 			this.Button289.TabIndex = 11;
 			this.Button289.Text = "Charge Y uniforme Kg/ml";
-			this.Button289.Click += this.Button289_Click;
 			//
 			//Panel40
 			//
@@ -7461,7 +7445,6 @@ namespace DravaVia
 			this.Button288.Size = new Size(135, 23);
 			this.Button288.TabIndex = 0;
 			this.Button288.Text = "Charge verticale Kg";
-			this.Button288.Click += this.Button288_Click;
 			//
 			//Button290
 			//
@@ -7470,7 +7453,6 @@ namespace DravaVia
 			this.Button290.Size = new Size(160, 23);
 			this.Button290.TabIndex = 1;
 			this.Button290.Text = "Charge P uniforme Kg/ml";
-			this.Button290.Click += this.Button290_Click;
 			//
 			//Button291
 			//
@@ -7479,7 +7461,6 @@ namespace DravaVia
 			this.Button291.Size = new Size(148, 23);
 			this.Button291.TabIndex = 2;
 			this.Button291.Text = "Charge horizontale Kg";
-			this.Button291.Click += this.Button291_Click;
 			//
 			//Button292
 			//
@@ -7488,7 +7469,6 @@ namespace DravaVia
 			this.Button292.Size = new Size(85, 23);
 			this.Button292.TabIndex = 3;
 			this.Button292.Text = "Moment M.Kg";
-			this.Button292.Click += this.Button292_Click;
 			//
 			//Button293
 			//
@@ -7497,7 +7477,6 @@ namespace DravaVia
 			this.Button293.Size = new Size(160, 23);
 			this.Button293.TabIndex = 4;
 			this.Button293.Text = "Charge X uniforme Kg/ml";
-			this.Button293.Click += this.Button293_Click;
 			//
 			//Label190
 			//
@@ -7514,7 +7493,6 @@ namespace DravaVia
 			this.Button294.Size = new Size(211, 23);
 			this.Button294.TabIndex = 14;
 			this.Button294.Text = "Cas de charges / Calculs ISICAL";
-			this.Button294.Click += this.Button294_Click;
 			//
 			//Panel41
 			//
@@ -7548,7 +7526,6 @@ namespace DravaVia
 			this.Button295.Size = new Size(64, 23);
 			this.Button295.TabIndex = 5;
 			this.Button295.Text = "ISICAL";
-			this.Button295.Click += this.Button295_Click;
 			//
 			//NumericUpDown74
 			//
@@ -7558,7 +7535,6 @@ namespace DravaVia
 			this.NumericUpDown74.Name = "NumericUpDown74";
 			this.NumericUpDown74.Size = new Size(80, 20);
 			this.NumericUpDown74.TabIndex = 15;
-			this.NumericUpDown74.KeyPress += this.NumericUpDown74_KeyPress;
 			//
 			//Label192
 			//
@@ -7583,7 +7559,6 @@ namespace DravaVia
 			this.Button296.Size = new Size(230, 23);
 			this.Button296.TabIndex = 18;
 			this.Button296.Text = "Passe au Cas de charges suivant N°";
-			this.Button296.Click += this.Button296_Click;
 			//
 			//Label194
 			//
@@ -7602,7 +7577,6 @@ namespace DravaVia
 			this.NumericUpDown78.Name = "NumericUpDown78";
 			this.NumericUpDown78.Size = new Size(80, 20);
 			this.NumericUpDown78.TabIndex = 7;
-			this.NumericUpDown78.KeyPress += this.NumericUpDown78_KeyPress;
 			//
 			//NumericUpDown79
 			//
@@ -7613,7 +7587,6 @@ namespace DravaVia
 			this.NumericUpDown79.Name = "NumericUpDown79";
 			this.NumericUpDown79.Size = new Size(80, 20);
 			this.NumericUpDown79.TabIndex = 8;
-			this.NumericUpDown79.KeyPress += this.NumericUpDown79_KeyPress;
 			//
 			//NumericUpDown80
 			//
@@ -7624,7 +7597,6 @@ namespace DravaVia
 			this.NumericUpDown80.Name = "NumericUpDown80";
 			this.NumericUpDown80.Size = new Size(80, 20);
 			this.NumericUpDown80.TabIndex = 9;
-			this.NumericUpDown80.KeyPress += this.NumericUpDown80_KeyPress;
 			//
 			//NumericUpDown81
 			//
@@ -7635,7 +7607,6 @@ namespace DravaVia
 			this.NumericUpDown81.Name = "NumericUpDown81";
 			this.NumericUpDown81.Size = new Size(80, 20);
 			this.NumericUpDown81.TabIndex = 10;
-			this.NumericUpDown81.KeyPress += this.NumericUpDown81_KeyPress;
 			//
 			//NumericUpDown82
 			//
@@ -7646,7 +7617,6 @@ namespace DravaVia
 			this.NumericUpDown82.Name = "NumericUpDown82";
 			this.NumericUpDown82.Size = new Size(80, 20);
 			this.NumericUpDown82.TabIndex = 11;
-			this.NumericUpDown82.KeyPress += this.NumericUpDown82_KeyPress;
 			//
 			//Button154
 			//

@@ -38,8 +38,9 @@ namespace DravaVia
 				return;
 			}
 			// Each group returns true when the mode is one of its own; the groups of the drafting
-			// constructions, members and ISICAL join this chain the same way.
-			if (ClicVues(e) || ClicCotes(e) || ClicBlocs(e) || ClicEpures(e) || ClicConstructions(e) || ClicBarres(e) || ClicIsical(e))
+			// constructions, members and ISICAL join this chain the same way. ISICAL comes before
+			// the drafting, whose mode left on in TypSaisie would take the clicks of ISICAL's modes.
+			if (ClicVues(e) || ClicCotes(e) || ClicBlocs(e) || ClicIsical(e) || ClicEpures(e) || ClicConstructions(e) || ClicBarres(e))
 				return;
 		}
 

@@ -391,9 +391,9 @@ namespace DravaVia
 			bool fin = FaitCons(mode);
 			if (SerieCons(mode))
 			{
-				Ncons = n - 1;
 				regenere();
 				Question();
+				Ncons = n - 1;
 				StatusBarPanel1.Text = InviteCons(mode, Ncons);
 				return true;
 			}

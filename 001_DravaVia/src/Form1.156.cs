@@ -138,11 +138,13 @@ namespace DravaVia
 					for (j = 1; j <= 40; j++)
 						Ana[Ftab, 49, j] = 0.0;
 					FinMode();
+					Panel50.Visible = true;
 					return true;
 				case "DEPLATAB1":
 					Ana[Ftab, IsiClic, 6] = e.X / rapixP + XgmmP;
 					Ana[Ftab, IsiClic, 7] = YhmmP - e.Y / rapixP;
 					FinMode();
+					Panel50.Visible = true;
 					return true;
 			}
 			switch (TypModif)
@@ -614,12 +616,14 @@ namespace DravaVia
 		}
 
 		/// <summary>
-		/// End of the clicks of a load typed by hand: back to the load panel of the case.
+		/// End of the clicks of a load typed by hand: back to the load panel of the case, from
+		/// which the next case can be started (the load buttons disable it while a load is typed).
 		/// </summary>
 		private void FinCharges()
 		{
 			FinMode();
 			Panel39.Visible = true;
+			Button296.Enabled = true;
 			NomCasCharges();
 			Label302.Text = NomCcDo;
 		}
@@ -784,7 +788,8 @@ namespace DravaVia
 
 		/// <summary>
 		/// Table of sheet Ftab placed at the click (PLAN scale) in its first free row, with the
-		/// nodes and bar of the check for the buckling tables.
+		/// nodes and bar of the check for the buckling tables; then back to the sheet's panel
+		/// (Panel54, of the load-case legend, stays).
 		/// </summary>
 		private void PlaceTableau(MouseEventArgs e)
 		{
@@ -826,6 +831,8 @@ namespace DravaVia
 				Ana[Ftab, Ana1, 17] = TLcrLT;
 			}
 			FinMode();
+			if (!Panel54.Visible)
+				Panel50.Visible = true;
 		}
 
 		/// <summary>

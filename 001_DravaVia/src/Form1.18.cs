@@ -632,6 +632,8 @@ namespace DravaVia
             // that a question is pending.
             graph.DrawString(" ?", new Font("Arial", 26f, FontStyle.Bold), Brushes.Red, 0f, checked(Module1.Ytotpix - 52));
             Qec1 = 1;
+            // Every mode starts by asking: a drafting construction started again takes its first point.
+            Ncons = 0;
             PictureBox1.Refresh();
         }
     }
