@@ -7089,7 +7089,6 @@ namespace DravaVia
 			this.Button278.Size = new Size(64, 23);
 			this.Button278.TabIndex = 26;
 			this.Button278.Text = "BARRE";
-			this.Button278.Click += this.Button278_Click;
 			//
 			//Button284
 			//
@@ -7098,7 +7097,6 @@ namespace DravaVia
 			this.Button284.Size = new Size(64, 23);
 			this.Button284.TabIndex = 27;
 			this.Button284.Text = "NOEUD";
-			this.Button284.Click += this.Button284_Click;
 			//
 			//Panel38
 			//
@@ -7162,7 +7160,6 @@ namespace DravaVia
 			this.Button285.Size = new Size(160, 23);
 			this.Button285.TabIndex = 2;
 			this.Button285.Text = "ISICAL / Calculs ISICAL";
-			this.Button285.Click += this.Button285_Click;
 			//
 			//Button286
 			//
@@ -7171,7 +7168,6 @@ namespace DravaVia
 			this.Button286.Size = new Size(135, 23);
 			this.Button286.TabIndex = 3;
 			this.Button286.Text = "BARRES de profil N°";
-			this.Button286.Click += this.Button286_Click;
 			//
 			//Label180
 			//
@@ -7210,7 +7206,6 @@ namespace DravaVia
 			this.Button287.Size = new Size(154, 23);
 			this.Button287.TabIndex = 8;
 			this.Button287.Text = "Il faut un code profil";
-			this.Button287.Click += this.Button287_Click;
 			//
 			//CheckBox45
 			//
@@ -7219,7 +7214,6 @@ namespace DravaVia
 			this.CheckBox45.Size = new Size(89, 20);
 			this.CheckBox45.TabIndex = 0;
 			this.CheckBox45.Text = "Catalogue";
-			this.CheckBox45.CheckedChanged += this.CheckBox45_CheckedChanged;
 			//
 			//CheckBox46
 			//
@@ -7228,7 +7222,6 @@ namespace DravaVia
 			this.CheckBox46.Size = new Size(89, 20);
 			this.CheckBox46.TabIndex = 0;
 			this.CheckBox46.Text = "Bois";
-			this.CheckBox46.CheckedChanged += this.CheckBox46_CheckedChanged;
 			//
 			//PictureBox85
 			//
@@ -7280,8 +7273,6 @@ namespace DravaVia
 			this.NumericUpDown76.Name = "NumericUpDown76";
 			this.NumericUpDown76.Size = new Size(80, 20);
 			this.NumericUpDown76.TabIndex = 2;
-			this.NumericUpDown76.KeyPress += this.NumericUpDown76_KeyPress;
-			this.NumericUpDown76.ValueChanged += this.NumericUpDown76_ValueChanged;
 			//
 			//Label188
 			//
@@ -7305,7 +7296,6 @@ namespace DravaVia
 			this.CheckBox50.Size = new Size(89, 20);
 			this.CheckBox50.TabIndex = 5;
 			this.CheckBox50.Text = "Quelconque";
-			this.CheckBox50.CheckedChanged += this.CheckBox50_CheckedChanged;
 			//
 			//CheckBox51
 			//
@@ -7314,7 +7304,6 @@ namespace DravaVia
 			this.CheckBox51.Size = new Size(89, 20);
 			this.CheckBox51.TabIndex = 6;
 			this.CheckBox51.Text = "Type 2";
-			this.CheckBox51.CheckedChanged += this.CheckBox51_CheckedChanged;
 			//
 			//GroupBox89
 			//
@@ -7358,7 +7347,6 @@ namespace DravaVia
 			this.NumericUpDown77.Name = "NumericUpDown77";
 			this.NumericUpDown77.Size = new Size(80, 20);
 			this.NumericUpDown77.TabIndex = 0;
-			this.NumericUpDown77.KeyPress += this.NumericUpDown77_KeyPress;
 			//
 			//Label189
 			//
@@ -7375,7 +7363,6 @@ namespace DravaVia
 			this.RadioButton103.Size = new Size(114, 20);
 			this.RadioButton103.TabIndex = 2;
 			this.RadioButton103.Text = "Axe fort";
-			this.RadioButton103.CheckedChanged += this.RadioButton103_CheckedChanged;
 			//
 			//RadioButton104
 			//
@@ -7384,7 +7371,6 @@ namespace DravaVia
 			this.RadioButton104.Size = new Size(114, 20);
 			this.RadioButton104.TabIndex = 3;
 			this.RadioButton104.Text = "Axe faible";
-			this.RadioButton104.CheckedChanged += this.RadioButton104_CheckedChanged;
 			//
 			//RadioButton105
 			//
@@ -7393,7 +7379,6 @@ namespace DravaVia
 			this.RadioButton105.Size = new Size(114, 20);
 			this.RadioButton105.TabIndex = 4;
 			this.RadioButton105.Text = "Composé";
-			this.RadioButton105.CheckedChanged += this.RadioButton105_CheckedChanged;
 			//
 			//Panel39
 			//
@@ -7452,7 +7437,6 @@ namespace DravaVia
 			this.Button289.Size = new Size(160, 23);
 			this.Button289.TabIndex = 11;
 			this.Button289.Text = "Charge Y uniforme Kg/ml";
-			this.Button289.Click += this.Button289_Click;
 			//
 			//Panel40
 			//
@@ -7474,7 +7458,6 @@ namespace DravaVia
 			this.Button288.Size = new Size(135, 23);
 			this.Button288.TabIndex = 0;
 			this.Button288.Text = "Charge verticale Kg";
-			this.Button288.Click += this.Button288_Click;
 			//
 			//Button290
 			//
@@ -7483,7 +7466,6 @@ namespace DravaVia
 			this.Button290.Size = new Size(160, 23);
 			this.Button290.TabIndex = 1;
 			this.Button290.Text = "Charge P uniforme Kg/ml";
-			this.Button290.Click += this.Button290_Click;
 			//
 			//Button291
 			//
@@ -7492,7 +7474,6 @@ namespace DravaVia
 			this.Button291.Size = new Size(148, 23);
 			this.Button291.TabIndex = 2;
 			this.Button291.Text = "Charge horizontale Kg";
-			this.Button291.Click += this.Button291_Click;
 			//
 			//Button292
 			//
@@ -7501,7 +7482,6 @@ namespace DravaVia
 			this.Button292.Size = new Size(85, 23);
 			this.Button292.TabIndex = 3;
 			this.Button292.Text = "Moment M.Kg";
-			this.Button292.Click += this.Button292_Click;
 			//
 			//Button293
 			//
@@ -7510,7 +7490,6 @@ namespace DravaVia
 			this.Button293.Size = new Size(160, 23);
 			this.Button293.TabIndex = 4;
 			this.Button293.Text = "Charge X uniforme Kg/ml";
-			this.Button293.Click += this.Button293_Click;
 			//
 			//Label190
 			//
@@ -7527,7 +7506,6 @@ namespace DravaVia
 			this.Button294.Size = new Size(211, 23);
 			this.Button294.TabIndex = 14;
 			this.Button294.Text = "Cas de charges / Calculs ISICAL";
-			this.Button294.Click += this.Button294_Click;
 			//
 			//Panel41
 			//
@@ -7561,7 +7539,6 @@ namespace DravaVia
 			this.Button295.Size = new Size(64, 23);
 			this.Button295.TabIndex = 5;
 			this.Button295.Text = "ISICAL";
-			this.Button295.Click += this.Button295_Click;
 			//
 			//NumericUpDown74
 			//
@@ -7571,7 +7548,6 @@ namespace DravaVia
 			this.NumericUpDown74.Name = "NumericUpDown74";
 			this.NumericUpDown74.Size = new Size(80, 20);
 			this.NumericUpDown74.TabIndex = 15;
-			this.NumericUpDown74.KeyPress += this.NumericUpDown74_KeyPress;
 			//
 			//Label192
 			//
@@ -7596,7 +7572,6 @@ namespace DravaVia
 			this.Button296.Size = new Size(230, 23);
 			this.Button296.TabIndex = 18;
 			this.Button296.Text = "Passe au Cas de charges suivant N°";
-			this.Button296.Click += this.Button296_Click;
 			//
 			//Label194
 			//
@@ -7615,7 +7590,6 @@ namespace DravaVia
 			this.NumericUpDown78.Name = "NumericUpDown78";
 			this.NumericUpDown78.Size = new Size(80, 20);
 			this.NumericUpDown78.TabIndex = 7;
-			this.NumericUpDown78.KeyPress += this.NumericUpDown78_KeyPress;
 			//
 			//NumericUpDown79
 			//
@@ -7626,7 +7600,6 @@ namespace DravaVia
 			this.NumericUpDown79.Name = "NumericUpDown79";
 			this.NumericUpDown79.Size = new Size(80, 20);
 			this.NumericUpDown79.TabIndex = 8;
-			this.NumericUpDown79.KeyPress += this.NumericUpDown79_KeyPress;
 			//
 			//NumericUpDown80
 			//
@@ -7637,7 +7610,6 @@ namespace DravaVia
 			this.NumericUpDown80.Name = "NumericUpDown80";
 			this.NumericUpDown80.Size = new Size(80, 20);
 			this.NumericUpDown80.TabIndex = 9;
-			this.NumericUpDown80.KeyPress += this.NumericUpDown80_KeyPress;
 			//
 			//NumericUpDown81
 			//
@@ -7648,7 +7620,6 @@ namespace DravaVia
 			this.NumericUpDown81.Name = "NumericUpDown81";
 			this.NumericUpDown81.Size = new Size(80, 20);
 			this.NumericUpDown81.TabIndex = 10;
-			this.NumericUpDown81.KeyPress += this.NumericUpDown81_KeyPress;
 			//
 			//NumericUpDown82
 			//
@@ -7659,7 +7630,6 @@ namespace DravaVia
 			this.NumericUpDown82.Name = "NumericUpDown82";
 			this.NumericUpDown82.Size = new Size(80, 20);
 			this.NumericUpDown82.TabIndex = 11;
-			this.NumericUpDown82.KeyPress += this.NumericUpDown82_KeyPress;
 			//
 			//Button154
 			//
