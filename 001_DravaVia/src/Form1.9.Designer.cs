@@ -31,6 +31,8 @@ namespace DravaVia
 		{
 
 			// Atomcad Simple charge une affaire vide
+			// The maximized size from the start (Mono maximizes only once the window shows), so MmPix sizes the drawing to it.
+			this.Size = Screen.PrimaryScreen.WorkingArea.Size;
 			this.PictureBox1.Image = this.BMP;
 			preliminaires();
 			AffichePointsLignes();
