@@ -78,6 +78,20 @@ namespace DravaVia.Tests
             Assert.Equal("Trois", My.MyProject.Forms.MyMsgBox.Button3.Text);
         }
 
+        // PLA asks the plate thickness in a 408 x 160 box: its question, value box and buttons lie inside it.
+        [Fact]
+        public void LaQuestionDeLaPlaqueTientDansLaBoiteDe408()
+        {
+            var f = new Form1();
+            var b = My.MyProject.Forms.MyMsgBox;
+            var vu = "";
+            EventHandler mesure = (s, e) => { if (b.Visible) vu = b.Width + string.Concat(new Control[] { b.Panel1, b.NumericUpDown1, b.Button8, b.Button9 }.Where(c => !b.ClientRectangle.Contains(c.Bounds)).Select(c => " " + c.Name)); };
+            Application.Idle += mesure;
+            try { Reponses.Pendant(() => Prive.Appel(f, "Button40_Click", f, EventArgs.Empty), ("EPAISSEUR", 5.0)); }
+            finally { Application.Idle -= mesure; }
+            Assert.Equal("408", vu);
+        }
+
         [Fact]
         public void LaCarteSismiqueDonneLaZoneQueForm1Lit()
         {
