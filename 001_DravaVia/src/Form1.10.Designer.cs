@@ -790,6 +790,13 @@ namespace DravaVia
 			this.NumericUpDown58 = new NumericUpDown();
 			this.NumericUpDown59 = new NumericUpDown();
 			this.Label135 = new Label();
+			this.LabelDivisions = new Label();
+			this.LabelRatioEcri = new Label();
+			this.LabelRatioImprime = new Label();
+			this.LabelEchelle = new Label();
+			this.LabelDxfMini = new Label();
+			this.LabelTeklaMini = new Label();
+			this.GroupBoxTekla = new GroupBox();
 			this.NumericUpDown60 = new NumericUpDown();
 			this.RadioButton69 = new RadioButton();
 			this.RadioButton70 = new RadioButton();
@@ -3173,6 +3180,7 @@ namespace DravaVia
 			//
 			this.CheckBox28.Location = new Point(8, 8);
 			this.CheckBox28.Name = "CheckBox28";
+			this.CheckBox28.Checked = true;
 			this.CheckBox28.Size = new Size(89, 20);
 			this.CheckBox28.TabIndex = 0;
 			this.CheckBox28.Text = "Pèse brun";
@@ -3181,6 +3189,7 @@ namespace DravaVia
 			//
 			this.CheckBox29.Location = new Point(101, 8);
 			this.CheckBox29.Name = "CheckBox29";
+			this.CheckBox29.Checked = true;
 			this.CheckBox29.Size = new Size(89, 20);
 			this.CheckBox29.TabIndex = 1;
 			this.CheckBox29.Text = "Pèse vert";
@@ -3189,6 +3198,7 @@ namespace DravaVia
 			//
 			this.CheckBox30.Location = new Point(194, 8);
 			this.CheckBox30.Name = "CheckBox30";
+			this.CheckBox30.Checked = true;
 			this.CheckBox30.Size = new Size(89, 20);
 			this.CheckBox30.TabIndex = 2;
 			this.CheckBox30.Text = "Pèse bleu";
@@ -3198,6 +3208,7 @@ namespace DravaVia
 			//
 			this.CheckBox31.Location = new Point(287, 8);
 			this.CheckBox31.Name = "CheckBox31";
+			this.CheckBox31.Checked = true;
 			this.CheckBox31.Size = new Size(89, 20);
 			this.CheckBox31.TabIndex = 3;
 			this.CheckBox31.Text = "Pèse gris";
@@ -3207,6 +3218,7 @@ namespace DravaVia
 			//
 			this.CheckBox32.Location = new Point(380, 8);
 			this.CheckBox32.Name = "CheckBox32";
+			this.CheckBox32.Checked = true;
 			this.CheckBox32.Size = new Size(89, 20);
 			this.CheckBox32.TabIndex = 4;
 			this.CheckBox32.Text = "Pèse jaune";
@@ -3216,6 +3228,7 @@ namespace DravaVia
 			//
 			this.CheckBox33.Location = new Point(473, 8);
 			this.CheckBox33.Name = "CheckBox33";
+			this.CheckBox33.Checked = true;
 			this.CheckBox33.Size = new Size(89, 20);
 			this.CheckBox33.TabIndex = 5;
 			this.CheckBox33.Text = "Pèse rouge";
@@ -3225,6 +3238,7 @@ namespace DravaVia
 			//
 			this.CheckBox34.Location = new Point(566, 8);
 			this.CheckBox34.Name = "CheckBox34";
+			this.CheckBox34.Checked = true;
 			this.CheckBox34.Size = new Size(89, 20);
 			this.CheckBox34.TabIndex = 6;
 			this.CheckBox34.Text = "Peint brun";
@@ -3233,6 +3247,7 @@ namespace DravaVia
 			//
 			this.CheckBox35.Location = new Point(8, 32);
 			this.CheckBox35.Name = "CheckBox35";
+			this.CheckBox35.Checked = true;
 			this.CheckBox35.Size = new Size(89, 20);
 			this.CheckBox35.TabIndex = 7;
 			this.CheckBox35.Text = "Peint vert";
@@ -3241,6 +3256,7 @@ namespace DravaVia
 			//
 			this.CheckBox36.Location = new Point(101, 32);
 			this.CheckBox36.Name = "CheckBox36";
+			this.CheckBox36.Checked = true;
 			this.CheckBox36.Size = new Size(89, 20);
 			this.CheckBox36.TabIndex = 8;
 			this.CheckBox36.Text = "Peint bleu";
@@ -3249,6 +3265,7 @@ namespace DravaVia
 			//
 			this.CheckBox37.Location = new Point(194, 32);
 			this.CheckBox37.Name = "CheckBox37";
+			this.CheckBox37.Checked = true;
 			this.CheckBox37.Size = new Size(89, 20);
 			this.CheckBox37.TabIndex = 9;
 			this.CheckBox37.Text = "Peint gris";
@@ -3257,6 +3274,7 @@ namespace DravaVia
 			//
 			this.CheckBox38.Location = new Point(287, 32);
 			this.CheckBox38.Name = "CheckBox38";
+			this.CheckBox38.Checked = true;
 			this.CheckBox38.Size = new Size(89, 20);
 			this.CheckBox38.TabIndex = 10;
 			this.CheckBox38.Text = "Peint jaune";
@@ -3265,6 +3283,7 @@ namespace DravaVia
 			//
 			this.CheckBox39.Location = new Point(380, 32);
 			this.CheckBox39.Name = "CheckBox39";
+			this.CheckBox39.Checked = true;
 			this.CheckBox39.Size = new Size(89, 20);
 			this.CheckBox39.TabIndex = 11;
 			this.CheckBox39.Text = "Peint rouge";
@@ -3321,6 +3340,7 @@ namespace DravaVia
 			//
 			this.CheckBox59.Location = new Point(373, 59);
 			this.CheckBox59.Name = "CheckBox59";
+			this.CheckBox59.Checked = true;
 			this.CheckBox59.Size = new Size(89, 20);
 			this.CheckBox59.TabIndex = 18;
 			this.CheckBox59.Text = "Peint mauve";
@@ -3329,6 +3349,7 @@ namespace DravaVia
 			//
 			this.CheckBox60.Location = new Point(466, 59);
 			this.CheckBox60.Name = "CheckBox60";
+			this.CheckBox60.Checked = true;
 			this.CheckBox60.Size = new Size(89, 20);
 			this.CheckBox60.TabIndex = 19;
 			this.CheckBox60.Text = "Pèse mauve";
@@ -4425,6 +4446,7 @@ namespace DravaVia
 			this.Panel1.Controls.Add(this.Panel49);
 			this.Panel1.Controls.Add(this.Panel50);
 			this.Panel1.Controls.Add(this.Panel60);
+			this.Panel1.Controls.Add(this.Panel24);
 			this.Panel1.Controls.Add(this.Panel35);
 			this.Panel1.Controls.Add(this.Panel54);
 			this.Panel1.Controls.Add(this.Panel55);
@@ -4436,19 +4458,18 @@ namespace DravaVia
 			this.Panel1.Controls.Add(this.Panel14);
 			this.Panel1.Controls.Add(this.Panel37);
 			this.Panel1.Controls.Add(this.Panel2);
+			this.Panel1.Controls.Add(this.Panel38);
 			this.Panel1.Controls.Add(this.Panel3);
+			this.Panel1.Controls.Add(this.Panel16);
 			this.Panel1.Controls.Add(this.Panel10);
 			this.Panel1.Controls.Add(this.Panel7);
-			this.Panel1.Controls.Add(this.Panel38);
 			this.Panel1.Controls.Add(this.Panel39);
 			this.Panel1.Controls.Add(this.Panel41);
 			this.Panel1.Controls.Add(this.Panel22);
-			this.Panel1.Controls.Add(this.Panel24);
 			this.Panel1.Controls.Add(this.Panel12);
 			this.Panel1.Controls.Add(this.Panel13);
 			this.Panel1.Controls.Add(this.Panel15);
 			this.Panel1.Controls.Add(this.Panel43);
-			this.Panel1.Controls.Add(this.Panel16);
 			this.Panel1.Controls.Add(this.Panel17);
 			this.Panel1.Controls.Add(this.Panel18);
 			this.Panel1.Controls.Add(this.Panel34);
@@ -4843,7 +4864,7 @@ namespace DravaVia
 			this.Panel20.Controls.Add(this.GroupBox82);
 			this.Panel20.Controls.Add(this.Button532);
 			this.Panel20.Controls.Add(this.GroupBox140);
-			this.Panel20.Controls.Add(this.Button154);
+			this.Panel21.Controls.Add(this.Button154);
 			this.Panel20.Controls.Add(this.GroupBox46);
 			this.Panel20.Controls.Add(this.GroupBox47);
 			this.Panel20.Controls.Add(this.Button243);
@@ -5586,13 +5607,13 @@ namespace DravaVia
 			this.GroupBox135.Controls.Add(this.Label336);
 			this.GroupBox135.Location = new Point(8, 8);
 			this.GroupBox135.Name = "GroupBox135";
-			this.GroupBox135.Size = new Size(70, 44);
+			this.GroupBox135.Size = new Size(663, 349);
 			this.GroupBox135.TabIndex = 0;
 			this.GroupBox135.Text = "GroupBox135";
 			//
 			//Label338
 			//
-			this.Label338.Location = new Point(82, 8);
+			this.Label338.Location = new Point(66, 20);
 			this.Label338.Name = "Label338";
 			this.Label338.Size = new Size(155, 16);
 			this.Label338.TabIndex = 1;
@@ -5608,7 +5629,7 @@ namespace DravaVia
 			//
 			//GroupBox134
 			//
-			this.GroupBox134.Controls.Add(this.Button519);
+			this.GroupBox135.Controls.Add(this.Button519);
 			this.GroupBox134.Location = new Point(241, 8);
 			this.GroupBox134.Name = "GroupBox134";
 			this.GroupBox134.Size = new Size(176, 51);
@@ -5617,7 +5638,7 @@ namespace DravaVia
 			//
 			//Button519
 			//
-			this.Button519.Location = new Point(8, 20);
+			this.Button519.Location = new Point(350, 18);
 			this.Button519.Name = "Button519";
 			this.Button519.Size = new Size(160, 23);
 			this.Button519.TabIndex = 0;
@@ -5625,7 +5646,7 @@ namespace DravaVia
 			//
 			//ComboBox7
 			//
-			this.ComboBox7.Location = new Point(421, 8);
+			this.ComboBox7.Location = new Point(225, 18);
 			this.ComboBox7.Name = "ComboBox7";
 			this.ComboBox7.Size = new Size(121, 21);
 			this.ComboBox7.TabIndex = 3;
@@ -5633,7 +5654,7 @@ namespace DravaVia
 			//GroupBox136
 			//
 			this.GroupBox136.Controls.Add(this.Button518);
-			this.GroupBox136.Location = new Point(8, 63);
+			this.GroupBox136.Location = new Point(8, 47);
 			this.GroupBox136.Name = "GroupBox136";
 			this.GroupBox136.Size = new Size(183, 51);
 			this.GroupBox136.TabIndex = 4;
@@ -5649,7 +5670,7 @@ namespace DravaVia
 			//
 			//ComboBox8
 			//
-			this.ComboBox8.Location = new Point(195, 63);
+			this.ComboBox8.Location = new Point(195, 47);
 			this.ComboBox8.Name = "ComboBox8";
 			this.ComboBox8.Size = new Size(121, 21);
 			this.ComboBox8.TabIndex = 5;
@@ -5668,7 +5689,7 @@ namespace DravaVia
 			this.GroupBox137.Controls.Add(this.Button528);
 			this.GroupBox137.Controls.Add(this.Button529);
 			this.GroupBox137.Controls.Add(this.Button530);
-			this.GroupBox137.Location = new Point(320, 63);
+			this.GroupBox137.Location = new Point(320, 47);
 			this.GroupBox137.Name = "GroupBox137";
 			this.GroupBox137.Size = new Size(271, 294);
 			this.GroupBox137.TabIndex = 6;
@@ -6883,6 +6904,7 @@ namespace DravaVia
 			this.RadioButton6.TabIndex = 0;
 			this.RadioButton6.Text = "A4";
 			this.RadioButton6.CheckedChanged += this.RadioButton6_CheckedChanged;
+			this.RadioButton6.Checked = true;
 			//
 			//NumericUpDown18
 			//
@@ -6891,6 +6913,7 @@ namespace DravaVia
 			this.NumericUpDown18.Maximum = 1000000000;
 			this.NumericUpDown18.Minimum = -1000000000;
 			this.NumericUpDown18.Name = "NumericUpDown18";
+			this.NumericUpDown18.Value = 50;
 			this.NumericUpDown18.Size = new Size(80, 20);
 			this.NumericUpDown18.TabIndex = 5;
 			this.NumericUpDown18.KeyPress += this.NumericUpDown18_KeyPress;
@@ -6957,6 +6980,7 @@ namespace DravaVia
 			this.NumericUpDown26.Maximum = 1000000000;
 			this.NumericUpDown26.Minimum = -1000000000;
 			this.NumericUpDown26.Name = "NumericUpDown26";
+			this.NumericUpDown26.Value = 1;
 			this.NumericUpDown26.Size = new Size(80, 20);
 			this.NumericUpDown26.TabIndex = 12;
 			//
@@ -6998,6 +7022,7 @@ namespace DravaVia
 			this.NumericUpDown50.Maximum = 1000000000;
 			this.NumericUpDown50.Minimum = -1000000000;
 			this.NumericUpDown50.Name = "NumericUpDown50";
+			this.NumericUpDown50.Value = 10;
 			this.NumericUpDown50.Size = new Size(80, 20);
 			this.NumericUpDown50.TabIndex = 2;
 			//
@@ -7007,6 +7032,7 @@ namespace DravaVia
 			this.NumericUpDown51.Maximum = 1000000000;
 			this.NumericUpDown51.Minimum = -1000000000;
 			this.NumericUpDown51.Name = "NumericUpDown51";
+			this.NumericUpDown51.Value = 185;
 			this.NumericUpDown51.Size = new Size(80, 20);
 			this.NumericUpDown51.TabIndex = 3;
 			//
@@ -7020,7 +7046,22 @@ namespace DravaVia
 			this.GroupBox72.Name = "GroupBox72";
 			this.GroupBox72.Size = new Size(384, 44);
 			this.GroupBox72.TabIndex = 19;
-			this.GroupBox72.Text = "Cartouche";
+			this.GroupBox72.Text = "Cartouche : titre, plan n°, X et Y (mm)";
+			this.LabelEchelle.Location = new Point(573, 30);
+			this.LabelEchelle.Name = "LabelEchelle";
+			this.LabelEchelle.Size = new Size(108, 16);
+			this.LabelEchelle.Text = "Échelle 1/...";
+			this.Panel7.Controls.Add(this.LabelEchelle);
+			this.LabelRatioImprime.Location = new Point(8, 78);
+			this.LabelRatioImprime.Name = "LabelRatioImprime";
+			this.LabelRatioImprime.Size = new Size(84, 16);
+			this.LabelRatioImprime.Text = "Taille textes";
+			this.Panel7.Controls.Add(this.LabelRatioImprime);
+			this.LabelRatioEcri.Location = new Point(92, 120);
+			this.LabelRatioEcri.Name = "LabelRatioEcri";
+			this.LabelRatioEcri.Size = new Size(80, 16);
+			this.LabelRatioEcri.Text = "Ratio écriture";
+			this.Panel7.Controls.Add(this.LabelRatioEcri);
 			//
 			//Label173
 			//
@@ -7650,7 +7691,7 @@ namespace DravaVia
 			//
 			//Button154
 			//
-			this.Button154.Location = new Point(382, 351);
+			this.Button154.Location = new Point(452, 219);
 			this.Button154.Name = "Button154";
 			this.Button154.Size = new Size(198, 23);
 			this.Button154.TabIndex = 11;
@@ -7789,7 +7830,7 @@ namespace DravaVia
 			this.GroupBox47.Controls.Add(this.Button155);
 			this.GroupBox47.Controls.Add(this.PictureBox50);
 			this.GroupBox47.Controls.Add(this.PictureBox59);
-			this.GroupBox47.Controls.Add(this.Button129);
+			this.Panel1.Controls.Add(this.Button129);
 			this.GroupBox47.Controls.Add(this.NumericUpDown62);
 			this.GroupBox47.Controls.Add(this.NumericUpDown63);
 			this.GroupBox47.Location = new Point(584, 351);
@@ -7884,9 +7925,9 @@ namespace DravaVia
 			//
 			//Button129
 			//
-			this.Button129.Location = new Point(8, 124);
+			this.Button129.Location = new Point(0, 817);
 			this.Button129.Name = "Button129";
-			this.Button129.Size = new Size(135, 23);
+			this.Button129.Size = new Size(102, 36);
 			this.Button129.TabIndex = 6;
 			this.Button129.Text = "Générateur d'épures";
 			//
@@ -8099,11 +8140,12 @@ namespace DravaVia
 			//
 			//GroupBox49
 			//
-			this.GroupBox49.Controls.Add(this.NumericUpDown37);
-			this.GroupBox49.Controls.Add(this.Label63);
-			this.GroupBox49.Controls.Add(this.Label64);
+			this.GroupBox51.Controls.Add(this.NumericUpDown37);
+			this.GroupBox51.Controls.Add(this.Label63);
+			this.GroupBox51.Controls.Add(this.Label64);
 			this.GroupBox49.Location = new Point(8, 90);
 			this.GroupBox49.Name = "GroupBox49";
+			this.GroupBox49.Visible = false;
 			this.GroupBox49.Size = new Size(306, 48);
 			this.GroupBox49.TabIndex = 4;
 			this.GroupBox49.Text = "Position tôle";
@@ -8135,7 +8177,7 @@ namespace DravaVia
 			//NumericUpDown37
 			//
 			this.NumericUpDown37.DecimalPlaces = 2;
-			this.NumericUpDown37.Location = new Point(8, 20);
+			this.NumericUpDown37.Location = new Point(166, 31);
 			this.NumericUpDown37.Maximum = 1000000000;
 			this.NumericUpDown37.Minimum = -1000000000;
 			this.NumericUpDown37.Name = "NumericUpDown37";
@@ -8144,17 +8186,17 @@ namespace DravaVia
 			//
 			//Label63
 			//
-			this.Label63.Location = new Point(92, 20);
+			this.Label63.Location = new Point(8, 14);
 			this.Label63.Name = "Label63";
-			this.Label63.Size = new Size(98, 16);
+			this.Label63.Size = new Size(150, 16);
 			this.Label63.TabIndex = 1;
 			this.Label63.Text = "Position en bas";
 			//
 			//Label64
 			//
-			this.Label64.Location = new Point(194, 20);
+			this.Label64.Location = new Point(166, 14);
 			this.Label64.Name = "Label64";
-			this.Label64.Size = new Size(104, 16);
+			this.Label64.Size = new Size(150, 16);
 			this.Label64.TabIndex = 2;
 			this.Label64.Text = "Position en haut";
 			//
@@ -8865,13 +8907,14 @@ namespace DravaVia
 			//
 			this.RadioButton67.Location = new Point(160, 8);
 			this.RadioButton67.Name = "RadioButton67";
+			this.RadioButton67.Checked = true;
 			this.RadioButton67.Size = new Size(107, 20);
 			this.RadioButton67.TabIndex = 2;
 			this.RadioButton67.Text = "Plan";
 			//
 			//NumericUpDown56
 			//
-			this.NumericUpDown56.Location = new Point(271, 8);
+			this.NumericUpDown56.Location = new Point(339, 8);
 			this.NumericUpDown56.Maximum = 1000000000;
 			this.NumericUpDown56.Minimum = -1000000000;
 			this.NumericUpDown56.Name = "NumericUpDown56";
@@ -8883,15 +8926,15 @@ namespace DravaVia
 			this.GroupBox61.Controls.Add(this.NumericUpDown57);
 			this.GroupBox61.Controls.Add(this.NumericUpDown58);
 			this.GroupBox61.Controls.Add(this.NumericUpDown59);
-			this.GroupBox61.Controls.Add(this.Label135);
-			this.GroupBox61.Controls.Add(this.NumericUpDown60);
-			this.GroupBox61.Controls.Add(this.RadioButton69);
-			this.GroupBox61.Controls.Add(this.RadioButton70);
-			this.GroupBox61.Controls.Add(this.CheckBox21);
-			this.GroupBox61.Controls.Add(this.NumericUpDown61);
-			this.GroupBox61.Location = new Point(355, 8);
+			this.Panel34.Controls.Add(this.Label135);
+			this.GroupBoxTekla.Controls.Add(this.NumericUpDown60);
+			this.GroupBoxTekla.Controls.Add(this.RadioButton69);
+			this.GroupBoxTekla.Controls.Add(this.RadioButton70);
+			this.GroupBoxTekla.Controls.Add(this.CheckBox21);
+			this.Panel34.Controls.Add(this.NumericUpDown61);
+			this.GroupBox61.Location = new Point(423, 8);
 			this.GroupBox61.Name = "GroupBox61";
-			this.GroupBox61.Size = new Size(327, 120);
+			this.GroupBox61.Size = new Size(264, 48);
 			this.GroupBox61.TabIndex = 4;
 			this.GroupBox61.Text = "Déplacement X Y Z";
 			//
@@ -8927,14 +8970,14 @@ namespace DravaVia
 			//
 			//Label135
 			//
-			this.Label135.Location = new Point(8, 44);
+			this.Label135.Location = new Point(8, 116);
 			this.Label135.Name = "Label135";
-			this.Label135.Size = new Size(160, 16);
+			this.Label135.Size = new Size(674, 16);
 			this.Label135.TabIndex = 3;
 			//
 			//NumericUpDown60
 			//
-			this.NumericUpDown60.Location = new Point(172, 44);
+			this.NumericUpDown60.Location = new Point(460, 20);
 			this.NumericUpDown60.Maximum = 1000000000;
 			this.NumericUpDown60.Minimum = -1000000000;
 			this.NumericUpDown60.Name = "NumericUpDown60";
@@ -8943,38 +8986,53 @@ namespace DravaVia
 			//
 			//RadioButton69
 			//
-			this.RadioButton69.Location = new Point(8, 68);
+			this.RadioButton69.Location = new Point(84, 20);
 			this.RadioButton69.Name = "RadioButton69";
-			this.RadioButton69.Size = new Size(107, 20);
+			this.RadioButton69.Size = new Size(90, 20);
 			this.RadioButton69.TabIndex = 5;
 			this.RadioButton69.Text = "Complet";
 			//
 			//RadioButton70
 			//
-			this.RadioButton70.Location = new Point(119, 68);
+			this.RadioButton70.Location = new Point(178, 20);
 			this.RadioButton70.Name = "RadioButton70";
-			this.RadioButton70.Size = new Size(107, 20);
+			this.RadioButton70.Size = new Size(90, 20);
 			this.RadioButton70.TabIndex = 6;
 			this.RadioButton70.Text = "Simplifié";
 			//
 			//CheckBox21
 			//
-			this.CheckBox21.Location = new Point(230, 68);
+			this.CheckBox21.Location = new Point(272, 20);
 			this.CheckBox21.Name = "CheckBox21";
-			this.CheckBox21.Size = new Size(95, 20);
+			this.CheckBox21.Size = new Size(110, 20);
 			this.CheckBox21.TabIndex = 7;
 			this.CheckBox21.Text = "Sans cornières";
 			//
 			//NumericUpDown61
 			//
 			this.NumericUpDown61.DecimalPlaces = 2;
-			this.NumericUpDown61.Location = new Point(8, 92);
+			this.NumericUpDown61.Location = new Point(339, 36);
 			this.NumericUpDown61.Maximum = 1000000000;
 			this.NumericUpDown61.Minimum = -1000000000;
 			this.NumericUpDown61.Name = "NumericUpDown61";
 			this.NumericUpDown61.Size = new Size(80, 20);
 			this.NumericUpDown61.TabIndex = 8;
 			this.NumericUpDown61.Value = 1;
+			this.GroupBoxTekla.Location = new Point(8, 64);
+			this.GroupBoxTekla.Name = "GroupBoxTekla";
+			this.GroupBoxTekla.Size = new Size(674, 48);
+			this.GroupBoxTekla.Text = "Import TEKLA 3D";
+			this.Panel34.Controls.Add(this.GroupBoxTekla);
+			this.LabelTeklaMini.Location = new Point(386, 22);
+			this.LabelTeklaMini.Name = "LabelTeklaMini";
+			this.LabelTeklaMini.Size = new Size(72, 16);
+			this.LabelTeklaMini.Text = "Maille mini";
+			this.GroupBoxTekla.Controls.Add(this.LabelTeklaMini);
+			this.LabelDxfMini.Location = new Point(271, 10);
+			this.LabelDxfMini.Name = "LabelDxfMini";
+			this.LabelDxfMini.Size = new Size(66, 16);
+			this.LabelDxfMini.Text = "Long. mini";
+			this.Panel34.Controls.Add(this.LabelDxfMini);
 			//
 			//NumericUpDown83
 			//
@@ -9637,16 +9695,16 @@ namespace DravaVia
 			this.GroupBox51.Controls.Add(this.NumericUpDown36);
 			this.GroupBox51.Controls.Add(this.Button173);
 			this.GroupBox51.Controls.Add(this.Button174);
-			this.GroupBox51.Location = new Point(8, 174);
+			this.GroupBox51.Location = new Point(8, 170);
 			this.GroupBox51.Name = "GroupBox51";
-			this.GroupBox51.Size = new Size(232, 51);
+			this.GroupBox51.Size = new Size(330, 56);
 			this.GroupBox51.TabIndex = 14;
 			this.GroupBox51.Text = "Début / fin tôle";
 			//
 			//NumericUpDown36
 			//
 			this.NumericUpDown36.DecimalPlaces = 2;
-			this.NumericUpDown36.Location = new Point(8, 20);
+			this.NumericUpDown36.Location = new Point(8, 31);
 			this.NumericUpDown36.Maximum = 1000000000;
 			this.NumericUpDown36.Minimum = -1000000000;
 			this.NumericUpDown36.Name = "NumericUpDown36";
@@ -9655,7 +9713,7 @@ namespace DravaVia
 			//
 			//Button173
 			//
-			this.Button173.Location = new Point(92, 20);
+			this.Button173.Location = new Point(92, 30);
 			this.Button173.Name = "Button173";
 			this.Button173.Size = new Size(64, 23);
 			this.Button173.TabIndex = 1;
@@ -9663,7 +9721,7 @@ namespace DravaVia
 			//
 			//Button174
 			//
-			this.Button174.Location = new Point(160, 20);
+			this.Button174.Location = new Point(250, 30);
 			this.Button174.Name = "Button174";
 			this.Button174.Size = new Size(64, 23);
 			this.Button174.TabIndex = 2;
@@ -9827,7 +9885,7 @@ namespace DravaVia
 			this.Panel26.BorderStyle = BorderStyle.FixedSingle;
 			this.Panel26.Location = new Point(104, 64);
 			this.Panel26.Name = "Panel26";
-			this.Panel26.Size = new Size(346, 202);
+			this.Panel26.Size = new Size(346, 230);
 			this.Panel26.TabIndex = 65;
 			this.Panel26.Visible = false;
 			//
@@ -9972,8 +10030,8 @@ namespace DravaVia
 			//
 			//GroupBox57
 			//
-			this.GroupBox57.Controls.Add(this.NumericUpDown43);
-			this.GroupBox57.Controls.Add(this.Button194);
+			this.Panel26.Controls.Add(this.NumericUpDown43);
+			this.Panel26.Controls.Add(this.Button194);
 			this.GroupBox57.Controls.Add(this.Button195);
 			this.GroupBox57.Controls.Add(this.Button196);
 			this.GroupBox57.Controls.Add(this.Button197);
@@ -9988,7 +10046,7 @@ namespace DravaVia
 			//
 			//NumericUpDown43
 			//
-			this.NumericUpDown43.Location = new Point(8, 20);
+			this.NumericUpDown43.Location = new Point(8, 202);
 			this.NumericUpDown43.Maximum = 1000000000;
 			this.NumericUpDown43.Minimum = -1000000000;
 			this.NumericUpDown43.Name = "NumericUpDown43";
@@ -9997,7 +10055,7 @@ namespace DravaVia
 			//
 			//Button194
 			//
-			this.Button194.Location = new Point(92, 20);
+			this.Button194.Location = new Point(92, 200);
 			this.Button194.Name = "Button194";
 			this.Button194.Size = new Size(205, 23);
 			this.Button194.TabIndex = 1;
@@ -10701,12 +10759,12 @@ namespace DravaVia
 			//Panel29
 			//
 			this.Panel29.Controls.Add(this.GroupBox135);
-			this.Panel29.Controls.Add(this.Label338);
+			this.GroupBox135.Controls.Add(this.Label338);
 			this.Panel29.Controls.Add(this.GroupBox134);
-			this.Panel29.Controls.Add(this.ComboBox7);
-			this.Panel29.Controls.Add(this.GroupBox136);
-			this.Panel29.Controls.Add(this.ComboBox8);
-			this.Panel29.Controls.Add(this.GroupBox137);
+			this.GroupBox135.Controls.Add(this.ComboBox7);
+			this.GroupBox135.Controls.Add(this.GroupBox136);
+			this.GroupBox135.Controls.Add(this.ComboBox8);
+			this.GroupBox135.Controls.Add(this.GroupBox137);
 			this.Panel29.Controls.Add(this.GroupBox138);
 			this.Panel29.Controls.Add(this.Label69);
 			this.Panel29.Controls.Add(this.Button204);
@@ -10990,8 +11048,8 @@ namespace DravaVia
 			this.Panel30.Controls.Add(this.TextBox11);
 			this.Panel30.Controls.Add(this.Label81);
 			this.Panel30.Controls.Add(this.Button215);
-			this.Panel30.Controls.Add(this.Button93);
-			this.Panel30.Controls.Add(this.Button216);
+			this.GroupBox57.Controls.Add(this.Button93);
+			this.Panel25.Controls.Add(this.Button216);
 			this.Panel30.Controls.Add(this.Label82);
 			this.Panel30.Controls.Add(this.TextBox19);
 			this.Panel30.Controls.Add(this.TextBox20);
@@ -11004,15 +11062,15 @@ namespace DravaVia
 			//
 			//Label73
 			//
-			this.Label73.Location = new Point(8, 8);
+			this.Label73.Location = new Point(164, 8);
 			this.Label73.Name = "Label73";
 			this.Label73.Size = new Size(48, 16);
 			this.Label73.TabIndex = 0;
-			this.Label73.Text = "Label73";
+			this.Label73.Text = "Date";
 			//
 			//Label75
 			//
-			this.Label75.Location = new Point(60, 8);
+			this.Label75.Location = new Point(8, 8);
 			this.Label75.Name = "Label75";
 			this.Label75.Size = new Size(48, 16);
 			this.Label75.TabIndex = 1;
@@ -11020,7 +11078,7 @@ namespace DravaVia
 			//
 			//TextBox6
 			//
-			this.TextBox6.Location = new Point(112, 8);
+			this.TextBox6.Location = new Point(60, 8);
 			this.TextBox6.Name = "TextBox6";
 			this.TextBox6.Size = new Size(100, 20);
 			this.TextBox6.TabIndex = 2;
@@ -11064,7 +11122,7 @@ namespace DravaVia
 			//
 			//Label80
 			//
-			this.Label80.Location = new Point(632, 8);
+			this.Label80.Location = new Point(8, 34);
 			this.Label80.Name = "Label80";
 			this.Label80.Size = new Size(48, 16);
 			this.Label80.TabIndex = 8;
@@ -11072,22 +11130,22 @@ namespace DravaVia
 			//
 			//TextBox11
 			//
-			this.TextBox11.Location = new Point(8, 32);
+			this.TextBox11.Location = new Point(60, 32);
 			this.TextBox11.Name = "TextBox11";
 			this.TextBox11.Size = new Size(100, 20);
 			this.TextBox11.TabIndex = 9;
 			//
 			//Label81
 			//
-			this.Label81.Location = new Point(112, 32);
+			this.Label81.Location = new Point(432, 34);
 			this.Label81.Name = "Label81";
-			this.Label81.Size = new Size(48, 16);
+			this.Label81.Size = new Size(60, 16);
 			this.Label81.TabIndex = 10;
-			this.Label81.Text = "Label81";
+			this.Label81.Text = "(séisme)";
 			//
 			//Button215
 			//
-			this.Button215.Location = new Point(164, 32);
+			this.Button215.Location = new Point(8, 59);
 			this.Button215.Name = "Button215";
 			this.Button215.Size = new Size(72, 23);
 			this.Button215.TabIndex = 11;
@@ -11095,7 +11153,7 @@ namespace DravaVia
 			//
 			//Button93
 			//
-			this.Button93.Location = new Point(240, 32);
+			this.Button93.Location = new Point(8, 20);
 			this.Button93.Name = "Button93";
 			this.Button93.Size = new Size(192, 23);
 			this.Button93.TabIndex = 12;
@@ -11103,7 +11161,7 @@ namespace DravaVia
 			//
 			//Button216
 			//
-			this.Button216.Location = new Point(436, 32);
+			this.Button216.Location = new Point(353, 90);
 			this.Button216.Name = "Button216";
 			this.Button216.Size = new Size(129, 23);
 			this.Button216.TabIndex = 13;
@@ -11111,9 +11169,9 @@ namespace DravaVia
 			//
 			//Label82
 			//
-			this.Label82.Location = new Point(569, 32);
+			this.Label82.Location = new Point(164, 34);
 			this.Label82.Name = "Label82";
-			this.Label82.Size = new Size(68, 16);
+			this.Label82.Size = new Size(56, 16);
 			this.Label82.TabIndex = 14;
 			this.Label82.Text = "Commune";
 			//
@@ -11494,9 +11552,9 @@ namespace DravaVia
 			//
 			//Button439
 			//
-			this.Button439.Location = new Point(8, 40);
+			this.Button439.Location = new Point(268, 147);
 			this.Button439.Name = "Button439";
-			this.Button439.Size = new Size(72, 23);
+			this.Button439.Size = new Size(64, 23);
 			this.Button439.TabIndex = 4;
 			this.Button439.Text = "Imprimer";
 			//
@@ -11551,7 +11609,7 @@ namespace DravaVia
 			//
 			//TextBox19
 			//
-			this.TextBox19.Location = new Point(8, 59);
+			this.TextBox19.Location = new Point(224, 32);
 			this.TextBox19.Name = "TextBox19";
 			this.TextBox19.Size = new Size(100, 20);
 			this.TextBox19.TabIndex = 15;
@@ -11566,7 +11624,7 @@ namespace DravaVia
 			//
 			//TextBox20
 			//
-			this.TextBox20.Location = new Point(112, 59);
+			this.TextBox20.Location = new Point(328, 32);
 			this.TextBox20.Name = "TextBox20";
 			this.TextBox20.Size = new Size(100, 20);
 			this.TextBox20.TabIndex = 16;
@@ -11589,9 +11647,9 @@ namespace DravaVia
 			//
 			//GroupBox116
 			//
-			this.GroupBox116.Location = new Point(560, 370);
+			this.GroupBox116.Location = new Point(100, 425);
 			this.GroupBox116.Name = "GroupBox116";
-			this.GroupBox116.Size = new Size(68, 28);
+			this.GroupBox116.Size = new Size(244, 51);
 			this.GroupBox116.TabIndex = 7;
 			this.GroupBox116.Text = "GroupBox116";
 			//
@@ -11605,8 +11663,8 @@ namespace DravaVia
 			this.GroupBox117.Controls.Add(this.Button479);
 			this.GroupBox117.Controls.Add(this.Button445);
 			this.GroupBox117.Controls.Add(this.Button446);
-			this.GroupBox117.Controls.Add(this.ComboBox3);
-			this.GroupBox117.Controls.Add(this.Label283);
+			this.GroupBox116.Controls.Add(this.ComboBox3);
+			this.GroupBox116.Controls.Add(this.Label283);
 			this.GroupBox117.Location = new Point(8, 84);
 			this.GroupBox117.Name = "GroupBox117";
 			this.GroupBox117.Size = new Size(681, 205);
@@ -11632,15 +11690,15 @@ namespace DravaVia
 			//
 			//ComboBox3
 			//
-			this.ComboBox3.Location = new Point(240, 174);
+			this.ComboBox3.Location = new Point(66, 18);
 			this.ComboBox3.Name = "ComboBox3";
-			this.ComboBox3.Size = new Size(121, 21);
+			this.ComboBox3.Size = new Size(170, 21);
 			this.ComboBox3.TabIndex = 8;
 			this.ComboBox3.Items.AddRange(new object[] { "1 versant", "1 versant + acrotère", "2 versants", "2 versants + acrotères", "versants multiples", "versants multiples + acrotères" });
 			//
 			//Label283
 			//
-			this.Label283.Location = new Point(365, 174);
+			this.Label283.Location = new Point(8, 22);
 			this.Label283.Name = "Label283";
 			this.Label283.Size = new Size(54, 16);
 			this.Label283.TabIndex = 9;
@@ -11877,7 +11935,7 @@ namespace DravaVia
 			this.GroupBox71.Controls.Add(this.Label118);
 			this.GroupBox71.Controls.Add(this.Label119);
 			this.GroupBox71.Controls.Add(this.Button222);
-			this.GroupBox71.Controls.Add(this.Button223);
+			this.Panel6.Controls.Add(this.Button223);
 			this.GroupBox71.Location = new Point(8, 87);
 			this.GroupBox71.Name = "GroupBox71";
 			this.GroupBox71.Size = new Size(668, 149);
@@ -12192,7 +12250,7 @@ namespace DravaVia
 			//
 			//Button223
 			//
-			this.Button223.Location = new Point(78, 118);
+			this.Button223.Location = new Point(336, 350);
 			this.Button223.Name = "Button223";
 			this.Button223.Size = new Size(211, 23);
 			this.Button223.TabIndex = 38;
@@ -12344,7 +12402,7 @@ namespace DravaVia
 			//
 			//Button482
 			//
-			this.Button482.Location = new Point(244, 174);
+			this.Button482.Location = new Point(342, 174);
 			this.Button482.Name = "Button482";
 			this.Button482.Size = new Size(79, 23);
 			this.Button482.TabIndex = 15;
@@ -12768,7 +12826,7 @@ namespace DravaVia
 			this.GroupBox60.Controls.Add(this.Label133);
 			this.GroupBox60.Controls.Add(this.Label134);
 			this.GroupBox60.Controls.Add(this.Label136);
-			this.GroupBox60.Controls.Add(this.Button239);
+			this.GroupBoxTekla.Controls.Add(this.Button239);
 			this.GroupBox60.Location = new Point(8, 84);
 			this.GroupBox60.Name = "GroupBox60";
 			this.GroupBox60.Size = new Size(302, 71);
@@ -12817,7 +12875,7 @@ namespace DravaVia
 			//
 			//Button239
 			//
-			this.Button239.Location = new Point(8, 40);
+			this.Button239.Location = new Point(8, 18);
 			this.Button239.Name = "Button239";
 			this.Button239.Size = new Size(72, 23);
 			this.Button239.TabIndex = 5;
@@ -13013,8 +13071,8 @@ namespace DravaVia
 			this.GroupBox75.Controls.Add(this.Label150);
 			this.GroupBox75.Controls.Add(this.CheckBox27);
 			this.GroupBox75.Controls.Add(this.Label151);
-			this.GroupBox75.Controls.Add(this.Button247);
-			this.GroupBox75.Controls.Add(this.Button248);
+			this.Panel35.Controls.Add(this.Button247);
+			this.Panel35.Controls.Add(this.Button248);
 			this.GroupBox75.Location = new Point(332, 84);
 			this.GroupBox75.Name = "GroupBox75";
 			this.GroupBox75.Size = new Size(328, 126);
@@ -13124,7 +13182,7 @@ namespace DravaVia
 			//
 			//Button247
 			//
-			this.Button247.Location = new Point(217, 68);
+			this.Button247.Location = new Point(217, 90);
 			this.Button247.Name = "Button247";
 			this.Button247.Size = new Size(72, 23);
 			this.Button247.TabIndex = 11;
@@ -13132,7 +13190,7 @@ namespace DravaVia
 			//
 			//Button248
 			//
-			this.Button248.Location = new Point(8, 95);
+			this.Button248.Location = new Point(141, 90);
 			this.Button248.Name = "Button248";
 			this.Button248.Size = new Size(72, 23);
 			this.Button248.TabIndex = 12;
@@ -13501,7 +13559,7 @@ namespace DravaVia
 			this.GroupBox130.Controls.Add(this.Label292);
 			this.GroupBox130.Controls.Add(this.Label290);
 			this.GroupBox130.Controls.Add(this.Label332);
-			this.GroupBox130.Controls.Add(this.Button456);
+			this.Panel1.Controls.Add(this.Button456);
 			this.GroupBox130.Location = new Point(8, 35);
 			this.GroupBox130.Name = "GroupBox130";
 			this.GroupBox130.Size = new Size(642, 102);
@@ -13654,9 +13712,9 @@ namespace DravaVia
 			//
 			//Button456
 			//
-			this.Button456.Location = new Point(409, 71);
+			this.Button456.Location = new Point(887, 28);
 			this.Button456.Name = "Button456";
-			this.Button456.Size = new Size(72, 23);
+			this.Button456.Size = new Size(84, 23);
 			this.Button456.TabIndex = 18;
 			this.Button456.Text = "Mémoriser";
 			//
@@ -14017,7 +14075,7 @@ namespace DravaVia
 			this.GroupBox128.Controls.Add(this.Label274);
 			this.GroupBox128.Controls.Add(this.Label275);
 			this.GroupBox128.Controls.Add(this.Label276);
-			this.GroupBox128.Controls.Add(this.Button439);
+			this.GroupBox114.Controls.Add(this.Button439);
 			this.GroupBox128.Controls.Add(this.Label323);
 			this.GroupBox128.Location = new Point(8, 288);
 			this.GroupBox128.Name = "GroupBox128";
@@ -14210,7 +14268,7 @@ namespace DravaVia
 			this.Panel4.BorderStyle = BorderStyle.FixedSingle;
 			this.Panel4.Location = new Point(104, 64);
 			this.Panel4.Name = "Panel4";
-			this.Panel4.Size = new Size(96, 36);
+			this.Panel4.Size = new Size(170, 36);
 			this.Panel4.TabIndex = 85;
 			this.Panel4.Visible = false;
 			//
@@ -14305,13 +14363,18 @@ namespace DravaVia
 			//
 			//NumericUpDown8
 			//
-			this.NumericUpDown8.DecimalPlaces = 2;
+			this.NumericUpDown8.DecimalPlaces = 0;
 			this.NumericUpDown8.Location = new Point(8, 8);
 			this.NumericUpDown8.Maximum = 1000000000;
 			this.NumericUpDown8.Minimum = -1000000000;
 			this.NumericUpDown8.Name = "NumericUpDown8";
 			this.NumericUpDown8.Size = new Size(80, 20);
 			this.NumericUpDown8.TabIndex = 0;
+			this.LabelDivisions.Location = new Point(92, 10);
+			this.LabelDivisions.Name = "LabelDivisions";
+			this.LabelDivisions.Size = new Size(70, 16);
+			this.LabelDivisions.Text = "divisions";
+			this.Panel4.Controls.Add(this.LabelDivisions);
 			//
 			//Panel8
 			//
@@ -14376,8 +14439,8 @@ namespace DravaVia
 			//Panel9
 			//
 			this.Panel9.Controls.Add(this.NumericUpDown15);
-			this.Panel9.Controls.Add(this.Button59);
-			this.Panel9.Controls.Add(this.Button60);
+			this.Panel1.Controls.Add(this.Button59);
+			this.Panel1.Controls.Add(this.Button60);
 			this.Panel9.Controls.Add(this.Button82);
 			this.Panel9.Controls.Add(this.Button83);
 			this.Panel9.BorderStyle = BorderStyle.FixedSingle;
@@ -15334,7 +15397,7 @@ namespace DravaVia
 			//
 			//Button59
 			//
-			this.Button59.Location = new Point(92, 8);
+			this.Button59.Location = new Point(747, 28);
 			this.Button59.Name = "Button59";
 			this.Button59.Size = new Size(66, 23);
 			this.Button59.TabIndex = 1;
@@ -15342,7 +15405,7 @@ namespace DravaVia
 			//
 			//Button60
 			//
-			this.Button60.Location = new Point(162, 8);
+			this.Button60.Location = new Point(817, 28);
 			this.Button60.Name = "Button60";
 			this.Button60.Size = new Size(66, 23);
 			this.Button60.TabIndex = 2;
@@ -15514,7 +15577,7 @@ namespace DravaVia
 			this.Button79.Name = "Button79";
 			this.Button79.Size = new Size(84, 23);
 			this.Button79.TabIndex = 137;
-			this.Button79.Text = "Mémorisation de cette vue ?";
+			this.Button79.Text = "Fin impr.";
 			this.ToolTip1.SetToolTip(this.Button79, "c'est certainement que vous voulez mémoriser définitivement cette vue");
 			this.Button79.Click += this.Button79_Click;
 			//
@@ -16704,6 +16767,13 @@ namespace DravaVia
 		internal GroupBox GroupBox15;
 		internal PictureBox PictureBox35;
 		internal GroupBox GroupBox16;
+		internal Label LabelEchelle;
+		internal Label LabelRatioImprime;
+		internal Label LabelRatioEcri;
+		internal Label LabelDivisions;
+		internal GroupBox GroupBoxTekla;
+		internal Label LabelTeklaMini;
+		internal Label LabelDxfMini;
 		internal GroupBox GroupBox17;
 		internal GroupBox GroupBox18;
 		internal GroupBox GroupBox19;

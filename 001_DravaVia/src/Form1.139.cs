@@ -295,8 +295,10 @@ namespace DravaVia
             {
                 Button334_Click(sender, e);
                 Label261.Text = "Selon Eurocodes";
-                // The Eurocode wind (Button443) that the end of the snow enables.
+                // The Eurocode wind (Button443) that the end of the snow enables, and the roof
+                // type (ComboBox3) that Button340 enables.
                 GroupBox118.Visible = true;
+                GroupBox116.Visible = true;
             }
             TypCal = 2;
             Module1.SismiqEnCours = sismiq;
