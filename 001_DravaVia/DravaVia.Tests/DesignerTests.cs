@@ -74,6 +74,61 @@ namespace DravaVia.Tests
             }
         }
 
+        [Fact]
+        public void LaListeDesBarresPeseSeFermeEtSImprimeDeSonPanneau()
+        {
+            using (var f = Fenetre())
+            {
+                var p = (Panel)Prive.Lire(f, "Panel35");
+                Prive.Appel(f, "Button246_Click", f, EventArgs.Empty);
+                Assert.All(new[] { "Button247", "Button248" }, b => Assert.Same(p, ((Control)Prive.Lire(f, b)).Parent));
+                // With the start ticks every colour is weighed and painted.
+                Prive.Appel(f, "FiltreCouleur");
+                var filtre = (string[,])Prive.Lire(f, "FiltreLs");
+                for (int j = 1; j <= 7; j++) Assert.Equal(("1", "1"), (filtre[j, 2], filtre[j, 3]));
+                Prive.Appel(f, "Button247_Click", f, EventArgs.Empty);
+                Assert.False(Vu(p));
+            }
+        }
+
+        [Fact]
+        public void LaMiseEnPageDesValeursDeDepartGardeLeCartoucheDansLaFeuille()
+        {
+            using (var f = Fenetre())
+            {
+                f.Show();
+                Prive.Appel(f, "Button76_Click", f, EventArgs.Empty);
+                ((CheckBox)Prive.Lire(f, "CheckBox4")).Checked = true;
+                Prive.Appel(f, "Button78_Click", f, EventArgs.Empty);   // a scale of 0 threw here
+                // The title block (270 x 16 mm) inside the landscape A4 sheet.
+                Assert.Equal("A4", Prive.Lire(f, "FormatPrint"));
+                Assert.InRange((int)Prive.Lire(f, "posicaX"), 0, 297 - 270);
+                Assert.InRange((int)Prive.Lire(f, "posicay"), 0, 210 - 16);
+            }
+        }
+
+        [Fact]
+        public void SansPlanLaFicheDAccessoireEtLaToitureEurocodeSontAccessibles()
+        {
+            using (var f = Fenetre())
+            {
+                // No layout plan, one accessory traced: its fabrication sheet can be printed.
+                var biac = (double[,])Prive.Lire(f, "Biac");
+                double[] points = { 4, 0, 0, 1, 0, 50, 1, 200, 50, 1, 200, 80, 0 };
+                for (int k = 0; k < points.Length; k++) biac[1, 1 + k] = points[k];
+                ((string[])Prive.Lire(f, "Biacdo"))[1] = "Bavette";
+                Prive.Ecrire(f, "Biac1", 1.0);
+                Prive.Appel(f, "Button198_Click", f, EventArgs.Empty);
+                Assert.True(((Button)Prive.Lire(f, "Button519")).Enabled);
+                // Eurocode loads: after the permanent loads the roof type list is shown and enabled.
+                Prive.Appel(f, "Button489_Click", f, EventArgs.Empty);
+                Prive.Appel(f, "Button340_Click", f, EventArgs.Empty);
+                Control c = (ComboBox)Prive.Lire(f, "ComboBox3");
+                Assert.True(c.Enabled);
+                for (; c != Prive.Lire(f, "Panel1"); c = c.Parent) Assert.True(Vu(c), c.Name);
+            }
+        }
+
         [Theory]
         [InlineData("Button2_Click", "Panel11")] [InlineData("Button13_Click", "Panel3")] [InlineData("Button38_Click", "Panel2")]
         [InlineData("Button61_Click", "Panel5")] [InlineData("Button62_Click", "Panel10")] [InlineData("Button74_Click", "Panel6")]

@@ -12250,7 +12250,7 @@ namespace DravaVia
 			//
 			//Button223
 			//
-			this.Button223.Location = new Point(336, 350);
+			this.Button223.Location = new Point(422, 346);
 			this.Button223.Name = "Button223";
 			this.Button223.Size = new Size(211, 23);
 			this.Button223.TabIndex = 38;
