@@ -11292,7 +11292,7 @@ namespace DravaVia
 			//Button424
 			//
 			this.Button424.Anchor = AnchorStyles.Top | AnchorStyles.Right;
-			this.Button424.Location = new Point(1136, 760);
+			this.Button424.Location = new Point(1136, 887);
 			this.Button424.Name = "Button424";
 			this.Button424.Size = new Size(112, 23);
 			this.Button424.TabIndex = 1;
