@@ -5630,9 +5630,9 @@ namespace DravaVia
 			//GroupBox134
 			//
 			this.GroupBox135.Controls.Add(this.Button519);
-			this.GroupBox134.Location = new Point(241, 8);
+			this.GroupBox134.Location = new Point(192, 467);
 			this.GroupBox134.Name = "GroupBox134";
-			this.GroupBox134.Size = new Size(176, 51);
+			this.GroupBox134.Size = new Size(266, 56);
 			this.GroupBox134.TabIndex = 2;
 			this.GroupBox134.Text = "Impression";
 			//
@@ -10771,15 +10771,15 @@ namespace DravaVia
 			this.Panel29.Controls.Add(this.Button205);
 			this.Panel29.Controls.Add(this.Button207);
 			this.Panel29.Controls.Add(this.Button208);
-			this.Panel29.Controls.Add(this.Button209);
-			this.Panel29.Controls.Add(this.Button210);
+			this.GroupBox134.Controls.Add(this.Button209);
+			this.GroupBox134.Controls.Add(this.Button210);
 			this.Panel29.Controls.Add(this.GroupBox67);
 			this.Panel29.Controls.Add(this.Label71);
 			this.Panel29.Controls.Add(this.GroupBox68);
 			this.Panel29.Controls.Add(this.PictureBox67);
 			this.Panel29.Controls.Add(this.Label74);
 			this.Panel29.Controls.Add(this.TextBox5);
-			this.Panel29.Controls.Add(this.Button484);
+			this.GroupBox134.Controls.Add(this.Button484);
 			this.Panel29.BorderStyle = BorderStyle.FixedSingle;
 			this.Panel29.Location = new Point(104, 64);
 			this.Panel29.Name = "Panel29";
@@ -10922,7 +10922,7 @@ namespace DravaVia
 			//
 			//Button209
 			//
-			this.Button209.Location = new Point(592, 361);
+			this.Button209.Location = new Point(8, 20);
 			this.Button209.Name = "Button209";
 			this.Button209.Size = new Size(79, 23);
 			this.Button209.TabIndex = 13;
@@ -10930,7 +10930,7 @@ namespace DravaVia
 			//
 			//Button210
 			//
-			this.Button210.Location = new Point(8, 416);
+			this.Button210.Location = new Point(174, 20);
 			this.Button210.Name = "Button210";
 			this.Button210.Size = new Size(79, 23);
 			this.Button210.TabIndex = 14;
@@ -11171,7 +11171,7 @@ namespace DravaVia
 			//
 			this.Label82.Location = new Point(164, 34);
 			this.Label82.Name = "Label82";
-			this.Label82.Size = new Size(56, 16);
+			this.Label82.Size = new Size(60, 16);
 			this.Label82.TabIndex = 14;
 			this.Label82.Text = "Commune";
 			//
@@ -12410,7 +12410,7 @@ namespace DravaVia
 			//
 			//Button484
 			//
-			this.Button484.Location = new Point(192, 471);
+			this.Button484.Location = new Point(91, 20);
 			this.Button484.Name = "Button484";
 			this.Button484.Size = new Size(79, 23);
 			this.Button484.TabIndex = 21;
