@@ -130,6 +130,20 @@ namespace DravaVia.Tests
         }
 
         [Theory]
+        [InlineData("Button62_Click", "Panel10", "Button132_Click", "Panel16")] [InlineData("Button13_Click", "Panel3", "Button297_Click", "Panel38")]
+        public void LePanneauOuvertEnDernierEstDevantCeluiLaisseOuvert(string avant, string laisse, string lanceur, string panneau)
+        {
+            using (var f = Fenetre())
+            {
+                Prive.Appel(f, avant, f, EventArgs.Empty);
+                Prive.Appel(f, lanceur, f, EventArgs.Empty);
+                var p = (Panel)Prive.Lire(f, panneau);
+                // The first control of a container is drawn in front.
+                Assert.True(p.Parent.Controls.GetChildIndex(p) < p.Parent.Controls.GetChildIndex((Panel)Prive.Lire(f, laisse)));
+            }
+        }
+
+        [Theory]
         [InlineData("Button2_Click", "Panel11")] [InlineData("Button13_Click", "Panel3")] [InlineData("Button38_Click", "Panel2")]
         [InlineData("Button61_Click", "Panel5")] [InlineData("Button62_Click", "Panel10")] [InlineData("Button74_Click", "Panel6")]
         [InlineData("Button76_Click", "Panel7")] [InlineData("Button81_Click", "Panel9")] [InlineData("PictureBox4_Click", "Panel8")]
