@@ -138,7 +138,25 @@ namespace DravaVia.Tests
         }
 
         [Fact]
-        public void SerieDeTolesEntreDeuxPoints()
+        public void SerieDeTolesEntreDeuxPoints() => Assert.Equal(6, (int)Prive.Lire(Toles(), "TOL1"));
+
+        [Fact]
+        public void PositionDUneToleReelleSaisieDansSonPanneau()
+        {
+            var f = Toles();
+            // Réaligner (Panel27), then a sheet's start moved from its Tôles réelles group.
+            Bouton(f, "Button191_Click");
+            Bouton(f, "Button195_Click");
+            ClicMarque(f, 994, 1);
+            Assert.True(Vu(f, "Panel26"));
+            Assert.False(Vu(f, "Panel27"));
+        }
+
+        // The form is not shown in a test, so Visible reads false everywhere: read the control's own flag.
+        static bool Vu(Form1 f, string nom) => (bool)typeof(Control).GetField("is_visible", BindingFlags.Instance | BindingFlags.NonPublic).GetValue(Prive.Lire(f, nom));
+
+        // A run of six sheets laid on a wall's plan.
+        static Form1 Toles()
         {
             var f = Fenetre();
             // A wall 6000 long and 3000 high at Y 0, seen from the side.
@@ -167,7 +185,7 @@ namespace DravaVia.Tests
             Clic(f, 6000, 0, 0);
             Assert.Equal(6000m, ((NumericUpDown)Prive.Lire(f, "NumericUpDown38")).Value);
             Bouton(f, "Button166_Click");
-            Assert.Equal(6, (int)Prive.Lire(f, "TOL1"));
+            return f;
         }
     }
 }

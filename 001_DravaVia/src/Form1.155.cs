@@ -406,10 +406,12 @@ namespace DravaVia
 					if (TypModif == "RACCTOL" | TypModif == "MODITOL")
 					{
 						// The length (NumericUpDown40) or the position (NumericUpDown43, or its
-						// Clic) is typed in Panel26; Enter applies it.
+						// Clic) is typed in Panel26, in place of the panel of the setter (Panel25, or
+						// Panel27 for MODITOL); Enter applies it.
 						Nq = n;
 						Nqto1 = n;
 						Panel25.Visible = false;
+						Panel27.Visible = false;
 						Panel26.Visible = true;
 						Button194.Visible = TypModif == "MODITOL";
 						NumericUpDown nud = TypModif == "RACCTOL" ? NumericUpDown40 : NumericUpDown43;
