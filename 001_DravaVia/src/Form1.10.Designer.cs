@@ -3649,7 +3649,7 @@ namespace DravaVia
 			this.Button407.Name = "Button407";
 			this.Button407.Size = new Size(66, 23);
 			this.Button407.TabIndex = 4;
-			this.Button407.Text = "AideLogo";
+			this.Button407.Text = "Aide logo";
 			//
 			//GroupBox108
 			//
@@ -3841,7 +3841,7 @@ namespace DravaVia
 			this.Button420.Name = "Button420";
 			this.Button420.Size = new Size(79, 23);
 			this.Button420.TabIndex = 5;
-			this.Button420.Text = "glissnoeud";
+			this.Button420.Text = "Glisser noeud";
 			//
 			//Button421
 			//
@@ -4322,7 +4322,7 @@ namespace DravaVia
 			this.CheckBox56.Name = "CheckBox56";
 			this.CheckBox56.Size = new Size(107, 20);
 			this.CheckBox56.TabIndex = 5;
-			this.CheckBox56.Text = "IsiTraitFin 1";
+			this.CheckBox56.Text = "Traits fins";
 			//
 			//CheckBox57
 			//
@@ -4330,7 +4330,7 @@ namespace DravaVia
 			this.CheckBox57.Name = "CheckBox57";
 			this.CheckBox57.Size = new Size(107, 20);
 			this.CheckBox57.TabIndex = 6;
-			this.CheckBox57.Text = "IsiTraitFin 1";
+			this.CheckBox57.Text = "Traits fins";
 			//
 			//Label301
 			//
@@ -5372,7 +5372,7 @@ namespace DravaVia
 			this.Button508.Name = "Button508";
 			this.Button508.Size = new Size(85, 23);
 			this.Button508.TabIndex = 0;
-			this.Button508.Text = "CompoCalepi";
+			this.Button508.Text = "Aide compo.";
 			//
 			//Button509
 			//
@@ -5852,7 +5852,7 @@ namespace DravaVia
 			this.Button531.Name = "Button531";
 			this.Button531.Size = new Size(85, 23);
 			this.Button531.TabIndex = 2;
-			this.Button531.Text = "extraitcata";
+			this.Button531.Text = "Aide catalogue";
 			//
 			//Button265
 			//
@@ -6436,7 +6436,7 @@ namespace DravaVia
 			this.Button532.Name = "Button532";
 			this.Button532.Size = new Size(64, 23);
 			this.Button532.TabIndex = 9;
-			this.Button532.Text = "modeli1";
+			this.Button532.Text = "Aide 1";
 			//
 			//GroupBox140
 			//
@@ -6464,7 +6464,7 @@ namespace DravaVia
 			this.Button534.Name = "Button534";
 			this.Button534.Size = new Size(64, 23);
 			this.Button534.TabIndex = 1;
-			this.Button534.Text = "modeli2";
+			this.Button534.Text = "Aide 2";
 			//
 			//Button535
 			//
@@ -6480,7 +6480,7 @@ namespace DravaVia
 			this.Button536.Name = "Button536";
 			this.Button536.Size = new Size(64, 23);
 			this.Button536.TabIndex = 3;
-			this.Button536.Text = "modeli3";
+			this.Button536.Text = "Aide 3";
 			//
 			//Button537
 			//
@@ -6488,7 +6488,7 @@ namespace DravaVia
 			this.Button537.Name = "Button537";
 			this.Button537.Size = new Size(64, 23);
 			this.Button537.TabIndex = 4;
-			this.Button537.Text = "modeli4";
+			this.Button537.Text = "Aide 4";
 			//
 			//Button538
 			//
@@ -6496,7 +6496,7 @@ namespace DravaVia
 			this.Button538.Name = "Button538";
 			this.Button538.Size = new Size(66, 23);
 			this.Button538.TabIndex = 5;
-			this.Button538.Text = "GeneAuto";
+			this.Button538.Text = "Aide auto";
 			//
 			//Button487
 			//
@@ -10278,7 +10278,7 @@ namespace DravaVia
 			this.CheckBox49.Name = "CheckBox49";
 			this.CheckBox49.Size = new Size(107, 20);
 			this.CheckBox49.TabIndex = 29;
-			this.CheckBox49.Text = "AffiProfils 1";
+			this.CheckBox49.Text = "Afficher profils";
 			//
 			//Button367
 			//
@@ -10302,7 +10302,7 @@ namespace DravaVia
 			this.Button368.Name = "Button368";
 			this.Button368.Size = new Size(205, 23);
 			this.Button368.TabIndex = 20;
-			this.Button368.Text = "NOEUD pour en étudier le RATIO";
+			this.Button368.Text = "NOEUD : RATIO déplacement X";
 			//
 			//Button369
 			//
@@ -10310,7 +10310,7 @@ namespace DravaVia
 			this.Button369.Name = "Button369";
 			this.Button369.Size = new Size(205, 23);
 			this.Button369.TabIndex = 21;
-			this.Button369.Text = "NOEUD pour en étudier le RATIO";
+			this.Button369.Text = "NOEUD : RATIO déplacement Y";
 			//
 			//Button370
 			//
@@ -11581,7 +11581,7 @@ namespace DravaVia
 			this.Button441.Name = "Button441";
 			this.Button441.Size = new Size(66, 23);
 			this.Button441.TabIndex = 12;
-			this.Button441.Text = "AideLogo";
+			this.Button441.Text = "Aide logo";
 			//
 			//GroupBox115
 			//
@@ -12235,7 +12235,7 @@ namespace DravaVia
 			this.Button222.Name = "Button222";
 			this.Button222.Size = new Size(66, 23);
 			this.Button222.TabIndex = 37;
-			this.Button222.Text = "AideLogo";
+			this.Button222.Text = "Aide logo";
 			//
 			//Button223
 			//
@@ -13013,7 +13013,7 @@ namespace DravaVia
 			this.CheckBox24.Name = "CheckBox24";
 			this.CheckBox24.Size = new Size(82, 20);
 			this.CheckBox24.TabIndex = 7;
-			this.CheckBox24.Text = "PexVisu 0";
+			this.CheckBox24.Text = "Tri en 3D";
 			//
 			//CheckBox25
 			//
@@ -13508,9 +13508,9 @@ namespace DravaVia
 			//
 			this.CheckBox61.Location = new Point(284, 458);
 			this.CheckBox61.Name = "CheckBox61";
-			this.CheckBox61.Size = new Size(89, 20);
+			this.CheckBox61.Size = new Size(125, 20);
 			this.CheckBox61.TabIndex = 32;
-			this.CheckBox61.Text = "DecaBA 1.0";
+			this.CheckBox61.Text = "Décaler n° barres";
 			//
 			//Panel61
 			//
@@ -13645,7 +13645,7 @@ namespace DravaVia
 			this.Button494.Name = "Button494";
 			this.Button494.Size = new Size(85, 23);
 			this.Button494.TabIndex = 10;
-			this.Button494.Text = "deverse tra";
+			this.Button494.Text = "Dév. traverse";
 			//
 			//CheckBox62
 			//
@@ -13661,7 +13661,7 @@ namespace DravaVia
 			this.CheckBox63.Name = "CheckBox63";
 			this.CheckBox63.Size = new Size(107, 20);
 			this.CheckBox63.TabIndex = 12;
-			this.CheckBox63.Text = "AffiProfils 1";
+			this.CheckBox63.Text = "Afficher profils";
 			//
 			//Label331
 			//
@@ -13861,7 +13861,7 @@ namespace DravaVia
 			this.Button504.Name = "Button504";
 			this.Button504.Size = new Size(85, 23);
 			this.Button504.TabIndex = 11;
-			this.Button504.Text = "AideImprime";
+			this.Button504.Text = "Aide impr.";
 			//
 			//Button505
 			//
@@ -13877,7 +13877,7 @@ namespace DravaVia
 			this.Button506.Name = "Button506";
 			this.Button506.Size = new Size(72, 23);
 			this.Button506.TabIndex = 13;
-			this.Button506.Text = "MemoCompo";
+			this.Button506.Text = "Aide compo.";
 			//
 			//Button507
 			//
