@@ -12475,7 +12475,7 @@ namespace DravaVia
 			this.Button225.Name = "Button225";
 			this.Button225.Size = new Size(116, 23);
 			this.Button225.TabIndex = 0;
-			this.Button225.Text = "POINT à DEPLACER";
+			this.Button225.Text = "DEPLACER par clic";
 			//
 			//Label120
 			//
@@ -13869,7 +13869,7 @@ namespace DravaVia
 			this.Button505.Name = "Button505";
 			this.Button505.Size = new Size(72, 23);
 			this.Button505.TabIndex = 12;
-			this.Button505.Text = "points et";
+			this.Button505.Text = "Doublons";
 			//
 			//Button506
 			//
@@ -13885,7 +13885,7 @@ namespace DravaVia
 			this.Button507.Name = "Button507";
 			this.Button507.Size = new Size(64, 23);
 			this.Button507.TabIndex = 14;
-			this.Button507.Text = "AideQQ";
+			this.Button507.Text = "Aide plan";
 			//
 			//RadioButton142
 			//
