@@ -3311,7 +3311,7 @@ namespace DravaVia
 			this.Button273.Name = "Button273";
 			this.Button273.Size = new Size(116, 23);
 			this.Button273.TabIndex = 14;
-			this.Button273.Text = "Liste des barres";
+			this.Button273.Text = "Plan d'une barre";
 			//
 			//Button275
 			//
