@@ -235,6 +235,19 @@ namespace DravaVia.Tests
         }
     
         [Fact]
+        public void LaFeuilleDAnalyseOffreLesVerificationsEurocode3()
+        {
+            var f = Portique();
+            f.NumericUpDown100.Value = 1;
+            Bouton(f, "Button351");
+            Bouton(f, "Button352");
+            // The Eurocode 3 column and rafter checks start from the sheet's panel, which they hide.
+            foreach (var b in new[] { f.Button492, f.Button494 })
+                for (Control c = b; c != f; c = c.Parent)
+                    Assert.True(Vu(c), c.Name);
+        }
+
+        [Fact]
         public void UneChargeUniformeDevientPonctuelleEtSeMultiplie()
         {
             int b = 0, c = 0;

@@ -2823,6 +2823,8 @@ namespace DravaVia
 			this.Panel50.Controls.Add(this.Button364);
 			this.Panel50.Controls.Add(this.Button365);
 			this.Panel50.Controls.Add(this.Button366);
+			this.Panel50.Controls.Add(this.Button492);
+			this.Panel50.Controls.Add(this.Button494);
 			this.Panel50.BorderStyle = BorderStyle.FixedSingle;
 			this.Panel50.Location = new Point(104, 64);
 			this.Panel50.Name = "Panel50";
@@ -13542,8 +13544,6 @@ namespace DravaVia
 			this.GroupBox130.Controls.Add(this.Button490);
 			this.GroupBox130.Controls.Add(this.RadioButton167);
 			this.GroupBox130.Controls.Add(this.Button491);
-			this.GroupBox130.Controls.Add(this.Button492);
-			this.GroupBox130.Controls.Add(this.Button494);
 			this.GroupBox130.Controls.Add(this.CheckBox62);
 			this.GroupBox130.Controls.Add(this.CheckBox63);
 			this.GroupBox130.Controls.Add(this.Label331);
@@ -13633,7 +13633,7 @@ namespace DravaVia
 			//
 			//Button492
 			//
-			this.Button492.Location = new Point(367, 44);
+			this.Button492.Location = new Point(589, 37);
 			this.Button492.Name = "Button492";
 			this.Button492.Size = new Size(85, 23);
 			this.Button492.TabIndex = 9;
@@ -13641,7 +13641,7 @@ namespace DravaVia
 			//
 			//Button494
 			//
-			this.Button494.Location = new Point(456, 44);
+			this.Button494.Location = new Point(589, 66);
 			this.Button494.Name = "Button494";
 			this.Button494.Size = new Size(85, 23);
 			this.Button494.TabIndex = 10;
