@@ -3883,7 +3883,7 @@ namespace DravaVia
 			//
 			//Button447
 			//
-			this.Button447.Location = new Point(170, 8);
+			this.Button447.Location = new Point(8, 47);
 			this.Button447.Name = "Button447";
 			this.Button447.Size = new Size(64, 23);
 			this.Button447.TabIndex = 2;
@@ -3891,7 +3891,7 @@ namespace DravaVia
 			//
 			//Button448
 			//
-			this.Button448.Location = new Point(238, 8);
+			this.Button448.Location = new Point(76, 47);
 			this.Button448.Name = "Button448";
 			this.Button448.Size = new Size(64, 23);
 			this.Button448.TabIndex = 3;
@@ -3899,7 +3899,7 @@ namespace DravaVia
 			//
 			//Button449
 			//
-			this.Button449.Location = new Point(306, 8);
+			this.Button449.Location = new Point(144, 47);
 			this.Button449.Name = "Button449";
 			this.Button449.Size = new Size(64, 23);
 			this.Button449.TabIndex = 4;
@@ -3907,7 +3907,7 @@ namespace DravaVia
 			//
 			//Button450
 			//
-			this.Button450.Location = new Point(374, 8);
+			this.Button450.Location = new Point(212, 47);
 			this.Button450.Name = "Button450";
 			this.Button450.Size = new Size(64, 23);
 			this.Button450.TabIndex = 5;
@@ -3915,7 +3915,7 @@ namespace DravaVia
 			//
 			//Button451
 			//
-			this.Button451.Location = new Point(442, 8);
+			this.Button451.Location = new Point(280, 47);
 			this.Button451.Name = "Button451";
 			this.Button451.Size = new Size(64, 23);
 			this.Button451.TabIndex = 6;
@@ -3924,7 +3924,7 @@ namespace DravaVia
 			//NumericUpDown105
 			//
 			this.NumericUpDown105.DecimalPlaces = 2;
-			this.NumericUpDown105.Location = new Point(510, 8);
+			this.NumericUpDown105.Location = new Point(8, 20);
 			this.NumericUpDown105.Maximum = 1000000000;
 			this.NumericUpDown105.Minimum = -1000000000;
 			this.NumericUpDown105.Name = "NumericUpDown105";
@@ -4027,15 +4027,6 @@ namespace DravaVia
 			this.GroupBox122.Controls.Add(this.Button460);
 			this.GroupBox122.Controls.Add(this.Button461);
 			this.GroupBox122.Controls.Add(this.Button462);
-			this.GroupBox122.Controls.Add(this.Button463);
-			this.GroupBox122.Controls.Add(this.Button464);
-			this.GroupBox122.Controls.Add(this.Button465);
-			this.GroupBox122.Controls.Add(this.Button466);
-			this.GroupBox122.Controls.Add(this.Button467);
-			this.GroupBox122.Controls.Add(this.Label295);
-			this.GroupBox122.Controls.Add(this.Label296);
-			this.GroupBox122.Controls.Add(this.Label297);
-			this.GroupBox122.Controls.Add(this.Label298);
 			this.GroupBox122.Location = new Point(8, 76);
 			this.GroupBox122.Name = "GroupBox122";
 			this.GroupBox122.Size = new Size(419, 125);
@@ -7427,12 +7418,6 @@ namespace DravaVia
 			//
 			this.Panel39.Controls.Add(this.TextBox17);
 			this.Panel39.Controls.Add(this.Label227);
-			this.Panel39.Controls.Add(this.Button447);
-			this.Panel39.Controls.Add(this.Button448);
-			this.Panel39.Controls.Add(this.Button449);
-			this.Panel39.Controls.Add(this.Button450);
-			this.Panel39.Controls.Add(this.Button451);
-			this.Panel39.Controls.Add(this.NumericUpDown105);
 			this.Panel39.Controls.Add(this.Label302);
 			this.Panel39.Controls.Add(this.Label186);
 			this.Panel39.Controls.Add(this.PictureBox86);
@@ -11779,9 +11764,24 @@ namespace DravaVia
 			//
 			//GroupBox119
 			//
-			this.GroupBox119.Location = new Point(351, 42);
+			this.GroupBox119.Controls.Add(this.Button447);
+			this.GroupBox119.Controls.Add(this.Button448);
+			this.GroupBox119.Controls.Add(this.Button449);
+			this.GroupBox119.Controls.Add(this.Button450);
+			this.GroupBox119.Controls.Add(this.Button451);
+			this.GroupBox119.Controls.Add(this.NumericUpDown105);
+			this.GroupBox119.Controls.Add(this.Button463);
+			this.GroupBox119.Controls.Add(this.Button464);
+			this.GroupBox119.Controls.Add(this.Button465);
+			this.GroupBox119.Controls.Add(this.Button466);
+			this.GroupBox119.Controls.Add(this.Button467);
+			this.GroupBox119.Controls.Add(this.Label295);
+			this.GroupBox119.Controls.Add(this.Label296);
+			this.GroupBox119.Controls.Add(this.Label297);
+			this.GroupBox119.Controls.Add(this.Label298);
+			this.GroupBox119.Location = new Point(8, 76);
 			this.GroupBox119.Name = "GroupBox119";
-			this.GroupBox119.Size = new Size(68, 28);
+			this.GroupBox119.Size = new Size(419, 125);
 			this.GroupBox119.TabIndex = 9;
 			this.GroupBox119.Text = "";
 			this.GroupBox119.Visible = false;
