@@ -248,6 +248,25 @@ namespace DravaVia.Tests
         }
 
         [Fact]
+        public void LaVerificationEurocode3DuPoteauDonneSesEfforts()
+        {
+            // 1000 kg down on B: the column A-B (bar 1), pinned at A, is compressed.
+            var f = Portique(g => { Prive.Ecrire(g, "TypCal", 2); Charge(g, "Button288", -1000, 992, Noeud(g, 0, 3000)); });
+            f.NumericUpDown100.Value = 1;
+            Bouton(f, "Button351");
+            Bouton(f, "Button352");
+            Bouton(f, "Button492");
+            ClicMarque(f, 992, Noeud(f, 0, 0));
+            ClicMarque(f, 992, Noeud(f, 0, 3000));
+            ClicMarque(f, 991, 1);
+            Clic(f, 600, 300);
+            // The beam B-C holds the column's top: a finite buckling length, and the force found.
+            var fi = (double[])Prive.Lire(f, "Fi");
+            Assert.InRange(fi[24], 3000, 1e6);
+            Assert.NotEqual(0, fi[2]);
+        }
+
+        [Fact]
         public void UneChargeUniformeDevientPonctuelleEtSeMultiplie()
         {
             int b = 0, c = 0;

@@ -568,7 +568,24 @@ namespace DravaVia
 						PositionTableau("POSIFLAMB");
 					}
 					if (TypModif == "DEVND12")
+					{
+						// The bars at the base and top restrain the column (FacteurKa, FacteurKb):
+						// the column below the base (s) or above the top (n), the beams to the
+						// left (w) or right (e), each by its far node and its number.
+						for (k = 1; k <= B1i; k++)
+							for (j = 1; j <= 2; j++)
+							{
+								double a = BB1[k, j], o = BB1[k, 3 - j];
+								double dx = Math.Round(NN1[(int)o, 1] - NN1[(int)a, 1], 3), dy = NN1[(int)o, 2] - NN1[(int)a, 2];
+								if (a == J1isi && dx == 0 && dy < 0) { Jis = o; Nbs = k; }
+								if (a == J1isi && dx < 0) { Jisw = o; Nbsw = k; }
+								if (a == J1isi && dx > 0) { Jise = o; Nbse = k; }
+								if (a == J2isi && dx == 0 && dy > 0) { Jin = o; Nbn = k; }
+								if (a == J2isi && dx < 0) { Jinw = o; Nbnw = k; }
+								if (a == J2isi && dx > 0) { Jine = o; Nbne = k; }
+							}
 						PositionTableau(TypetableauZ == 15 ? "POSIDEVEREC3" : "POSIDEVERSE");
+					}
 					if (TypModif == "DEVNDTRAEC312")
 						PositionTableau("POSIDEVERTRAEC3");
 					return true;
