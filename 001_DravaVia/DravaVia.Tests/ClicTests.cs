@@ -11,7 +11,7 @@ namespace DravaVia.Tests
     // the pixels where the redraw put the points and markers.
     public class ClicTests
     {
-        static Form1 Fenetre()
+        internal static Form1 Fenetre()
         {
             string d = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../bin/Debug/net48"));
             typeof(Form1).Assembly.GetType("DravaVia.Module1").GetField("dossinstal").SetValue(null, d);
