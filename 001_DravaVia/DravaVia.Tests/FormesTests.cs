@@ -7,7 +7,7 @@ using Xunit;
 namespace DravaVia.Tests
 {
     // Answers the MyMsgBox prompts of a routine as its user would, while it runs. Each time the box
-    // shows, it is laid out (MyMsgBox_activate, which Xvfb does not fire), then the first unused
+    // shows (it lays itself out on Shown, as Xvfb raises no Activated), the first unused
     // answer whose key is in the question is typed (double: number, string: text, then OK) or
     // clicked (int: button number); with none, Enter takes what the box proposes. Past 300
     // questions the box answers 9 (leave), which the wizards take as an exit. Any other modal
@@ -28,7 +28,6 @@ namespace DravaVia.Tests
                     return;
                 nouvelle = false;
                 vues.Add(Module1.MsQuest);
-                Prive.Appel(b, "MyMsgBox_activate", b, EventArgs.Empty);
                 object rep = null;
                 for (int k = 0; k < table.Length && rep == null; k++)
                     if (!faites[k] && !(table[k].rep is Delegate) && Module1.MsQuest.Contains(table[k].cle)) { faites[k] = true; rep = table[k].rep; }
@@ -73,9 +72,14 @@ namespace DravaVia.Tests
             Module1.MsNBt = 3;
             Module1.MsBtLab[1] = "Un"; Module1.MsBtLab[2] = "Deux"; Module1.MsBtLab[3] = "Trois";
             Module1.MsQuest = "Lequel ?";
-            Reponses.Pendant(() => My.MyProject.Forms.MyMsgBox.ShowDialog(), ("Lequel", 3));
-            Assert.Equal(3, Module1.MsBtResu);
-            Assert.Equal("Trois", My.MyProject.Forms.MyMsgBox.Button3.Text);
+            // The second question, shown without Activated, shows its own text and buttons only.
+            var b = My.MyProject.Forms.MyMsgBox;
+            var vu = "";
+            EventHandler lit = (s, e) => { if (b.Visible) vu = b.Label1.Text + string.Concat(b.Controls.Cast<Control>().Where(c => c.Visible && c != b.Panel1).Select(c => " " + c.Text)); };
+            Application.Idle += lit;
+            try { Reponses.Pendant(() => b.ShowDialog(), ("Lequel", 3)); }
+            finally { Application.Idle -= lit; }
+            Assert.Equal((3, "Lequel ? Trois Deux Un"), (Module1.MsBtResu, vu));
         }
 
         // PLA asks the plate thickness in a 408 x 160 box: its question, value box and buttons lie inside it.

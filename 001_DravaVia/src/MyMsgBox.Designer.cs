@@ -183,6 +183,8 @@ namespace DravaVia
         public MyMsgBox()
         {
 			Activated += new System.EventHandler(MyMsgBox_activate);
+			// Under Mono a showing may raise no Activated (the one after Abandon > Oui): Shown lays each showing out too.
+			Shown += new System.EventHandler(MyMsgBox_activate);
 			__ENCAddToList(this);
 			InitializeComponent();
         }
