@@ -776,6 +776,7 @@ namespace DravaVia
             Panel3.Visible = false;
             Panel2.Visible = true;
             GroupBox7.Text = "Perpendiculaire à 1 ligne";
+            Question();
             TypSaisie = "PL";
             Label5.Text = "Longueur";
             NumericUpDown6.Value = new decimal(Qper);
@@ -789,6 +790,7 @@ namespace DravaVia
             Panel3.Visible = false;
             Panel2.Visible = true;
             GroupBox7.Text = "Parallèle à 1 ligne";
+            Question();
             TypSaisie = "PLLH";
             Label5.Text = "Ecartement";
             NumericUpDown6.Value = new decimal(Qecar);
@@ -847,6 +849,7 @@ namespace DravaVia
             Panel3.Visible = false;
             Panel2.Visible = true;
             GroupBox7.Text = "Point perpendiculaire/plan";
+            Question();
             TypSaisie = "PAP";
             Label5.Text = "Distance";
             NumericUpDown6.Value = new decimal(Qper);
@@ -887,6 +890,7 @@ namespace DravaVia
             EffaceBoutons();
             decimales();
             Panel3.Visible = false;
+            Question();
             TypSaisie = "CE6";
             StatusBarPanel1.Text = " Cliquer sur CENTRE du CERCLE ... ";
         }
@@ -975,6 +979,7 @@ namespace DravaVia
         {
             decimales();
             Panel3.Visible = false;
+            Question();
             TypSaisie = "IN17";
             StatusBarPanel1.Text = " Cliquer sur ORIGINE de la LIGNE ... ";
         }
@@ -983,6 +988,7 @@ namespace DravaVia
         {
             decimales();
             Panel3.Visible = false;
+            Question();
             TypSaisie = "IN18";
             StatusBarPanel1.Text = " Cliquer sur CENTRE 1er CERCLE ... ";
         }
@@ -991,6 +997,7 @@ namespace DravaVia
         {
             decimales();
             Panel3.Visible = false;
+            Question();
             TypSaisie = "IN22";
             StatusBarPanel1.Text = " Cliquer sur POINT DEPART TANGENTE ... ";
         }
@@ -1025,6 +1032,7 @@ namespace DravaVia
             Panel3.Visible = false;
             Panel2.Visible = true;
             GroupBox7.Text = "Baie dans mur";
+            Question();
             TypSaisie = "BAIE";
             Label5.Text = "Epaiss. mur";
             Button141.Visible = false;
