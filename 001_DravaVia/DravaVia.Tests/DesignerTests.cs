@@ -140,6 +140,25 @@ namespace DravaVia.Tests
             }
         }
 
+        [Fact]
+        public void LesColisSeSaisissentLaOuMeneLeCalepinageDesColis()
+        {
+            using (var f = Fenetre())
+            {
+                // With a plan laid, Calepinage (packages) of the count panel asks for the plans of package 1.
+                Prive.Ecrire(f, "Ncalepi", 1);
+                Prive.Appel(f, "Button198_Click", f, EventArgs.Empty);
+                Prive.Appel(f, "Button210_Click", f, EventArgs.Empty);
+                var p = (Panel)Prive.Lire(f, "Panel29");
+                foreach (var nom in new[] { "NumericUpDown45", "Button211", "Button212" })
+                    for (var c = (Control)Prive.Lire(f, nom); c != p; c = c.Parent)
+                    {
+                        Assert.True(Vu(c) && c.Enabled && c.Parent.ClientRectangle.Contains(c.Bounds), nom + " " + c.Name);
+                        Assert.Empty(c.Parent.Controls.Cast<Control>().Where(d => d != c && Vu(d) && d.Bounds.IntersectsWith(c.Bounds)).Select(d => d.Name));
+                    }
+            }
+        }
+
         [Theory]
         [InlineData("Button62_Click", "Panel10", "Button132_Click", "Panel16")] [InlineData("Button13_Click", "Panel3", "Button297_Click", "Panel38")]
         public void LePanneauOuvertEnDernierEstDevantCeluiLaisseOuvert(string avant, string laisse, string lanceur, string panneau)

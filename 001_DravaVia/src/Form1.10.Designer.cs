@@ -10861,12 +10861,9 @@ namespace DravaVia
 			//
 			this.GroupBox66.Controls.Add(this.RadioButton80);
 			this.GroupBox66.Controls.Add(this.RadioButton81);
-			this.GroupBox66.Controls.Add(this.NumericUpDown45);
-			this.GroupBox66.Controls.Add(this.Button211);
-			this.GroupBox66.Controls.Add(this.Button212);
 			this.GroupBox66.Location = new Point(60, 63);
 			this.GroupBox66.Name = "GroupBox66";
-			this.GroupBox66.Size = new Size(318, 75);
+			this.GroupBox66.Size = new Size(234, 48);
 			this.GroupBox66.TabIndex = 10;
 			this.GroupBox66.Text = "Colis";
 			//
@@ -10913,35 +10910,38 @@ namespace DravaVia
 			//NumericUpDown45
 			//
 			this.NumericUpDown45.DecimalPlaces = 2;
-			this.NumericUpDown45.Location = new Point(230, 20);
+			this.NumericUpDown45.Location = new Point(8, 40);
 			this.NumericUpDown45.Maximum = 1000000000;
 			this.NumericUpDown45.Minimum = -1000000000;
 			this.NumericUpDown45.Name = "NumericUpDown45";
 			this.NumericUpDown45.Size = new Size(80, 20);
-			this.NumericUpDown45.TabIndex = 2;
+			this.NumericUpDown45.TabIndex = 1;
 			//
 			//Button211
 			//
-			this.Button211.Location = new Point(8, 44);
+			this.Button211.Location = new Point(92, 40);
 			this.Button211.Name = "Button211";
 			this.Button211.Size = new Size(64, 23);
-			this.Button211.TabIndex = 3;
+			this.Button211.TabIndex = 2;
 			this.Button211.Text = "Colis";
 			//
 			//Button212
 			//
-			this.Button212.Location = new Point(76, 44);
+			this.Button212.Location = new Point(160, 40);
 			this.Button212.Name = "Button212";
 			this.Button212.Size = new Size(79, 23);
-			this.Button212.TabIndex = 4;
+			this.Button212.TabIndex = 3;
 			this.Button212.Text = "Calepinage";
 			//
 			//GroupBox67
 			//
 			this.GroupBox67.Controls.Add(this.Label72);
-			this.GroupBox67.Location = new Point(91, 416);
+			this.GroupBox67.Controls.Add(this.NumericUpDown45);
+			this.GroupBox67.Controls.Add(this.Button211);
+			this.GroupBox67.Controls.Add(this.Button212);
+			this.GroupBox67.Location = new Point(8, 390);
 			this.GroupBox67.Name = "GroupBox67";
-			this.GroupBox67.Size = new Size(176, 44);
+			this.GroupBox67.Size = new Size(259, 71);
 			this.GroupBox67.TabIndex = 15;
 			this.GroupBox67.Text = "Colis";
 			//
@@ -10956,7 +10956,7 @@ namespace DravaVia
 			//
 			this.Label72.Location = new Point(8, 20);
 			this.Label72.Name = "Label72";
-			this.Label72.Size = new Size(160, 16);
+			this.Label72.Size = new Size(243, 16);
 			this.Label72.TabIndex = 0;
 			//
 			//GroupBox68

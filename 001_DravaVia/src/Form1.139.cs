@@ -90,6 +90,17 @@ namespace DravaVia
             typdess = typdessSos;
             LiEcranOri();
             regenere();
+            ListeCB7();
+            Panel29.Visible = true;
+            ComboBox7.Focus();
+        }
+
+        /// <summary>
+        /// Rebuilds the model list, each model "pas décrit" or "FAIT", with model Qa selected and
+        /// the count of described models in Label338.
+        /// </summary>
+        private void ListeCB7()
+        {
             Qdo = Conversions.ToString(Biac1) + " modèles - ";
             Fbiac1 = 0d;
             ComboBox7.Items.Clear();
@@ -108,8 +119,6 @@ namespace DravaVia
             IndexCB7 = Qa - 1d;
             ComboBox7.SelectedIndex = (int)Math.Round(IndexCB7);
             Label338.Text = Qdo;
-            Panel29.Visible = true;
-            ComboBox7.Focus();
         }
 
         /// <summary>

@@ -350,8 +350,8 @@ namespace DravaVia
 					recalXYaccess();
 					VisuAccessEcran();
 					ModifForme();
-					// The buttons of a described accessory (view, correct, sheet).
-					ButtonCB7();
+					// As FormeManuelle: the list reads it described, with its buttons (view, correct, sheet).
+					ListeCB7();
 					Panel29.Visible = true;
 					ComboBox7.Focus();
 					return true;
