@@ -142,15 +142,20 @@ namespace DravaVia.Tests
 
         [Theory]
         [InlineData("Button62_Click", "Panel10", "Button132_Click", "Panel16")] [InlineData("Button13_Click", "Panel3", "Button297_Click", "Panel38")]
+        [InlineData("Button143_Click", "Panel20", "MenuItem41_Click", "Panel34")] [InlineData("Button143_Click", "Panel20", "MenuItem48_Click", "RichTextBox2")]
+        [InlineData("Button13_Click", "Panel3", "Button76_Click", "Panel7")] [InlineData("Button13_Click", "Panel3", "Button158_Click", "Panel22")]
+        [InlineData("Button13_Click", "Panel3", "MenuItem15_Click", "Panel30")] [InlineData("Button76_Click", "Panel7", "MenuItem15_Click", "Panel30")]
+        [InlineData("Button161_Click", "Panel25", "Button198_Click", "Panel29")]
         public void LePanneauOuvertEnDernierEstDevantCeluiLaisseOuvert(string avant, string laisse, string lanceur, string panneau)
         {
             using (var f = Fenetre())
             {
+                Prive.Ecrire(f, "MenuPanel22", 4);   // a calepinage plan is picked: Button161 works it
                 Prive.Appel(f, avant, f, EventArgs.Empty);
                 Prive.Appel(f, lanceur, f, EventArgs.Empty);
-                var p = (Panel)Prive.Lire(f, panneau);
+                var p = (Control)Prive.Lire(f, panneau);
                 // The first control of a container is drawn in front.
-                Assert.True(p.Parent.Controls.GetChildIndex(p) < p.Parent.Controls.GetChildIndex((Panel)Prive.Lire(f, laisse)));
+                Assert.True(p.Parent.Controls.GetChildIndex(p) < p.Parent.Controls.GetChildIndex((Control)Prive.Lire(f, laisse)), panneau + " / " + laisse);
             }
         }
 

@@ -4437,6 +4437,7 @@ namespace DravaVia
 			//Panel1
 			//
 			this.Panel1.Dock = DockStyle.Fill;
+			this.Panel1.Controls.Add(this.RichTextBox2);
 			this.Panel1.Controls.Add(this.Panel44);
 			this.Panel1.Controls.Add(this.Panel45);
 			this.Panel1.Controls.Add(this.Panel46);
@@ -4452,35 +4453,35 @@ namespace DravaVia
 			this.Panel1.Controls.Add(this.Panel56);
 			this.Panel1.Controls.Add(this.Panel59);
 			this.Panel1.Controls.Add(this.Panel19);
+			this.Panel1.Controls.Add(this.Panel34);
 			this.Panel1.Controls.Add(this.Panel20);
 			this.Panel1.Controls.Add(this.Panel21);
 			this.Panel1.Controls.Add(this.Panel14);
 			this.Panel1.Controls.Add(this.Panel37);
 			this.Panel1.Controls.Add(this.Panel2);
 			this.Panel1.Controls.Add(this.Panel38);
+			this.Panel1.Controls.Add(this.Panel30);
+			this.Panel1.Controls.Add(this.Panel7);
+			this.Panel1.Controls.Add(this.Panel22);
 			this.Panel1.Controls.Add(this.Panel3);
 			this.Panel1.Controls.Add(this.Panel16);
 			this.Panel1.Controls.Add(this.Panel10);
-			this.Panel1.Controls.Add(this.Panel7);
 			this.Panel1.Controls.Add(this.Panel39);
 			this.Panel1.Controls.Add(this.Panel41);
-			this.Panel1.Controls.Add(this.Panel22);
 			this.Panel1.Controls.Add(this.Panel12);
 			this.Panel1.Controls.Add(this.Panel13);
 			this.Panel1.Controls.Add(this.Panel15);
 			this.Panel1.Controls.Add(this.Panel43);
 			this.Panel1.Controls.Add(this.Panel17);
 			this.Panel1.Controls.Add(this.Panel18);
-			this.Panel1.Controls.Add(this.Panel34);
 			this.Panel1.Controls.Add(this.Panel42);
+			this.Panel1.Controls.Add(this.Panel29);
 			this.Panel1.Controls.Add(this.Panel25);
 			this.Panel1.Controls.Add(this.Panel28);
 			this.Panel1.Controls.Add(this.Panel27);
 			this.Panel1.Controls.Add(this.Panel26);
 			this.Panel1.Controls.Add(this.Panel52);
 			this.Panel1.Controls.Add(this.Panel53);
-			this.Panel1.Controls.Add(this.Panel29);
-			this.Panel1.Controls.Add(this.Panel30);
 			this.Panel1.Controls.Add(this.Panel31);
 			this.Panel1.Controls.Add(this.Panel57);
 			this.Panel1.Controls.Add(this.Panel58);
@@ -4523,7 +4524,6 @@ namespace DravaVia
 			this.Panel1.Controls.Add(this.Button75);
 			this.Panel1.Controls.Add(this.Button127);
 			this.Panel1.Controls.Add(this.Button132);
-			this.Panel1.Controls.Add(this.RichTextBox2);
 			this.Panel1.Controls.Add(this.RichTextBox1);
 			this.Panel1.Controls.Add(this.Button422);
 			this.Panel1.Controls.Add(this.GroupBox124);
@@ -11259,7 +11259,7 @@ namespace DravaVia
 			//
 			this.Button422.Location = new Point(965, 2);
 			this.Button422.Name = "Button422";
-			this.Button422.Size = new Size(84, 23);
+			this.Button422.Size = new Size(104, 23);
 			this.Button422.TabIndex = 73;
 			this.Button422.Text = "Imprimer format";
 			//
@@ -14026,15 +14026,15 @@ namespace DravaVia
 			//
 			//RadioButton154
 			//
-			this.RadioButton154.Location = new Point(450, 96);
+			this.RadioButton154.Location = new Point(8, 120);
 			this.RadioButton154.Name = "RadioButton154";
-			this.RadioButton154.Size = new Size(89, 20);
+			this.RadioButton154.Size = new Size(139, 20);
 			this.RadioButton154.TabIndex = 11;
 			this.RadioButton154.Text = "Portique stab. X";
 			//
 			//RadioButton153
 			//
-			this.RadioButton153.Location = new Point(543, 96);
+			this.RadioButton153.Location = new Point(151, 120);
 			this.RadioButton153.Name = "RadioButton153";
 			this.RadioButton153.Size = new Size(89, 20);
 			this.RadioButton153.TabIndex = 12;
@@ -14143,15 +14143,15 @@ namespace DravaVia
 			//
 			//RadioButton159
 			//
-			this.RadioButton159.Location = new Point(8, 120);
+			this.RadioButton159.Location = new Point(294, 120);
 			this.RadioButton159.Name = "RadioButton159";
-			this.RadioButton159.Size = new Size(89, 20);
+			this.RadioButton159.Size = new Size(152, 20);
 			this.RadioButton159.TabIndex = 13;
 			this.RadioButton159.Text = "Portique stab. Y";
 			//
 			//RadioButton158
 			//
-			this.RadioButton158.Location = new Point(101, 120);
+			this.RadioButton158.Location = new Point(450, 120);
 			this.RadioButton158.Name = "RadioButton158";
 			this.RadioButton158.Size = new Size(89, 20);
 			this.RadioButton158.TabIndex = 14;
@@ -15913,7 +15913,7 @@ namespace DravaVia
 			//
 			//Label159
 			//
-			this.Label159.Location = new Point(8, 164);
+			this.Label159.Location = new Point(29, 92);
 			this.Label159.Name = "Label159";
 			this.Label159.Size = new Size(161, 16);
 			this.Label159.TabIndex = 27;
@@ -15939,9 +15939,9 @@ namespace DravaVia
 			//
 			//Button252
 			//
-			this.Button252.Location = new Point(173, 164);
+			this.Button252.Location = new Point(144, 164);
 			this.Button252.Name = "Button252";
-			this.Button252.Size = new Size(91, 23);
+			this.Button252.Size = new Size(120, 23);
 			this.Button252.TabIndex = 28;
 			this.Button252.Text = "BARRE DEPART";
 			//
