@@ -838,6 +838,7 @@ namespace DravaVia {
             this.Button7.Name = "Button7";
             this.Button7.Size = new System.Drawing.Size(114, 24);
             this.Button7.TabIndex = 7;
+            this.Button7.Text = "Informations";
             // 
             // B21
             // 
