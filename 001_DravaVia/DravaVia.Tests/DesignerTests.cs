@@ -29,10 +29,31 @@ namespace DravaVia.Tests
         }
         static Timer fermeur;
 
-        public void Dispose() { fermeur?.Stop(); fermeur = null; }
+        public void Dispose() { fermeur?.Stop(); fermeur = null; Module1.SismiqEnCours = 0; }
 
         // The form is not shown in a test, so Visible reads false everywhere: read the control's own flag.
         static bool Vu(Control c) => (bool)typeof(Control).GetField("is_visible", BindingFlags.Instance | BindingFlags.NonPublic).GetValue(c);
+
+        // A user's click: the control is shown and enabled with all its containers, then acts.
+        static void Clic(Form1 f, string nom)
+        {
+            var c = (Control)Prive.Lire(f, nom);
+            for (var d = c; !(d is Form); d = d.Parent) Assert.True(Vu(d) && d.Enabled, nom + " : " + d.Name);
+            if (c is RadioButton r) r.Checked = true; else Prive.Appel(f, nom + "_Click", f, EventArgs.Empty);
+        }
+
+        // Each control shown lies inside its container, clear of the others, with its text whole.
+        static void Range(Control p)
+        {
+            var vus = p.Controls.Cast<Control>().Where(Vu).ToList();
+            foreach (var c in vus)
+            {
+                Assert.True(p.ClientRectangle.Contains(c.Bounds), c.Name + " hors de " + p.Name);
+                Assert.Equal("", string.Join(" ", vus.Where(d => d != c && d.Bounds.IntersectsWith(c.Bounds)).Select(d => c.Name + "/" + d.Name)));
+                Assert.True(TextRenderer.MeasureText(c.Text, c.Font).Width <= c.Width, c.Name + " : " + c.Text);
+                if (c is GroupBox) Range(c);
+            }
+        }
 
         [Fact]
         public void ChaqueMenuTraiteEstSousUnMenuVisible()
@@ -181,6 +202,69 @@ namespace DravaVia.Tests
                     Assert.True(p.ClientRectangle.Contains(c.Bounds), c.Name + " hors de " + panneau);
                     Assert.Equal("", string.Join(" ", vus.Where(d => d != c && d.Bounds.IntersectsWith(c.Bounds)).Select(d => c.Name + "/" + d.Name)));
                 }
+            }
+        }
+
+        [Theory]
+        [InlineData(0, 1, null)] [InlineData(0, 3, "Button433")] [InlineData(1, 3, "Button433")]
+        public void LaFicheSismiqueSImprimeSeFermeEtPasseALaSuite(int isical, int zone, string sol)
+        {
+            using (var f = Fenetre())
+            {
+                Module1.SismiqEnCours = isical;
+                Prive.Appel(f, "Button424_Click", f, EventArgs.Empty);
+                // The zone picked on the map, a building of category II, the soil.
+                Module1.RegSis = zone; Module1.RegSisDo = zone == 1 ? "très faible" : "modérée"; Module1.ChargesFait = 2;
+                Prive.Appel(f, "Form1_activate", f, EventArgs.Empty);
+                Clic(f, "Button426");
+                if (sol != null) Clic(f, sol);
+                if (isical == 1)
+                {
+                    // ISICAL: the ductility class and its q confirmed unlock Suite.
+                    Clic(f, "RadioButton156");
+                    Prive.Appel(f, "NumericUpDown116_KeyPress", f, new KeyPressEventArgs('\r'));
+                }
+                var p = (Panel)Prive.Lire(f, "Panel57");
+                Range(p);
+                if (isical == 0) { Clic(f, "Button440"); Clic(f, "Button439"); }
+                Clic(f, "Button429");
+                Assert.False(Vu(p));
+            }
+        }
+
+        [Fact]
+        public void LesPlansCalepinesSeVoientEtSeQuittentDeLeurPanneau()
+        {
+            using (var f = Fenetre())
+            {
+                Prive.Ecrire(f, "Ncalepi", 1);
+                Prive.Appel(f, "Button197_Click", f, EventArgs.Empty);
+                ((CheckBox)Prive.Lire(f, "CheckBox8")).Checked = true;
+                Clic(f, "Button207");
+                Assert.Equal(1, ((double[])Prive.Lire(f, "TypCalepi"))[1]);
+                Clic(f, "Button204");
+                Assert.False(Vu((Control)Prive.Lire(f, "Panel28")));
+            }
+        }
+
+        [Theory]
+        [InlineData("RadioButton136", null, 2)] [InlineData("RadioButton137", "RadioButton135", 6)]
+        public void LeVentEurocodeSuitLeBatimentChoisiAvantLaToiture(string batiment, string pignon, int cas)
+        {
+            using (var f = Fenetre())
+            {
+                // Closed and without gable until the user says otherwise.
+                Assert.True(((RadioButton)Prive.Lire(f, "RadioButton137")).Checked && ((RadioButton)Prive.Lire(f, "RadioButton134")).Checked);
+                Prive.Appel(f, "Button489_Click", f, EventArgs.Empty);
+                Prive.Appel(f, "Button340_Click", f, EventArgs.Empty);
+                Clic(f, batiment);
+                var toiture = (ComboBox)Prive.Lire(f, "ComboBox3");
+                toiture.Text = "1 versant";
+                Prive.Appel(f, "ComboBox3_KeyPress", toiture, new KeyPressEventArgs('\r'));
+                if (pignon != null) Clic(f, pignon);
+                Clic(f, "Button443");
+                var cs = (double[,])Prive.Lire(f, "Cs");
+                Assert.Equal(cas, Enumerable.Range(1, 12).Count(k => cs[3, k] != 0));
             }
         }
     }

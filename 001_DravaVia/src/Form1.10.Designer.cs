@@ -2508,6 +2508,8 @@ namespace DravaVia
 			this.Panel47.Controls.Add(this.GroupBox116);
 			this.Panel47.Controls.Add(this.GroupBox117);
 			this.Panel47.Controls.Add(this.GroupBox118);
+			this.Panel47.Controls.Add(this.GroupBox22);
+			this.Panel47.Controls.Add(this.GroupBox123);
 			this.Panel47.BorderStyle = BorderStyle.FixedSingle;
 			this.Panel47.Location = new Point(104, 64);
 			this.Panel47.Name = "Panel47";
@@ -2948,41 +2950,41 @@ namespace DravaVia
 			//
 			//Button429
 			//
-			this.Button429.Location = new Point(8, 20);
+			this.Button429.Location = new Point(414, 252);
 			this.Button429.Name = "Button429";
-			this.Button429.Size = new Size(135, 23);
+			this.Button429.Size = new Size(72, 23);
 			this.Button429.TabIndex = 0;
 			this.Button429.Text = "Imprimer hypothèses";
 			//
 			//Label277
 			//
-			this.Label277.Location = new Point(147, 20);
+			this.Label277.Location = new Point(8, 16);
 			this.Label277.Name = "Label277";
-			this.Label277.Size = new Size(98, 16);
+			this.Label277.Size = new Size(144, 16);
 			this.Label277.TabIndex = 1;
 			this.Label277.Text = "Se(0)=Ag*S --->";
 			//
 			//Label278
 			//
-			this.Label278.Location = new Point(8, 47);
+			this.Label278.Location = new Point(156, 16);
 			this.Label278.Name = "Label278";
-			this.Label278.Size = new Size(186, 16);
+			this.Label278.Size = new Size(224, 16);
 			this.Label278.TabIndex = 2;
 			this.Label278.Text = "Se(Tb à Tc)=Ag*S*Eta*2.5 --->";
 			//
 			//Label279
 			//
-			this.Label279.Location = new Point(8, 67);
+			this.Label279.Location = new Point(8, 34);
 			this.Label279.Name = "Label279";
-			this.Label279.Size = new Size(199, 16);
+			this.Label279.Size = new Size(224, 16);
 			this.Label279.TabIndex = 3;
 			this.Label279.Text = "Se(Td)=Ag*S*Eta*2.5*(Tc/T) --->";
 			//
 			//Label280
 			//
-			this.Label280.Location = new Point(8, 87);
+			this.Label280.Location = new Point(8, 52);
 			this.Label280.Name = "Label280";
-			this.Label280.Size = new Size(230, 16);
+			this.Label280.Size = new Size(334, 16);
 			this.Label280.TabIndex = 4;
 			this.Label280.Text = "Avg < 2.5 m/s² : le spectre vertical";
 			//
@@ -2998,16 +3000,16 @@ namespace DravaVia
 			//
 			//Label325
 			//
-			this.Label325.Location = new Point(8, 20);
+			this.Label325.Location = new Point(8, 34);
 			this.Label325.Name = "Label325";
-			this.Label325.Size = new Size(160, 16);
+			this.Label325.Size = new Size(400, 16);
 			this.Label325.TabIndex = 0;
 			//
 			//Label326
 			//
-			this.Label326.Location = new Point(8, 107);
+			this.Label326.Location = new Point(8, 52);
 			this.Label326.Name = "Label326";
-			this.Label326.Size = new Size(160, 16);
+			this.Label326.Size = new Size(462, 16);
 			this.Label326.TabIndex = 5;
 			//
 			//Panel60
@@ -4187,11 +4189,11 @@ namespace DravaVia
 			//
 			this.GroupBox123.Controls.Add(this.RadioButton134);
 			this.GroupBox123.Controls.Add(this.RadioButton135);
-			this.GroupBox123.Controls.Add(this.Button469);
-			this.GroupBox123.Controls.Add(this.Label284);
-			this.GroupBox123.Location = new Point(8, 8);
+			this.Panel59.Controls.Add(this.Button469);
+			this.Panel59.Controls.Add(this.Label284);
+			this.GroupBox123.Location = new Point(488, 425);
 			this.GroupBox123.Name = "GroupBox123";
-			this.GroupBox123.Size = new Size(324, 95);
+			this.GroupBox123.Size = new Size(200, 51);
 			this.GroupBox123.TabIndex = 0;
 			this.GroupBox123.Text = "Pignon";
 			//
@@ -4199,37 +4201,39 @@ namespace DravaVia
 			//
 			this.RadioButton134.Location = new Point(8, 20);
 			this.RadioButton134.Name = "RadioButton134";
-			this.RadioButton134.Size = new Size(114, 20);
+			this.RadioButton134.Size = new Size(92, 20);
 			this.RadioButton134.TabIndex = 0;
 			this.RadioButton134.Text = "Sans pignon";
+			this.RadioButton134.Checked = true;
 			//
 			//RadioButton135
 			//
-			this.RadioButton135.Location = new Point(126, 20);
+			this.RadioButton135.Location = new Point(102, 20);
 			this.RadioButton135.Name = "RadioButton135";
-			this.RadioButton135.Size = new Size(114, 20);
+			this.RadioButton135.Size = new Size(92, 20);
 			this.RadioButton135.TabIndex = 1;
 			this.RadioButton135.Text = "Avec pignon";
 			//
 			//RadioButton136
 			//
-			this.RadioButton136.Location = new Point(6, 15);
+			this.RadioButton136.Location = new Point(8, 20);
 			this.RadioButton136.Name = "RadioButton136";
-			this.RadioButton136.Size = new Size(110, 20);
+			this.RadioButton136.Size = new Size(62, 20);
 			this.RadioButton136.TabIndex = 0;
 			this.RadioButton136.Text = "Ouvert";
 			//
 			//RadioButton137
 			//
-			this.RadioButton137.Location = new Point(120, 15);
+			this.RadioButton137.Location = new Point(72, 20);
 			this.RadioButton137.Name = "RadioButton137";
-			this.RadioButton137.Size = new Size(100, 20);
+			this.RadioButton137.Size = new Size(58, 20);
 			this.RadioButton137.TabIndex = 1;
 			this.RadioButton137.Text = "Fermé";
+			this.RadioButton137.Checked = true;
 			//
 			//Button469
 			//
-			this.Button469.Location = new Point(244, 44);
+			this.Button469.Location = new Point(252, 52);
 			this.Button469.Name = "Button469";
 			this.Button469.Size = new Size(72, 23);
 			this.Button469.TabIndex = 4;
@@ -4237,7 +4241,7 @@ namespace DravaVia
 			//
 			//Label284
 			//
-			this.Label284.Location = new Point(8, 71);
+			this.Label284.Location = new Point(16, 79);
 			this.Label284.Name = "Label284";
 			this.Label284.Size = new Size(104, 16);
 			this.Label284.TabIndex = 5;
@@ -4247,16 +4251,14 @@ namespace DravaVia
 			//
 			this.GroupBox22.Controls.Add(this.RadioButton136);
 			this.GroupBox22.Controls.Add(this.RadioButton137);
-			this.GroupBox22.Location = new Point(336, 35);
+			this.GroupBox22.Location = new Point(348, 425);
 			this.GroupBox22.Name = "GroupBox22";
-			this.GroupBox22.Size = new Size(232, 40);
+			this.GroupBox22.Size = new Size(136, 51);
 			this.GroupBox22.TabIndex = 2;
 			this.GroupBox22.Text = "Bâtiment";
 			//
 			//Panel59
 			//
-			this.Panel59.Controls.Add(this.GroupBox123);
-			this.Panel59.Controls.Add(this.GroupBox22);
 			this.Panel59.Controls.Add(this.Button470);
 			this.Panel59.Controls.Add(this.Button474);
 			this.Panel59.Controls.Add(this.Label299);
@@ -10741,9 +10743,9 @@ namespace DravaVia
 			this.GroupBox135.Controls.Add(this.GroupBox137);
 			this.Panel29.Controls.Add(this.GroupBox138);
 			this.Panel29.Controls.Add(this.Label69);
-			this.Panel29.Controls.Add(this.Button204);
+			this.Panel28.Controls.Add(this.Button204);
 			this.Panel29.Controls.Add(this.Button205);
-			this.Panel29.Controls.Add(this.Button207);
+			this.Panel28.Controls.Add(this.Button207);
 			this.Panel29.Controls.Add(this.Button208);
 			this.GroupBox134.Controls.Add(this.Button209);
 			this.GroupBox134.Controls.Add(this.Button210);
@@ -10779,7 +10781,7 @@ namespace DravaVia
 			//
 			//Button204
 			//
-			this.Button204.Location = new Point(281, 361);
+			this.Button204.Location = new Point(605, 275);
 			this.Button204.Name = "Button204";
 			this.Button204.Size = new Size(79, 23);
 			this.Button204.TabIndex = 9;
@@ -10803,7 +10805,7 @@ namespace DravaVia
 			//
 			//Button207
 			//
-			this.Button207.Location = new Point(440, 361);
+			this.Button207.Location = new Point(340, 248);
 			this.Button207.Name = "Button207";
 			this.Button207.Size = new Size(72, 23);
 			this.Button207.TabIndex = 11;
@@ -11285,6 +11287,18 @@ namespace DravaVia
 			this.Panel57.Controls.Add(this.GroupBox114);
 			this.Panel57.Controls.Add(this.GroupBox128);
 			this.Panel57.Controls.Add(this.GroupBox129);
+			this.Panel57.Controls.Add(this.Label268);
+			this.Panel57.Controls.Add(this.Label270);
+			this.Panel57.Controls.Add(this.Label271);
+			this.Panel57.Controls.Add(this.Label272);
+			this.Panel57.Controls.Add(this.Button438);
+			this.Panel57.Controls.Add(this.Button440);
+			this.Panel57.Controls.Add(this.Button439);
+			this.Panel57.Controls.Add(this.Button441);
+			this.Panel57.Controls.Add(this.Button429);
+			this.Panel57.Controls.Add(this.Label274);
+			this.Panel57.Controls.Add(this.Label275);
+			this.Panel57.Controls.Add(this.Label276);
 			this.Panel57.BorderStyle = BorderStyle.FixedSingle;
 			this.Panel57.Location = new Point(104, 64);
 			this.Panel57.Name = "Panel57";
@@ -11349,9 +11363,9 @@ namespace DravaVia
 			//
 			//Label268
 			//
-			this.Label268.Location = new Point(172, 107);
+			this.Label268.Location = new Point(8, 196);
 			this.Label268.Name = "Label268";
-			this.Label268.Size = new Size(160, 16);
+			this.Label268.Size = new Size(24, 16);
 			this.Label268.TabIndex = 6;
 			//
 			//Button425
@@ -11411,25 +11425,25 @@ namespace DravaVia
 			//
 			//Label270
 			//
-			this.Label270.Location = new Point(8, 127);
+			this.Label270.Location = new Point(36, 196);
 			this.Label270.Name = "Label270";
-			this.Label270.Size = new Size(111, 16);
+			this.Label270.Size = new Size(112, 16);
 			this.Label270.TabIndex = 7;
 			this.Label270.Text = "Ag= Agr * Gamma_i";
 			//
 			//Label271
 			//
-			this.Label271.Location = new Point(123, 127);
+			this.Label271.Location = new Point(8, 214);
 			this.Label271.Name = "Label271";
-			this.Label271.Size = new Size(29, 16);
+			this.Label271.Size = new Size(478, 16);
 			this.Label271.TabIndex = 8;
 			this.Label271.Text = "Zone";
 			//
 			//Label272
 			//
-			this.Label272.Location = new Point(156, 127);
+			this.Label272.Location = new Point(152, 196);
 			this.Label272.Name = "Label272";
-			this.Label272.Size = new Size(160, 16);
+			this.Label272.Size = new Size(124, 16);
 			this.Label272.TabIndex = 9;
 			//
 			//Label273
@@ -11495,68 +11509,59 @@ namespace DravaVia
 			//
 			//Label274
 			//
-			this.Label274.Location = new Point(172, 20);
+			this.Label274.Location = new Point(8, 232);
 			this.Label274.Name = "Label274";
-			this.Label274.Size = new Size(160, 16);
+			this.Label274.Size = new Size(20, 16);
 			this.Label274.TabIndex = 1;
 			//
 			//Button438
 			//
-			this.Button438.Location = new Point(8, 147);
+			this.Button438.Location = new Point(8, 252);
 			this.Button438.Name = "Button438";
-			this.Button438.Size = new Size(110, 23);
+			this.Button438.Size = new Size(80, 23);
 			this.Button438.TabIndex = 10;
 			this.Button438.Text = "Aide sols";
 			//
 			//Label275
 			//
-			this.Label275.Location = new Point(336, 20);
+			this.Label275.Location = new Point(32, 232);
 			this.Label275.Name = "Label275";
-			this.Label275.Size = new Size(41, 16);
+			this.Label275.Size = new Size(200, 16);
 			this.Label275.TabIndex = 2;
 			this.Label275.Text = "H : S=";
 			//
 			//Label276
 			//
-			this.Label276.Location = new Point(381, 20);
+			this.Label276.Location = new Point(236, 232);
 			this.Label276.Name = "Label276";
-			this.Label276.Size = new Size(54, 16);
+			this.Label276.Size = new Size(250, 16);
 			this.Label276.TabIndex = 3;
 			this.Label276.Text = "V : Avg=";
 			//
 			//Button439
 			//
-			this.Button439.Location = new Point(268, 147);
+			this.Button439.Location = new Point(168, 252);
 			this.Button439.Name = "Button439";
-			this.Button439.Size = new Size(64, 23);
+			this.Button439.Size = new Size(72, 23);
 			this.Button439.TabIndex = 4;
 			this.Button439.Text = "Imprimer";
 			//
 			//GroupBox114
 			//
-			this.GroupBox114.Controls.Add(this.Button429);
 			this.GroupBox114.Controls.Add(this.Label277);
 			this.GroupBox114.Controls.Add(this.Label278);
 			this.GroupBox114.Controls.Add(this.Label279);
 			this.GroupBox114.Controls.Add(this.Label280);
-			this.GroupBox114.Controls.Add(this.Label326);
-			this.GroupBox114.Controls.Add(this.Label268);
-			this.GroupBox114.Controls.Add(this.Label270);
-			this.GroupBox114.Controls.Add(this.Label271);
-			this.GroupBox114.Controls.Add(this.Label272);
-			this.GroupBox114.Controls.Add(this.Button438);
-			this.GroupBox114.Controls.Add(this.Button440);
-			this.GroupBox114.Controls.Add(this.Button441);
-			this.GroupBox114.Location = new Point(8, 196);
+			this.GroupBox114.Location = new Point(8, 288);
 			this.GroupBox114.Name = "GroupBox114";
-			this.GroupBox114.Size = new Size(340, 178);
+			this.GroupBox114.Size = new Size(478, 72);
 			this.GroupBox114.TabIndex = 9;
 			this.GroupBox114.Text = "Spectre";
 			this.GroupBox114.Visible = false;
 			//
 			//Button440
 			//
-			this.Button440.Location = new Point(122, 147);
+			this.Button440.Location = new Point(92, 252);
 			this.Button440.Name = "Button440";
 			this.Button440.Size = new Size(72, 23);
 			this.Button440.TabIndex = 11;
@@ -11564,9 +11569,9 @@ namespace DravaVia
 			//
 			//Button441
 			//
-			this.Button441.Location = new Point(198, 147);
+			this.Button441.Location = new Point(244, 252);
 			this.Button441.Name = "Button441";
-			this.Button441.Size = new Size(66, 23);
+			this.Button441.Size = new Size(72, 23);
 			this.Button441.TabIndex = 12;
 			this.Button441.Text = "Aide logo";
 			//
@@ -14067,14 +14072,11 @@ namespace DravaVia
 			//GroupBox128
 			//
 			this.GroupBox128.Controls.Add(this.Label325);
-			this.GroupBox128.Controls.Add(this.Label274);
-			this.GroupBox128.Controls.Add(this.Label275);
-			this.GroupBox128.Controls.Add(this.Label276);
-			this.GroupBox114.Controls.Add(this.Button439);
 			this.GroupBox128.Controls.Add(this.Label323);
+			this.GroupBox128.Controls.Add(this.Label326);
 			this.GroupBox128.Location = new Point(8, 288);
 			this.GroupBox128.Name = "GroupBox128";
-			this.GroupBox128.Size = new Size(443, 71);
+			this.GroupBox128.Size = new Size(478, 72);
 			this.GroupBox128.TabIndex = 10;
 			this.GroupBox128.Text = "Spectre";
 			this.GroupBox128.Visible = false;
@@ -14088,54 +14090,54 @@ namespace DravaVia
 			this.GroupBox129.Controls.Add(this.Label327);
 			this.GroupBox129.Controls.Add(this.Button468);
 			this.GroupBox129.Controls.Add(this.Label321);
-			this.GroupBox129.Location = new Point(8, 380);
+			this.GroupBox129.Location = new Point(8, 362);
 			this.GroupBox129.Name = "GroupBox129";
-			this.GroupBox129.Size = new Size(339, 99);
+			this.GroupBox129.Size = new Size(478, 66);
 			this.GroupBox129.TabIndex = 11;
 			this.GroupBox129.Text = "Ductilité";
 			//
 			//RadioButton157
 			//
-			this.RadioButton157.Location = new Point(8, 20);
+			this.RadioButton157.Location = new Point(8, 16);
 			this.RadioButton157.Name = "RadioButton157";
-			this.RadioButton157.Size = new Size(139, 20);
+			this.RadioButton157.Size = new Size(56, 20);
 			this.RadioButton157.TabIndex = 0;
 			this.RadioButton157.Text = "DCH";
 			//
 			//RadioButton156
 			//
-			this.RadioButton156.Location = new Point(151, 20);
+			this.RadioButton156.Location = new Point(68, 16);
 			this.RadioButton156.Name = "RadioButton156";
-			this.RadioButton156.Size = new Size(139, 20);
+			this.RadioButton156.Size = new Size(56, 20);
 			this.RadioButton156.TabIndex = 1;
 			this.RadioButton156.Text = "DCM";
 			//
 			//RadioButton155
 			//
-			this.RadioButton155.Location = new Point(8, 44);
+			this.RadioButton155.Location = new Point(128, 16);
 			this.RadioButton155.Name = "RadioButton155";
-			this.RadioButton155.Size = new Size(139, 20);
+			this.RadioButton155.Size = new Size(56, 20);
 			this.RadioButton155.TabIndex = 2;
 			this.RadioButton155.Text = "DCL";
 			//
 			//Label323
 			//
-			this.Label323.Location = new Point(84, 40);
+			this.Label323.Location = new Point(8, 16);
 			this.Label323.Name = "Label323";
-			this.Label323.Size = new Size(160, 16);
+			this.Label323.Size = new Size(290, 16);
 			this.Label323.TabIndex = 5;
 			//
 			//Label324
 			//
-			this.Label324.Location = new Point(151, 44);
+			this.Label324.Location = new Point(188, 18);
 			this.Label324.Name = "Label324";
-			this.Label324.Size = new Size(180, 16);
+			this.Label324.Size = new Size(160, 16);
 			this.Label324.TabIndex = 3;
 			this.Label324.Text = "---> Coeff. comportement q =";
 			//
 			//Label327
 			//
-			this.Label327.Location = new Point(8, 68);
+			this.Label327.Location = new Point(352, 18);
 			this.Label327.Name = "Label327";
 			this.Label327.Size = new Size(54, 16);
 			this.Label327.TabIndex = 4;
@@ -14159,15 +14161,15 @@ namespace DravaVia
 			//
 			//Button468
 			//
-			this.Button468.Location = new Point(66, 68);
+			this.Button468.Location = new Point(8, 38);
 			this.Button468.Name = "Button468";
-			this.Button468.Size = new Size(192, 23);
+			this.Button468.Size = new Size(184, 23);
 			this.Button468.TabIndex = 5;
 			this.Button468.Text = "POINT pour créer un NOEUD de";
 			//
 			//Label321
 			//
-			this.Label321.Location = new Point(262, 68);
+			this.Label321.Location = new Point(410, 18);
 			this.Label321.Name = "Label321";
 			this.Label321.Size = new Size(54, 16);
 			this.Label321.TabIndex = 6;
