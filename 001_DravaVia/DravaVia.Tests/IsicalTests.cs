@@ -318,5 +318,16 @@ namespace DravaVia.Tests
             Vide(f);
             Assert.Equal(3500, T(f, "NN2d")[n, 2]);
         }
+
+        [Fact]
+        public void LesLignesDuRapportSeRelisentUneParLigne()
+        {
+            // Rapports puts the report's lines 41 to 60 in the editor, one a line; Aperçu takes them back as they were.
+            var f = ClicTests.Fenetre();
+            Module1.Hypodo[41] = "Affaire 12"; Module1.Hypodo[42] = "Hangar";
+            Bouton(f, "Button406");
+            Bouton(f, "Button404");
+            Assert.Equal(new[] { "Affaire 12", "Hangar", "" }, Module1.Hypodo.Skip(41).Take(3));
+        }
     }
 }

@@ -41,7 +41,7 @@ namespace DravaVia
 			this.Button316 = new Button();
 			this.Button317 = new Button();
 			this.Button319 = new Button();
-			this.RichTextBox3 = new RichTextBox();
+			this.RichTextBox3 = new EditeurTexte();
 			this.GroupBox96 = new GroupBox();
 			this.Label168 = new Label();
 			this.NumericUpDown95 = new NumericUpDown();
@@ -100,7 +100,7 @@ namespace DravaVia
 			this.Label239 = new Label();
 			this.Button339 = new Button();
 			this.Label240 = new Label();
-			this.RichTextBox4 = new RichTextBox();
+			this.RichTextBox4 = new EditeurTexte();
 			this.Button340 = new Button();
 			this.GroupBox101 = new GroupBox();
 			this.RadioButton121 = new RadioButton();
@@ -220,7 +220,7 @@ namespace DravaVia
 			this.Label262 = new Label();
 			this.Button405 = new Button();
 			this.Button406 = new Button();
-			this.RichTextBox5 = new RichTextBox();
+			this.RichTextBox5 = new EditeurTexte();
 			this.Label263 = new Label();
 			this.Button407 = new Button();
 			this.GroupBox108 = new GroupBox();
