@@ -318,5 +318,32 @@ namespace DravaVia.Tests
             Vide(f);
             Assert.Equal(3500, T(f, "NN2d")[n, 2]);
         }
+
+        [Fact]
+        public void LeVentEurocodeRejoueLaZoneDeToitureChoisieEnDepression()
+        {
+            var f = Profils();
+            // Closed, 3 m high, 4 m wide, flat roof; bays 5 m, qp 56 kg/m2.
+            foreach (var (k, v) in new[] { (29, "5"), (30, "1"), (0x26, "56"), (0x3d, "3"), (0x3e, "4"), (0x3f, "20"), (0x43, "1"), (0x48, "0"), (0x4a, "0") })
+                Module1.Hypodo[k] = v;
+            var cc = (string[])Prive.Lire(f, "Ccdo");
+            cc[1] = "VG.depr"; cc[2] = "VG.surp"; cc[3] = "VD.depr"; cc[4] = "VD.surp";
+            RoutinesTests.Fixe(f, "TypCal AutoCharges AutoVent C1i Ncc TypVersantV", 2, 1, 1, 4, 1, 2.0);
+            for (int w = 0; w < 2; w++)
+            {
+                // Depression case: past the walls, the beam clicked before a roof zone, then in zone H.
+                Bouton(f, "Button339");
+                Vide(f); Vide(f);
+                ClicMarque(f, 991, 2);
+                Bouton(f, "Button449");
+                ClicMarque(f, 991, 2);
+                for (int k = 0; k < 5; k++) Vide(f);
+                // The pressure case, replayed from it.
+                Bouton(f, "Button339");
+            }
+            // Case and Cpe of each load: the beam's only, Ce 0.7 (H -0.7) in each case.
+            var ch = (double[])Prive.Lire(f, "CH1");
+            Assert.Equal(new[] { 1.0, 0.7, 2, 0.7, 3, 0.7, 4, 0.7 }, Enumerable.Range(0, (int)Prive.Lire(f, "C4i")).SelectMany(k => new[] { ch[k * 6 + 1], ch[k * 6 + 5] }));
+        }
     }
 }

@@ -462,6 +462,9 @@ namespace DravaVia
                             Rx2 = Math.Round(NN2d[checked((int)Math.Round(BB1[(int)Math.Round(Qisi), 2])), 1], 3);
                             Ry2 = Math.Round(NN2d[checked((int)Math.Round(BB1[(int)Math.Round(Qisi), 2])), 2], 3);
                             TypCC = checked((int)Math.Round(Vgd[Ivg, 2]));
+                            // A roof bar keeps the zone chosen for it in the depression case
+                            // (its Ce = -Cpe10FGHIJ, kept in Vgd).
+                            Cpe10FGHIJ = -Vgd[Ivg, 4];
                             VGsurp();
                             QC4 = checked(QC4 + 1);
                             // CH1 holds six values per load record: case number, type, bar, load,
@@ -520,6 +523,9 @@ namespace DravaVia
                             Rx2 = Math.Round(NN2d[checked((int)Math.Round(BB1[(int)Math.Round(Qisi), 2])), 1], 3);
                             Ry2 = Math.Round(NN2d[checked((int)Math.Round(BB1[(int)Math.Round(Qisi), 2])), 2], 3);
                             TypCC = checked((int)Math.Round(Vgd[Ivg, 2]));
+                            // A roof bar keeps the zone chosen for it in the depression case
+                            // (its Ce = -Cpe10FGHIJ, kept in Vgd).
+                            Cpe10FGHIJ = -Vgd[Ivg, 4];
                             VDsurp();
                             QC4 = checked(QC4 + 1);
                             CH1[checked(C4i * 6 + 1)] = Ncc;
