@@ -165,6 +165,9 @@ namespace DravaVia.Tests
         [InlineData("Button13_Click", "Panel3", "Button76_Click", "Panel7")] [InlineData("Button13_Click", "Panel3", "Button158_Click", "Panel22")]
         [InlineData("Button13_Click", "Panel3", "MenuItem15_Click", "Panel30")] [InlineData("Button76_Click", "Panel7", "MenuItem15_Click", "Panel30")]
         [InlineData("Button161_Click", "Panel25", "Button198_Click", "Panel29")]
+        [InlineData("Button164_Click", "Panel14", "Button158_Click", "Panel22")] [InlineData("Button159_Click", "Panel24", "Button158_Click", "Panel22")]
+        [InlineData("Button38_Click", "Panel2", "MenuItem4_Click", "Panel3")] [InlineData("Button417_Click", "Panel56", "Button277_Click", "Panel37")]
+        [InlineData("Button323_Click", "Panel45", "Button298_Click", "Panel43")] [InlineData("Button406_Click", "Panel55", "Button298_Click", "Panel43")]
         public void LePanneauOuvertEnDernierEstDevantCeluiLaisseOuvert(string avant, string laisse, string lanceur, string panneau)
         {
             using (var f = Fenetre())

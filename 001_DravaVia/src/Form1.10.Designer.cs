@@ -4439,6 +4439,7 @@ namespace DravaVia
 			this.Panel1.Dock = DockStyle.Fill;
 			this.Panel1.Controls.Add(this.RichTextBox2);
 			this.Panel1.Controls.Add(this.Panel44);
+			this.Panel1.Controls.Add(this.Panel43);
 			this.Panel1.Controls.Add(this.Panel45);
 			this.Panel1.Controls.Add(this.Panel46);
 			this.Panel1.Controls.Add(this.Panel47);
@@ -4446,11 +4447,11 @@ namespace DravaVia
 			this.Panel1.Controls.Add(this.Panel49);
 			this.Panel1.Controls.Add(this.Panel50);
 			this.Panel1.Controls.Add(this.Panel60);
+			this.Panel1.Controls.Add(this.Panel22);
 			this.Panel1.Controls.Add(this.Panel24);
 			this.Panel1.Controls.Add(this.Panel35);
 			this.Panel1.Controls.Add(this.Panel54);
 			this.Panel1.Controls.Add(this.Panel55);
-			this.Panel1.Controls.Add(this.Panel56);
 			this.Panel1.Controls.Add(this.Panel59);
 			this.Panel1.Controls.Add(this.Panel19);
 			this.Panel1.Controls.Add(this.Panel34);
@@ -4458,12 +4459,12 @@ namespace DravaVia
 			this.Panel1.Controls.Add(this.Panel21);
 			this.Panel1.Controls.Add(this.Panel14);
 			this.Panel1.Controls.Add(this.Panel37);
-			this.Panel1.Controls.Add(this.Panel2);
+			this.Panel1.Controls.Add(this.Panel56);
 			this.Panel1.Controls.Add(this.Panel38);
 			this.Panel1.Controls.Add(this.Panel30);
 			this.Panel1.Controls.Add(this.Panel7);
-			this.Panel1.Controls.Add(this.Panel22);
 			this.Panel1.Controls.Add(this.Panel3);
+			this.Panel1.Controls.Add(this.Panel2);
 			this.Panel1.Controls.Add(this.Panel16);
 			this.Panel1.Controls.Add(this.Panel10);
 			this.Panel1.Controls.Add(this.Panel39);
@@ -4471,7 +4472,6 @@ namespace DravaVia
 			this.Panel1.Controls.Add(this.Panel12);
 			this.Panel1.Controls.Add(this.Panel13);
 			this.Panel1.Controls.Add(this.Panel15);
-			this.Panel1.Controls.Add(this.Panel43);
 			this.Panel1.Controls.Add(this.Panel17);
 			this.Panel1.Controls.Add(this.Panel18);
 			this.Panel1.Controls.Add(this.Panel42);
@@ -9733,15 +9733,15 @@ namespace DravaVia
 			//
 			this.Label62.Location = new Point(91, 8);
 			this.Label62.Name = "Label62";
-			this.Label62.Size = new Size(29, 16);
+			this.Label62.Size = new Size(169, 16);
 			this.Label62.TabIndex = 1;
 			this.Label62.Text = "Plan";
 			//
 			//Label67
 			//
-			this.Label67.Location = new Point(124, 8);
+			this.Label67.Location = new Point(91, 36);
 			this.Label67.Name = "Label67";
-			this.Label67.Size = new Size(136, 16);
+			this.Label67.Size = new Size(169, 16);
 			this.Label67.TabIndex = 2;
 			this.Label67.Text = "Tôles + accessoires =";
 			//
@@ -10947,9 +10947,9 @@ namespace DravaVia
 			//
 			//Label71
 			//
-			this.Label71.Location = new Point(271, 416);
+			this.Label71.Location = new Point(271, 392);
 			this.Label71.Name = "Label71";
-			this.Label71.Size = new Size(160, 16);
+			this.Label71.Size = new Size(400, 16);
 			this.Label71.TabIndex = 16;
 			//
 			//Label72
