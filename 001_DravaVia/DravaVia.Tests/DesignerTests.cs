@@ -189,6 +189,9 @@ namespace DravaVia.Tests
         [InlineData("Button164_Click", "Panel14", "Button158_Click", "Panel22")] [InlineData("Button159_Click", "Panel24", "Button158_Click", "Panel22")]
         [InlineData("Button38_Click", "Panel2", "MenuItem4_Click", "Panel3")] [InlineData("Button417_Click", "Panel56", "Button277_Click", "Panel37")]
         [InlineData("Button323_Click", "Panel45", "Button298_Click", "Panel43")] [InlineData("Button406_Click", "Panel55", "Button298_Click", "Panel43")]
+        [InlineData("Button158_Click", "Panel22", "Button198_Click", "Panel29")] [InlineData("Button164_Click", "Panel14", "Button198_Click", "Panel29")]
+        [InlineData("Button159_Click", "Panel24", "Button198_Click", "Panel29")]
+        [InlineData("Button323_Click", "Panel45", "Button320_Click", "Panel37")] [InlineData("Button406_Click", "Panel55", "Button320_Click", "Panel37")]
         public void LePanneauOuvertEnDernierEstDevantCeluiLaisseOuvert(string avant, string laisse, string lanceur, string panneau)
         {
             using (var f = Fenetre())

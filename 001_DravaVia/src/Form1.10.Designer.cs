@@ -4442,6 +4442,7 @@ namespace DravaVia
 			this.Panel1.Controls.Add(this.RichTextBox2);
 			this.Panel1.Controls.Add(this.Panel44);
 			this.Panel1.Controls.Add(this.Panel43);
+			this.Panel1.Controls.Add(this.Panel37);
 			this.Panel1.Controls.Add(this.Panel45);
 			this.Panel1.Controls.Add(this.Panel46);
 			this.Panel1.Controls.Add(this.Panel47);
@@ -4449,6 +4450,7 @@ namespace DravaVia
 			this.Panel1.Controls.Add(this.Panel49);
 			this.Panel1.Controls.Add(this.Panel50);
 			this.Panel1.Controls.Add(this.Panel60);
+			this.Panel1.Controls.Add(this.Panel29);
 			this.Panel1.Controls.Add(this.Panel22);
 			this.Panel1.Controls.Add(this.Panel24);
 			this.Panel1.Controls.Add(this.Panel35);
@@ -4460,7 +4462,6 @@ namespace DravaVia
 			this.Panel1.Controls.Add(this.Panel20);
 			this.Panel1.Controls.Add(this.Panel21);
 			this.Panel1.Controls.Add(this.Panel14);
-			this.Panel1.Controls.Add(this.Panel37);
 			this.Panel1.Controls.Add(this.Panel56);
 			this.Panel1.Controls.Add(this.Panel38);
 			this.Panel1.Controls.Add(this.Panel30);
@@ -4477,7 +4478,6 @@ namespace DravaVia
 			this.Panel1.Controls.Add(this.Panel17);
 			this.Panel1.Controls.Add(this.Panel18);
 			this.Panel1.Controls.Add(this.Panel42);
-			this.Panel1.Controls.Add(this.Panel29);
 			this.Panel1.Controls.Add(this.Panel25);
 			this.Panel1.Controls.Add(this.Panel28);
 			this.Panel1.Controls.Add(this.Panel27);
@@ -8051,9 +8051,9 @@ namespace DravaVia
 			//
 			//Label60
 			//
-			this.Label60.Location = new Point(84, 8);
+			this.Label60.Location = new Point(8, 36);
 			this.Label60.Name = "Label60";
-			this.Label60.Size = new Size(29, 16);
+			this.Label60.Size = new Size(201, 16);
 			this.Label60.TabIndex = 1;
 			this.Label60.Text = "Plan";
 			//
@@ -11168,15 +11168,15 @@ namespace DravaVia
 			//
 			this.Label83.Location = new Point(8, 8);
 			this.Label83.Name = "Label83";
-			this.Label83.Size = new Size(48, 16);
+			this.Label83.Size = new Size(150, 16);
 			this.Label83.TabIndex = 0;
 			this.Label83.Text = "Plan n°";
 			//
 			//Label84
 			//
-			this.Label84.Location = new Point(60, 8);
+			this.Label84.Location = new Point(8, 36);
 			this.Label84.Name = "Label84";
-			this.Label84.Size = new Size(98, 16);
+			this.Label84.Size = new Size(365, 16);
 			this.Label84.TabIndex = 1;
 			this.Label84.Text = "Plan quelconque";
 			//
