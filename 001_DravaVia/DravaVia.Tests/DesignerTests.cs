@@ -170,13 +170,9 @@ namespace DravaVia.Tests
                 Prive.Ecrire(f, "Ncalepi", 1);
                 Prive.Appel(f, "Button198_Click", f, EventArgs.Empty);
                 Prive.Appel(f, "Button210_Click", f, EventArgs.Empty);
-                var p = (Panel)Prive.Lire(f, "Panel29");
                 foreach (var nom in new[] { "NumericUpDown45", "Button211", "Button212" })
-                    for (var c = (Control)Prive.Lire(f, nom); c != p; c = c.Parent)
-                    {
-                        Assert.True(Vu(c) && c.Enabled && c.Parent.ClientRectangle.Contains(c.Bounds), nom + " " + c.Name);
-                        Assert.Empty(c.Parent.Controls.Cast<Control>().Where(d => d != c && Vu(d) && d.Bounds.IntersectsWith(c.Bounds)).Select(d => d.Name));
-                    }
+                    for (var c = (Control)Prive.Lire(f, nom); !(c is Form); c = c.Parent) Assert.True(Vu(c) && c.Enabled, nom + " : " + c.Name);
+                Range((Control)Prive.Lire(f, "Panel29"));
             }
         }
 
