@@ -82,6 +82,30 @@ namespace DravaVia.Tests
             Assert.Equal((3, "Lequel ? Trois Deux Un"), (Module1.MsBtResu, vu));
         }
 
+        // The grid's level, laid out on Shown and again on Activated (under a window manager): one figure
+        // typed over the offered 0 (the key replaces the selection) and O K clicked is the level taken.
+        [Fact]
+        public void UnChiffreTapeEtOKCliqueEstLaValeurPrise()
+        {
+            var b = My.MyProject.Forms.MyMsgBox;
+            Module1.MsStyle = "11";
+            Module1.MsDeci = 0;
+            Module1.MsInput = 0;
+            Module1.MsBtResu = 0;
+            Module1.MsQuest = "NIVEAU de la grille ?";
+            EventHandler tape = (s, e) =>
+            {
+                if (!b.Visible || Module1.MsBtResu != 0) return;
+                Prive.Appel(b, "OnActivated", EventArgs.Empty);
+                b.NumericUpDown1.Controls.OfType<TextBox>().Single().SelectedText = "7";
+                b.Button8.PerformClick();
+            };
+            Application.Idle += tape;
+            try { b.ShowDialog(); }
+            finally { Application.Idle -= tape; }
+            Assert.Equal((8, 7.0), (Module1.MsBtResu, Module1.MsInput));
+        }
+
         // PLA asks the plate thickness in a 408 x 160 box: its question, value box and buttons lie inside it.
         [Fact]
         public void LaQuestionDeLaPlaqueTientDansLaBoiteDe408()

@@ -107,10 +107,10 @@ namespace DravaVia
 			Button431 = new Button();
 			GroupBox4 = new GroupBox();
 			Label42 = new Label();
-			NumericUpDown11 = new NumericUpDown();
+			NumericUpDown11 = new EditeurNombre();
 			NumericUpDown8 = new NumericUpDown();
 			Label28 = new Label();
-			NumericUpDown9 = new NumericUpDown();
+			NumericUpDown9 = new EditeurNombre();
 			Label30 = new Label();
 			Label29 = new Label();
 			Button1 = new Button();

@@ -40,7 +40,7 @@ namespace DravaVia
 			Button5 = new System.Windows.Forms.Button();
 			Button6 = new System.Windows.Forms.Button();
 			Button7 = new System.Windows.Forms.Button();
-			NumericUpDown1 = new System.Windows.Forms.NumericUpDown();
+			NumericUpDown1 = new EditeurNombre();
 			Button8 = new System.Windows.Forms.Button();
 			Button9 = new System.Windows.Forms.Button();
 			TextBox1 = new System.Windows.Forms.TextBox();
