@@ -140,6 +140,21 @@ namespace DravaVia.Tests
         }
 
         [Fact]
+        public void UnePolyligneFermeeImporteeALEchelle2AChaqueSommetMisALEchelleUneFois()
+        {
+            var f = Modele();
+            File.WriteAllLines(d + "/DXF export/Essai.dxf", new[] { "0", "SECTION", "2", "ENTITIES", "0", "LWPOLYLINE", "90", "3", "70", "1",
+                "10", "0", "20", "0", "10", "1000", "20", "0", "10", "1000", "20", "500", "0", "ENDSEC", "0", "EOF" });
+            Repondre(d + "/DXF export/Essai.dxf");
+            Menu(f, 41);
+            ((NumericUpDown)Prive.Lire(f, "NumericUpDown61")).Value = 2;
+            Prive.Appel(f, "Button235_Click", f, EventArgs.Empty);
+            Assert.Equal(new[] { new[] { 0.0, 0, 0, 2000, 0, 0 }, new[] { 2000.0, 0, 0, 2000, 1000, 0 }, new[] { 2000.0, 1000, 0, 0, 0, 0 } },
+                Enumerable.Range(3, (int)Prive.Lire(f, "epu1") - 2).Select(i => Ligne<double>(f, "epu", i, 6)));
+            ToutRepondu();
+        }
+
+        [Fact]
         public void AnnulerApresNouveauRendLeModele()
         {
             var f = Modele();

@@ -640,10 +640,11 @@ namespace DravaVia
                                         y2 = Conversion.Val(reader.ReadLine());
                                         Q1do = reader.ReadLine();
                                         z2 = Conversion.Val(reader.ReadLine());
+                                        double x2lu = x2, y2lu = y2, z2lu = z2;
                                         ImportLigne();
-                                        x1 = x2;
-                                        y1 = y2;
-                                        z1 = z2;
+                                        x1 = x2lu;
+                                        y1 = y2lu;
+                                        z1 = z2lu;
                                     }
 
                                     break;
@@ -694,10 +695,11 @@ namespace DravaVia
                                 Q1do = reader.ReadLine();
                                 y2 = Conversion.Val(reader.ReadLine());
                                 z2 = 0d;
+                                double x2lu = x2, y2lu = y2, z2lu = z2;
                                 ImportLigne();
-                                x1 = x2;
-                                y1 = y2;
-                                z1 = z2;
+                                x1 = x2lu;
+                                y1 = y2lu;
+                                z1 = z2lu;
                                 q = q + 1d;
                             }
 
@@ -749,7 +751,7 @@ namespace DravaVia
             if (epu1 <= 40000)
             {
                 // Scaling comes before the minimum-length test, so DxfMini is measured in scaled
-                // units.
+                // units. It is done in place, so the polyline loops carry on each vertex as read.
                 if (gDXF != 1d)
                 {
                     x1 = x1 * gDXF;
