@@ -188,11 +188,22 @@ namespace DravaVia.Tests
         [InlineData("Button158_Click", "Panel22", "Button198_Click", "Panel29")] [InlineData("Button164_Click", "Panel14", "Button198_Click", "Panel29")]
         [InlineData("Button159_Click", "Panel24", "Button198_Click", "Panel29")]
         [InlineData("Button323_Click", "Panel45", "Button320_Click", "Panel37")] [InlineData("Button406_Click", "Panel55", "Button320_Click", "Panel37")]
+        [InlineData("MenuItem48_Click", "RichTextBox2", "MenuItem41_Click", "Panel34")] [InlineData("MenuItem48_Click", "RichTextBox2", "Button13_Click", "Panel3")]
+        [InlineData("MenuItem48_Click", "RichTextBox2", "Button161_Click", "Panel25")] [InlineData("Button142_Click", "Panel19", "MenuItem41_Click", "Panel34")]
+        [InlineData("Button13_Click", "Panel3", "Button162_Click", "Panel32")] [InlineData("Button191_Click", "Panel27", "Button162_Click", "Panel32")]
+        [InlineData("Button38_Click", "Panel2", "Button249_Click", "Panel36")] [InlineData("Button161_Click", "Panel25", "Button249_Click", "Panel36")]
+        [InlineData("Button13_Click", "Panel3", "Button249_Click", "Panel36")]
+        [InlineData("Button191_Click", "Panel27", "PictureBox61_Click", "Panel8")] [InlineData("Button191_Click", "Panel27", "Button176_Click", "Panel8")]
+        [InlineData("Button13_Click", "Panel3", "MenuItem13_Click", "Panel12")] [InlineData("Button13_Click", "Panel3", "Button294_Click", "Panel41")]
+        [InlineData("Button323_Click", "Panel45", "Button406_Click", "Panel55")] [InlineData("Button323_Click", "Panel45", "Button198_Click", "Panel29")]
+        [InlineData("Button323_Click", "Panel45", "Button158_Click", "Panel22")] [InlineData("Button143_Click", "Panel20", "Button13_Click", "Panel3")]
+        [InlineData("Button132_Click", "Panel16", "Button138_Click", "Panel17")]
         public void LePanneauOuvertEnDernierEstDevantCeluiLaisseOuvert(string avant, string laisse, string lanceur, string panneau)
         {
             using (var f = Fenetre())
             {
-                Prive.Ecrire(f, "MenuPanel22", 4);   // a calepinage plan is picked: Button161 works it
+                // 4: a calepinage plan is picked (Button161 works it); 1: CALEPINAGE's own menu, where Button162 is Saisir nouveau plan
+                Prive.Ecrire(f, "MenuPanel22", lanceur == "Button162_Click" ? 1 : 4);
                 Prive.Appel(f, avant, f, EventArgs.Empty);
                 Prive.Appel(f, lanceur, f, EventArgs.Empty);
                 var p = (Control)Prive.Lire(f, panneau);
