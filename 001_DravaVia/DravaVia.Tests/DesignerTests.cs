@@ -43,7 +43,7 @@ namespace DravaVia.Tests
         }
 
         // Each control shown lies inside its container, clear of the others, with its text whole.
-        static void Range(Control p)
+        internal static void Range(Control p)
         {
             var vus = p.Controls.Cast<Control>().Where(Vu).ToList();
             foreach (var c in vus)
@@ -166,8 +166,10 @@ namespace DravaVia.Tests
         {
             using (var f = Fenetre())
             {
-                // With a plan laid, Calepinage (packages) of the count panel asks for the plans of package 1.
+                // With a plan laid, Calepinage (packages) of the count panel asks for the plans of package 1;
+                // its sheet of colour 76 is listed to be named (n° 76).
                 Prive.Ecrire(f, "Ncalepi", 1);
+                Prive.Ecrire(f, "TOL1", 1); ((double[,])Prive.Lire(f, "Tol"))[1, 6] = 76;
                 Prive.Appel(f, "Button198_Click", f, EventArgs.Empty);
                 Prive.Appel(f, "Button210_Click", f, EventArgs.Empty);
                 foreach (var nom in new[] { "NumericUpDown45", "Button211", "Button212" })
@@ -249,12 +251,18 @@ namespace DravaVia.Tests
                     // ISICAL: the ductility class and its q confirmed unlock Suite.
                     Clic(f, "RadioButton156");
                     Prive.Appel(f, "NumericUpDown116_KeyPress", f, new KeyPressEventArgs('\r'));
+                    // q's box on the row of 'Coeff. comportement q =', right after it.
+                    Control q = (Control)Prive.Lire(f, "NumericUpDown116"), l = (Control)Prive.Lire(f, "Label324");
+                    Assert.True(q.Parent == l.Parent && q.Left >= l.Right && q.Left < l.Right + 8 && q.Top < l.Bottom && l.Top < q.Bottom, q.Parent.Name);
+                    ((string[])Prive.Lire(f, "Ccdo"))[1] = "PERMAN.";
                 }
                 var p = (Panel)Prive.Lire(f, "Panel57");
                 Range(p);
                 if (isical == 0) { Clic(f, "Button440"); Clic(f, "Button439"); }
                 Clic(f, "Button429");
                 Assert.False(Vu(p));
+                // ISICAL's Suite passes to the load cases (Panel48): ' Passe au Cc N° 1 - PERMAN.'
+                if (isical == 1) Range((Control)Prive.Lire(f, "Panel48"));
             }
         }
 
@@ -270,6 +278,20 @@ namespace DravaVia.Tests
                 Assert.Equal(1, ((double[])Prive.Lire(f, "TypCalepi"))[1]);
                 Clic(f, "Button204");
                 Assert.False(Vu((Control)Prive.Lire(f, "Panel28")));
+            }
+        }
+
+        [Fact]
+        public void LesCoefficientsDeNeigeDuCasSeLisentEnEntier()
+        {
+            using (var f = Fenetre())
+            {
+                // Eurocode snow on two slopes swept from the left: the left slope's 0.8 halved ('versant gauche= 0.4').
+                ((string[])Prive.Lire(f, "Ccdo"))[1] = "N2verVg";
+                foreach (var k in new[] { 73, 75, 76, 79 }) Module1.Hypodo[k] = "0.8";
+                RoutinesTests.Fixe(f, "TypCal AutoCharges Ncc", 2, 1, 1);
+                Prive.Appel(f, "Button339_Click", f, EventArgs.Empty);
+                Range((Control)Prive.Lire(f, "GroupBox122"));
             }
         }
 

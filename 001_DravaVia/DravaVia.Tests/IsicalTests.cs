@@ -348,6 +348,8 @@ namespace DravaVia.Tests
                 ClicMarque(f, 991, 2);
                 Bouton(f, "Button449");
                 ClicMarque(f, 991, 2);
+                // Its load (Label289) and the zone widths (e/4 = 1.5 ...) read whole.
+                DesignerTests.Range(f.Panel58);
                 for (int k = 0; k < 5; k++) Vide(f);
                 // The pressure case, replayed from it.
                 Bouton(f, "Button339");

@@ -2569,13 +2569,13 @@ namespace DravaVia
 			//
 			this.Button339.Location = new Point(66, 8);
 			this.Button339.Name = "Button339";
-			this.Button339.Size = new Size(104, 23);
+			this.Button339.Size = new Size(170, 23);
 			this.Button339.TabIndex = 1;
 			this.Button339.Text = "Passe au Cc N°";
 			//
 			//Label240
 			//
-			this.Label240.Location = new Point(174, 8);
+			this.Label240.Location = new Point(240, 8);
 			this.Label240.Name = "Label240";
 			this.Label240.Size = new Size(218, 16);
 			this.Label240.TabIndex = 2;
@@ -2991,11 +2991,11 @@ namespace DravaVia
 			//NumericUpDown116
 			//
 			this.NumericUpDown116.DecimalPlaces = 2;
-			this.NumericUpDown116.Location = new Point(8, 8);
+			this.NumericUpDown116.Location = new Point(352, 16);
 			this.NumericUpDown116.Maximum = 1000000000;
 			this.NumericUpDown116.Minimum = -1000000000;
 			this.NumericUpDown116.Name = "NumericUpDown116";
-			this.NumericUpDown116.Size = new Size(80, 20);
+			this.NumericUpDown116.Size = new Size(54, 20);
 			this.NumericUpDown116.TabIndex = 0;
 			//
 			//Label325
@@ -4058,15 +4058,15 @@ namespace DravaVia
 			//
 			this.Button453.Location = new Point(160, 20);
 			this.Button453.Name = "Button453";
-			this.Button453.Size = new Size(72, 23);
+			this.Button453.Size = new Size(126, 23);
 			this.Button453.TabIndex = 2;
 			this.Button453.Text = "versant =";
 			//
 			//Button454
 			//
-			this.Button454.Location = new Point(236, 20);
+			this.Button454.Location = new Point(290, 20);
 			this.Button454.Name = "Button454";
-			this.Button454.Size = new Size(110, 23);
+			this.Button454.Size = new Size(116, 23);
 			this.Button454.TabIndex = 3;
 			this.Button454.Text = "versant droite=";
 			//
@@ -4163,23 +4163,23 @@ namespace DravaVia
 			//
 			//Label296
 			//
-			this.Label296.Location = new Point(376, 74);
+			this.Label296.Location = new Point(8, 101);
 			this.Label296.Name = "Label296";
-			this.Label296.Size = new Size(35, 16);
+			this.Label296.Size = new Size(76, 16);
 			this.Label296.TabIndex = 15;
 			this.Label296.Text = "A sur";
 			//
 			//Label297
 			//
-			this.Label297.Location = new Point(8, 101);
+			this.Label297.Location = new Point(88, 101);
 			this.Label297.Name = "Label297";
-			this.Label297.Size = new Size(29, 16);
+			this.Label297.Size = new Size(104, 16);
 			this.Label297.TabIndex = 16;
 			this.Label297.Text = "B de";
 			//
 			//Label298
 			//
-			this.Label298.Location = new Point(41, 101);
+			this.Label298.Location = new Point(196, 101);
 			this.Label298.Name = "Label298";
 			this.Label298.Size = new Size(92, 16);
 			this.Label298.TabIndex = 17;
@@ -10997,9 +10997,9 @@ namespace DravaVia
 			//
 			//Label74
 			//
-			this.Label74.Location = new Point(60, 471);
+			this.Label74.Location = new Point(60, 495);
 			this.Label74.Name = "Label74";
-			this.Label74.Size = new Size(24, 16);
+			this.Label74.Size = new Size(128, 16);
 			this.Label74.TabIndex = 19;
 			this.Label74.Text = "n°";
 			//
@@ -11276,7 +11276,7 @@ namespace DravaVia
 			//
 			//Panel57
 			//
-			this.Panel57.Controls.Add(this.NumericUpDown116);
+			this.GroupBox129.Controls.Add(this.NumericUpDown116);
 			this.Panel57.Controls.Add(this.Button428);
 			this.Panel57.Controls.Add(this.Label11);
 			this.Panel57.Controls.Add(this.Label264);
@@ -11745,7 +11745,7 @@ namespace DravaVia
 			//
 			//Label288
 			//
-			this.Label288.Location = new Point(8, 42);
+			this.Label288.Location = new Point(220, 26);
 			this.Label288.Name = "Label288";
 			this.Label288.Size = new Size(117, 16);
 			this.Label288.TabIndex = 6;
@@ -11753,15 +11753,15 @@ namespace DravaVia
 			//
 			//Label289
 			//
-			this.Label289.Location = new Point(129, 42);
+			this.Label289.Location = new Point(8, 42);
 			this.Label289.Name = "Label289";
-			this.Label289.Size = new Size(150, 30);
+			this.Label289.Size = new Size(419, 16);
 			this.Label289.TabIndex = 7;
 			this.Label289.Text = "Vent kg/m² * Travée * (Ce*Kdc";
 			//
 			//Button444
 			//
-			this.Button444.Location = new Point(283, 42);
+			this.Button444.Location = new Point(341, 8);
 			this.Button444.Name = "Button444";
 			this.Button444.Size = new Size(64, 23);
 			this.Button444.TabIndex = 8;
@@ -11784,7 +11784,7 @@ namespace DravaVia
 			this.GroupBox119.Controls.Add(this.Label296);
 			this.GroupBox119.Controls.Add(this.Label297);
 			this.GroupBox119.Controls.Add(this.Label298);
-			this.GroupBox119.Location = new Point(8, 76);
+			this.GroupBox119.Location = new Point(8, 64);
 			this.GroupBox119.Name = "GroupBox119";
 			this.GroupBox119.Size = new Size(419, 125);
 			this.GroupBox119.TabIndex = 9;
@@ -14137,7 +14137,7 @@ namespace DravaVia
 			//
 			//Label327
 			//
-			this.Label327.Location = new Point(352, 18);
+			this.Label327.Location = new Point(416, 42);
 			this.Label327.Name = "Label327";
 			this.Label327.Size = new Size(54, 16);
 			this.Label327.TabIndex = 4;
