@@ -342,10 +342,9 @@ namespace DravaVia.Tests
             RoutinesTests.Fixe(f, "TypCal AutoCharges AutoVent C1i Ncc TypVersantV", 2, 1, 1, 4, 1, 2.0);
             for (int w = 0; w < 2; w++)
             {
-                // Depression case: past the walls, the beam clicked before a roof zone, then in zone H.
+                // Depression case: past the walls, the beam in roof zone H.
                 Bouton(f, "Button339");
                 Vide(f); Vide(f);
-                ClicMarque(f, 991, 2);
                 Bouton(f, "Button449");
                 ClicMarque(f, 991, 2);
                 for (int k = 0; k < 5; k++) Vide(f);
@@ -355,6 +354,29 @@ namespace DravaVia.Tests
             // Case and Cpe of each load: the beam's only, Ce 0.7 (H -0.7) in each case.
             var ch = (double[])Prive.Lire(f, "CH1");
             Assert.Equal(new[] { 1.0, 0.7, 2, 0.7, 3, 0.7, 4, 0.7 }, Enumerable.Range(0, (int)Prive.Lire(f, "C4i")).SelectMany(k => new[] { ch[k * 6 + 1], ch[k * 6 + 5] }));
+        }
+
+        [Fact]
+        public void LeVentEurocodeOuvertChargeLeVersantSousLeVentAvecSonCi()
+        {
+            var f = Profils();
+            foreach (var (k, v) in new[] { (29, "5"), (30, "1"), (0x26, "56"), (0x3d, "3"), (0x3e, "4"), (0x3f, "20"), (0x43, "1"), (0x48, "0"), (0x4a, "0") })
+                Module1.Hypodo[k] = v;
+            var cc = (string[])Prive.Lire(f, "Ccdo");
+            cc[1] = "VG.ouv."; cc[2] = "VD.ouv.";
+            RoutinesTests.Fixe(f, "TypCal AutoCharges AutoVent C1i Ncc TypVersantV", 2, 1, 1, 2, 1, 2.0);
+            foreach (var ci in new[] { "0.8", "-0.5" })
+            {
+                // The column as wall, past the windward rafters, the beam as leeward rafter, its Ci typed.
+                Bouton(f, "Button339");
+                ClicMarque(f, 991, 1);
+                Vide(f); Vide(f);
+                ClicMarque(f, 991, 2, ci);
+                for (int k = 0; k < 4; k++) Vide(f);
+            }
+            // Case, bar and Ci of each load.
+            var ch = (double[])Prive.Lire(f, "CH1");
+            Assert.Equal(new[] { 1.0, 1, 0.5, 1, 2, 0.8, 2, 1, -0.5, 2, 2, -0.5 }, Enumerable.Range(0, (int)Prive.Lire(f, "C4i")).SelectMany(k => new[] { ch[k * 6 + 1], ch[k * 6 + 3], ch[k * 6 + 6] }));
         }
     }
 }

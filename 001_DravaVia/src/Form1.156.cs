@@ -403,12 +403,6 @@ namespace DravaVia
 							FinCharges();
 						return true;
 					}
-					// A roof bar of a Eurocode wind case waits for its zone (Cpe10FGHIJ 10: none chosen).
-					if (AutoCharges == 1 && RajManu == 0.0 && TypCal == 2 && Ccdo[Ncc].StartsWith("V") && (Qlab == 3 || Qlab == 4) && Cpe10FGHIJ == 10.0)
-					{
-						StatusBarPanel2.Text = "Choisir d'abord la zone des " + Nlab[Qlab, 2];
-						return true;
-					}
 					Qisi = n;
 					if (AutoCharges == 1 && RajManu == 0.0)
 						ChargeAuto();
