@@ -378,5 +378,17 @@ namespace DravaVia.Tests
             var ch = (double[])Prive.Lire(f, "CH1");
             Assert.Equal(new[] { 1.0, 1, 0.5, 1, 2, 0.8, 2, 1, -0.5, 2, 2, -0.5 }, Enumerable.Range(0, (int)Prive.Lire(f, "C4i")).SelectMany(k => new[] { ch[k * 6 + 1], ch[k * 6 + 3], ch[k * 6 + 6] }));
         }
+
+        [Fact]
+        public void ApresLesCalculsLesCouleursParRatioSOuvrentDesResultats()
+        {
+            var f = Portique();
+            // Couleurs par ratio and Cas de charges shown and enabled with their containers.
+            foreach (var b in new[] { f.Button323, f.Button321 })
+                for (Control c = b; c != f; c = c.Parent)
+                    Assert.True(Vu(c) && c.Enabled, b.Name + " : " + c.Name);
+            Bouton(f, "Button323");
+            Assert.True(Vu(f.Panel45));
+        }
     }
 }

@@ -2072,8 +2072,6 @@ namespace DravaVia
 			this.GroupBox96.Controls.Add(this.Button318);
 			this.GroupBox96.Controls.Add(this.Button320);
 			this.GroupBox96.Controls.Add(this.Label230);
-			this.GroupBox96.Controls.Add(this.Button321);
-			this.GroupBox96.Controls.Add(this.Button323);
 			this.GroupBox96.Controls.Add(this.Button324);
 			this.GroupBox96.Controls.Add(this.Label304);
 			this.GroupBox96.Location = new Point(4, 140);
@@ -2144,7 +2142,7 @@ namespace DravaVia
 			//
 			//Button321
 			//
-			this.Button321.Location = new Point(8, 225);
+			this.Button321.Location = new Point(502, 247);
 			this.Button321.Name = "Button321";
 			this.Button321.Size = new Size(104, 23);
 			this.Button321.TabIndex = 8;
@@ -2152,7 +2150,7 @@ namespace DravaVia
 			//
 			//Button323
 			//
-			this.Button323.Location = new Point(8, 252);
+			this.Button323.Location = new Point(502, 220);
 			this.Button323.Name = "Button323";
 			this.Button323.Size = new Size(129, 23);
 			this.Button323.TabIndex = 9;
@@ -8518,6 +8516,8 @@ namespace DravaVia
 			this.Panel43.Controls.Add(this.GroupBox105);
 			this.Panel43.Controls.Add(this.GroupBox106);
 			this.Panel43.Controls.Add(this.CheckBox58);
+			this.Panel43.Controls.Add(this.Button321);
+			this.Panel43.Controls.Add(this.Button323);
 			this.Panel43.BorderStyle = BorderStyle.FixedSingle;
 			this.Panel43.Location = new Point(104, 64);
 			this.Panel43.Name = "Panel43";
