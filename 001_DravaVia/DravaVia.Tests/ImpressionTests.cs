@@ -48,7 +48,7 @@ namespace DravaVia.Tests
         }
 
         // The text of the PDF that the job started by imprime gives.
-        static string Pdf(Action imprime)
+        internal static string Pdf(Action imprime)
         {
             Directory.CreateDirectory(DossierPdf);
             var avant = Directory.GetFiles(DossierPdf);

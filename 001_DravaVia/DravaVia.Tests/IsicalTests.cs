@@ -14,7 +14,8 @@ namespace DravaVia.Tests
     public class IsicalTests
     {
         // Answers the dialogs while the action runs, in turn: MyMsgBox with the button number
-        // given, an input box with the text given; any other modal window (message box) with Yes.
+        // given, an input box with the text given; any other modal window (message box) with Yes
+        // or the DialogResult given.
         static void Repond(Action action, params object[] reponses)
         {
             var suite = new Queue<object>(reponses);
@@ -26,7 +27,7 @@ namespace DravaVia.Tests
                     {
                         if (x == b) { Module1.MsBtResu = (int)suite.Dequeue(); b.Close(); continue; }
                         var t = x.Controls.OfType<TextBox>().FirstOrDefault();
-                        if (t == null) { x.DialogResult = DialogResult.Yes; continue; }
+                        if (t == null) { x.DialogResult = suite.Count > 0 && suite.Peek() is DialogResult ? (DialogResult)suite.Dequeue() : DialogResult.Yes; continue; }
                         t.Text = suite.Count > 0 ? (string)suite.Dequeue() : t.Text;
                         x.DialogResult = DialogResult.OK;
                     }
@@ -389,6 +390,16 @@ namespace DravaVia.Tests
                     Assert.True(Vu(c) && c.Enabled, b.Name + " : " + c.Name);
             Bouton(f, "Button323");
             Assert.True(Vu(f.Panel45));
+        }
+
+        [Fact]
+        public void LeListingDesCouleursParRatioSImprimeAvecLAppuiGlissant()
+        {
+            // The listing of the calculated L frame, its drawing with C's roller.
+            var f = Portique();
+            Bouton(f, "Button323");
+            f.RadioButton120.Checked = true;
+            Assert.Contains("NOMBRE DE NOEUDS", ImpressionTests.Pdf(() => Bouton(f, "Button327", DialogResult.OK)));
         }
     }
 }

@@ -13,7 +13,7 @@ namespace DravaVia
 		private SolidBrush FillBrush;
 		private System.ComponentModel.IContainer components;
 		private double Zx1, Zy1, Zx2, Zy2, PosiX, PosiY, PosiZ, Deplx, Deply, rs;
-		private double iiq, CodePosi, TypetableauZ, LgtoleX, LgtoleY, Hpo2, Deplz, Qgliss2, DecatoleY, DecatoleX;
+		private double iiq, CodePosi, TypetableauZ, LgtoleX, LgtoleY, Hpo2, Deplz, DecatoleY, DecatoleX;
 		private double Alter, ItisBardCou, Esur10, hEC, EpUnif, Fintoles, Fbiac1, PosiX2, PosiY2, CoteCalepi;
 		private double Posidebtole, NoPB, TypeCopie, PosiCopie, eB2H, NXYracc, EpLiPonc, PotPou, Rapptol, Debtoles;
 		private double Pex1ListVu, Esur4, VmuA, VmuB, Posifintole, IndexCB7, IndexCB6, dEC, Echcc, SsisV;
@@ -51,7 +51,7 @@ namespace DravaVia
 		private int C5i2, i6, epu1AR1, Nco3sAR1, Pex1AR1, Nlab1, NcotaIsi, Polyg1AR1, Vg1, C6h;
 		private int NtolesSOS, epu1AR2, Polyg1AR2, Nco3sAR2, Pex1AR2, PointiBarreDXF, pendefaut, TaillePonc, TaFl, Epu1ori;
 		private int Axy1ori, Pex1ori, Ytotpixori, Xtotpixvisu, Ytotpixvisu, TrancheVori, TrancheHori, TrancheTori, TrancheV3Dori, TrancheH3Dori;
-		private int TrancheT3Dori, PexFilaireSOS, Edge1sos, Edge2sos, ItIsPoteau, FullPexSos;
+		private int TrancheT3Dori, PexFilaireSOS, Edge1sos, Edge2sos, ItIsPoteau, FullPexSos, Qgliss2;
 		private int[] convrgb;
 		private string psdo, RepTra, RepPa, NomTranche, FontEnCours, RepLa, RepBa, RepCr, RepCb, RepRa;
 		private string Gamprofil, Gamprofil2, cheminBack, psdocar0, ClasseDCdo, SensDupli, cheminAR1, QdoMacro, cheminAR2, typdessori;
