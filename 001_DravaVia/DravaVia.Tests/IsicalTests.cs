@@ -331,16 +331,22 @@ namespace DravaVia.Tests
             Assert.Equal(new[] { "Affaire 12", "Hangar", "" }, Module1.Hypodo.Skip(41).Take(3));
         }
 
+        // The L frame under the automatic Eurocode wind cases given: 3 m high, 4 m wide, flat roof; bays 5 m, qp 56 kg/m2.
+        static Form1 VentEurocode(params string[] cas)
+        {
+            var f = Profils();
+            foreach (var (k, v) in new[] { (29, "5"), (30, "1"), (0x26, "56"), (0x3d, "3"), (0x3e, "4"), (0x3f, "20"), (0x43, "1"), (0x48, "0"), (0x4a, "0") })
+                Module1.Hypodo[k] = v;
+            cas.CopyTo((string[])Prive.Lire(f, "Ccdo"), 1);
+            RoutinesTests.Fixe(f, "TypCal AutoCharges AutoVent C1i Ncc TypVersantV", 2, 1, 1, cas.Length, 1, 2.0);
+            return f;
+        }
+
         [Fact]
         public void LeVentEurocodeRejoueLaZoneDeToitureChoisieEnDepression()
         {
-            var f = Profils();
-            // Closed, 3 m high, 4 m wide, flat roof; bays 5 m, qp 56 kg/m2.
-            foreach (var (k, v) in new[] { (29, "5"), (30, "1"), (0x26, "56"), (0x3d, "3"), (0x3e, "4"), (0x3f, "20"), (0x43, "1"), (0x48, "0"), (0x4a, "0") })
-                Module1.Hypodo[k] = v;
-            var cc = (string[])Prive.Lire(f, "Ccdo");
-            cc[1] = "VG.depr"; cc[2] = "VG.surp"; cc[3] = "VD.depr"; cc[4] = "VD.surp";
-            RoutinesTests.Fixe(f, "TypCal AutoCharges AutoVent C1i Ncc TypVersantV", 2, 1, 1, 4, 1, 2.0);
+            // Closed building.
+            var f = VentEurocode("VG.depr", "VG.surp", "VD.depr", "VD.surp");
             for (int w = 0; w < 2; w++)
             {
                 // Depression case: past the walls, the beam in roof zone H.
@@ -362,12 +368,7 @@ namespace DravaVia.Tests
         [Fact]
         public void LeVentEurocodeOuvertChargeLeVersantSousLeVentAvecSonCi()
         {
-            var f = Profils();
-            foreach (var (k, v) in new[] { (29, "5"), (30, "1"), (0x26, "56"), (0x3d, "3"), (0x3e, "4"), (0x3f, "20"), (0x43, "1"), (0x48, "0"), (0x4a, "0") })
-                Module1.Hypodo[k] = v;
-            var cc = (string[])Prive.Lire(f, "Ccdo");
-            cc[1] = "VG.ouv."; cc[2] = "VD.ouv.";
-            RoutinesTests.Fixe(f, "TypCal AutoCharges AutoVent C1i Ncc TypVersantV", 2, 1, 1, 2, 1, 2.0);
+            var f = VentEurocode("VG.ouv.", "VD.ouv.");
             foreach (var ci in new[] { "0.8", "-0.5" })
             {
                 // The column as wall, past the windward rafters, the beam as leeward rafter, its Ci typed.
@@ -383,7 +384,7 @@ namespace DravaVia.Tests
         }
 
         [Fact]
-        public void ApresLesCalculsLesCouleursParRatioSOuvrentDesResultats()
+        public void ApresLesCalculsLesCouleursParRatioSOuvrentEtLeurListingSImprime()
         {
             var f = Portique();
             // Couleurs par ratio and Cas de charges shown and enabled with their containers.
@@ -392,14 +393,7 @@ namespace DravaVia.Tests
                     Assert.True(Vu(c) && c.Enabled, b.Name + " : " + c.Name);
             Bouton(f, "Button323");
             Assert.True(Vu(f.Panel45));
-        }
-
-        [Fact]
-        public void LeListingDesCouleursParRatioSImprimeAvecLAppuiGlissant()
-        {
             // The listing of the calculated L frame, its drawing with C's roller.
-            var f = Portique();
-            Bouton(f, "Button323");
             f.RadioButton120.Checked = true;
             Assert.Contains("NOMBRE DE NOEUDS", ImpressionTests.Pdf(() => Bouton(f, "Button327", DialogResult.OK)));
         }
