@@ -306,6 +306,22 @@ namespace DravaVia.Tests
             }
         }
 
+        [Fact]
+        public void LaCouleurChoisieSurLePlanCalepineSeLitEnEntier()
+        {
+            using (var f = Fenetre())
+            {
+                // A calepinage plan worked, its edge colour picked from the palette: back on the plan, 'N° 81' and its R, V, B read whole.
+                Prive.Ecrire(f, "MenuPanel22", 4);
+                Prive.Appel(f, "Button161_Click", f, EventArgs.Empty);
+                Clic(f, "Button176");
+                Clic(f, "PictureBox15");
+                var p = (Control)Prive.Lire(f, "Panel25");
+                Assert.True(Vu(p));
+                Range(p);
+            }
+        }
+
         [Theory]
         [InlineData("RadioButton136", null, 2)] [InlineData("RadioButton137", "RadioButton135", 6)]
         public void LeVentEurocodeSuitLeBatimentChoisiAvantLaToiture(string batiment, string pignon, int cas)

@@ -12512,14 +12512,14 @@ namespace DravaVia
 			//
 			this.Label122.Location = new Point(461, 63);
 			this.Label122.Name = "Label122";
-			this.Label122.Size = new Size(130, 16);
+			this.Label122.Size = new Size(158, 16);
 			this.Label122.TabIndex = 7;
 			this.Label122.Text = "Face orientée au SUD";
 			//
 			//PictureBox69
 			//
 			this.PictureBox69.BorderStyle = BorderStyle.FixedSingle;
-			this.PictureBox69.Location = new Point(595, 63);
+			this.PictureBox69.Location = new Point(623, 63);
 			this.PictureBox69.Name = "PictureBox69";
 			this.PictureBox69.Size = new Size(48, 48);
 			this.PictureBox69.TabIndex = 8;
@@ -14737,9 +14737,9 @@ namespace DravaVia
 			//
 			//Label20
 			//
-			this.Label20.Location = new Point(647, 63);
+			this.Label20.Location = new Point(144, 199);
 			this.Label20.Name = "Label20";
-			this.Label20.Size = new Size(24, 16);
+			this.Label20.Size = new Size(52, 16);
 			this.Label20.TabIndex = 9;
 			this.Label20.Text = "N°";
 			//
@@ -14775,7 +14775,7 @@ namespace DravaVia
 			//
 			this.Label21.Location = new Point(8, 199);
 			this.Label21.Name = "Label21";
-			this.Label21.Size = new Size(24, 16);
+			this.Label21.Size = new Size(52, 16);
 			this.Label21.TabIndex = 10;
 			this.Label21.Text = "R";
 			//
@@ -14807,9 +14807,9 @@ namespace DravaVia
 			//
 			//Label22
 			//
-			this.Label22.Location = new Point(36, 199);
+			this.Label22.Location = new Point(8, 215);
 			this.Label22.Name = "Label22";
-			this.Label22.Size = new Size(24, 16);
+			this.Label22.Size = new Size(52, 16);
 			this.Label22.TabIndex = 11;
 			this.Label22.Text = "V";
 			//
@@ -14852,9 +14852,9 @@ namespace DravaVia
 			//
 			//Label23
 			//
-			this.Label23.Location = new Point(64, 199);
+			this.Label23.Location = new Point(8, 231);
 			this.Label23.Name = "Label23";
-			this.Label23.Size = new Size(24, 16);
+			this.Label23.Size = new Size(52, 16);
 			this.Label23.TabIndex = 12;
 			this.Label23.Text = "B";
 			//
