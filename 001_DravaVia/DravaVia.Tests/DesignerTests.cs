@@ -199,7 +199,8 @@ namespace DravaVia.Tests
         [InlineData("Button13_Click", "Panel3", "MenuItem13_Click", "Panel12")] [InlineData("Button13_Click", "Panel3", "Button294_Click", "Panel41")]
         [InlineData("Button323_Click", "Panel45", "Button406_Click", "Panel55")] [InlineData("Button323_Click", "Panel45", "Button198_Click", "Panel29")]
         [InlineData("Button323_Click", "Panel45", "Button158_Click", "Panel22")] [InlineData("Button143_Click", "Panel20", "Button13_Click", "Panel3")]
-        [InlineData("Button132_Click", "Panel16", "Button138_Click", "Panel17")]
+        [InlineData("Button132_Click", "Panel16", "Button138_Click", "Panel17")] [InlineData("Button13_Click", "Panel3", "Button333_Click", "Panel39")]
+        [InlineData("Button13_Click", "Panel3", "Button424_Click", "Panel57")]
         public void LePanneauOuvertEnDernierEstDevantCeluiLaisseOuvert(string avant, string laisse, string lanceur, string panneau)
         {
             using (var f = Fenetre())
