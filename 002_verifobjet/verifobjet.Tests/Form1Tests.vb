@@ -149,6 +149,20 @@ Public Class Form1Tests
         End Using
     End Sub
 
+    ' Trou's n, whose box sets no value: a figure typed and Trou clicked ends the t1 block, at first and
+    ' after a click has read the box.
+    <Fact>
+    Public Sub Trou_prend_le_n_tape()
+        Using f As Form1 = Fenetre("")
+            For Each n As String In {"5", "12", "7"}
+                f.RichTextBox1.Text = ""
+                f.NumericUpDown4.Controls.OfType(Of TextBox)().Single().Text = n
+                f.Button6.PerformClick()
+                Assert.Equal({"t1", "", "", "", n}, f.RichTextBox1.Lines.Skip(15).Take(5))
+            Next
+        End Using
+    End Sub
+
     <Fact>
     Public Sub Mot_inconnu_signale_sur_sa_ligne()
         Using f As Form1 = Fenetre(Cadre.Replace("mo" & vbLf, "zz" & vbLf))
