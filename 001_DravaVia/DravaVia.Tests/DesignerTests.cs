@@ -324,6 +324,19 @@ namespace DravaVia.Tests
         }
 
         [Theory]
+        [InlineData("Button158_Click", "Panel22")] [InlineData("Button334_Click", "Panel47")] [InlineData("Button250_Click", "Button266")]
+        public void LesLegendesDuPanneauOuvertSeLisentEnEntier(string lanceur, string nom)
+        {
+            using (var f = Fenetre())
+            {
+                // CALEPINAGE's panel, ISICAL's loads with their snow buttons, and BARRES > NOUVEAU's 'BARRE à DECOUPER'.
+                Prive.Appel(f, lanceur, f, EventArgs.Empty);
+                var c = (Control)Prive.Lire(f, nom);
+                if (c is Panel) Range(c); else Assert.True(TextRenderer.MeasureText(c.Text, c.Font).Width <= c.Width, c.Text);
+            }
+        }
+
+        [Theory]
         [InlineData("RadioButton136", null, 2)] [InlineData("RadioButton137", "RadioButton135", 6)]
         public void LeVentEurocodeSuitLeBatimentChoisiAvantLaToiture(string batiment, string pignon, int cas)
         {

@@ -2680,7 +2680,7 @@ namespace DravaVia
 			//
 			this.Button343.Location = new Point(84, 20);
 			this.Button343.Name = "Button343";
-			this.Button343.Size = new Size(72, 23);
+			this.Button343.Size = new Size(91, 23);
 			this.Button343.TabIndex = 1;
 			this.Button343.Text = "Autre catégorie";
 			//
@@ -2688,21 +2688,21 @@ namespace DravaVia
 			//
 			this.Button344.Location = new Point(312, 20);
 			this.Button344.Name = "Button344";
-			this.Button344.Size = new Size(66, 23);
+			this.Button344.Size = new Size(76, 23);
 			this.Button344.TabIndex = 1;
 			this.Button344.Text = "PLANCHER";
 			//
 			//Button345
 			//
-			this.Button345.Location = new Point(382, 20);
+			this.Button345.Location = new Point(390, 20);
 			this.Button345.Name = "Button345";
-			this.Button345.Size = new Size(79, 23);
+			this.Button345.Size = new Size(71, 23);
 			this.Button345.TabIndex = 2;
 			this.Button345.Text = "Pont 4 cas";
 			//
 			//Button346
 			//
-			this.Button346.Location = new Point(160, 20);
+			this.Button346.Location = new Point(179, 20);
 			this.Button346.Name = "Button346";
 			this.Button346.Size = new Size(64, 23);
 			this.Button346.TabIndex = 2;
@@ -2710,9 +2710,9 @@ namespace DravaVia
 			//
 			//Button347
 			//
-			this.Button347.Location = new Point(228, 20);
+			this.Button347.Location = new Point(247, 20);
 			this.Button347.Name = "Button347";
-			this.Button347.Size = new Size(72, 23);
+			this.Button347.Size = new Size(53, 23);
 			this.Button347.TabIndex = 3;
 			this.Button347.Text = "Annuler";
 			//
@@ -5867,7 +5867,7 @@ namespace DravaVia
 			this.GroupBox81.Controls.Add(this.Label162);
 			this.GroupBox81.Location = new Point(84, 219);
 			this.GroupBox81.Name = "GroupBox81";
-			this.GroupBox81.Size = new Size(336, 128);
+			this.GroupBox81.Size = new Size(348, 128);
 			this.GroupBox81.TabIndex = 7;
 			this.GroupBox81.Text = "Découpe";
 			//
@@ -5891,14 +5891,14 @@ namespace DravaVia
 			//
 			this.Button266.Location = new Point(160, 20);
 			this.Button266.Name = "Button266";
-			this.Button266.Size = new Size(116, 23);
+			this.Button266.Size = new Size(128, 23);
 			this.Button266.TabIndex = 2;
 			this.Button266.Text = "BARRE à DECOUPER";
 			//
 			//PictureBox81
 			//
 			this.PictureBox81.BorderStyle = BorderStyle.FixedSingle;
-			this.PictureBox81.Location = new Point(280, 20);
+			this.PictureBox81.Location = new Point(292, 20);
 			this.PictureBox81.Name = "PictureBox81";
 			this.PictureBox81.Size = new Size(48, 48);
 			this.PictureBox81.TabIndex = 3;
@@ -5974,7 +5974,7 @@ namespace DravaVia
 			//GroupBox82
 			//
 			this.GroupBox82.Controls.Add(this.Button270);
-			this.GroupBox82.Location = new Point(424, 219);
+			this.GroupBox82.Location = new Point(436, 219);
 			this.GroupBox82.Name = "GroupBox82";
 			this.GroupBox82.Size = new Size(227, 51);
 			this.GroupBox82.TabIndex = 8;
@@ -10701,7 +10701,7 @@ namespace DravaVia
 			//
 			this.Button203.Location = new Point(365, 62);
 			this.Button203.Name = "Button203";
-			this.Button203.Size = new Size(192, 23);
+			this.Button203.Size = new Size(202, 23);
 			this.Button203.TabIndex = 16;
 			this.Button203.Text = "TOLE pour SUPPRIMER DECOUPES";
 			//
@@ -11793,7 +11793,7 @@ namespace DravaVia
 			//
 			//Label85
 			//
-			this.Label85.Location = new Point(561, 62);
+			this.Label85.Location = new Point(571, 62);
 			this.Label85.Name = "Label85";
 			this.Label85.Size = new Size(48, 16);
 			this.Label85.TabIndex = 17;
@@ -11801,7 +11801,7 @@ namespace DravaVia
 			//
 			//Label86
 			//
-			this.Label86.Location = new Point(613, 62);
+			this.Label86.Location = new Point(623, 62);
 			this.Label86.Name = "Label86";
 			this.Label86.Size = new Size(48, 16);
 			this.Label86.TabIndex = 18;
