@@ -294,6 +294,37 @@ namespace DravaVia.Tests
         }
 
         [Fact]
+        public void LesParametresDeLObjetSeVoientEtSeChangentACoteDeSonPanneau()
+        {
+            using (var f = Fenetre())
+            {
+                f.Show();
+                // OBJETS 3D, NOUVEAU: the example object (L = 1000) as selectionOB opens it after its file dialog.
+                Prive.Appel(f, "Button132_Click", f, EventArgs.Empty);
+                Prive.Ecrire(f, "cheminOB", Module1.dossinstal + "\\CreationObjets3D\\exemple.txt");
+                Prive.Ecrire(f, "fichierOB", Module1.dossinstal + "\\CreationObjets3D\\exemple.txt");
+                Prive.Appel(f, "ouvrirOB");
+                var p = (Panel)Prive.Lire(f, "Panel17");
+                var o = (Panel)Prive.Lire(f, "Panel16");
+                var l = (ListBox)Prive.Lire(f, "ListBox1");
+                Assert.Same(p, l.Parent);
+                Range(p);
+                Assert.True(l.ClientSize.Height >= l.Items.Count * l.ItemHeight);
+                foreach (var c in o.Controls.Cast<Control>().Where(Vu))
+                    Assert.False(new System.Drawing.Rectangle(c.Left + o.Left, c.Top + o.Top, c.Width, c.Height).IntersectsWith(p.Bounds), c.Name);
+                // L's row clicked, 2000 typed + Enter; then ACTUALISE + Enter: the object's point wh2 (at L) moves.
+                var t = (TextBox)Prive.Lire(f, "TextBox2");
+                l.SelectedIndex = 0;
+                t.Text = "2000";
+                Prive.Appel(f, "TextBox2_KeyPress", t, new KeyPressEventArgs('\r'));
+                Assert.Equal("L = 2000", l.Items[0]);
+                l.SelectedIndex = l.Items.Count - 1;
+                Prive.Appel(f, "TextBox2_KeyPress", t, new KeyPressEventArgs('\r'));
+                Assert.Equal(2000, ((double[,])Prive.Lire(f, "Wh"))[2, 1]);
+            }
+        }
+
+        [Fact]
         public void LesCoefficientsDeNeigeDuCasSeLisentEnEntier()
         {
             using (var f = Fenetre())

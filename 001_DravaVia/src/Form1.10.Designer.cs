@@ -484,7 +484,6 @@ namespace DravaVia
 			this.GroupBox16 = new GroupBox();
 			this.GroupBox17 = new GroupBox();
 			this.GroupBox18 = new GroupBox();
-			this.GroupBox19 = new GroupBox();
 			this.GroupBox20 = new GroupBox();
 			this.GroupBox21 = new GroupBox();
 			this.GroupBox22 = new GroupBox();
@@ -8525,22 +8524,12 @@ namespace DravaVia
 			this.Panel43.TabIndex = 55;
 			this.Panel43.Visible = false;
 			//
-			//GroupBox19
-			//
-			this.GroupBox19.Controls.Add(this.RadioButton24);
-			this.GroupBox19.Controls.Add(this.RadioButton25);
-			this.GroupBox19.Location = new Point(520, 4);
-			this.GroupBox19.Name = "GroupBox19";
-			this.GroupBox19.Size = new Size(176, 40);
-			this.GroupBox19.TabIndex = 7;
-			this.GroupBox19.Text = "Paramètres";
-			//
 			//GroupBox20
 			//
 			this.GroupBox20.Controls.Add(this.RadioButton28);
 			this.GroupBox20.Controls.Add(this.RadioButton27);
 			this.GroupBox20.Controls.Add(this.RadioButton26);
-			this.GroupBox20.Location = new Point(196, 35);
+			this.GroupBox20.Location = new Point(232, 35);
 			this.GroupBox20.Name = "GroupBox20";
 			this.GroupBox20.Size = new Size(200, 40);
 			this.GroupBox20.TabIndex = 8;
@@ -8564,7 +8553,6 @@ namespace DravaVia
 			this.Panel16.Controls.Add(this.Button133);
 			this.Panel16.Controls.Add(this.Button134);
 			this.Panel16.Controls.Add(this.Button135);
-			this.Panel16.Controls.Add(this.GroupBox19);
 			this.Panel16.Controls.Add(this.GroupBox20);
 			this.Panel16.Controls.Add(this.NumericUpDown27);
 			this.Panel16.Controls.Add(this.NumericUpDown28);
@@ -8578,7 +8566,6 @@ namespace DravaVia
 			this.Panel16.Controls.Add(this.NumericUpDown30);
 			this.Panel16.Controls.Add(this.GroupBox21);
 			this.Panel16.Controls.Add(this.Label49);
-			this.Panel16.Controls.Add(this.GroupBox29);
 			this.Panel16.Controls.Add(this.GroupBox30);
 			this.Panel16.Controls.Add(this.GroupBox31);
 			this.Panel16.Controls.Add(this.GroupBox32);
@@ -8627,6 +8614,10 @@ namespace DravaVia
 			//
 			//Panel17
 			//
+			this.Panel17.Controls.Add(this.TextBox2);
+			this.Panel17.Controls.Add(this.Label40);
+			this.Panel17.Controls.Add(this.ListBox1);
+			this.Panel17.Controls.Add(this.GroupBox29);
 			this.Panel17.BorderStyle = BorderStyle.FixedSingle;
 			this.Panel17.Location = new Point(104, 64);
 			this.Panel17.Name = "Panel17";
@@ -8717,7 +8708,7 @@ namespace DravaVia
 			//NumericUpDown27
 			//
 			this.NumericUpDown27.DecimalPlaces = 2;
-			this.NumericUpDown27.Location = new Point(452, 60);
+			this.NumericUpDown27.Location = new Point(448, 60);
 			this.NumericUpDown27.Maximum = 1000000000;
 			this.NumericUpDown27.Minimum = -1000000000;
 			this.NumericUpDown27.Name = "NumericUpDown27";
@@ -8727,7 +8718,7 @@ namespace DravaVia
 			//NumericUpDown28
 			//
 			this.NumericUpDown28.DecimalPlaces = 2;
-			this.NumericUpDown28.Location = new Point(536, 60);
+			this.NumericUpDown28.Location = new Point(532, 60);
 			this.NumericUpDown28.Maximum = 1000000000;
 			this.NumericUpDown28.Minimum = -1000000000;
 			this.NumericUpDown28.Name = "NumericUpDown28";
@@ -8737,7 +8728,7 @@ namespace DravaVia
 			//NumericUpDown29
 			//
 			this.NumericUpDown29.DecimalPlaces = 2;
-			this.NumericUpDown29.Location = new Point(8, 84);
+			this.NumericUpDown29.Location = new Point(616, 60);
 			this.NumericUpDown29.Maximum = 1000000000;
 			this.NumericUpDown29.Minimum = -1000000000;
 			this.NumericUpDown29.Name = "NumericUpDown29";
@@ -8746,7 +8737,7 @@ namespace DravaVia
 			//
 			//CheckBox14
 			//
-			this.CheckBox14.Location = new Point(92, 84);
+			this.CheckBox14.Location = new Point(232, 84);
 			this.CheckBox14.Name = "CheckBox14";
 			this.CheckBox14.Size = new Size(89, 20);
 			this.CheckBox14.TabIndex = 14;
@@ -8754,7 +8745,7 @@ namespace DravaVia
 			//
 			//CheckBox15
 			//
-			this.CheckBox15.Location = new Point(185, 84);
+			this.CheckBox15.Location = new Point(325, 84);
 			this.CheckBox15.Name = "CheckBox15";
 			this.CheckBox15.Size = new Size(89, 20);
 			this.CheckBox15.TabIndex = 15;
@@ -8762,7 +8753,7 @@ namespace DravaVia
 			//
 			//CheckBox12
 			//
-			this.CheckBox12.Location = new Point(278, 84);
+			this.CheckBox12.Location = new Point(418, 84);
 			this.CheckBox12.Name = "CheckBox12";
 			this.CheckBox12.Size = new Size(89, 20);
 			this.CheckBox12.TabIndex = 16;
@@ -8770,7 +8761,7 @@ namespace DravaVia
 			//
 			//CheckBox13
 			//
-			this.CheckBox13.Location = new Point(371, 84);
+			this.CheckBox13.Location = new Point(511, 84);
 			this.CheckBox13.Name = "CheckBox13";
 			this.CheckBox13.Size = new Size(89, 20);
 			this.CheckBox13.TabIndex = 17;
@@ -8778,7 +8769,7 @@ namespace DravaVia
 			//
 			//CheckBox6
 			//
-			this.CheckBox6.Location = new Point(464, 84);
+			this.CheckBox6.Location = new Point(232, 108);
 			this.CheckBox6.Name = "CheckBox6";
 			this.CheckBox6.Size = new Size(85, 20);
 			this.CheckBox6.TabIndex = 18;
@@ -8786,7 +8777,7 @@ namespace DravaVia
 			//
 			//CheckBox11
 			//
-			this.CheckBox11.Location = new Point(550, 84);
+			this.CheckBox11.Location = new Point(325, 108);
 			this.CheckBox11.Name = "CheckBox11";
 			this.CheckBox11.Size = new Size(89, 20);
 			this.CheckBox11.TabIndex = 19;
@@ -8795,7 +8786,7 @@ namespace DravaVia
 			//NumericUpDown30
 			//
 			this.NumericUpDown30.DecimalPlaces = 2;
-			this.NumericUpDown30.Location = new Point(8, 108);
+			this.NumericUpDown30.Location = new Point(604, 84);
 			this.NumericUpDown30.Maximum = 1000000000;
 			this.NumericUpDown30.Minimum = -1000000000;
 			this.NumericUpDown30.Name = "NumericUpDown30";
@@ -8820,23 +8811,24 @@ namespace DravaVia
 			//
 			//Label49
 			//
-			this.Label49.Location = new Point(314, 108);
+			this.Label49.Location = new Point(418, 108);
 			this.Label49.Name = "Label49";
 			this.Label49.Size = new Size(160, 16);
 			this.Label49.TabIndex = 23;
 			//
 			//TextBox2
 			//
-			this.TextBox2.Location = new Point(8, 20);
+			this.TextBox2.Location = new Point(4, 42);
 			this.TextBox2.Name = "TextBox2";
-			this.TextBox2.Size = new Size(100, 20);
+			this.TextBox2.Size = new Size(160, 20);
 			this.TextBox2.TabIndex = 0;
 			//
 			//ListBox1
 			//
-			this.ListBox1.Location = new Point(112, 20);
+			this.ListBox1.Anchor = AnchorStyles.Top | AnchorStyles.Bottom | AnchorStyles.Left;
+			this.ListBox1.Location = new Point(4, 64);
 			this.ListBox1.Name = "ListBox1";
-			this.ListBox1.Size = new Size(160, 95);
+			this.ListBox1.Size = new Size(216, 232);
 			this.ListBox1.TabIndex = 1;
 			//
 			//RichTextBox1
@@ -13329,19 +13321,18 @@ namespace DravaVia
 			//
 			//GroupBox29
 			//
-			this.GroupBox29.Controls.Add(this.TextBox2);
-			this.GroupBox29.Controls.Add(this.ListBox1);
-			this.GroupBox29.Controls.Add(this.Label40);
-			this.GroupBox29.Location = new Point(8, 132);
+			this.GroupBox29.Controls.Add(this.RadioButton24);
+			this.GroupBox29.Controls.Add(this.RadioButton25);
+			this.GroupBox29.Location = new Point(4, 2);
 			this.GroupBox29.Name = "GroupBox29";
-			this.GroupBox29.Size = new Size(332, 123);
+			this.GroupBox29.Size = new Size(216, 38);
 			this.GroupBox29.TabIndex = 24;
 			this.GroupBox29.Text = "Paramètres secondaires";
 			this.GroupBox29.Visible = false;
 			//
 			//Label40
 			//
-			this.Label40.Location = new Point(276, 20);
+			this.Label40.Location = new Point(168, 44);
 			this.Label40.Name = "Label40";
 			this.Label40.Size = new Size(48, 16);
 			this.Label40.TabIndex = 2;
@@ -13353,7 +13344,7 @@ namespace DravaVia
 			this.GroupBox30.Controls.Add(this.Label42);
 			this.GroupBox30.Controls.Add(this.Label43);
 			this.GroupBox30.Controls.Add(this.Label44);
-			this.GroupBox30.Location = new Point(344, 132);
+			this.GroupBox30.Location = new Point(232, 132);
 			this.GroupBox30.Name = "GroupBox30";
 			this.GroupBox30.Size = new Size(220, 44);
 			this.GroupBox30.TabIndex = 25;
@@ -13396,7 +13387,7 @@ namespace DravaVia
 			this.GroupBox31.Controls.Add(this.Label45);
 			this.GroupBox31.Controls.Add(this.Label46);
 			this.GroupBox31.Controls.Add(this.Label47);
-			this.GroupBox31.Location = new Point(8, 259);
+			this.GroupBox31.Location = new Point(528, 132);
 			this.GroupBox31.Name = "GroupBox31";
 			this.GroupBox31.Size = new Size(168, 44);
 			this.GroupBox31.TabIndex = 26;
@@ -13429,7 +13420,7 @@ namespace DravaVia
 			//GroupBox32
 			//
 			this.GroupBox32.Controls.Add(this.Label48);
-			this.GroupBox32.Location = new Point(180, 259);
+			this.GroupBox32.Location = new Point(456, 132);
 			this.GroupBox32.Name = "GroupBox32";
 			this.GroupBox32.Size = new Size(68, 44);
 			this.GroupBox32.TabIndex = 27;
@@ -16778,7 +16769,6 @@ namespace DravaVia
 		internal Label LabelDxfMini;
 		internal GroupBox GroupBox17;
 		internal GroupBox GroupBox18;
-		internal GroupBox GroupBox19;
 		internal GroupBox GroupBox20;
 		internal GroupBox GroupBox21;
 		internal GroupBox GroupBox22;
