@@ -215,6 +215,24 @@ namespace DravaVia.Tests
             }
         }
 
+        [Fact]
+        public void LePanneauMontreVientDevantCeluiLaisseOuvertMemeDejaOuvert()
+        {
+            using (var f = Fenetre())
+            {
+                f.Show();   // Visible reads true, so a panel comes in front as it is shown
+                Prive.Appel(f, "Button13_Click", f, EventArgs.Empty);
+                // QXYZ left open, BARRES > NOUVEAU; QXYZ, then the bar's Nouvelle barre (Découpe) while the other is still open; État du projet.
+                foreach (var (lanceur, panneau, laisse) in new[] { ("Button143_Click", "Panel20", "Panel3"), ("Button13_Click", "Panel3", "Panel20"),
+                    ("Button268_Click", "Panel20", "Panel3"), ("MenuItem48_Click", "RichTextBox2", "Panel20") })
+                {
+                    Prive.Appel(f, lanceur, f, EventArgs.Empty);
+                    Control p = (Control)Prive.Lire(f, panneau), q = (Control)Prive.Lire(f, laisse);
+                    Assert.True(p.Parent.Controls.GetChildIndex(p) < p.Parent.Controls.GetChildIndex(q), panneau + " / " + laisse);
+                }
+            }
+        }
+
         [Theory]
         [InlineData("Button2_Click", "Panel11")] [InlineData("Button13_Click", "Panel3")] [InlineData("Button38_Click", "Panel2")]
         [InlineData("Button61_Click", "Panel5")] [InlineData("Button62_Click", "Panel10")] [InlineData("Button74_Click", "Panel6")]

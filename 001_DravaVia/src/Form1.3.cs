@@ -613,6 +613,18 @@ namespace DravaVia
             InitializeComponent();
             // Under Mono the print jobs reach the printer and the preview through ImprimanteMono.
             ImprimanteMono.Pour(PrintDocument1, PrintDocument2, PrintDocument3, PrintDocument4, PrintDocument5, PrintDocument6, PrintDocument7, PrintDocument8, PrintDocument9, PrintDocument10, PrintDocument11, PrintDocument12, PrintDocument13);
+            // Panels open each other both ways, so no Controls.Add order holds: a panel of Panel1, or
+            // the report, comes in front of those left open as it is shown; a launcher that shows
+            // again a panel still open calls PanneauDevant itself.
+            foreach (Control c in Panel1.Controls)
+                if (c is Panel || c == RichTextBox2)
+                    c.VisibleChanged += PanneauDevant;
+        }
+
+        private void PanneauDevant(object sender, EventArgs e)
+        {
+            if (((Control)sender).Visible)
+                ((Control)sender).BringToFront();
         }
 
         /// <summary>

@@ -265,6 +265,7 @@ namespace DravaVia
             decimales();
             TypSaisie = "QXYZ";
             Panel3.Visible = true;
+            PanneauDevant(Panel3, EventArgs.Empty);
             GroupBox6.Text = " Crée Point ";
             Panel2.Visible = false;
             Label2.Text = "X ";

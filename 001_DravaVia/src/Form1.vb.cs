@@ -319,6 +319,7 @@ namespace DravaVia
             Panel19.Visible = false;
             Panel20.BackColor = Color.LightGreen;
             Panel20.Visible = true;
+            PanneauDevant(Panel20, EventArgs.Empty);
             Button149.Enabled = false;
             NumericUpDown33.Value = 0;
             NumericUpDown62.Value = 0;
