@@ -222,9 +222,10 @@ namespace DravaVia.Tests
             {
                 f.Show();   // Visible reads true, so a panel comes in front as it is shown
                 Prive.Appel(f, "Button13_Click", f, EventArgs.Empty);
-                // QXYZ left open, BARRES > NOUVEAU; QXYZ, then the bar's Nouvelle barre (Découpe) while the other is still open; État du projet.
+                // QXYZ left open, BARRES > NOUVEAU; QXYZ, then the bar's Nouvelle barre (Découpe) while the other is still open; État du projet, QXYZ, État du projet again.
                 foreach (var (lanceur, panneau, laisse) in new[] { ("Button143_Click", "Panel20", "Panel3"), ("Button13_Click", "Panel3", "Panel20"),
-                    ("Button268_Click", "Panel20", "Panel3"), ("MenuItem48_Click", "RichTextBox2", "Panel20") })
+                    ("Button268_Click", "Panel20", "Panel3"), ("MenuItem48_Click", "RichTextBox2", "Panel20"),
+                    ("Button13_Click", "Panel3", "RichTextBox2"), ("MenuItem48_Click", "RichTextBox2", "Panel3") })
                 {
                     Prive.Appel(f, lanceur, f, EventArgs.Empty);
                     Control p = (Control)Prive.Lire(f, panneau), q = (Control)Prive.Lire(f, laisse);
@@ -373,15 +374,14 @@ namespace DravaVia.Tests
         }
 
         [Theory]
-        [InlineData("Button158_Click", "Panel22")] [InlineData("Button334_Click", "Panel47")] [InlineData("Button250_Click", "Button266")]
+        [InlineData("Button158_Click", "Panel22")] [InlineData("Button334_Click", "Panel47")] [InlineData("Button250_Click", "GroupBox81")]
         public void LesLegendesDuPanneauOuvertSeLisentEnEntier(string lanceur, string nom)
         {
             using (var f = Fenetre())
             {
-                // CALEPINAGE's panel, ISICAL's loads with their snow buttons, and BARRES > NOUVEAU's 'BARRE à DECOUPER'.
+                // CALEPINAGE's panel, ISICAL's loads with their snow buttons, and BARRES > NOUVEAU's Découpe group.
                 Prive.Appel(f, lanceur, f, EventArgs.Empty);
-                var c = (Control)Prive.Lire(f, nom);
-                if (c is Panel) Range(c); else Assert.True(TextRenderer.MeasureText(c.Text, c.Font).Width <= c.Width, c.Text);
+                Range((Control)Prive.Lire(f, nom));
             }
         }
 

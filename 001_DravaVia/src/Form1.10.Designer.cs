@@ -5866,7 +5866,7 @@ namespace DravaVia
 			this.GroupBox81.Controls.Add(this.Label162);
 			this.GroupBox81.Location = new Point(84, 219);
 			this.GroupBox81.Name = "GroupBox81";
-			this.GroupBox81.Size = new Size(348, 128);
+			this.GroupBox81.Size = new Size(364, 128);
 			this.GroupBox81.TabIndex = 7;
 			this.GroupBox81.Text = "Découpe";
 			//
@@ -5882,13 +5882,13 @@ namespace DravaVia
 			//
 			this.Button268.Location = new Point(84, 20);
 			this.Button268.Name = "Button268";
-			this.Button268.Size = new Size(72, 23);
+			this.Button268.Size = new Size(88, 23);
 			this.Button268.TabIndex = 1;
 			this.Button268.Text = "Nouvelle barre";
 			//
 			//Button266
 			//
-			this.Button266.Location = new Point(160, 20);
+			this.Button266.Location = new Point(176, 20);
 			this.Button266.Name = "Button266";
 			this.Button266.Size = new Size(128, 23);
 			this.Button266.TabIndex = 2;
@@ -5897,7 +5897,7 @@ namespace DravaVia
 			//PictureBox81
 			//
 			this.PictureBox81.BorderStyle = BorderStyle.FixedSingle;
-			this.PictureBox81.Location = new Point(292, 20);
+			this.PictureBox81.Location = new Point(308, 20);
 			this.PictureBox81.Name = "PictureBox81";
 			this.PictureBox81.Size = new Size(48, 48);
 			this.PictureBox81.TabIndex = 3;
@@ -5973,7 +5973,7 @@ namespace DravaVia
 			//GroupBox82
 			//
 			this.GroupBox82.Controls.Add(this.Button270);
-			this.GroupBox82.Location = new Point(436, 219);
+			this.GroupBox82.Location = new Point(452, 219);
 			this.GroupBox82.Name = "GroupBox82";
 			this.GroupBox82.Size = new Size(227, 51);
 			this.GroupBox82.TabIndex = 8;

@@ -282,6 +282,7 @@ namespace DravaVia
 						NumericUpDown5.Value = 0M;
 						GroupBox6.Text = Deplacopie == 1 ? " Copie du bloc " : " Déplacement ";
 						Panel3.Visible = true;
+						PanneauDevant(Panel3, EventArgs.Empty);
 						NumericUpDown3.Focus();
 						NumericUpDown3.Select(0, 10);
 						return true;
@@ -425,6 +426,7 @@ namespace DravaVia
 					NumericUpDown4.Value = new decimal(TypSaisie == "XYZ" ? Qdy1 : (TypSaisie == "LXYZ" ? Qly1 : 0.0));
 					NumericUpDown5.Value = new decimal(TypSaisie == "XYZ" ? Qdz1 : (TypSaisie == "LXYZ" ? Qlz1 : 0.0));
 					Panel3.Visible = true;
+					PanneauDevant(Panel3, EventArgs.Empty);
 					NumericUpDown3.Focus();
 					NumericUpDown3.Select(0, 10);
 					return true;

@@ -317,6 +317,7 @@ namespace DravaVia
 						Qpex = n;
 						LireBarre();
 						Panel20.Visible = true;
+						PanneauDevant(Panel20, EventArgs.Empty);
 					}
 					if (TypModif == "MODIBA1")
 					{

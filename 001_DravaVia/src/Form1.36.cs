@@ -271,6 +271,7 @@ namespace DravaVia
 			TypSaisie = "DEPLA";
 			AnnuReta();
 			Panel3.Visible = true;
+			PanneauDevant(Panel3, System.EventArgs.Empty);
 			NumericUpDown3.Focus();
 			NumericUpDown3.Select(0, 10);
 		}

@@ -259,6 +259,7 @@ namespace DravaVia
         {
             RichTextBox2.Text = "";
             RichTextBox2.Visible = true;
+            PanneauDevant(RichTextBox2, EventArgs.Empty);
             RichTextBox2.Text = RichTextBox2.Text + "Etat du projet en cours\r";
             RichTextBox2.Text = RichTextBox2.Text + "=======================\r";
             RichTextBox2.Text = RichTextBox2.Text + "\r";
