@@ -331,6 +331,9 @@ namespace DravaVia.Tests
                 Assert.True(l.ClientSize.Height >= l.Items.Count * l.ItemHeight);
                 foreach (var c in o.Controls.Cast<Control>().Where(Vu))
                     Assert.False(new System.Drawing.Rectangle(c.Left + o.Left, c.Top + o.Top, c.Width, c.Height).IntersectsWith(p.Bounds), c.Name);
+                // Its preview (here pasdimage) at the drawing's top-right corner, beside the panels.
+                var v = (Control)Prive.Lire(f, "PictureBox16");
+                Assert.Equal((o.Parent, (int)Prive.Lire(f, "Pb1LX") + Module1.Xtotpix - 1), (v.Parent, v.Right));
                 // L's row clicked, 2000 typed + Enter; then ACTUALISE + Enter: the object's point wh2 (at L) moves.
                 var t = (TextBox)Prive.Lire(f, "TextBox2");
                 l.SelectedIndex = 0;

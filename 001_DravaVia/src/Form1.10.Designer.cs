@@ -4473,6 +4473,7 @@ namespace DravaVia
 			this.Panel1.Controls.Add(this.Panel3);
 			this.Panel1.Controls.Add(this.Panel2);
 			this.Panel1.Controls.Add(this.Panel17);
+			this.Panel1.Controls.Add(this.PictureBox16);
 			this.Panel1.Controls.Add(this.Panel16);
 			this.Panel1.Controls.Add(this.Panel10);
 			this.Panel1.Controls.Add(this.Panel13);
@@ -8549,7 +8550,6 @@ namespace DravaVia
 			//
 			this.Panel16.Controls.Add(this.Button130);
 			this.Panel16.Controls.Add(this.Button131);
-			this.Panel16.Controls.Add(this.PictureBox16);
 			this.Panel16.Controls.Add(this.Button133);
 			this.Panel16.Controls.Add(this.Button134);
 			this.Panel16.Controls.Add(this.Button135);
@@ -8611,6 +8611,7 @@ namespace DravaVia
 			this.PictureBox16.Name = "PictureBox16";
 			this.PictureBox16.Size = new Size(48, 48);
 			this.PictureBox16.TabIndex = 2;
+			this.PictureBox16.Visible = false;
 			//
 			//Panel17
 			//

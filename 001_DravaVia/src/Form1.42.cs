@@ -774,6 +774,8 @@ namespace DravaVia
             if ((Hpanel17 > MAXpanel17)) Hpanel17 = MAXpanel17;
             Panel17.Location = new Point(Pb1LX, (Pb1LY + 48));
             Panel17.Size = new Size(226, Hpanel17);
+            // Under Mono the list keeps its scroll when it grows, which hid its first rows.
+            ListBox1.TopIndex = 0;
             Panel17.Visible = true;
             XpixOB2 = Panel18.Size.Width;
             YpixOB2 = Panel18.Size.Height;
@@ -1015,6 +1017,8 @@ namespace DravaVia
         {
             try
             {
+                // Under Mono a hidden box takes its AutoSize size only once shown, so it is shown first.
+                PictureBox16.Visible = true;
                 PictureBox16.Image = Image.FromFile(nomfiche.Replace("\\", "/"));
                 // The ratio is taken from the box size at this moment, before any resizing below.
                 XpixOB = PictureBox16.Size.Width;
