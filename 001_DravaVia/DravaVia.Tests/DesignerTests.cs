@@ -255,12 +255,7 @@ namespace DravaVia.Tests
                 Prive.Appel(f, lanceur, f, EventArgs.Empty);
                 Assert.True(Vu(p));
                 Assert.NotEmpty(p.Controls);
-                var vus = p.Controls.Cast<Control>().Where(Vu).ToList();
-                foreach (var c in vus)
-                {
-                    Assert.True(p.ClientRectangle.Contains(c.Bounds), c.Name + " hors de " + panneau);
-                    Assert.Equal("", string.Join(" ", vus.Where(d => d != c && d.Bounds.IntersectsWith(c.Bounds)).Select(d => c.Name + "/" + d.Name)));
-                }
+                Range(p);
             }
         }
 
@@ -373,18 +368,6 @@ namespace DravaVia.Tests
                 var p = (Control)Prive.Lire(f, "Panel25");
                 Assert.True(Vu(p));
                 Range(p);
-            }
-        }
-
-        [Theory]
-        [InlineData("Button158_Click", "Panel22")] [InlineData("Button334_Click", "Panel47")] [InlineData("Button250_Click", "GroupBox81")]
-        public void LesLegendesDuPanneauOuvertSeLisentEnEntier(string lanceur, string nom)
-        {
-            using (var f = Fenetre())
-            {
-                // CALEPINAGE's panel, ISICAL's loads with their snow buttons, and BARRES > NOUVEAU's Découpe group.
-                Prive.Appel(f, lanceur, f, EventArgs.Empty);
-                Range((Control)Prive.Lire(f, nom));
             }
         }
 

@@ -1846,7 +1846,7 @@ namespace DravaVia
 			//
 			this.Button305.Location = new Point(8, 8);
 			this.Button305.Name = "Button305";
-			this.Button305.Size = new Size(223, 23);
+			this.Button305.Size = new Size(235, 23);
 			this.Button305.TabIndex = 0;
 			this.Button305.Text = "NOEUD SUPPORT à CREER ou MODIFIER";
 			//
@@ -1944,15 +1944,15 @@ namespace DravaVia
 			//
 			//Label228
 			//
-			this.Label228.Location = new Point(235, 8);
+			this.Label228.Location = new Point(247, 8);
 			this.Label228.Name = "Label228";
-			this.Label228.Size = new Size(60, 16);
+			this.Label228.Size = new Size(75, 16);
 			this.Label228.TabIndex = 1;
 			this.Label228.Text = "Calcul N°";
 			//
 			//TextBox18
 			//
-			this.TextBox18.Location = new Point(299, 8);
+			this.TextBox18.Location = new Point(326, 8);
 			this.TextBox18.Name = "TextBox18";
 			this.TextBox18.Size = new Size(100, 20);
 			this.TextBox18.TabIndex = 2;
@@ -1967,7 +1967,7 @@ namespace DravaVia
 			//
 			//Label229
 			//
-			this.Label229.Location = new Point(403, 8);
+			this.Label229.Location = new Point(430, 8);
 			this.Label229.Name = "Label229";
 			this.Label229.Size = new Size(85, 16);
 			this.Label229.TabIndex = 3;
@@ -2264,7 +2264,7 @@ namespace DravaVia
 			//NumericUpDown98
 			//
 			this.NumericUpDown98.DecimalPlaces = 2;
-			this.NumericUpDown98.Location = new Point(492, 8);
+			this.NumericUpDown98.Location = new Point(519, 8);
 			this.NumericUpDown98.Maximum = 1000000000;
 			this.NumericUpDown98.Minimum = -1000000000;
 			this.NumericUpDown98.Name = "NumericUpDown98";
@@ -2366,7 +2366,7 @@ namespace DravaVia
 			//
 			//Button322
 			//
-			this.Button322.Location = new Point(576, 8);
+			this.Button322.Location = new Point(603, 8);
 			this.Button322.Name = "Button322";
 			this.Button322.Size = new Size(72, 23);
 			this.Button322.TabIndex = 5;
@@ -5100,15 +5100,15 @@ namespace DravaVia
 			//
 			this.Button151.Location = new Point(128, 20);
 			this.Button151.Name = "Button151";
-			this.Button151.Size = new Size(116, 23);
+			this.Button151.Size = new Size(124, 23);
 			this.Button151.TabIndex = 1;
 			this.Button151.Text = "AUTRE BARRE IDEM";
 			//
 			//RadioButton31
 			//
-			this.RadioButton31.Location = new Point(248, 20);
+			this.RadioButton31.Location = new Point(256, 20);
 			this.RadioButton31.Name = "RadioButton31";
-			this.RadioButton31.Size = new Size(107, 20);
+			this.RadioButton31.Size = new Size(99, 20);
 			this.RadioButton31.TabIndex = 2;
 			this.RadioButton31.Text = "Orange";
 			this.RadioButton31.Checked = true;
@@ -8385,13 +8385,13 @@ namespace DravaVia
 			//
 			this.Label34.Location = new Point(8, 186);
 			this.Label34.Name = "Label34";
-			this.Label34.Size = new Size(224, 16);
+			this.Label34.Size = new Size(328, 16);
 			this.Label34.TabIndex = 3;
 			this.Label34.Text = "CREATION d'un PLAN de COTATION N° 1";
 			//
 			//Button120
 			//
-			this.Button120.Location = new Point(236, 186);
+			this.Button120.Location = new Point(340, 186);
 			this.Button120.Name = "Button120";
 			this.Button120.Size = new Size(64, 23);
 			this.Button120.TabIndex = 4;
@@ -8400,7 +8400,7 @@ namespace DravaVia
 			//
 			//Button121
 			//
-			this.Button121.Location = new Point(304, 186);
+			this.Button121.Location = new Point(408, 186);
 			this.Button121.Name = "Button121";
 			this.Button121.Size = new Size(123, 23);
 			this.Button121.TabIndex = 5;
@@ -8409,7 +8409,7 @@ namespace DravaVia
 			//
 			//Button122
 			//
-			this.Button122.Location = new Point(431, 186);
+			this.Button122.Location = new Point(535, 186);
 			this.Button122.Name = "Button122";
 			this.Button122.Size = new Size(148, 23);
 			this.Button122.TabIndex = 6;
@@ -9421,7 +9421,7 @@ namespace DravaVia
 			//
 			this.Label224.Location = new Point(246, 8);
 			this.Label224.Name = "Label224";
-			this.Label224.Size = new Size(174, 16);
+			this.Label224.Size = new Size(187, 16);
 			this.Label224.TabIndex = 4;
 			this.Label224.Text = "N° du CALCUL à ACTIVER (1 à";
 			//
@@ -10190,9 +10190,9 @@ namespace DravaVia
 			//
 			//Button263
 			//
-			this.Button263.Location = new Point(101, 47);
+			this.Button263.Location = new Point(85, 47);
 			this.Button263.Name = "Button263";
-			this.Button263.Size = new Size(72, 23);
+			this.Button263.Size = new Size(88, 23);
 			this.Button263.TabIndex = 4;
 			this.Button263.Text = "Nouvelle barre";
 			this.Button263.Click += this.Button263_Click;
@@ -10607,7 +10607,7 @@ namespace DravaVia
 			this.Panel53.BorderStyle = BorderStyle.FixedSingle;
 			this.Panel53.Location = new Point(104, 64);
 			this.Panel53.Name = "Panel53";
-			this.Panel53.Size = new Size(640, 66);
+			this.Panel53.Size = new Size(696, 66);
 			this.Panel53.TabIndex = 68;
 			this.Panel53.Visible = false;
 			//
@@ -10631,13 +10631,13 @@ namespace DravaVia
 			//
 			this.Label251.Location = new Point(274, 8);
 			this.Label251.Name = "Label251";
-			this.Label251.Size = new Size(142, 16);
+			this.Label251.Size = new Size(198, 16);
 			this.Label251.TabIndex = 2;
 			this.Label251.Text = "MOMENTS combinaison N°";
 			//
 			//Label252
 			//
-			this.Label252.Location = new Point(420, 8);
+			this.Label252.Location = new Point(476, 8);
 			this.Label252.Name = "Label252";
 			this.Label252.Size = new Size(54, 16);
 			this.Label252.TabIndex = 3;
@@ -10645,7 +10645,7 @@ namespace DravaVia
 			//
 			//Button385
 			//
-			this.Button385.Location = new Point(478, 8);
+			this.Button385.Location = new Point(534, 8);
 			this.Button385.Name = "Button385";
 			this.Button385.Size = new Size(154, 23);
 			this.Button385.TabIndex = 4;
@@ -10662,13 +10662,13 @@ namespace DravaVia
 			//
 			this.Button386.Location = new Point(172, 35);
 			this.Button386.Name = "Button386";
-			this.Button386.Size = new Size(148, 23);
+			this.Button386.Size = new Size(162, 23);
 			this.Button386.TabIndex = 6;
 			this.Button386.Text = "ENVELOPPE des MOMENTS";
 			//
 			//Button387
 			//
-			this.Button387.Location = new Point(324, 35);
+			this.Button387.Location = new Point(338, 35);
 			this.Button387.Name = "Button387";
 			this.Button387.Size = new Size(72, 23);
 			this.Button387.TabIndex = 7;
@@ -10676,7 +10676,7 @@ namespace DravaVia
 			//
 			//Button388
 			//
-			this.Button388.Location = new Point(400, 35);
+			this.Button388.Location = new Point(414, 35);
 			this.Button388.Name = "Button388";
 			this.Button388.Size = new Size(72, 23);
 			this.Button388.TabIndex = 8;
@@ -14499,7 +14499,7 @@ namespace DravaVia
 			this.Panel11.BorderStyle = BorderStyle.FixedSingle;
 			this.Panel11.Location = new Point(104, 64);
 			this.Panel11.Name = "Panel11";
-			this.Panel11.Size = new Size(221, 39);
+			this.Panel11.Size = new Size(230, 39);
 			this.Panel11.TabIndex = 91;
 			this.Panel11.Visible = false;
 			//
@@ -15483,7 +15483,7 @@ namespace DravaVia
 			//
 			this.Button69.Location = new Point(8, 74);
 			this.Button69.Name = "Button69";
-			this.Button69.Size = new Size(205, 23);
+			this.Button69.Size = new Size(214, 23);
 			this.Button69.TabIndex = 4;
 			this.Button69.Text = "POINT de TRANCHE LONGITUDINALE";
 			this.Button69.Click += this.Button69_Click;
@@ -15509,7 +15509,7 @@ namespace DravaVia
 			//
 			this.Button72.Location = new Point(8, 74);
 			this.Button72.Name = "Button72";
-			this.Button72.Size = new Size(198, 23);
+			this.Button72.Size = new Size(211, 23);
 			this.Button72.TabIndex = 4;
 			this.Button72.Text = "POINT de TRANCHE TRANSVERSALE";
 			this.Button72.Click += this.Button72_Click;
@@ -15612,7 +15612,7 @@ namespace DravaVia
 			//
 			this.Button84.Location = new Point(8, 8);
 			this.Button84.Name = "Button84";
-			this.Button84.Size = new Size(205, 23);
+			this.Button84.Size = new Size(214, 23);
 			this.Button84.TabIndex = 0;
 			this.Button84.Text = "LE POINT DE ROTATION DYNAMIQUE";
 			this.Button84.Click += this.Button84_Click;
