@@ -106,6 +106,32 @@ namespace DravaVia.Tests
             Assert.Equal((8, 7.0), (Module1.MsBtResu, Module1.MsInput));
         }
 
+        // The load dialogs: the roof weight 12 + Enter (which rewrites the box's text unchanged), then
+        // a figure typed over it and Vérification clicked is the weight taken. The snow and wind zones are
+        // given (else Vérification waits for the maps); typed once, as the dialog's messages answered re-enter.
+        [Theory]
+        [InlineData(typeof(Charges))]
+        [InlineData(typeof(ChargesEC))]
+        public void UnChiffreTapeApresEntreeEstLePoidsVerifie(Type dialogue)
+        {
+            var x = (Form)Activator.CreateInstance(dialogue);
+            var t = ((NumericUpDown)Prive.Lire(x, "NumericUpDown4")).Controls.OfType<TextBox>().Single();
+            Module1.Hypodo[18] = "A1"; Module1.Hypodo[24] = "2";
+            bool tape = false;
+            Action<Form> verifie = d =>
+            {
+                if (tape) return;
+                tape = true;
+                t.SelectAll(); t.SelectedText = "12";
+                Prive.Appel(t, "OnKeyPress", new KeyPressEventArgs('\r'));
+                t.SelectAll(); t.SelectedText = "3";
+                ((Button)Prive.Lire(d, "Button2")).PerformClick();
+                d.Close();
+            };
+            Reponses.Pendant(() => x.ShowDialog(), (x.Name, verifie));
+            Assert.Equal("3", Module1.Hypodo[12]);
+        }
+
         // PLA asks the plate thickness in a 408 x 160 box: its question, value box and buttons lie inside it.
         [Fact]
         public void LaQuestionDeLaPlaqueTientDansLaBoiteDe408()
