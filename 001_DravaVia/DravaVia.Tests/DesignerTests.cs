@@ -42,6 +42,13 @@ namespace DravaVia.Tests
             if (c is RadioButton r) r.Checked = true; else Prive.Appel(f, nom + "_Click", f, EventArgs.Empty);
         }
 
+        // The panel lies in front of the one left open: the first control of a container is drawn in front.
+        static void Devant(Form1 f, string panneau, string laisse)
+        {
+            var p = (Control)Prive.Lire(f, panneau);
+            Assert.True(p.Parent.Controls.GetChildIndex(p) < p.Parent.Controls.GetChildIndex((Control)Prive.Lire(f, laisse)), panneau + " / " + laisse);
+        }
+
         // Each control shown lies inside its container, clear of the others, with its text whole.
         internal static void Range(Control p)
         {
@@ -209,9 +216,7 @@ namespace DravaVia.Tests
                 Prive.Ecrire(f, "MenuPanel22", lanceur == "Button162_Click" ? 1 : 4);
                 Prive.Appel(f, avant, f, EventArgs.Empty);
                 Prive.Appel(f, lanceur, f, EventArgs.Empty);
-                var p = (Control)Prive.Lire(f, panneau);
-                // The first control of a container is drawn in front.
-                Assert.True(p.Parent.Controls.GetChildIndex(p) < p.Parent.Controls.GetChildIndex((Control)Prive.Lire(f, laisse)), panneau + " / " + laisse);
+                Devant(f, panneau, laisse);
             }
         }
 
@@ -228,8 +233,7 @@ namespace DravaVia.Tests
                     ("Button13_Click", "Panel3", "RichTextBox2"), ("MenuItem48_Click", "RichTextBox2", "Panel3") })
                 {
                     Prive.Appel(f, lanceur, f, EventArgs.Empty);
-                    Control p = (Control)Prive.Lire(f, panneau), q = (Control)Prive.Lire(f, laisse);
-                    Assert.True(p.Parent.Controls.GetChildIndex(p) < p.Parent.Controls.GetChildIndex(q), panneau + " / " + laisse);
+                    Devant(f, panneau, laisse);
                 }
             }
         }
