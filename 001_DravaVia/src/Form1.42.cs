@@ -777,12 +777,14 @@ namespace DravaVia
             // Under Mono the list keeps its scroll when it grows, which hid its first rows.
             ListBox1.TopIndex = 0;
             Panel17.Visible = true;
+            PanneauDevant(Panel17, EventArgs.Empty);
             XpixOB2 = Panel18.Size.Width;
             YpixOB2 = Panel18.Size.Height;
             PobLX2 = (Pb1LX + Module1.Xtotpix) - XpixOB2;
             PobLY2 = (Pb1LY + Module1.Ytotpix) - YpixOB2;
             Panel18.Location = new Point((PobLX2 - 1), (PobLY2 - 1));
             Panel18.Visible = true;
+            PanneauDevant(Panel18, EventArgs.Empty);
         }
 
         /// <summary>

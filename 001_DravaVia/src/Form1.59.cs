@@ -709,6 +709,7 @@ namespace DravaVia
         private void AffichePanel21()
         {
             this.Panel21.Visible = true;
+            this.PanneauDevant(this.Panel21, EventArgs.Empty);
             this.Label56.Text = "BARRE à découper N° " + Conversions.ToString(this.Qpex);
             if (this.Pex[this.Qpex, 1] == 1.0)
             {

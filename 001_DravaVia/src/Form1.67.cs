@@ -939,6 +939,7 @@ namespace DravaVia
             Button164.Visible = false;
             Label58.Text = "";
             Panel22.Visible = true;
+            PanneauDevant(Panel22, EventArgs.Empty);
             // MenuPanel22 records which panel mode is open. The quit button uses it to decide what
             // to undo or save.
             MenuPanel22 = 1;

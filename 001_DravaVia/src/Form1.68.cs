@@ -36,6 +36,7 @@ namespace DravaVia
                 AffiB3d = 1;
                 NOcalepi = 0;
                 Panel32.Visible = true;
+                PanneauDevant(Panel32, EventArgs.Empty);
                 GroupBox71.Text = "Sélection plan à copier";
                 GroupBox71.Enabled = false;
             }
@@ -43,6 +44,7 @@ namespace DravaVia
             {
                 Panel22.Visible = false;
                 Panel31.Visible = true;
+                PanneauDevant(Panel31, EventArgs.Empty);
                 Label83.Text = "Plan n° " + Conversions.ToString(Ncalepi + 1) + " en cours...";
                 Label84.Text = "Plan quelconque.";
                 // A plan counts as longitudinal only when points 1, 2 and B3d1-1 share the same Y
@@ -532,6 +534,7 @@ namespace DravaVia
 
             regenere();
             Panel14.Visible = true;
+            PanneauDevant(Panel14, EventArgs.Empty);
             TextBox21.Text = "";
             TextBox21.Enabled = false;
             Button516.Visible = false;

@@ -72,6 +72,7 @@ namespace DravaVia
 			if (CoteCalepi == 0)
 				Label122.Text = "Face considérée VERSANT";
 			Panel25.Visible = true;
+			PanneauDevant(Panel25, EventArgs.Empty);
 		}
 		
 		private void Button216_Click(object sender, EventArgs e)

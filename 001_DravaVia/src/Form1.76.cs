@@ -41,6 +41,7 @@ namespace DravaVia
 				this.regenere();
 				this.IlyaDesModifs = 1;
 				this.Panel37.Visible = true;
+				this.PanneauDevant(this.Panel37, EventArgs.Empty);
 				this.Button277.Enabled = false;
 				this.panel37boutons();
 				this.panel37labels();
@@ -249,6 +250,7 @@ namespace DravaVia
 				this.Label228.Text = "Calcul N° " + Conversions.ToString(this.Isical);
 				this.TextBox18.Text = Module1.Hypodo[1];
 				this.Panel43.Visible = true;
+				this.PanneauDevant(this.Panel43, EventArgs.Empty);
 				this.LgIsiHT = 0.0;
 				this.HtIsiHT = 0.0;
 				// LgIsiHT and HtIsiHT end as the largest column-1 and column-2 coordinates of
@@ -919,6 +921,7 @@ namespace DravaVia
 					this.TypModif = "";
 					this.Panel37.Visible = false;
 					this.Panel44.Visible = true;
+					this.PanneauDevant(this.Panel44, EventArgs.Empty);
 					this.Question();
 				}
 				else
@@ -931,6 +934,7 @@ namespace DravaVia
 						this.TypModif = "";
 						this.Panel37.Visible = false;
 						this.Panel38.Visible = true;
+						this.PanneauDevant(this.Panel38, EventArgs.Empty);
 						this.Button286.Enabled = false;
 						this.Button413.Enabled = false;
 						this.Qec1 = 0;
@@ -943,6 +947,7 @@ namespace DravaVia
 						{
 							this.Panel37.Visible = false;
 							this.Panel46.Visible = true;
+							this.PanneauDevant(this.Panel46, EventArgs.Empty);
 							this.AideDO = "Aide_isical_typecharges.bmp";
 							this.Aide();
 						}
@@ -953,6 +958,7 @@ namespace DravaVia
 							{
 								this.Panel37.Visible = false;
 								this.Panel41.Visible = true;
+								this.PanneauDevant(this.Panel41, EventArgs.Empty);
 							}
 						}
 					}
@@ -968,6 +974,7 @@ namespace DravaVia
 		{
 			this.Panel37.Visible = false;
 			this.Panel56.Visible = true;
+			this.PanneauDevant(this.Panel56, EventArgs.Empty);
 			this.PictureBox68.Visible = false;
 		}
 

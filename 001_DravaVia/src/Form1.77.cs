@@ -149,6 +149,7 @@ namespace DravaVia
 			AffiBetN = 0;
 			Panel37.Visible = false;
 			Panel42.Visible = true;
+			PanneauDevant(Panel42, EventArgs.Empty);
 			Button298.Enabled = false;
 			Button315.Enabled = false;
 			Label167.Text = "";

@@ -241,6 +241,7 @@ namespace DravaVia
             Button147.Text = "Supprimer";
             Button147.Visible = true;
             Panel19.Visible = true;
+            PanneauDevant(Panel19, EventArgs.Empty);
             Module1.MsTitre = " ";
             My.MyProject.Forms.MyMsgBox.Text = Module1.MsTitre;
         }

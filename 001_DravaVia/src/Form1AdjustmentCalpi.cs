@@ -541,6 +541,7 @@ namespace DravaVia
 					this.Button171.Enabled = false;
 					this.Button172.Enabled = false;
 					this.Panel24.Visible = true;
+					this.PanneauDevant(this.Panel24, EventArgs.Empty);
 					this.TextBox4.Text = "";
 					this.TextBox4.Enabled = false;
 					this.NumericUpDown35.Value = 0m;
