@@ -49,7 +49,8 @@ namespace DravaVia.Tests
             Assert.True(p.Parent.Controls.GetChildIndex(p) < p.Parent.Controls.GetChildIndex((Control)Prive.Lire(f, laisse)), panneau + " / " + laisse);
         }
 
-        // Each control shown lies inside its container, clear of the others, with its text whole.
+        // Each control shown lies inside its container, clear of the others, with its text whole (beside its box for a check or
+        // radio button: 15 px).
         internal static void Range(Control p)
         {
             var vus = p.Controls.Cast<Control>().Where(Vu).ToList();
@@ -57,7 +58,7 @@ namespace DravaVia.Tests
             {
                 Assert.True(p.ClientRectangle.Contains(c.Bounds), c.Name + " hors de " + p.Name);
                 Assert.Equal("", string.Join(" ", vus.Where(d => d != c && d.Bounds.IntersectsWith(c.Bounds)).Select(d => c.Name + "/" + d.Name)));
-                Assert.True(TextRenderer.MeasureText(c.Text, c.Font).Width <= c.Width, c.Name + " : " + c.Text);
+                Assert.True(TextRenderer.MeasureText(c.Text, c.Font).Width + (c is CheckBox || c is RadioButton ? 15 : 0) <= c.Width, c.Name + " : " + c.Text);
                 if (c is GroupBox) Range(c);
             }
         }
@@ -250,16 +251,36 @@ namespace DravaVia.Tests
         [InlineData("Button323_Click", "Panel45")] [InlineData("Button351_Click", "Panel49")] [InlineData("Button352_Click", "Panel50")]
         [InlineData("Button360_Click", "Panel54")] [InlineData("Button366_Click", "Panel60")] [InlineData("Button379_Click", "Panel53")]
         [InlineData("Button406_Click", "Panel55")] [InlineData("Button489_Click", "Panel47")]
-        public void LeLanceurOuvreSonPanneauAvecSesControles(string lanceur, string panneau)
+        // With plans or calculations already made (up to 999 plans, 20 calculations): none or the last one in use.
+        [InlineData("Button115_Click", "Panel13", "Nplancot", 999)] [InlineData("Button115_Click", "Panel13", "Nplancot Plancot", 999)]
+        [InlineData("Button277_Click", "Panel37", "Nisical Isical", 20)]
+        public void LeLanceurOuvreSonPanneauAvecSesControles(string lanceur, string panneau, string faits = "", int n = 0)
         {
             using (var f = Fenetre())
             {
                 var p = (Panel)Prive.Lire(f, panneau);
                 Assert.False(Vu(p));
+                foreach (var v in faits.Split(new[] { ' ' }, StringSplitOptions.RemoveEmptyEntries)) Prive.Ecrire(f, v, n);
                 Prive.Appel(f, lanceur, f, EventArgs.Empty);
                 Assert.True(Vu(p));
                 Assert.NotEmpty(p.Controls);
                 Range(p);
+            }
+        }
+
+        [Fact]
+        public void LesBoutonsDesCombinaisonsDisentOuIlsVont()
+        {
+            using (var f = Fenetre())
+            {
+                // ISICAL's moments of combination 1 / 3: Button383 goes to the previous one (3), Button385 to the next (1 again).
+                Prive.Ecrire(f, "C2i", 3);
+                Prive.Appel(f, "Button379_Click", f, EventArgs.Empty);
+                foreach (var (b, texte, n) in new[] { ("Button383", "Combinaison précédente", 3), ("Button385", "Combinaison suivante", 1) })
+                {
+                    Prive.Appel(f, b + "_Click", f, EventArgs.Empty);
+                    Assert.Equal((texte, n), (((Control)Prive.Lire(f, b)).Text, (int)Prive.Lire(f, "DiagC2")));
+                }
             }
         }
 

@@ -6389,15 +6389,15 @@ namespace DravaVia
 			//
 			this.Button283.Location = new Point(311, 370);
 			this.Button283.Name = "Button283";
-			this.Button283.Size = new Size(64, 23);
+			this.Button283.Size = new Size(110, 23);
 			this.Button283.TabIndex = 14;
 			this.Button283.Text = "Activer";
 			//
 			//Label166
 			//
-			this.Label166.Location = new Point(379, 370);
+			this.Label166.Location = new Point(425, 370);
 			this.Label166.Name = "Label166";
-			this.Label166.Size = new Size(230, 30);
+			this.Label166.Size = new Size(213, 30);
 			this.Label166.TabIndex = 15;
 			this.Label166.Text = "CREATION d'un premier calcul ISICAL ?";
 			//
@@ -8385,22 +8385,22 @@ namespace DravaVia
 			//
 			this.Label34.Location = new Point(8, 186);
 			this.Label34.Name = "Label34";
-			this.Label34.Size = new Size(328, 16);
+			this.Label34.Size = new Size(679, 16);
 			this.Label34.TabIndex = 3;
 			this.Label34.Text = "CREATION d'un PLAN de COTATION N° 1";
 			//
 			//Button120
 			//
-			this.Button120.Location = new Point(340, 186);
+			this.Button120.Location = new Point(8, 206);
 			this.Button120.Name = "Button120";
-			this.Button120.Size = new Size(64, 23);
+			this.Button120.Size = new Size(137, 23);
 			this.Button120.TabIndex = 4;
 			this.Button120.Text = "O K";
 			this.Button120.Click += this.Button120_Click;
 			//
 			//Button121
 			//
-			this.Button121.Location = new Point(408, 186);
+			this.Button121.Location = new Point(149, 206);
 			this.Button121.Name = "Button121";
 			this.Button121.Size = new Size(123, 23);
 			this.Button121.TabIndex = 5;
@@ -8409,7 +8409,7 @@ namespace DravaVia
 			//
 			//Button122
 			//
-			this.Button122.Location = new Point(535, 186);
+			this.Button122.Location = new Point(276, 206);
 			this.Button122.Name = "Button122";
 			this.Button122.Size = new Size(148, 23);
 			this.Button122.TabIndex = 6;
@@ -8418,7 +8418,7 @@ namespace DravaVia
 			//
 			//Button123
 			//
-			this.Button123.Location = new Point(8, 213);
+			this.Button123.Location = new Point(8, 233);
 			this.Button123.Name = "Button123";
 			this.Button123.Size = new Size(123, 23);
 			this.Button123.TabIndex = 7;
@@ -8772,7 +8772,7 @@ namespace DravaVia
 			//
 			this.CheckBox6.Location = new Point(232, 108);
 			this.CheckBox6.Name = "CheckBox6";
-			this.CheckBox6.Size = new Size(85, 20);
+			this.CheckBox6.Size = new Size(89, 20);
 			this.CheckBox6.TabIndex = 18;
 			this.CheckBox6.Text = "Sans sym. X";
 			//
@@ -10617,7 +10617,7 @@ namespace DravaVia
 			this.Button383.Name = "Button383";
 			this.Button383.Size = new Size(154, 23);
 			this.Button383.TabIndex = 0;
-			this.Button383.Text = "MOMENTS combinaison N°";
+			this.Button383.Text = "Combinaison précédente";
 			//
 			//Button384
 			//
@@ -10649,7 +10649,7 @@ namespace DravaVia
 			this.Button385.Name = "Button385";
 			this.Button385.Size = new Size(154, 23);
 			this.Button385.TabIndex = 4;
-			this.Button385.Text = "MOMENTS combinaison N°";
+			this.Button385.Text = "Combinaison suivante";
 			//
 			//Label253
 			//
@@ -15857,7 +15857,7 @@ namespace DravaVia
 			//
 			//Button124
 			//
-			this.Button124.Location = new Point(439, 213);
+			this.Button124.Location = new Point(439, 233);
 			this.Button124.Name = "Button124";
 			this.Button124.Size = new Size(64, 23);
 			this.Button124.TabIndex = 10;
