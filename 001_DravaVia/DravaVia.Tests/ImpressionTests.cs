@@ -75,6 +75,8 @@ namespace DravaVia.Tests
         public void DessinAvecSonCartouche()
         {
             var f = Ouvre();
+            // The print buttons stay greyed until Mise en page (Button78) has set the print scale.
+            Assert.False(C<Button>(f, "Button77").Enabled || C<Button>(f, "Button422").Enabled);
             Barre(f, 7, "A", 5000, 0);
             Clic(f, "MenuItem15_Click");
             C<TextBox>(f, "TextBox6").Text = "Hangar"; C<TextBox>(f, "TextBox9").Text = "DUPONT"; C<TextBox>(f, "TextBox10").Text = "LYON";
@@ -84,6 +86,7 @@ namespace DravaVia.Tests
             C<CheckBox>(f, "CheckBox4").Checked = true; C<NumericUpDown>(f, "NumericUpDown50").Value = 10; C<NumericUpDown>(f, "NumericUpDown51").Value = 180;
             C<TextBox>(f, "TextBox12").Text = "Portique"; C<TextBox>(f, "TextBox13").Text = "7";
             Clic(f, "Button78_Click");
+            Assert.True(C<Button>(f, "Button77").Enabled);
             Clic(f, "Button422_Click");
             string page = Pdf(() => Clic(f, "Button77_Click"));
             foreach (string s in new[] { "Portique", "DUPONT", "LYON", "Hangar - plan n° 7" })

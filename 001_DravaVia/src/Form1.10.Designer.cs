@@ -6873,6 +6873,7 @@ namespace DravaVia
 			this.Button77.Size = new Size(84, 23);
 			this.Button77.TabIndex = 42;
 			this.Button77.Text = "Imprimer vue";
+			this.Button77.Enabled = false;
 			this.Button77.Click += this.Button77_Click;
 			//
 			//RadioButton3
@@ -11257,6 +11258,7 @@ namespace DravaVia
 			this.Button422.Size = new Size(104, 23);
 			this.Button422.TabIndex = 73;
 			this.Button422.Text = "Imprimer format";
+			this.Button422.Enabled = false;
 			//
 			//Button424
 			//
