@@ -331,6 +331,22 @@ namespace DravaVia.Tests
             Assert.Equal(new[] { "Affaire 12", "Hangar", "" }, Module1.Hypodo.Skip(41).Take(3));
         }
 
+        [Fact]
+        public void UnCalculEurocodeSismiqueReactiveResteSismique()
+        {
+            // The Eurocode start, seismic, its altitude confirmed; the calculation left (QUITTER
+            // stores it) and activated again by its number.
+            var f = Profils();
+            f.RadioButton161.Checked = true;
+            Bouton(f, "Button489", 8);
+            Bouton(f, "Button279");
+            Bouton(f, "Button283");
+            Prive.Appel(f, "NumericUpDown92_KeyPress", f, new KeyPressEventArgs('\r'));
+            string calcul = f.Label167.Text;
+            Bouton(f, "Button279");
+            Assert.EndsWith("(EUROCODE sismique)", calcul);
+        }
+
         // The L frame under the automatic Eurocode wind cases given: 3 m high, 4 m wide, flat roof; bays 5 m, qp 56 kg/m2.
         static Form1 VentEurocode(params string[] cas)
         {

@@ -290,6 +290,7 @@ namespace DravaVia
         /// Eurocode loads (Panel61): TypCal 2, with SismiqEnCours from the option chosen:
         /// RadioButton160 snow and wind (0), 161 seismic (1, asks the site altitude), 162 without
         /// climatic loads (2), 163 seismic forces entered by hand (4, manual cases as Button333).
+        /// The mode is kept in Hypodo[26], where the hypotheses print and relireisical read it.
         /// </summary>
         private void Button489_Click(object sender, EventArgs e)
         {
@@ -311,6 +312,7 @@ namespace DravaVia
             }
             TypCal = 2;
             Module1.SismiqEnCours = sismiq;
+            Module1.Hypodo[26] = Conversions.ToString(sismiq);
             if (sismiq == 1)
             {
                 Module1.MsStyle = Conversions.ToString(11);
