@@ -91,6 +91,13 @@ namespace DravaVia.Tests
             string page = Pdf(() => Clic(f, "Button77_Click"));
             foreach (string s in new[] { "Portique", "DUPONT", "LYON", "Hangar - plan n° 7" })
                 Assert.Contains(s, page);
+            // Fin impr. with Mémoriser ticked, view 1 stored with its print settings; Impression with no page greys both.
+            C<CheckBox>(f, "CheckBox64").Checked = true;
+            Clic(f, "Button79_Click"); Clic(f, "Button498_Click"); Clic(f, "Button76_Click");
+            Assert.False(C<Button>(f, "Button77").Enabled || C<Button>(f, "Button422").Enabled);
+            // View 1 read back (RELIRE steps back from MemVue 2): Impression restores its page, printable at once.
+            Clic(f, "Button76_Click"); Prive.Ecrire(f, "MemVue", 2.0); Clic(f, "Button495_Click"); Clic(f, "Button76_Click");
+            Assert.True(C<Button>(f, "Button77").Enabled && C<Button>(f, "Button422").Enabled);
         }
 
         [Fact]

@@ -1070,6 +1070,8 @@ namespace DravaVia
 				this.LiMemImprime();
 				VisuDoc1 = 0;
 				this.Cadre = 1.0;
+				this.Button77.Enabled = true;
+				this.Button422.Enabled = true;
 				this.ZoomTxt2 = this.RatioImprime * this.RatioEcri;
 				// Ratio of the current width to the saved width. For example, 1200 / 800 gives
 				// 1.5.
