@@ -120,6 +120,15 @@ namespace DravaVia.Tests
             Assert.Equal((4, 2), ((int)Prive.Lire(f, "epu1"), (int)Prive.Lire(f, "Pex1")));
             Assert.Equal(new[] { 10000.0, 0, 0, 15000, 0, 0 }, Ligne<double>(f, "epu", 3, 6));
             Assert.Equal(new[] { 10000.0, 0, 0, 15000 }, Ligne<double>(f, "Pex", 2, 18).Skip(14));
+            // Create again, not moved to 0 then moved by X Y = 5000 -1000: the drawing stays, the second file holds it moved.
+            var epu = ((double[,])Prive.Lire(f, "epu")).Cast<double>().ToArray();
+            var pex = ((double[,])Prive.Lire(f, "Pex")).Cast<double>().ToArray();
+            Repondre(1, d + "\\Blocs\\Bloc2.dv3", 2, 2, 2, 1, 1, 8, 1, d + "\\Blocs\\Bloc3.dv3", 2, 2, 1, 5000.0, -1000.0, 1, 1, 8);
+            Menu(f, 99);
+            Menu(f, 99);
+            Assert.Equal(epu, ((double[,])Prive.Lire(f, "epu")).Cast<double>());
+            Assert.Equal(pex, ((double[,])Prive.Lire(f, "Pex")).Cast<double>());
+            Assert.Equal(new[] { "15000", "-1000", "0", "20000", "-1000" }, File.ReadAllLines(d + "/Blocs/Bloc3.dv3").Skip(3 + 2 * 13).Take(5));
             ToutRepondu();
         }
 

@@ -464,6 +464,7 @@ namespace DravaVia
 			Module1.MsBtFocus = 1;
 			Module1.MsBtResu = 0;
 			My.MyProject.Forms.MyMsgBox.ShowDialog();
+			int ramene = Module1.MsBtResu;
 			//    MsgBoxResult= 2 for Non
 			if (Module1.MsBtResu == 1)
 			{
@@ -622,10 +623,12 @@ namespace DravaVia
             objWriter.Close();
 
             // On ramène en x,y,z avant
-            ImpX = -ImpX;
-            ImpY = -ImpY;
-            ImpZ = -ImpZ;
-            DeplaImporXYZ();
+            if (ramene == 1) {
+                ImpX = -ImpX;
+                ImpY = -ImpY;
+                ImpZ = -ImpZ;
+                DeplaImporXYZ();
+            }
             regenere();
         }
 
