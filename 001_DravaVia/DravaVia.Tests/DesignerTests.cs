@@ -271,17 +271,38 @@ namespace DravaVia.Tests
         }
 
         [Fact]
+        public void LeNouveauCalculSeLitEnEntierQuandAucunNEstActif()
+        {
+            using (var f = Fenetre())
+            {
+                // 20 calculations, none in use: ISICAL offers 'Nouveau Calcul' beside 'Activer'.
+                Prive.Ecrire(f, "Nisical", 20);
+                Prive.Appel(f, "Button277_Click", f, EventArgs.Empty);
+                var b = (Control)Prive.Lire(f, "Button281");
+                Assert.True(Vu(b) && TextRenderer.MeasureText(b.Text, b.Font).Width <= b.Width, b.Text);
+            }
+        }
+
+        [Fact]
         public void LesBoutonsDesCombinaisonsDisentOuIlsVont()
         {
             using (var f = Fenetre())
             {
-                // ISICAL's moments of combination 1 / 3: Button383 goes to the previous one (3), Button385 to the next (1 again).
-                Prive.Ecrire(f, "C2i", 3);
+                // ISICAL's moments of combination 1 / 4 of a seismic calculation (combi_auto1E8 after CbE set to -1 as Button319
+                // does, cases 3 and 4 with their psi): Button383 goes to the previous one (4, the longest:
+                // 'PERMAN. x1  Sismiq. x1  N2verAc x1x0.2 Planch3 x1x0.3 '), Button385 to the next (1 again); the combination reads whole.
+                var (cs, psi, e) = ((double[,])Prive.Lire(f, "Cs"), (double[,])Prive.Lire(f, "CcPsi"), (double[])Prive.Lire(f, "CbE"));
+                (cs[3, 1], cs[4, 1], psi[3, 2], psi[4, 2]) = (3, 4, 0.2, 0.3);
+                for (int k = 0; k < e.Length; k++) e[k] = -1;
+                new[] { "PERMAN.", "Sismiq.", "N2verAc", "Planch3" }.CopyTo((string[])Prive.Lire(f, "Ccdo"), 1);
+                RoutinesTests.Fixe(f, "TypAffi TypCal", 4, 2);
+                Prive.Appel(f, "combi_auto1E8");
                 Prive.Appel(f, "Button379_Click", f, EventArgs.Empty);
-                foreach (var (b, texte, n) in new[] { ("Button383", "Combinaison précédente", 3), ("Button385", "Combinaison suivante", 1) })
+                foreach (var (b, texte, n) in new[] { ("Button383", "Combinaison précédente", 4), ("Button385", "Combinaison suivante", 1) })
                 {
                     Prive.Appel(f, b + "_Click", f, EventArgs.Empty);
                     Assert.Equal((texte, n), (((Control)Prive.Lire(f, b)).Text, (int)Prive.Lire(f, "DiagC2")));
+                    Range((Control)Prive.Lire(f, "Panel53"));
                 }
             }
         }

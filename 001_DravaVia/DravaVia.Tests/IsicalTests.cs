@@ -343,6 +343,7 @@ namespace DravaVia.Tests
             Bouton(f, "Button283");
             Prive.Appel(f, "NumericUpDown92_KeyPress", f, new KeyPressEventArgs('\r'));
             string calcul = f.Label167.Text;
+            DesignerTests.Range(f.Panel42);
             Bouton(f, "Button279");
             Assert.EndsWith("(EUROCODE sismique)", calcul);
         }

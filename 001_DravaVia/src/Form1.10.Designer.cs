@@ -2024,9 +2024,9 @@ namespace DravaVia
 			//
 			//Label167
 			//
-			this.Label167.Location = new Point(76, 8);
+			this.Label167.Location = new Point(8, 36);
 			this.Label167.Name = "Label167";
-			this.Label167.Size = new Size(24, 16);
+			this.Label167.Size = new Size(664, 16);
 			this.Label167.TabIndex = 1;
 			this.Label167.Text = "N°";
 			//
@@ -6373,7 +6373,7 @@ namespace DravaVia
 			//
 			this.Button281.Location = new Point(152, 370);
 			this.Button281.Name = "Button281";
-			this.Button281.Size = new Size(72, 23);
+			this.Button281.Size = new Size(94, 23);
 			this.Button281.TabIndex = 12;
 			this.Button281.Text = "Dupliquer";
 			//
@@ -10608,7 +10608,7 @@ namespace DravaVia
 			this.Panel53.BorderStyle = BorderStyle.FixedSingle;
 			this.Panel53.Location = new Point(104, 64);
 			this.Panel53.Name = "Panel53";
-			this.Panel53.Size = new Size(696, 66);
+			this.Panel53.Size = new Size(696, 86);
 			this.Panel53.TabIndex = 68;
 			this.Panel53.Visible = false;
 			//
@@ -10654,9 +10654,9 @@ namespace DravaVia
 			//
 			//Label253
 			//
-			this.Label253.Location = new Point(8, 35);
+			this.Label253.Location = new Point(8, 62);
 			this.Label253.Name = "Label253";
-			this.Label253.Size = new Size(160, 16);
+			this.Label253.Size = new Size(680, 16);
 			this.Label253.TabIndex = 5;
 			//
 			//Button386
