@@ -343,6 +343,10 @@ namespace DravaVia.Tests
             Bouton(f, "Button283");
             Prive.Appel(f, "NumericUpDown92_KeyPress", f, new KeyPressEventArgs('\r'));
             string calcul = f.Label167.Text;
+            // Its seismic mark shown in Calculs ISICAL, with the node by a point and the differential displacement, read whole.
+            Assert.True(Vu(f.Label327));
+            foreach (var c in new Control[] { f.Label327, f.Button468, f.Button480 }) Assert.Same(f.Panel43, c.Parent);
+            DesignerTests.Range(f.Panel43);
             Bouton(f, "Button279");
             Assert.EndsWith("(EUROCODE sismique)", calcul);
         }

@@ -4268,7 +4268,6 @@ namespace DravaVia
 			this.Panel59.Controls.Add(this.Button475);
 			this.Panel59.Controls.Add(this.Button476);
 			this.Panel59.Controls.Add(this.Label305);
-			this.Panel59.Controls.Add(this.Button480);
 			this.Panel59.BorderStyle = BorderStyle.FixedSingle;
 			this.Panel59.Location = new Point(104, 64);
 			this.Panel59.Name = "Panel59";
@@ -4427,11 +4426,11 @@ namespace DravaVia
 			//
 			//Button480
 			//
-			this.Button480.Location = new Point(294, 134);
+			this.Button480.Location = new Point(426, 270);
 			this.Button480.Name = "Button480";
-			this.Button480.Size = new Size(198, 23);
+			this.Button480.Size = new Size(300, 23);
 			this.Button480.TabIndex = 13;
-			this.Button480.Text = "1er NOEUD pour un DEPLACEMENT";
+			this.Button480.Text = "1er NOEUD pour un DEPLACEMENT DIFFERENTIEL";
 			//
 			//Panel1
 			//
@@ -8492,6 +8491,7 @@ namespace DravaVia
 			this.Panel43.Controls.Add(this.Button299);
 			this.Panel43.Controls.Add(this.Button297);
 			this.Panel43.Controls.Add(this.Button300);
+			this.Panel43.Controls.Add(this.Label327);
 			this.Panel43.Controls.Add(this.Button305);
 			this.Panel43.Controls.Add(this.Label228);
 			this.Panel43.Controls.Add(this.TextBox18);
@@ -8500,6 +8500,7 @@ namespace DravaVia
 			this.Panel43.Controls.Add(this.Button322);
 			this.Panel43.Controls.Add(this.Button326);
 			this.Panel43.Controls.Add(this.Button328);
+			this.Panel43.Controls.Add(this.Button468);
 			this.Panel43.Controls.Add(this.Button329);
 			this.Panel43.Controls.Add(this.Button330);
 			this.Panel43.Controls.Add(this.Button331);
@@ -8514,6 +8515,7 @@ namespace DravaVia
 			this.Panel43.Controls.Add(this.Button367);
 			this.Panel43.Controls.Add(this.Button368);
 			this.Panel43.Controls.Add(this.Button369);
+			this.Panel43.Controls.Add(this.Button480);
 			this.Panel43.Controls.Add(this.GroupBox105);
 			this.Panel43.Controls.Add(this.GroupBox106);
 			this.Panel43.Controls.Add(this.CheckBox58);
@@ -8522,7 +8524,7 @@ namespace DravaVia
 			this.Panel43.BorderStyle = BorderStyle.FixedSingle;
 			this.Panel43.Location = new Point(104, 64);
 			this.Panel43.Name = "Panel43";
-			this.Panel43.Size = new Size(682, 378);
+			this.Panel43.Size = new Size(900, 378);
 			this.Panel43.TabIndex = 55;
 			this.Panel43.Visible = false;
 			//
@@ -14081,8 +14083,6 @@ namespace DravaVia
 			this.GroupBox129.Controls.Add(this.RadioButton156);
 			this.GroupBox129.Controls.Add(this.RadioButton155);
 			this.GroupBox129.Controls.Add(this.Label324);
-			this.GroupBox129.Controls.Add(this.Label327);
-			this.GroupBox129.Controls.Add(this.Button468);
 			this.GroupBox129.Controls.Add(this.Label321);
 			this.GroupBox129.Location = new Point(8, 362);
 			this.GroupBox129.Name = "GroupBox129";
@@ -14131,11 +14131,12 @@ namespace DravaVia
 			//
 			//Label327
 			//
-			this.Label327.Location = new Point(416, 42);
+			this.Label327.Location = new Point(683, 8);
 			this.Label327.Name = "Label327";
 			this.Label327.Size = new Size(54, 16);
 			this.Label327.TabIndex = 4;
 			this.Label327.Text = "Sismique";
+			this.Label327.Visible = false;
 			//
 			//RadioButton159
 			//
@@ -14155,11 +14156,11 @@ namespace DravaVia
 			//
 			//Button468
 			//
-			this.Button468.Location = new Point(8, 38);
+			this.Button468.Location = new Point(654, 35);
 			this.Button468.Name = "Button468";
-			this.Button468.Size = new Size(184, 23);
+			this.Button468.Size = new Size(236, 23);
 			this.Button468.TabIndex = 5;
-			this.Button468.Text = "POINT pour créer un NOEUD de";
+			this.Button468.Text = "POINT pour créer un NOEUD de CALCUL";
 			//
 			//Label321
 			//
