@@ -176,9 +176,24 @@ namespace DravaVia.Tests
                 Assert.True(g.Button296.Enabled);
                 Bouton(g, "Button296");
                 Charge(g, "Button288", -500, 992, b);
+                // A point load on the beam: its position asked in the load panel, typed 1 m from B.
+                Bouton(g, "Button372");
+                g.NumericUpDown74.Value = -300;
+                Prive.Appel(g, "NumericUpDown74_KeyPress", g, new KeyPressEventArgs('\r'));
+                Assert.True(Vu(g.GroupBox105) && Vu(g.Panel39));
+                Assert.Same(g.Panel39, g.GroupBox105.Parent);
+                Assert.True(g.Panel39.ClientRectangle.Contains(g.GroupBox105.Bounds));
+                Assert.DoesNotContain(g.Panel39.Controls.Cast<Control>(), c => c != g.GroupBox105 && Vu(c) && c.Bounds.IntersectsWith(g.GroupBox105.Bounds));
+                DesignerTests.Range(g.GroupBox105);
+                g.NumericUpDown99.Value = 1;
+                Prive.Appel(g, "NumericUpDown99_KeyPress", g, new KeyPressEventArgs('\r'));
+                ClicMarque(g, 991, 2);
+                Vide(g);
             });
             var ch = (double[])Prive.Lire(f, "CH1");
-            Assert.Equal(new[] { 1.0, 1, b, 1000, 2, 2, b, -500 }, new[] { ch[1], ch[2], ch[3], ch[4], ch[7], ch[8], ch[9], ch[10] });
+            Assert.Equal(new[] { 1.0, 1, b, 1000, 2, 2, b, -500, 2, 5, 2, -300, 1 }, new[] { ch[1], ch[2], ch[3], ch[4], ch[7], ch[8], ch[9], ch[10], ch[13], ch[14], ch[15], ch[16], ch[17] });
+            // Tableaux d'analyses, read by CALCULS, stands in Calculs ISICAL.
+            Assert.Same(f.Panel43, f.CheckBox52.Parent);
         }
 
         [Fact]

@@ -7425,6 +7425,7 @@ namespace DravaVia
 			this.Panel39.Controls.Add(this.Panel40);
 			this.Panel39.Controls.Add(this.Label190);
 			this.Panel39.Controls.Add(this.Button294);
+			this.Panel39.Controls.Add(this.GroupBox105);
 			this.Panel39.Controls.Add(this.NumericUpDown74);
 			this.Panel39.Controls.Add(this.Label192);
 			this.Panel39.Controls.Add(this.Label193);
@@ -8516,7 +8517,7 @@ namespace DravaVia
 			this.Panel43.Controls.Add(this.Button368);
 			this.Panel43.Controls.Add(this.Button369);
 			this.Panel43.Controls.Add(this.Button480);
-			this.Panel43.Controls.Add(this.GroupBox105);
+			this.Panel43.Controls.Add(this.CheckBox52);
 			this.Panel43.Controls.Add(this.GroupBox106);
 			this.Panel43.Controls.Add(this.CheckBox58);
 			this.Panel43.Controls.Add(this.Button321);
@@ -10342,10 +10343,9 @@ namespace DravaVia
 			this.GroupBox105.Controls.Add(this.NumericUpDown99);
 			this.GroupBox105.Controls.Add(this.RadioButton126);
 			this.GroupBox105.Controls.Add(this.RadioButton127);
-			this.GroupBox105.Controls.Add(this.CheckBox52);
-			this.GroupBox105.Location = new Point(8, 297);
+			this.GroupBox105.Location = new Point(327, 114);
 			this.GroupBox105.Name = "GroupBox105";
-			this.GroupBox105.Size = new Size(332, 72);
+			this.GroupBox105.Size = new Size(332, 48);
 			this.GroupBox105.TabIndex = 22;
 			this.GroupBox105.Text = "Distance au noeud 1 (m)";
 			this.GroupBox105.Visible = false;
@@ -10380,7 +10380,7 @@ namespace DravaVia
 			//
 			//CheckBox52
 			//
-			this.CheckBox52.Location = new Point(8, 44);
+			this.CheckBox52.Location = new Point(8, 297);
 			this.CheckBox52.Name = "CheckBox52";
 			this.CheckBox52.Size = new Size(140, 20);
 			this.CheckBox52.TabIndex = 3;
