@@ -229,11 +229,16 @@ namespace DravaVia.Tests
                 f.Show();   // Visible reads true, so a panel comes in front as it is shown
                 Prive.Appel(f, "Button13_Click", f, EventArgs.Empty);
                 // QXYZ left open, BARRES > NOUVEAU; QXYZ, then the bar's Nouvelle barre (Découpe) while the other is still open; État du projet, QXYZ, État du projet again;
-                // BARRES, QXYZ, Vue initiale (which enables BARRES again while its panel is open), BARRES again.
+                // BARRES, QXYZ, Vue initiale (which enables BARRES again while its panel is open), BARRES again;
+                // Liste des barres, Biblio. accessoires, Stations laser each shown, QXYZ, shown again; Modifier, Liste des barres, Modifier again.
                 foreach (var (lanceur, panneau, laisse) in new[] { ("Button143_Click", "Panel20", "Panel3"), ("Button13_Click", "Panel3", "Panel20"),
                     ("Button268_Click", "Panel20", "Panel3"), ("MenuItem48_Click", "RichTextBox2", "Panel20"),
                     ("Button13_Click", "Panel3", "RichTextBox2"), ("MenuItem48_Click", "RichTextBox2", "Panel3"),
-                    ("Button142_Click", "Panel19", "Panel3"), ("Button13_Click", "Panel3", "Panel19"), ("Button1_Click", "Panel3", "Panel19"), ("Button142_Click", "Panel19", "Panel3") })
+                    ("Button142_Click", "Panel19", "Panel3"), ("Button13_Click", "Panel3", "Panel19"), ("Button1_Click", "Panel3", "Panel19"), ("Button142_Click", "Panel19", "Panel3"),
+                    ("Button246_Click", "Panel35", "Panel19"), ("Button13_Click", "Panel3", "Panel35"), ("Button246_Click", "Panel35", "Panel3"),
+                    ("Button198_Click", "Panel29", "Panel35"), ("Button13_Click", "Panel3", "Panel29"), ("Button198_Click", "Panel29", "Panel3"),
+                    ("MenuItem13_Click", "Panel12", "Panel29"), ("Button13_Click", "Panel3", "Panel12"), ("MenuItem13_Click", "Panel12", "Panel3"),
+                    ("Button62_Click", "Panel10", "Panel12"), ("Button246_Click", "Panel35", "Panel10"), ("Button62_Click", "Panel10", "Panel35") })
                 {
                     Prive.Appel(f, lanceur, f, EventArgs.Empty);
                     Devant(f, panneau, laisse);

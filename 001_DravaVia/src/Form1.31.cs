@@ -1103,6 +1103,7 @@ namespace DravaVia
             // Panel10 holds the edit commands. The other edit handlers hide it again before
             // switching into their mode.
             Panel10.Visible = true;
+            PanneauDevant(Panel10, EventArgs.Empty);
         }
 
     }

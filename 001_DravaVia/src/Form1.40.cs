@@ -91,6 +91,7 @@ namespace DravaVia {
                     }
                 }
                 Panel12.Visible = true;
+                PanneauDevant(Panel12, EventArgs.Empty);
                 Button110.Visible = true;
                 // Topcon1 counts the points captured so far. It is reset here, so the panel opens
                 // with an empty series.

@@ -292,6 +292,7 @@ namespace DravaVia
                   GroupBox135.Enabled = true;
               }
               Panel29.Visible = true;
+              PanneauDevant(Panel29, System.EventArgs.Empty);
               GroupBox42.Enabled = false;
               TypMesure = 0;
               TypModif = "";

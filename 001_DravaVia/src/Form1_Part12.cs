@@ -16,6 +16,7 @@ namespace DravaVia
 		private void Button246_Click(object sender, EventArgs e)
 		{
 			this.Panel35.Visible = true;
+			this.PanneauDevant(this.Panel35, EventArgs.Empty);
 			this.Button269.Enabled = false;
 			this.Button272.Enabled = false;
 			this.Button273.Enabled = false;
