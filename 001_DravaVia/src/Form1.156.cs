@@ -412,7 +412,16 @@ namespace DravaVia
 						Cee = TypModif == "CHAPONCBARRE" ? Posicha : 0.0;
 						Ci = 0.0;
 					}
+					// The record goes after the last one of case Ncc, the later cases' records one
+					// place on: B37 reads CH1 sorted by case.
+					k = C4i;
+					while (k > 0 && CH1[k * 6 - 5] > Ncc)
+						k--;
+					Array.Copy(CH1, k * 6 + 1, CH1, k * 6 + 7, checked((C4i - k) * 6));
+					n = C4i;
+					C4i = k;
 					SRmacroCharges();
+					C4i = checked(n + 1);
 					regenere();
 					if (RajManu == 0.0)
 						StatusBarPanel2.Text = "Cas de charge N° " + Conversions.ToString(Ncc) + " - Charge N° " + Conversions.ToString(checked(QC4 + 1));
