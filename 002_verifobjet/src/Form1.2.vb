@@ -202,7 +202,7 @@ Partial Public Class Form1
                         End If
                     End If
                     Case Else
-                        MsgBox("Fonction inconnu : " & pa & ", en ligne " & CStr(compte), MsgBoxStyle.Critical) : selectionner(cmparse + pa.Length - 1, pa.Length) : PBactualise = True : sr.Close() : Exit Sub
+                        MsgBox("Fonction inconnu : " & pa & ", en ligne " & CStr(compte), MsgBoxStyle.Critical) : selectionner(cmparse + 1, pa.Length) : PBactualise = True : sr.Close() : Exit Sub
                 End Select
                 ' cmparse is the character offset of the next line's start: each line adds its
                 ' length plus one for the line break. Lines "pa" then "12" give 3, then 6.

@@ -171,6 +171,13 @@ Public Class Form1Tests
             Assert.Equal(54, f.RichTextBox1.GetLineFromCharIndex(f.RichTextBox1.SelectionStart))
             Assert.Equal(0, f.ListView1.Items.Count)
         End Using
+        ' A one-letter unknown keyword on line 1 is selected from the text's start, in red.
+        Using f As Form1 = Fenetre("x" & vbLf & "L" & vbLf & "1000" & vbLf & "a" & vbLf & "b")
+            Assert.Equal("Fonction inconnu : x, en ligne 1", Message(Sub() f.Button1.PerformClick()))
+            Assert.Equal({0, 1}, {f.RichTextBox1.SelectionStart, f.RichTextBox1.SelectionLength})
+            Assert.Equal(Drawing.Color.Red.ToArgb(), f.RichTextBox1.SelectionColor.ToArgb())
+            Assert.True(f.Visible)
+        End Using
     End Sub
 
     <Fact>
