@@ -3707,19 +3707,19 @@ namespace DravaVia
 			//
 			//Button411
 			//
-			this.Button411.Location = new Point(8, 315);
+			this.Button411.Location = new Point(226, 8);
 			this.Button411.Name = "Button411";
-			this.Button411.Size = new Size(123, 23);
+			this.Button411.Size = new Size(150, 23);
 			this.Button411.TabIndex = 5;
-			this.Button411.Text = "Cas de charges N°";
+			this.Button411.Text = "Cas de charges précédent";
 			//
 			//Button412
 			//
-			this.Button412.Location = new Point(135, 315);
+			this.Button412.Location = new Point(380, 8);
 			this.Button412.Name = "Button412";
-			this.Button412.Size = new Size(123, 23);
+			this.Button412.Size = new Size(150, 23);
 			this.Button412.TabIndex = 6;
-			this.Button412.Text = "Cas de charges N°";
+			this.Button412.Text = "Cas de charges suivant";
 			//
 			//Label261
 			//
@@ -6308,9 +6308,6 @@ namespace DravaVia
 			this.Panel37.Controls.Add(this.Button307);
 			this.Panel37.Controls.Add(this.Button312);
 			this.Panel37.Controls.Add(this.Button314);
-			this.Panel37.Controls.Add(this.Button410);
-			this.Panel37.Controls.Add(this.Button411);
-			this.Panel37.Controls.Add(this.Button412);
 			this.Panel37.Controls.Add(this.GroupBox109);
 			this.Panel37.Controls.Add(this.Button417);
 			this.Panel37.Controls.Add(this.Label165);
@@ -7436,6 +7433,9 @@ namespace DravaVia
 			this.Panel39.Controls.Add(this.Button374);
 			this.Panel39.Controls.Add(this.Button481);
 			this.Panel39.Controls.Add(this.Label306);
+			this.Panel39.Controls.Add(this.Button410);
+			this.Panel39.Controls.Add(this.Button411);
+			this.Panel39.Controls.Add(this.Button412);
 			this.Panel39.BorderStyle = BorderStyle.FixedSingle;
 			this.Panel39.Location = new Point(104, 64);
 			this.Panel39.Name = "Panel39";
