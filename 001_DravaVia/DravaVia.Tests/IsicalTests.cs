@@ -194,13 +194,15 @@ namespace DravaVia.Tests
             Assert.Equal(new[] { 1.0, 1, b, 1000, 2, 2, b, -500, 2, 5, 2, -300, 1 }, new[] { ch[1], ch[2], ch[3], ch[4], ch[7], ch[8], ch[9], ch[10], ch[13], ch[14], ch[15], ch[16], ch[17] });
             // Tableaux d'analyses, read by CALCULS, stands in Calculs ISICAL.
             Assert.Same(f.Panel43, f.CheckBox52.Parent);
-            // After CALCULS, back to case 1: -1000 at 2 m on the beam; then case 2: -200 on B.
+            // After CALCULS, back to case 1, its load panel holding Charges and the case buttons: -1000 at 2 m on the beam, x2; then case 2: -200 on B.
             int a = Noeud(f, 0, 0), c = Noeud(f, 4000, 3000);
             var r = T(f, "Mdc");
             Func<double[]> ry = () => new[] { (a, 1), (c, 1), (a, 2), (c, 2) }.Select(l => r[Enumerable.Range(1, 4).First(k => r[k, 1] == l.Item1 && r[k, 2] == l.Item2), 4]).ToArray();
             var avant = ry();
             f.NumericUpDown93.Value = 1;
             Prive.Appel(f, "NumericUpDown93_KeyPress", f, new KeyPressEventArgs('\r'));
+            Assert.All(new Control[] { f.Button410, f.Button411, f.Button412 }, x => Assert.Same(f.Panel39, x.Parent));
+            DesignerTests.Range(f.Panel39);
             Bouton(f, "Button372");
             f.NumericUpDown74.Value = -1000;
             Prive.Appel(f, "NumericUpDown74_KeyPress", f, new KeyPressEventArgs('\r'));
@@ -208,12 +210,15 @@ namespace DravaVia.Tests
             Prive.Appel(f, "NumericUpDown99_KeyPress", f, new KeyPressEventArgs('\r'));
             ClicMarque(f, 991, 2);
             Vide(f);
+            Bouton(f, "Button410", "2");
+            ClicMarque(f, 991, 2);
+            Vide(f);
             Bouton(f, "Button412");
             Charge(f, "Button288", -200, 992, b);
             Bouton(f, "Button294");
             Bouton(f, "Button300");
             // The reactions of each case change by the hand values; CH1 stays sorted by case.
-            Assert.Equal(new[] { -500.0, -500, -200, 0 }, ry().Zip(avant, (x, y) => Math.Round(x - y)));
+            Assert.Equal(new[] { -1000.0, -1000, -200, 0 }, ry().Zip(avant, (x, y) => Math.Round(x - y)));
             Assert.Equal(new[] { 1.0, 1, 2, 2, 2 }, Enumerable.Range(0, 5).Select(k => ch[k * 6 + 1]));
         }
 
