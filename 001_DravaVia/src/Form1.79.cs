@@ -666,6 +666,7 @@ namespace DravaVia
                 this.Label190.Text = "Cas de charges N° " + Conversions.ToString(this.Ncc);
                 this.TextBox17.Text = this.Ccdo[this.Ncc];
                 regenere();
+                this.NumericUpDown93.Maximum = new decimal(this.C1i);
                 this.NumericUpDown93.Value = new decimal(Ncc);
                 NomCasCharges();
                 this.Label302.Text = this.NomCcDo;
@@ -681,6 +682,7 @@ namespace DravaVia
                 this.Label190.Text = "Cas de charges N° " + Conversions.ToString(this.Ncc);
                 this.TextBox17.Text = this.Ccdo[this.Ncc];
                 regenere();
+                this.NumericUpDown93.Maximum = new decimal(this.C1i);
                 this.NumericUpDown93.Value = new decimal(Ncc);
                 NomCasCharges();
                 this.Label302.Text = this.NomCcDo;
