@@ -223,6 +223,34 @@ namespace DravaVia.Tests
         }
 
         [Fact]
+        public void LesBoutonsDeCasSuiventUneNouvelleSaisieDePlusDeCas()
+        {
+            // After CALCULS of one case, the loads erased and typed again in three cases: précédent and suivant step 3 -> 2 -> 3, and each case's loads go through.
+            var f = Portique();
+            f.NumericUpDown93.Value = 1;
+            Prive.Appel(f, "NumericUpDown93_KeyPress", f, new KeyPressEventArgs('\r'));
+            Bouton(f, "Button294");
+            Bouton(f, "Button303", DialogResult.Yes);
+            Bouton(f, "Button280");
+            Bouton(f, "Button333");
+            int a = Noeud(f, 0, 0), b = Noeud(f, 0, 3000), c = Noeud(f, 4000, 3000);
+            Charge(f, "Button288", -1000, 992, b);
+            Bouton(f, "Button296");
+            Charge(f, "Button291", 1000, 992, b);
+            Bouton(f, "Button296");
+            Charge(f, "Button289", -100, 991, 2);
+            foreach (var (bouton, cas) in new[] { ("Button411", 2), ("Button412", 3) })
+            {
+                Bouton(f, bouton);
+                Assert.Equal(new[] { cas, cas }, new[] { Prive.Lire(f, "Ncc"), f.NumericUpDown93.Value }.Select(Convert.ToInt32));
+            }
+            foreach (var n in new[] { "Button294", "Button295", "Button298", "Button300" }) Bouton(f, n);
+            // A and C's vertical reactions by case: -1000 on B down the column to A; 1000 pushing B, 1000 x 3 m / 4 m lifting A and pressing C; -100 kg/ml on the 4 m beam, half to each end.
+            var r = T(f, "Mdc");
+            Assert.Equal(new[] { -1000.0, 0, 750, -750, -200, -200 }, from k in new[] { 1, 2, 3 } from n in new[] { a, c } select Math.Round(r[Enumerable.Range(1, 6).First(i => r[i, 1] == n && r[i, 2] == k), 4]));
+        }
+
+        [Fact]
         public void UnPortiqueDessineAuClicDonneLesReactionsDeLaStatique()
         {
             var f = Portique();
