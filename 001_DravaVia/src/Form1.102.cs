@@ -447,9 +447,9 @@ namespace DravaVia
                 if (Wz > 1.5)
                     Wz = 1.5;
                 Czy = 1 + (Wy - 1) * ((2 - (14 * Math.Pow(Cmy, 2) * Math.Pow(lambdaZ, 2)) / Math.Pow(Wy, 5)) * Npl);
-                // Czy is floored at 0.6 * sqrt(Wz*Wy) * Wely/Wply.
-                if (Czy < 0.6 * Math.Sqrt(Wz * Wy) * Wely / Wply)
-                    Czy = 0.6 * Math.Sqrt(Wz * Wy) * Wely / Wply;
+                // Czy is floored at 0.6 * sqrt(Wy/Wz) * Wely/Wply.
+                if (Czy < 0.6 * Math.Sqrt(Wy / Wz) * Wely / Wply)
+                    Czy = 0.6 * Math.Sqrt(Wy / Wz) * Wely / Wply;
                 Kzy = Cmy * CmLT * (muZ / (1 - Ned / Ncry)) * (1 / Czy) * 0.6 * Math.Sqrt(Wy / Wz);
             }
             // Both checks share the same bending term CoYY2 and CoZY2; only the axial reduction
