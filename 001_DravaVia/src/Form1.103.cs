@@ -303,7 +303,7 @@ namespace DravaVia
 				}
 
 				Sfx = Math.Abs(Mww / Ixvpo);
-				Ccc = Mee / Mww;
+				Ccc = (Mww == 0) ? 1 : Mee / Mww;
 				// Moment gradient factor C from the end moment ratio. Example: Ccc = 1 gives
 				// sqrt(3 / 3) = 1.
 				C21 = Math.Sqrt(3 / (1 + Ccc + Math.Pow(Ccc, 2) - 0.152 * Math.Pow((1 - Ccc), 2)));
@@ -629,7 +629,7 @@ namespace DravaVia
 			phiEc3 = 0.5 * (1 + alphaIMPERF * (lambdaRED - 0.2) + (Math.Pow(lambdaRED, 2)));
 			// Reduction factor chi. At lambdaRED = 0.2, phi = 0.52, so chi = 1 / (0.52 + 0.48) =
 			// 1.
-			khiREDUC = 1 / (phiEc3 + Math.Sqrt(Math.Pow(phiEc3, 2) - Math.Pow(lambdaRED, 2)));
+			khiREDUC = Math.Min(1, 1 / (phiEc3 + Math.Sqrt(Math.Pow(phiEc3, 2) - Math.Pow(lambdaRED, 2))));
 			gammaM1 = 1;
 			// With gammaM1 = 1, this is the full section resistance scaled by chi. The final /10
 			// converts the result into the program's force unit.
