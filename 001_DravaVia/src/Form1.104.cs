@@ -78,11 +78,12 @@ namespace DravaVia
             {
                 Ntotisi = 0d;
                 // Column 4 is the normal force, and positive counts as tension. Tension needs no
-                // amplification, so K1 = 1. R3 and M then keep the values left by the previous
-                // case or the previous bar, because they are not recomputed here.
+                // amplification, so K1 = 1. R3 is the tension stress, and M is not used for a
+                // tension case.
                 if (Mef[j - 1 + jj, 4] > 0d)
                 {
                     K1 = 1d;
+                    R3 = Math.Abs(Mef[j - 1 + jj, 4]) / (Se * 100d);
 
                 }
                 else
@@ -179,8 +180,8 @@ namespace DravaVia
             ipx = x1p + Lc;
             ipy = y1p + Hc1;
             // Qqk2 = 0 means the worst case had no bending, so the short form without the Nf * Kf
-            // term is printed.
-            if (Qqk2 == 0d)
+            // term is printed. Eurocode mode always takes this branch.
+            if (Qqk2 == 0d || TypCal == 2)
             {
                 if (TypCal == 2)
                 {
