@@ -247,6 +247,7 @@ namespace DravaVia
                 if (case19)
                 {
                     K1 = 1;
+                    R3 = Math.Abs(Mef[(int)Math.Round((double)(j - 1 + jj)), 4]) / (Se * 100);
                 }
                 else
                 {
