@@ -954,7 +954,7 @@ namespace DravaVia
 					LgCotedo = LigneC[i, 4];
 					Csize = Conversions.ToInteger(LigneC[i, 5]);
 					Csize = (int)Math.Round((double)Csize * RatioEcri * RatioImprime);
-					bool flag49 = Csize < 0;
+					bool flag49 = Csize < 1;
 					if (flag49)
 					{
 						Csize = 1;
