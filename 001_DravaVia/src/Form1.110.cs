@@ -412,7 +412,7 @@ namespace DravaVia
                             int end9 = this.N1i;
                             for (this.j = 1; this.j <= end9; this.j = checked(this.j + 1))
                             {
-                                if (this.Fait[this.j] != 1.0 && this.NN1[this.j, 2] == (double)this.py1)
+                                if (this.Fait[this.j] != 1.0 && Math.Round(this.NN1[this.j, 2]) == (double)this.py1)
                                 {
                                     flag = this.NN1[this.j, 1] < this.Px1;
                                     if (flag)
