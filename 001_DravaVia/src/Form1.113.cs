@@ -39,13 +39,13 @@ namespace DravaVia
 						{
 					NewLateBinding.LateIndexSet(C30, new object[] {RuntimeHelpers.GetObjectValue(iB3), 1, Operators.AddObject(NewLateBinding.LateIndexGet(C30, new object[] {RuntimeHelpers.GetObjectValue(iB3), 1}, null), x2)}, null);
 						}
-				// For the second node the Y and Z tests are "not equal to 0" and not ">= 1000" as
-				// for X, so any nonzero Ssi value lets the offset through.
-				if (Operators.ConditionalCompareObjectNotEqual(NewLateBinding.LateIndexGet(Ssi, new object[] {RuntimeHelpers.GetObjectValue(iB3), 2}, null), 0, false))
+				// For the second node the Y and Z tests are ">= 1000" as for X, so only entries
+				// of 1000 or more let the offset through.
+				if (Operators.ConditionalCompareObjectGreaterEqual(NewLateBinding.LateIndexGet(Ssi, new object[] {RuntimeHelpers.GetObjectValue(iB3), 2}, null), 1000, false))
 						{
 					NewLateBinding.LateIndexSet(C30, new object[] {RuntimeHelpers.GetObjectValue(iB3), 2, Operators.AddObject(NewLateBinding.LateIndexGet(C30, new object[] {RuntimeHelpers.GetObjectValue(iB3), 2}, null), y2)}, null);
 					}
-				if (Operators.ConditionalCompareObjectNotEqual(NewLateBinding.LateIndexGet(Ssi, new object[] {RuntimeHelpers.GetObjectValue(iB3), 3}, null), 0, false))
+				if (Operators.ConditionalCompareObjectGreaterEqual(NewLateBinding.LateIndexGet(Ssi, new object[] {RuntimeHelpers.GetObjectValue(iB3), 3}, null), 1000, false))
 						{
 					NewLateBinding.LateIndexSet(C30, new object[] {RuntimeHelpers.GetObjectValue(iB3), 3, Operators.AddObject(NewLateBinding.LateIndexGet(C30, new object[] {RuntimeHelpers.GetObjectValue(iB3), 3}, null), z2)}, null);
 						}
