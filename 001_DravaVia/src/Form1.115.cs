@@ -262,9 +262,9 @@ namespace DravaVia
 				this.PdiamE3 = Conversion.Int(72.0 * this.Dbou * this.EminiE3);
 				// Example for diameter 20, class 8.8: Int(0.6 * 80 * 245 / 1.25) = 9408.
 				this.FvE3 = Conversion.Int(this.C0506 * this.Fub * this.AsE3 / 1.25 * 1.0);
-				// Uses the hole diameter, not the bolt diameter. Example with hole 22 and Emini
-				// 10: Int(90 * 22 * 10 / 1.25) = 15840.
-				this.FbE3 = Conversion.Int(90.0 * this.Dtrou * this.EminiE3 / 1.25);
+				// Uses the bolt diameter, not the hole diameter. Example with diameter 20 and Emini
+				// 10: Int(90 * 20 * 10 / 1.25) = 14400.
+				this.FbE3 = Conversion.Int(90.0 * this.Dbou * this.EminiE3 / 1.25);
 			}
 			if (this.TypeBou == 2.0)
 			{
