@@ -187,8 +187,8 @@ namespace DravaVia
                         while (true)
                         {
                             Module1.MsStyle = Conversions.ToString(1);
-                            // A count of 0 draws a single beam with no bays. A count above 30 is
-                            // asked for again.
+                            // A count of 0 draws a single beam with no bays. A count above 30 or
+                            // below 0 is asked for again.
                             Module1.MsQuest = "NOMBRE de TRAVEES ? \n( 0 si c'est un traverse seule )";
                             Module1.MsBtResu = 0;
                             Module1.MsInput = 0d;
@@ -202,7 +202,7 @@ namespace DravaVia
                                 return;
                             }
                             Macro[9] = Module1.MsInput;
-                            g = Macro[9] > 30d;
+                            g = Macro[9] > 30d | Macro[9] < 0d;
                             if (!g)
                                 break;
                         }
