@@ -1204,12 +1204,15 @@ namespace DravaVia
 										if (this.Macro[24] > 0.0)
 										{
 											// The step back undoes the counters using Macro[29],
-											// which holds only the latest spacing. Macro[28] is
-											// the member count removed from Pex1.
+											// the latest spacing, then takes the spacing before it
+											// from the stations stored in Macro2. Macro[28] is the
+											// member count removed from Pex1.
 											this.Pex1 = (int)Math.Round(this.Pex1 - this.Macro[28]);
 											this.Macro[24] = this.Macro[24] - 1.0;
+											this.Macro21--;
 											this.Macro[25] = this.Macro[25] + this.Macro[29];
 											this.Macro[27] = this.Macro[27] - this.Macro[29];
+											this.Macro[29] = this.Macro2[(int)Math.Round(this.Macro21)] - this.Macro2[this.Macro21 > 11.0 ? (int)Math.Round(this.Macro21 - 1.0) : 1];
 											this.regenere();
 										}
 									}
