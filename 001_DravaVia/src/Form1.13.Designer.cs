@@ -800,6 +800,8 @@ namespace DravaVia
 		}
 		private void Button170_Click(System.Object sender, EventArgs e)
 		{
+			if (this.TOL1 <= this.TOL1sos)
+				return;
 			this.TOL1 = checked(this.TOL1 - 1);
 			this.Ntoles = checked(this.Ntoles - 1);
 			this.regenere();
