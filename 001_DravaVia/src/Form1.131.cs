@@ -227,7 +227,7 @@ namespace DravaVia
 					continue;
 				Ntra = Module1.MsInput;
 				// The bay must be a whole number from 1 to Macro[9].
-				if (!(Ntra == 0 || Ntra > Macro[9] || Ntra != Conversion.Int(Ntra)))
+				if (!(Ntra < 1 || Ntra > Macro[9] || Ntra != Conversion.Int(Ntra)))
 					break;
 			}
 			if (Ntra == 1)
