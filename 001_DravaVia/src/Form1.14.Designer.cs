@@ -68,6 +68,8 @@ namespace DravaVia
 			}
 			else
 			{
+				if (q > 8.0)
+					return;
 				Ncc += 1;
 				q++;
 				Cs[Ncat, (int)Math.Round(q)] = Ncc;
