@@ -134,8 +134,13 @@ public partial class  Form1: System.Windows.Forms.Form{
 			}
 		}
 		
-		// No guard here: a non-numeric count throws and leaves the form partly loaded.
-		epu1 = Convert.ToInt32( Qdo);
+		// A non-numeric count is read as zero points.
+		epu1 = 0;
+		try{
+			epu1 = Convert.ToInt32( Qdo);
+		} catch( Exception){
+			epu1 = 0;
+		}
 
 		// Each point is 13 values; column 7 is a type code, and types 1 and 2 also carry a second
 		// X/Y pair in columns 4 and 5 that counts toward the extent.
@@ -549,9 +554,9 @@ public partial class  Form1: System.Windows.Forms.Form{
 				epu[epu1,7] = 0.0;
 			}
 		}
-		// Drawing width is 1.5 times the largest X; a zero result falls back to 100.
+		// Drawing width is 1.5 times the largest X; a zero or negative result falls back to 100.
 		d = (int)Math.Round(d * 1.5);
-		if (d == 0) {
+		if (d <= 0) {
 			d = 100;
 		}
 		TextBox3.Text = d.ToString();
