@@ -159,7 +159,7 @@ namespace DravaVia
 					W1xco = W1yco / Math.Tan(Ag2co);
 				} else if (Wxco == 0) {
 					W1xco = -Wyco * Math.Sin(Ag2co);
-					W1yco = Math.Abs(W1xco) / Math.Tan(Ag2co);
+					W1yco = -W1xco / Math.Tan(Ag2co);
 				}
 			}
 			// Helper points 1000 units along each sight direction. The length only sets the second
