@@ -525,7 +525,6 @@ namespace DravaVia
 						{
 							if (Mur1[1, 1] == Mur1[NMur1, 1] & (Mur1[1, 2] == Mur1[NMur1, 2]))
 							{
-								epu1 = checked(epu1 + 1);
 								j = 1;
 								do
 								{
@@ -562,7 +561,6 @@ namespace DravaVia
 						{
 							if (Mur1[1, 1] == Mur1[NMur1, 1] & (Mur1[1, 2] == Mur1[NMur1, 2]))
 							{
-								epu1 = checked(epu1 + 1);
 								j = 1;
 								do
 								{
