@@ -691,8 +691,10 @@ namespace DravaVia
                     Ab = Math.Round(Ab, 8);
                     A1 = Math.Acos(Ah / Ab);
                     Bh = Ab * Math.Sin(A1);
-                    // K is the ratio of the line length to the distance from point 2 to the foot,
-                    // so the foot lies 1/K of the way from point 2 toward point 1.
+                    if (Math.Pow(Ac, 2d) > Math.Pow(Bc, 2d) + Math.Pow(Ab, 2d)) Bh = -Bh;
+                    // K is the ratio of the line length to the signed distance from point 2 to the
+                    // foot, so the foot lies 1/K of the way from point 2 toward point 1, or past
+                    // point 2 when K is negative.
                     K = Bc / Bh;
                     Xx = (x1 - x2) / K + x2;
                     Yy = (y1 - y2) / K + y2;
