@@ -987,7 +987,6 @@ namespace DravaVia
                             
                         } while (Nj1 <= 20);
                         Nq = checked(Nq + 1);
-                        Ni1 = checked(Ni1 + 1);
                     }
                 }
                 // Outlines (Peri) hold coordinates as strings. Column 20 is the point count, and
