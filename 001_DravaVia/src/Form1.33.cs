@@ -919,7 +919,7 @@ namespace DravaVia
             MirY = 0;
             MirZ = 0;
             FaitDeplx = -1.0;
-            FaitDeplx = -1.0;
+            FaitDeply = -1.0;
             FaitDeplz = -1.0;
             GroupBox110.Visible = true;
             AideDO = "Aide_copiebloc1.bmp";
