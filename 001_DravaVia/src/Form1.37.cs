@@ -383,7 +383,7 @@ namespace DravaVia {
 
 												epu[Epucop, 7] = epu[i2, 7];
 												epu[Epucop, 8] = epu[i2, 8];
-												epu[Epucop, 9] = epu[i1, 9];
+												epu[Epucop, 9] = epu[i2, 9];
 
 												// Two rows are appended per crossing, so epu1 grows
 												// by 2.
