@@ -640,12 +640,24 @@ namespace DravaVia {
                         i = Qtotcot;
                         int loopTo7 = Qpcot;
                         // The tail is moved by DiffCo3 (new count minus old), working from the top
-                        // index down. When the plane grows, each entry is copied before the slot
-                        // it came from can be overwritten.
-                        while (i >= loopTo7)
+                        // index down when the plane grows and from the bottom up when it shrinks,
+                        // so each entry is copied before the slot it came from can be overwritten.
+                        if (DiffCo3 > 0)
                         {
-                            MatCo3[i - 1 + DiffCo3] = MatCo3[i - 1];
-                            i = checked(i + -1);
+                            while (i >= loopTo7)
+                            {
+                                MatCo3[i - 1 + DiffCo3] = MatCo3[i - 1];
+                                i = checked(i + -1);
+                            }
+                        }
+                        else
+                        {
+                            i = Qpcot;
+                            while (i <= Qtotcot)
+                            {
+                                MatCo3[i - 1 + DiffCo3] = MatCo3[i - 1];
+                                i = checked(i + 1);
+                            }
                         }//ON a décalé le tableau vers le haut ou le bas selon diffCo3 à partir du premier element 
                          // du plan en question jusqu'à la fin
                         q = 1d;
