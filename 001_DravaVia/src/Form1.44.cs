@@ -313,8 +313,8 @@ namespace DravaVia
         }
 
         /// <summary>
-        /// Script assignment ps1do = result. The result is always appended as a new lpado entry,
-        /// never overwriting an earlier one, so earlier duplicates still win on lookup.
+        /// Script assignment ps1do = result. The result replaces the value of an existing lpado
+        /// entry of that name, or is appended as a new entry.
         /// </summary>
         private void Ob_ca()
         {
@@ -368,9 +368,9 @@ namespace DravaVia
                     resultat = Math.Abs(py - oy);
                 if ((ps4do == "DZ"))
                     resultat = Math.Abs(pz - oz);
-                Lpa1 = (int)Math.Round(decimal.Add(Lpa1, 1));
-                lpado[Lpa1, 1] = ps1do;
-                lpado[Lpa1, 2] = Conversions.ToString(Conversion.Val(resultat));
+                int indice = indiceLpado(ps1do);
+                lpado[indice, 1] = ps1do;
+                lpado[indice, 2] = Conversions.ToString(Conversion.Val(resultat));
             }
             else
             {
@@ -486,10 +486,19 @@ namespace DravaVia
                     resultat = Math.Abs(valeur1);
                 if ((ps3do == "INT"))
                     resultat = Conversion.Int(valeur1);
-                Lpa1 = (int)Math.Round(decimal.Add(Lpa1, 1));
-                lpado[Lpa1, 1] = ps1do;
-                lpado[Lpa1, 2] = Conversions.ToString(Conversion.Val(resultat));
+                int indice = indiceLpado(ps1do);
+                lpado[indice, 1] = ps1do;
+                lpado[indice, 2] = Conversions.ToString(Conversion.Val(resultat));
             }
+        }
+
+        private int indiceLpado(string nom)
+        {
+            for (int n = 1; n <= Lpa1; n++)
+                if (lpado[n, 1] == nom)
+                    return n;
+            Lpa1 = (int)Math.Round(decimal.Add(Lpa1, 1));
+            return Lpa1;
         }
 
         /// <summary>
