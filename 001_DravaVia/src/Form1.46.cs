@@ -281,6 +281,7 @@ namespace DravaVia
                                                         }
 
                                                         bool retire;
+                                                        double qqAvant = qq;
                                                         do
                                                         {
                                                             retire = false;
@@ -316,11 +317,14 @@ namespace DravaVia
                                                             }
                                                         } while (retire);
 
+                                                        if (qq == qqAvant)
+                                                            break;
+
                                                         // The shortest-length pass repeats until enough
                                                         // edges are gone: 16 for 36, 8 for 24, 15 for 37 and
                                                         // 8 for 18. When the mesh runs out of edges, q stays
-                                                        // at 200 and nothing more is removed, so this loop
-                                                        // may never end.
+                                                        // at 200 and nothing more is removed, so the loop
+                                                        // ends.
                                                         if (TeklaForme == 36)
                                                         {
                                                             if (qq < 16d)
@@ -580,8 +584,8 @@ namespace DravaVia
                 else if (Qdo == "POLYLINE")
                 {
                     // q marks whether the first vertex has been seen, and qq whether the polyline
-                    // is closed (group 70 equal to 1). Other flag values, such as 9, are treated
-                    // as open.
+                    // is closed (bit 1 of group 70 set). Flag values such as 9 also count as
+                    // closed.
                     q = 0d;
                     qq = 0d;
                     while (true)
@@ -593,7 +597,7 @@ namespace DravaVia
                             CoulDXF = (int)Math.Round(Conversion.Val(reader.ReadLine()));
                         else if (Conversion.Val(Q1do) == 70D)
                         {
-                            if (Conversion.Val(reader.ReadLine()) == 1d)
+                            if (((long)Math.Round(Conversion.Val(reader.ReadLine())) & 1L) == 1L)
                                 qq = 1d;
                         }
                         else if (Q1do == "SEQEND")
@@ -673,7 +677,7 @@ namespace DravaVia
                         else if (Conversion.Val(Q1do) == 70D)
                         {
                             Q1do = reader.ReadLine();
-                            if (Conversion.Val(Q1do) == 1d)
+                            if (((long)Math.Round(Conversion.Val(Q1do)) & 1L) == 1L)
                                 qq = 1d;
                         }
                         else if (Conversion.Val(Q1do) == 10D)
