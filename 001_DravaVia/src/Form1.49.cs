@@ -392,7 +392,7 @@ namespace DravaVia
             if (this.npoly == 3)
             {
                 // For a triangle, three vertices are written in order 1 to 3 against a header that
-                // declares a 2 by 2 mesh, so one of the four slots is left without a vertex.
+                // declares a 2 by 2 mesh, so vertex 3 is written again to fill the fourth slot.
                 int limit = this.npoly;
                 this.ii = 1;
                 while (this.ii <= limit)
@@ -400,6 +400,8 @@ namespace DravaVia
                     gosub28054(RuntimeHelpers.GetObjectValue(sr3));
                     this.ii = checked(this.ii + 1);
                 }
+                this.ii = 3;
+                gosub28054(RuntimeHelpers.GetObjectValue(sr3));
             }
             if (this.npoly == 4)
             {
