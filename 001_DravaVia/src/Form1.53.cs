@@ -101,6 +101,7 @@ namespace DravaVia
 			RadioButton146.Checked = false;
 			RadioButton147.Checked = false;
 			RadioButton148.Checked = false;
+			RadioButton149.Checked = false;
 			RadioButton150.Checked = false;
 			RadioButton151.Checked = false;
 			RadioButton152.Checked = false;
