@@ -277,7 +277,7 @@ namespace DravaVia
                             this.ContourPex();
                         }
                     }
-                    if (this.DiffDecaPex != 0.0)
+                    if ((this.DiffDecaPex != 0.0) || (this.DiffAgpex != 0.0))
                     {
                         // An offset change is made in two steps. The old offset is first undone at
                         // the old angle, then the new offset is applied at the new angle. For
@@ -293,7 +293,7 @@ namespace DravaVia
                         this.Qdiff = Convert.ToDouble(this.NumericUpDown62.Value);
                         this.diff33_62();
                     }
-                    if (this.DiffDecaPexL != 0.0)
+                    if ((this.DiffDecaPexL != 0.0) || (this.DiffAgpex != 0.0))
                     {
                         if (this.Pex[this.Qpex, 13] != 0.0)
                         {
