@@ -614,7 +614,9 @@ namespace DravaVia
                 this.x1p = (int)Math.Round(this.Xgpix + this.Ry1 * this.rapixT);
                 this.y1p = (int)Math.Round(this.Yhpix - this.Rz1 * this.rapixT);
             }
-            // When no view block applied, the cross is drawn at whatever x1p and y1p held before.
+            // When no view block applied, no cross is drawn.
+            if (this.PexFilaire != 1 || this.Imprime != 0.0 || this.Opgl != 0)
+                return;
             this.graph.DrawLine(this.PlumePTs, this.x1p - (int)this.taillePTs, this.y1p, this.x1p + (int)this.taillePTs, this.y1p);
             this.graph.DrawLine(this.PlumePTs, this.x1p, this.y1p - (int)this.taillePTs, this.x1p, this.y1p + (int)this.taillePTs);
         }
