@@ -626,9 +626,8 @@ namespace DravaVia
 							DepD = TriPex[Itrip, (int)Math.Round(q)] - TriPex[Itrip, 18];
 					}
 				}
-				// Type 9 uses extra point triples from column 55 on. This test reads row i1, not
-				// Itrip.
-				var condition9 = TriPex[i1, 3] == 9d;
+				// Type 9 uses extra point triples from column 55 on. This test reads row Itrip.
+				var condition9 = TriPex[Itrip, 3] == 9d;
 				if (condition9)
 				{
 					q = 55d;
