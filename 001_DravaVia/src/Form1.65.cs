@@ -26,6 +26,7 @@ namespace DravaVia
         /// </summary>
         private void RecupPexList2()
         {
+            double ex1 = x1, ey1 = y1, ez1 = z1, ex2 = x2, ey2 = y2, ez2 = z2;
             while (true)
             {
                 // Q is used as a column offset into Pex. Columns q, q+1 and q+2 hold the X, Y and
@@ -85,12 +86,12 @@ namespace DravaVia
 
             // Puts back the corners as they were on entry. Any caller that reads x1..z2 afterwards
             // sees its own values, not the swapped ones.
-            x1 = x1sos;
-            y1 = y1sos;
-            z1 = z1sos;
-            x2 = x2sos;
-            y2 = y2sos;
-            z2 = z2sos;
+            x1 = ex1;
+            y1 = ey1;
+            z1 = ez1;
+            x2 = ex2;
+            y2 = ey2;
+            z2 = ez2;
 
             // For these column offsets the stored length is the list length minus the distance
             // from the second corner. For every other offset it is the plain distance from the
