@@ -102,14 +102,14 @@ namespace DravaVia
                 // neither value, no position is stored.
                 if (Operators.CompareString(typdess, "LONG", false) == 0)
                 {
-                    a = Conversions.ToDouble(Interaction.InputBox("Donner la position Y de ce plan ", "Saisies en vue LONGITUDINALE :", Conversions.ToString(0)));
+                    a = Conversion.Val(Interaction.InputBox("Donner la position Y de ce plan ", "Saisies en vue LONGITUDINALE :", Conversions.ToString(0)));
                     PosiCalepiL = Conversion.Val(a);
                     Interaction.MsgBox("Restez en vue LONGITUDINALE !", MsgBoxStyle.OkOnly, "Dorvivel");
                 }
 
                 if (Operators.CompareString(typdess, "TRANS", false) == 0)
                 {
-                    a = Conversions.ToDouble(Interaction.InputBox("Donner la position X de ce plan ", "Saisies en vue TRANSVERSALE :", Conversions.ToString(0)));
+                    a = Conversion.Val(Interaction.InputBox("Donner la position X de ce plan ", "Saisies en vue TRANSVERSALE :", Conversions.ToString(0)));
                     PosiCalepiT = Conversion.Val(a);
                     Interaction.MsgBox("Restez en vue TRANSVERSALE !", MsgBoxStyle.OkOnly, "Dorvivel");
                 }
