@@ -276,8 +276,9 @@ namespace DravaVia
 
                         Biac1B -= 1.0;
                         // The selection keeps the old list position, which after a shift points at
-                        // the item that followed the deleted one.
-                        IndexCB8 = QaB - 1.0;
+                        // the item that followed the deleted one, or at the new last item when the
+                        // old position is past the end.
+                        IndexCB8 = Math.Min(QaB, Biac1B) - 1.0;
                     }
                     ComboBox8.Items.Clear();
 
@@ -295,8 +296,8 @@ namespace DravaVia
         }
 
         /// <summary>
-        /// Moves the selected accessory up by swapping it with the one above; slot 100 of the
-        /// library arrays is used as the temporary holder.
+        /// Moves the selected accessory up by swapping it with the one above; local copies are
+        /// used as the temporary holder.
         /// </summary>
         private void Button526_Click(object sender, EventArgs e)
         {
@@ -306,11 +307,12 @@ namespace DravaVia
                 // operands are plain comparisons; the first item cannot move up.
                 if (Biac1B != 1.0 & Biac1B != 0.0 && QaB != 1)
                 {
-                    BiacdoB[100] = BiacdoB[(int)Math.Round(QaB)];
+                    string nomSos = BiacdoB[(int)Math.Round(QaB)];
+                    double[] valSos = new double[51];
 
                     for (j = 1; j <= 50; j = j + 1)
                     {
-                        BiacB[100, j] = BiacB[(int)Math.Round(QaB), j];
+                        valSos[j] = BiacB[(int)Math.Round(QaB), j];
                     }
 
                     BiacdoB[(int)Math.Round(QaB)] = BiacdoB[(int)Math.Round(QaB - 1.0)];
@@ -320,11 +322,11 @@ namespace DravaVia
                         BiacB[(int)Math.Round(QaB), j] = BiacB[(int)Math.Round(QaB - 1.0), j];
                     }
 
-                    BiacdoB[(int)Math.Round(QaB - 1.0)] = BiacdoB[100];
+                    BiacdoB[(int)Math.Round(QaB - 1.0)] = nomSos;
 
                     for (j = 1; j <= 50; j = j + 1)
                     {
-                        BiacB[(int)Math.Round(QaB - 1.0), j] = BiacB[100, j];
+                        BiacB[(int)Math.Round(QaB - 1.0), j] = valSos[j];
                     }
 
                     // The selection follows the moved accessory to its new position.
@@ -345,8 +347,8 @@ namespace DravaVia
         }
 
         /// <summary>
-        /// Moves the selected accessory down by swapping with the one below, through slot 100 as
-        /// temporary holder; the last item cannot move down.
+        /// Moves the selected accessory down by swapping with the one below, through local copies
+        /// as temporary holder; the last item cannot move down.
         /// </summary>
         private void Button529_Click(object sender, EventArgs e)
         {
@@ -354,11 +356,12 @@ namespace DravaVia
             {
                 if (Biac1B != 1.0 & Biac1B != 0.0 && QaB != Biac1B)
                 {
-                    BiacdoB[100] = BiacdoB[(int)Math.Round(QaB)];
+                    string nomSos = BiacdoB[(int)Math.Round(QaB)];
+                    double[] valSos = new double[51];
 
                     for (j = 1; j <= 50; j = j + 1)
                     {
-                        BiacB[100, j] = BiacB[(int)Math.Round(QaB), j];
+                        valSos[j] = BiacB[(int)Math.Round(QaB), j];
                     }
 
                     BiacdoB[(int)Math.Round(QaB)] = BiacdoB[(int)Math.Round(QaB + 1.0)];
@@ -368,11 +371,11 @@ namespace DravaVia
                         BiacB[(int)Math.Round(QaB), j] = BiacB[(int)Math.Round(QaB + 1.0), j];
                     }
 
-                    BiacdoB[(int)Math.Round(QaB + 1.0)] = BiacdoB[100];
+                    BiacdoB[(int)Math.Round(QaB + 1.0)] = nomSos;
 
                     for (j = 1; j <= 50; j = j + 1)
                     {
-                        BiacB[(int)Math.Round(QaB + 1.0), j] = BiacB[100, j];
+                        BiacB[(int)Math.Round(QaB + 1.0), j] = valSos[j];
                     }
 
                     QaB += 1.0;
@@ -509,8 +512,17 @@ namespace DravaVia
                     // so X, Y and code sit at 5, 6 and 7.
                     jj = j * 3 + 1 - 3;
 
-                    Xac = Conversions.ToDouble(Interaction.InputBox("Nouvelle position X du point N° " + Conversions.ToString(j) + " / " + Conversions.ToString(Nac) + "  ?", "Accessoire N° " + Conversions.ToString(Qa), Conversions.ToString(Biac[(int)Math.Round(Qa), jj + 1]), -1, -1));
-                    Yac = Conversions.ToDouble(Interaction.InputBox("Nouvelle position Y du point N° " + Conversions.ToString(j) + " / " + Conversions.ToString(Nac) + "  ?", "Accessoire N° " + Conversions.ToString(Qa), Conversions.ToString(Biac[(int)Math.Round(Qa), jj + 2]), -1, -1));
+                    try
+                    {
+                        Xac = Conversions.ToDouble(Interaction.InputBox("Nouvelle position X du point N° " + Conversions.ToString(j) + " / " + Conversions.ToString(Nac) + "  ?", "Accessoire N° " + Conversions.ToString(Qa), Conversions.ToString(Biac[(int)Math.Round(Qa), jj + 1]), -1, -1));
+                        Yac = Conversions.ToDouble(Interaction.InputBox("Nouvelle position Y du point N° " + Conversions.ToString(j) + " / " + Conversions.ToString(Nac) + "  ?", "Accessoire N° " + Conversions.ToString(Qa), Conversions.ToString(Biac[(int)Math.Round(Qa), jj + 2]), -1, -1));
+                    }
+                    catch (Exception exPos)
+                    {
+                        ProjectData.SetProjectError(exPos);
+                        ProjectData.ClearProjectError();
+                        continue;
+                    }
                     Cac = Biac[(int)Math.Round(Qa), jj + 3];
                     // The first point has no preceding segment, so it keeps its stored code and
                     // only later points are asked for one.
@@ -521,7 +533,15 @@ namespace DravaVia
 
                         do
                         {
-                            Cac = Conversions.ToDouble(Interaction.InputBox("Code pour cotation du point " + Conversions.ToString(j - 1) + " au point " + Conversions.ToString(j) + " ?\n(fiche ci-contre : 4, 40, 41, 42, 6, 60, 61, 62)", "Accessoire N° " + Conversions.ToString(Qa), Conversions.ToString(Cac), -1, -1));
+                            try
+                            {
+                                Cac = Conversions.ToDouble(Interaction.InputBox("Code pour cotation du point " + Conversions.ToString(j - 1) + " au point " + Conversions.ToString(j) + " ?\n(fiche ci-contre : 4, 40, 41, 42, 6, 60, 61, 62)", "Accessoire N° " + Conversions.ToString(Qa), Conversions.ToString(Cac), -1, -1));
+                            }
+                            catch (Exception exCode)
+                            {
+                                ProjectData.SetProjectError(exCode);
+                                ProjectData.ClearProjectError();
+                            }
                         }
                         while (Cac != 4.0 & Cac != 40.0 & Cac != 41.0 & Cac != 42.0 & Cac != 6.0 & Cac != 60.0 & Cac != 61.0 & Cac != 62.0);
                         PictureBox68.Visible = false;
