@@ -694,10 +694,12 @@ namespace DravaVia
 					i = checked(i + 1);
 				}
 
+				if (Lot1 > 20)
+					return;
+
 				Qdo = Qdo + Conversions.ToString(NumericUpDown45.Value) + "+";
 				Label72.Text = Qdo;
-				// Nothing bounds Lot1 or LotBar1, so a 21st plan or a 41st package goes past the
-				// array.
+				// Nothing bounds LotBar1, so a 41st package goes past the array.
 				Lot[LotBar1, Lot1] = Convert.ToDouble(NumericUpDown45.Value);
 				Lot1 = checked(Lot1 + 1);
 
