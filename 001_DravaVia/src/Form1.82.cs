@@ -108,15 +108,21 @@ namespace DravaVia
 
         private void UnVersFaH()
         {
-            // Only the Cpe10 fields are reset here. The Cpe1 fields keep whatever an earlier call
-            // left whenever Ag falls outside 5 to 75.
+            // Both the Cpe10 and the Cpe1 fields are reset here, so a later Ag outside 5 to 75
+            // leaves the reset values.
             Cpe10F1 = 0.0;
             Cpe10G1 = 0.0;
             Cpe10H1 = 0.0;
+            Cpe1F1 = 0.0;
+            Cpe1G1 = 0.0;
+            Cpe1H1 = 0.0;
             // SR2_FaH never writes the F2, G2 or H2 fields, so after that path they stay at 10.0.
             Cpe10F2 = 10.0;
             Cpe10G2 = 10.0;
             Cpe10H2 = 10.0;
+            Cpe1F2 = 10.0;
+            Cpe1G2 = 10.0;
+            Cpe1H2 = 10.0;
             // Ag holds the absolute pitch, while the sign of AgVG alone picks SR1_FaH or SR2_FaH
             // below. An AgVG of exactly 0 calls neither, so the reset values stand.
             Ag = Math.Abs(AgVG);
@@ -319,15 +325,18 @@ namespace DravaVia
             if (Ag >= 45.0 & Ag < 60.0)
             {
                 // From 45° the Cpe1 values copy the Cpe10 values, so the copy lines must follow
-                // these assignments. F2 and G2 are not written in this band and keep their earlier
-                // values: 10.0 after a reset by DeuxVersFaH or UnVersFaH.
+                // these assignments. F2 and G2 stay at 0.7, the value the previous band ends with.
                 Cpe10F1 = Math.Round(0.0 + 0.7 * (Ag - 45.0) / 15.0, 2);
                 Cpe10G1 = Math.Round(0.0 + 0.7 * (Ag - 45.0) / 15.0, 2);
                 Cpe10H1 = Math.Round(0.0 + 0.7 * (Ag - 45.0) / 15.0, 2);
+                Cpe10F2 = 0.7;
+                Cpe10G2 = 0.7;
                 Cpe10H2 = Math.Round(0.6 + 0.1 * (Ag - 45.0) / 15.0, 2);
                 Cpe1F1 = Cpe10F1;
                 Cpe1G1 = Cpe10G1;
                 Cpe1H1 = Cpe10H1;
+                Cpe1F2 = Cpe10F2;
+                Cpe1G2 = Cpe10G2;
                 Cpe1H2 = Cpe10H2;
             }
             if (Ag >= 60.0 & Ag < 75.0)
