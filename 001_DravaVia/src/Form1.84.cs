@@ -796,7 +796,8 @@ namespace DravaVia
 					do
 					{
 						this.Ci = 0.0;
-						this.Ci = Conversions.ToDouble(Interaction.InputBox("Vent entrant = 0.8 , Vent sortant = -0.5 : ", "BATIMENT OUVERT - VERSANT AU VENT", Conversions.ToString(this.Ci), -1, -1));
+						string saisie = Interaction.InputBox("Vent entrant = 0.8 , Vent sortant = -0.5 : ", "BATIMENT OUVERT - VERSANT AU VENT", Conversions.ToString(this.Ci), -1, -1);
+						this.Ci = Information.IsNumeric(saisie) ? Conversions.ToDouble(saisie) : 0.0;
 					}
 					while (this.Ci != 0.8 & this.Ci != -0.5);
 					this.CiFait1 = this.Ci;
@@ -816,7 +817,8 @@ namespace DravaVia
 					do
 					{
 						this.Ci = 0.0;
-						this.Ci = Conversions.ToDouble(Interaction.InputBox("Vent entrant = 0.8 , Vent sortant = -0.5 : ", "BATIMENT OUVERT - VERSANT SOUS VENT", Conversions.ToString(this.Ci), -1, -1));
+						string saisie = Interaction.InputBox("Vent entrant = 0.8 , Vent sortant = -0.5 : ", "BATIMENT OUVERT - VERSANT SOUS VENT", Conversions.ToString(this.Ci), -1, -1);
+						this.Ci = Information.IsNumeric(saisie) ? Conversions.ToDouble(saisie) : 0.0;
 					}
 					while (this.Ci != 0.8 & this.Ci != -0.5);
 					this.Cifait2 = this.Ci;
@@ -874,7 +876,8 @@ namespace DravaVia
 					do
 					{
 						this.Ci = 0.0;
-						this.Ci = Conversions.ToDouble(Interaction.InputBox("Vent entrant = 0.8 , Vent sortant = -0.5 : ", "BATIMENT OUVERT - VERSANT AU VENT", Conversions.ToString(this.Ci), -1, -1));
+						string saisie = Interaction.InputBox("Vent entrant = 0.8 , Vent sortant = -0.5 : ", "BATIMENT OUVERT - VERSANT AU VENT", Conversions.ToString(this.Ci), -1, -1);
+						this.Ci = Information.IsNumeric(saisie) ? Conversions.ToDouble(saisie) : 0.0;
 					}
 					while (this.Ci != 0.8 & this.Ci != -0.5);
 					this.CiFait1 = this.Ci;
@@ -894,7 +897,8 @@ namespace DravaVia
 					do
 					{
 						this.Ci = 0.0;
-						this.Ci = Conversions.ToDouble(Interaction.InputBox("Vent entrant = 0.8 , Vent sortant = -0.5 : ", "BATIMENT OUVERT - VERSANT SOUS VENT", Conversions.ToString(this.Ci), -1, -1));
+						string saisie = Interaction.InputBox("Vent entrant = 0.8 , Vent sortant = -0.5 : ", "BATIMENT OUVERT - VERSANT SOUS VENT", Conversions.ToString(this.Ci), -1, -1);
+						this.Ci = Information.IsNumeric(saisie) ? Conversions.ToDouble(saisie) : 0.0;
 					}
 					while (this.Ci != 0.8 & this.Ci != -0.5);
 					this.Cifait2 = this.Ci;
