@@ -170,7 +170,7 @@ public partial class Form1 : System.Windows.Forms.Form
             i2++;} while(i2<=8 );
         }
 
-                if(Cs[4, 1]!= 0 & Cs[2, 1]!= 0)//EXCEP+Vent
+                if(Cs[4, 1]!= 0 & Cs[3, 1]!= 0)//EXCEP+Vent
                 {
                 i2 = 4;
                 do {
@@ -303,7 +303,7 @@ public partial class Form1 : System.Windows.Forms.Form
                     for (jj=j + 1; jj<=q ; jj++)
                     {
                         Q2do = "";
-                        Q2do = Conversions.ToString(Edo[jj][0]) + Edo[jj][1] + Edo[jj][2] + Edo[jj][3] + Edo[jj][4];
+                        Q2do = Edo[jj].PadRight(5).Substring(0, 5);
                         if (Q2do == "Pont<")
                         {
                         // First renumbers every row after the removed combination down by one, so
@@ -336,7 +336,7 @@ public partial class Form1 : System.Windows.Forms.Form
                     for(jj=j + 1 ; jj<=q ; jj++)
                     {
                         Q2do = "";
-                        Q2do = Conversions.ToString(Edo[jj][0]) + Edo[jj][1] + Edo[jj][2] + Edo[jj][3] + Edo[jj][4];
+                        Q2do = Edo[jj].PadRight(5).Substring(0, 5);
                         if(Q2do == "Pont>")
                         {
                             for(jjj=(int)Math.Round(Qc5 + q);jjj<=C5i;jjj++) CB1[jjj, 1] = CB1[jjj, 1]-1;
