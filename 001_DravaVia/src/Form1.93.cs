@@ -983,6 +983,12 @@ namespace DravaVia
 								}
 								else
 								{
+									cond = loadType >= 11d & loadType <= 13d;
+									if (cond)
+									{
+										e.Graphics.DrawString(Conversions.ToString(loadItem), textFont, Brushes.Black, col4, posY, rightAlign);
+										e.Graphics.DrawString(Conversions.ToString(loadValue), textFont, Brushes.Black, col5, posY);
+									}
 									cond = loadType < 11d | loadType == 14d;
 									if (cond)
 									{
