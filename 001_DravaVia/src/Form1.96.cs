@@ -362,6 +362,8 @@ namespace DravaVia
 					// record also marks them with 2 in columns 3 and 10.
 					if (TEN[j, 1] == 1)
 						myPen.DashPattern = TraitMixte;
+					else
+						myPen.DashStyle = System.Drawing.Drawing2D.DashStyle.Solid;
 					if (ModeIsi == "3D")
 					{
 						Rx1 = NN3d[(int)Math.Round(BB1[j, 1]), 1];
