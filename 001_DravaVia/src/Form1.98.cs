@@ -808,14 +808,14 @@ namespace DravaVia
                             }
                         }
                         // Type 6 is an arrow perpendicular to the bar. Its angle comes from the
-                        // x1p through y2p pixel values current at this point.
+                        // bar end coordinates Rx1 through Ry2 found above, with y negated as on screen.
                         if (CH1[checked(j + 1)] == 6)
                         {
-                            if (Round(Convert.ToDecimal(x2p), 6) == Round(Convert.ToDecimal(x1p), 6))
+                            if (Round(Convert.ToDouble(Rx2), 6) == Round(Convert.ToDouble(Rx1), 6))
                                 Ag = -1.57d;
                             else
                             {
-                                Ag = Atan(Convert.ToDouble(y2p - y1p) / (x2p - x1p));
+                                Ag = Atan(Convert.ToDouble(Ry1 - Ry2) / Convert.ToDouble(Rx2 - Rx1));
                             }
                             Ldir = Ag * 180d / 3.141592653589793d;
                             // PoncH and PoncV split the shaft length along the bar normal. At Ag =
