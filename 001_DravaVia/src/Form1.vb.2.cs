@@ -1450,6 +1450,7 @@ namespace DravaVia
                         {
                             Pex1 = Convert.ToInt32(System.Math.Round(Pex1 - Macro[28]));
                             Macro[24] = Macro[24] - 1.0;
+                            Macro21 = Macro21 - 1.0;
                             Macro[25] = Macro[25] + Macro[29];
                             Macro[27] = Macro[27] - Macro[29];
                             regenere();
