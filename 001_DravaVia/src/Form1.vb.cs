@@ -446,9 +446,9 @@ namespace DravaVia
 
             NumericUpDown63.Value = 0;
             NumericUpDown62.Value = 0;
-            // Q1do keeps its value from any earlier call when Matiere is 1, because it is only set
-            // in the steel branch above.
-            if (Operators.CompareString(Q1do, "TP", false) == 0)
+            // Q1do is only set in the steel branch above, so the TP test applies only when
+            // Matiere is 0.
+            if (Matiere == 0 & Operators.CompareString(Q1do, "TP", false) == 0)
             {
                 PotPou = 2;
                 // The profile height goes into NumericUpDown62 for TP beams only; it was reset to
