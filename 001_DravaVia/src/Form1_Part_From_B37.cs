@@ -442,15 +442,15 @@ namespace DravaVia
 						x = BB1[i1, 2];
 
 						// on ecrit A(i, j) = [B]T.[A] => [B] et [A] symetriques => A(i, j) = [A]T[B]
-						i = (int)Math.Round(Mt[2]);
+						y = Mt[2];
 						Mt[2] = Mt[4];
-						Mt[4] = i;
+						Mt[4] = y;
 						y = Mt[3];
 						Mt[3] = Mt[7];
 						Mt[7] = y;
-						i = (int)Math.Round(Mt[6]);
+						y = Mt[6];
 						Mt[6] = Mt[8];
-						Mt[8] = i;
+						Mt[8] = y;
 					}
 					// assemblage des termes de [A] issus des matrices de souplesse de la poutre I1
 					i = (int)Math.Round(1d + (x - 1d) * (Ki + 1) * 9d + 3d * Math.Abs(BB1[i1, 1] - BB1[i1, 2]));
@@ -885,7 +885,7 @@ namespace DravaVia
 								I = checked(I - 1);
 							}
 							I = 2;
-							lim = checked(3 * band + 1 - 12);
+							lim = checked(3 * band);
 							while (I <= lim)
 							{
 								if (y > checked(3 * N1i))
