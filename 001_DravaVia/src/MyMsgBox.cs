@@ -9,6 +9,7 @@ namespace DravaVia
     {
         // Variables
         private MsgBoxResult Reponse;
+        private bool KeepText;
         //-----------------------------------------------------
         // en activation de la boite message
         private void MyMsgBox_activate(object sender, System.EventArgs e)
@@ -101,7 +102,8 @@ namespace DravaVia
                 NumericUpDown1.Visible = true;
                 // Setting Value throws if MsInput lies outside the control's Minimum to Maximum
                 // range, which is -100000 to 200000 unless the resources change it.
-                NumericUpDown1.Value = (decimal)Module1.MsInput;
+                if (!KeepText)
+                    NumericUpDown1.Value = (decimal)Module1.MsInput;
                 NumericUpDown1.Focus();
                 // Selecting from the start lets typing replace the proposed value. A length of 10
                 // covers values up to ten characters, such as "-100000.00".
@@ -116,7 +118,8 @@ namespace DravaVia
                 if (Conversions.ToDouble(Module1.MsStyle) == 2d)
                     Button9.Visible = true;
                 TextBox1.Visible = true;
-                TextBox1.Text = Module1.MsInputSt;
+                if (!KeepText)
+                    TextBox1.Text = Module1.MsInputSt;
                 TextBox1.Focus();
                 TextBox1.Select(0, 10);
             }
@@ -191,8 +194,11 @@ namespace DravaVia
         private void Button9_Click(object sender, System.EventArgs e)
         {
             // Closing happens only after the user confirms. Answering No leaves the dialog open
-            // with MsBtResu unchanged.
+            // with MsBtResu unchanged; KeepText keeps the entry as typed when the box reactivates
+            // this dialog on closing.
+            KeepText = true;
             Reponse = Interaction.MsgBox("Confirmez l'abandon de la procédure : ", MsgBoxStyle.YesNo, " ");
+            KeepText = false;
             if (Reponse == MsgBoxResult.No)
             {
             }
