@@ -283,9 +283,9 @@ namespace DravaVia
                 withBlock1.Ncry = Math.PI * Math.PI * (withBlock1.Ele * Iy * 10000.0) / (Math.Pow(LcrY, 2.0) * 1000.0);
                 withBlock1.lambdaY = Math.Sqrt(withBlock1.Se * withBlock1.fyEc3 / 10.0 / withBlock1.Ncry);
                 withBlock1.phiY = 0.5 * (1 + withBlock1.alphaY * (withBlock1.lambdaY - 0.2) + Math.Pow(withBlock1.lambdaY, 2));
-                // The buckling reduction factor from phi and lambda. It is not capped at 1, which
-                // matters when lambda is near or below 0.2.
-                withBlock1.khiY = 1 / (withBlock1.phiY + Math.Sqrt(Math.Pow(withBlock1.phiY, 2) - Math.Pow(withBlock1.lambdaY, 2)));
+                // The buckling reduction factor from phi and lambda, capped at 1 for lambda below
+                // 0.2.
+                withBlock1.khiY = Math.Min(1, 1 / (withBlock1.phiY + Math.Sqrt(Math.Pow(withBlock1.phiY, 2) - Math.Pow(withBlock1.lambdaY, 2))));
 
                 withBlock1.Fi[27] = withBlock1.alphaY;
                 withBlock1.Fi[28] = withBlock1.Ncry;
@@ -296,7 +296,7 @@ namespace DravaVia
                 withBlock1.Ncrz = Math.PI * Math.PI * (withBlock1.Ele * Iz * 10000.0) / (Math.Pow(LcrZ, 2.0) * 1000.0);
                 withBlock1.lambdaZ = Math.Sqrt(withBlock1.Se * withBlock1.fyEc3 / 10.0 / withBlock1.Ncrz);
                 withBlock1.phiZ = 0.5 * (1 + withBlock1.alphaZ * (withBlock1.lambdaZ - 0.2) + Math.Pow(withBlock1.lambdaZ, 2));
-                withBlock1.khiZ = 1 / (withBlock1.phiZ + Math.Sqrt(Math.Pow(withBlock1.phiZ, 2) - Math.Pow(withBlock1.lambdaZ, 2)));
+                withBlock1.khiZ = Math.Min(1, 1 / (withBlock1.phiZ + Math.Sqrt(Math.Pow(withBlock1.phiZ, 2) - Math.Pow(withBlock1.lambdaZ, 2))));
 
                 withBlock1.Fi[32] = withBlock1.alphaZ;
                 withBlock1.Fi[33] = withBlock1.Ncrz;
@@ -576,7 +576,7 @@ namespace DravaVia
             Mcr = C1ec3 * (Math.PI * Math.PI * Ele * Iz * 10000.0) / (Math.Pow(LcrLT, 2.0) * 1000000.0) * Math.Sqrt(Iw * 1000000.0 / (Iz * 10000.0) + Math.Pow(LcrLT, 2) * Gle * It * 10000.0 / (Math.PI * Math.PI * Ele * Iz * 10000.0));
             gammaLT = Math.Sqrt(Wply * fyEc3 * 1000.0 / (Mcr * 1000000.0));
             phiLT = 0.5 * (1 + alphaLTd * (gammaLT - 0.2) + Math.Pow(gammaLT, 2));
-            khiLT = 1 / (phiLT + Math.Sqrt(Math.Pow(phiLT, 2) - Math.Pow(gammaLT, 2)));
+            khiLT = Math.Min(1, 1 / (phiLT + Math.Sqrt(Math.Pow(phiLT, 2) - Math.Pow(gammaLT, 2))));
             Cmy = Cmy0 + (1 - Cmy0) * (Math.Sqrt(epsilonY) * alphaLT) / (1 + Math.Sqrt(epsilonY) * alphaLT);
             // NcrT = AISC LRFD
             NcrT = Se * 100.0 / ((Iy + Iz) * 10000.0 * 1000.0) * (Gle * It * 10000.0 + Math.PI * Math.PI * (Ele * Iw * 1000000.0) / Math.Pow(LcrT, 2.0));
