@@ -396,7 +396,7 @@ namespace DravaVia
             // Reduction factor from the buckling curve; the square root is real because phi
             // squared is always at least lambda squared for alpha >= 0 and lambda >= 0.2, and
             // lambda below 0.2 still keeps phi >= lambda.
-            khiY = 1 / (phiY + Math.Sqrt(Math.Pow(phiY, 2) - Math.Pow(lambdaY, 2)));
+            khiY = Math.Min(1, 1 / (phiY + Math.Sqrt(Math.Pow(phiY, 2) - Math.Pow(lambdaY, 2))));
             muY = (1 - Ned / Ncry) / (1 - khiY * Ned / Ncry);
             Ncrz = 9.8696044010893586 * (Ele * Iz * 10000) / (Math.Pow(LcrZ, 2) * 1000);
             NcrT = Se * 100 / ((Iy + Iz) * 10000 * 1000) * (Gle * It * 10000 + 9.8696044010893586 * (Ele * Iw * 1000000) / Math.Pow(LcrT, 2));
@@ -405,7 +405,7 @@ namespace DravaVia
             Ncr = Math.Min(Ncrz, NcrT);
             lambdaZ = Math.Sqrt(Se * 100 * fyEc3 / (Ncr * 1000));
             phiZ = 0.5 * (1 + alphaZ * (lambdaZ - 0.2) + Math.Pow(lambdaZ, 2));
-            khiZ = 1 / (phiZ + Math.Sqrt(Math.Pow(phiZ, 2) - Math.Pow(lambdaZ, 2)));
+            khiZ = Math.Min(1, 1 / (phiZ + Math.Sqrt(Math.Pow(phiZ, 2) - Math.Pow(lambdaZ, 2))));
             muZ = (1 - Ned / Ncrz) / (1 - khiZ * Ned / Ncrz);
             // C1 depends only on the end moment ratio; with psiY = 0 the root is of 0.325, giving
             // C1 about 1.75, and with psiY = 1 it is 1.
@@ -415,7 +415,7 @@ namespace DravaVia
             // modulus and Mcr.
             gammaLT = Math.Sqrt(Wply * fyEc3 * 1000 / (Mcr * 1000000));
             phiLT = 0.5 * (1 + alphaLTd * (gammaLT - 0.2) + Math.Pow(gammaLT, 2));
-            khiLT = 1 / (phiLT + Math.Sqrt(Math.Pow(phiLT, 2) - Math.Pow(gammaLT, 2)));
+            khiLT = Math.Min(1, 1 / (phiLT + Math.Sqrt(Math.Pow(phiLT, 2) - Math.Pow(gammaLT, 2))));
             Cmy = Cmy0 + (1 - Cmy0) * (Math.Sqrt(epsilonY) * alphaLT) / (1 + Math.Sqrt(epsilonY) * alphaLT);
             CmLT = Math.Pow(Cmy, 2) * (alphaLT / Math.Sqrt((1 - Ned / Ncrz) * (1 - Ned / NcrT)));
             // CmLT is never allowed below 1.
