@@ -371,8 +371,9 @@ namespace DravaVia
             ipx = x1p + Lc;
             ipy = y1p + Hc1;
             // Qqk2 is zero when there is no bending term, so only the axial result is shown. A
-            // non-zero Qqk2 switches to the combined Nc*K1 + Nf*Kf display.
-            if (Qqk2 == 0d)
+            // non-zero Qqk2 switches to the combined Nc*K1 + Nf*Kf display, but not in Eurocode
+            // mode.
+            if (Qqk2 == 0d || TypCal == 2)
             {
                 if (MacroFlambe == 0d)
                 {
