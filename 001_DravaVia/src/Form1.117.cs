@@ -310,9 +310,9 @@ namespace DravaVia
             // Int(9408) = 9408.
             this.FvE3 = Microsoft.VisualBasic.Conversion.Int((((this.C0506 * this.Fub) 
                             * this.AsE3 / 1.25) * this.NplanE3));
-            // The bearing resistance is 90*Dtrou*EminiE3/1.25. For example, Dtrou=22 and
-            // EminiE3=10 give 15840.
-            this.FbE3 = Microsoft.VisualBasic.Conversion.Int(((90 * this.Dtrou) * this.EminiE3 / 1.25));
+            // The bearing resistance is 90*Dbou*EminiE3/1.25. For example, Dbou=20 and
+            // EminiE3=10 give 14400.
+            this.FbE3 = Microsoft.VisualBasic.Conversion.Int(((90 * this.Dbou) * this.EminiE3 / 1.25));
             // The force per bolt is spread evenly over NbouE3 bolts and truncated. NbouE3 must be
             // non-zero, otherwise the result is infinite or NaN.
             this.F1E3 = Microsoft.VisualBasic.Conversion.Int((this.NboulE3 / this.NbouE3));
