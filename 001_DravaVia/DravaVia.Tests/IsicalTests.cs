@@ -336,6 +336,33 @@ namespace DravaVia.Tests
             Assert.NotEqual(0, fi[2]);
         }
 
+        // On the L frame's sheet, the table of the button given, through the clicks given, placed
+        // at (600, 300).
+        static void Table(Form1 f, string bouton, Action<Form1> clics)
+        {
+            f.NumericUpDown100.Value = 1;
+            Bouton(f, "Button351");
+            Bouton(f, "Button352");
+            Bouton(f, bouton);
+            clics(f);
+            Clic(f, 600, 300);
+        }
+
+        [Fact]
+        public void LeFlambementXYDuPoteauTenduCompteSaTraction()
+        {
+            // Case 1: 10000 kg down on B; case 2: 1000 kg pushing B, which lifts A by 750 kg and
+            // bends the column. Case 2 is the worst, its axial stress that of 750 kg in tension.
+            var f = Portique(g =>
+            {
+                Charge(g, "Button288", -10000, 992, Noeud(g, 0, 3000));
+                Bouton(g, "Button296");
+                Charge(g, "Button291", 1000, 992, Noeud(g, 0, 3000));
+            });
+            Table(f, "Button363", g => ClicBarreCote1(g, 1));
+            Assert.Equal(750 / 2850.0, (double)Prive.Lire(f, "Qqr3"), 2);
+        }
+
         [Fact]
         public void UneChargeUniformeDevientPonctuelleEtSeMultiplie()
         {
