@@ -364,6 +364,22 @@ namespace DravaVia.Tests
         }
 
         [Fact]
+        public void LaPressionDiametraleEurocodeDUnBoulonPrendSonDiametre()
+        {
+            // Bolt 20 (hole 22), class 8.8, 10 mm thick: 90 x 20 x 10 / 1.25.
+            var f = Portique();
+            Table(f, "Button366", g =>
+            {
+                g.RadioButton138.Checked = true;
+                g.ComboBox5.Text = "20";
+                g.ComboBox4.Text = "8.8";
+                g.NumericUpDown115.Value = 10;
+                Bouton(g, "Button483");
+            });
+            Assert.Equal(14400.0, Prive.Lire(f, "FbE3"));
+        }
+
+        [Fact]
         public void UneChargeUniformeDevientPonctuelleEtSeMultiplie()
         {
             int b = 0, c = 0;
