@@ -364,6 +364,17 @@ namespace DravaVia.Tests
         }
 
         [Fact]
+        public void LeCzyEurocode3DuPoteauTresComprimeSuitLAnnexeA()
+        {
+            // 30000 kg down on B. Czy = 1 + (wy - 1)(2 - 14 Cmy² lambdaZ² / wy^5) npl, with wy =
+            // 220.6 / 194.3, Cmy 0.733, lambdaZ 1.429 and npl 0.448, is 0.628, above its floor
+            // 0.6 sqrt(wy / wz) Wel,y / Wpl,y = 0.46 (wz capped at 1.5).
+            var f = Portique(g => { Prive.Ecrire(g, "TypCal", 2); Charge(g, "Button288", -30000, 992, Noeud(g, 0, 3000)); });
+            Table(f, "Button492", g => { ClicMarque(g, 992, Noeud(g, 0, 0)); ClicMarque(g, 992, Noeud(g, 0, 3000)); ClicMarque(g, 991, 1); });
+            Assert.Equal(0.628, ((double[])Prive.Lire(f, "Fi"))[41]);
+        }
+
+        [Fact]
         public void LaPressionDiametraleEurocodeDUnBoulonPrendSonDiametre()
         {
             // Bolt 20 (hole 22), class 8.8, 10 mm thick: 90 x 20 x 10 / 1.25.
