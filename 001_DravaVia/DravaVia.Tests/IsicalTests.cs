@@ -475,6 +475,20 @@ namespace DravaVia.Tests
             Assert.EndsWith("(EUROCODE sismique)", calcul);
         }
 
+        [Fact]
+        public void LePontRoulantNAjouteSesQuatreCasQueSIlsTiennentDansLaCategorie()
+        {
+            // A second category holding 9 Divers cases: the crane's 4 cases would pass its 12 slots.
+            var f = ClicTests.Fenetre();
+            Module1.SismiqEnCours = 0;
+            Bouton(f, "Button340");
+            Bouton(f, "Button343");
+            for (int k = 0; k < 9; k++) Bouton(f, "Button346");
+            Bouton(f, "Button345");
+            Assert.Equal(9.0, Prive.Lire(f, "q"));
+            Assert.Equal(10, Prive.Lire(f, "Ncc"));
+        }
+
         // The L frame under the automatic Eurocode wind cases given: 3 m high, 4 m wide, flat roof; bays 5 m, qp 56 kg/m2.
         static Form1 VentEurocode(params string[] cas)
         {
