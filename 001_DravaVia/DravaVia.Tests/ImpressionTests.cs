@@ -101,6 +101,22 @@ namespace DravaVia.Tests
         }
 
         [Fact]
+        public void DessinAuxTextesReduits()
+        {
+            // A 5000 dimension in plan, its text size 10 shrunk to a hundredth by the print's text size: it still prints.
+            var f = Ouvre();
+            var co3s = C<double[]>(f, "Co3s");
+            double[] cote = { 1, 1, 0, 0, 0, 5000, 0, 0, 0, -500, 0, 5000, -500, 0, 7, 10, 0 };
+            cote.CopyTo(co3s, 1);
+            Prive.Ecrire(f, "Nco3s", 20); Prive.Ecrire(f, "Plancot", 1); Prive.Ecrire(f, "typdess", "PLAN");
+            Clic(f, "Button76_Click");
+            C<RadioButton>(f, "RadioButton6").Checked = true; C<NumericUpDown>(f, "NumericUpDown18").Value = 50;
+            C<NumericUpDown>(f, "NumericUpDown26").Value = 0.01m;
+            Clic(f, "Button78_Click");
+            Assert.Contains("5000", Pdf(() => Clic(f, "Button77_Click")));
+        }
+
+        [Fact]
         public void ListesEtPlanDesBarres()
         {
             var f = Ouvre();
