@@ -109,11 +109,14 @@ Partial Public Class Form1
             If Ps4do = "DX" Then A = Math.Abs(x2 - x1)
             If Ps4do = "DY" Then A = Math.Abs(y2 - y1)
             If Ps4do = "DZ" Then A = Math.Abs(z2 - z1)
-            ' Always appends a new row, even when Ps1do already exists. Lpado must have room past
+            ' Replaces the row of Ps1do if it exists, else appends one. Lpado must have room past
             ' Lpa1.
-            Lpa1 += 1
-            Lpado(Lpa1, 1) = Ps1do
-            Lpado(Lpa1, 2) = Val(A)
+            For Ipa1 = 1 To Lpa1
+                If Lpado(Ipa1, 1) = Ps1do Then Exit For
+            Next
+            If Ipa1 > Lpa1 Then Lpa1 += 1
+            Lpado(Ipa1, 1) = Ps1do
+            Lpado(Ipa1, 2) = Val(A)
             Exit Sub
         End If
         K = Len(Ps2do)
@@ -183,9 +186,12 @@ Partial Public Class Form1
         If Ps3do = "ABS" Then A = Math.Abs(Ps1)
         ' Int rounds toward negative infinity, so -2.5 gives -3.
         If Ps3do = "INT" Then A = Int(Ps1)
-        Lpa1 += 1
-        Lpado(Lpa1, 1) = Ps1do
-        Lpado(Lpa1, 2) = Val(A)
+        For Ipa1 = 1 To Lpa1
+            If Lpado(Ipa1, 1) = Ps1do Then Exit For
+        Next
+        If Ipa1 > Lpa1 Then Lpa1 += 1
+        Lpado(Ipa1, 1) = Ps1do
+        Lpado(Ipa1, 2) = Val(A)
     End Sub
 #End Region
 
