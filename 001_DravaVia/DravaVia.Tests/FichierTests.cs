@@ -164,6 +164,17 @@ namespace DravaVia.Tests
         }
 
         [Fact]
+        public void UneAffaireAuNombreDePointsIllisibleSOuvreVideALaLargeurParDefaut()
+        {
+            var f = new Form1();
+            File.WriteAllText(d + "/Affaires/Abime.dv3", "Dorvivel\nv1\ndeux\n");
+            Repondre(d + "\\Affaires\\Abime.dv3");
+            Menu(f, 2);
+            Assert.Equal((0, "100"), ((int)Prive.Lire(f, "epu1"), ((TextBox)Prive.Lire(f, "TextBox3")).Text));
+            ToutRepondu();
+        }
+
+        [Fact]
         public void AnnulerApresNouveauRendLeModele()
         {
             var f = Modele();
