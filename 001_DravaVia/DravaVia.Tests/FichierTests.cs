@@ -175,6 +175,25 @@ namespace DravaVia.Tests
         }
 
         [Fact]
+        public void UnMailTeklaDe18ArretesToutesLonguesSImporte()
+        {
+            var f = Modele();
+            // 18 vertices on a circle of radius 5000, then 9 faces (1,2,3), (3,4,5) ... (17,18,1): 18 edges of 1736.
+            var l = new List<string> { "0", "SECTION", "2", "ENTITIES", "0", "POLYLINE", "100", "AcDbPolyFaceMesh" };
+            for (int k = 0; k < 18; k++)
+                l.AddRange(new[] { "0", "VERTEX", "100", "AcDbPolyFaceMeshVertex", "10", Math.Round(5000 * Math.Cos(k * Math.PI / 9)).ToString(), "20", Math.Round(5000 * Math.Sin(k * Math.PI / 9)).ToString(), "30", "0" });
+            for (int k = 0; k < 9; k++)
+                l.AddRange(new[] { "0", "VERTEX", "100", "AcDbFaceRecord", "10", "0", "20", "0", "30", "0", "70", "128", "71", (2 * k + 1).ToString(), "72", (2 * k + 2).ToString(), "73", (k == 8 ? 1 : 2 * k + 3).ToString(), "74", "0" });
+            l.AddRange(new[] { "0", "SEQEND", "0", "ENDSEC", "0", "EOF" });
+            File.WriteAllLines(d + "/DXF export/Tekla.dxf", l);
+            Repondre(d + "/DXF export/Tekla.dxf");
+            Menu(f, 41);
+            Prive.Appel(f, "Button239_Click", f, EventArgs.Empty);
+            Assert.Equal(2 + 18, (int)Prive.Lire(f, "epu1"));
+            ToutRepondu();
+        }
+
+        [Fact]
         public void AnnulerApresNouveauRendLeModele()
         {
             var f = Modele();
