@@ -1,6 +1,7 @@
 using System;
 using System.Drawing;
 using System.IO;
+using System.Linq;
 using System.Reflection;
 using System.Windows.Forms;
 using Xunit;
@@ -124,6 +125,23 @@ namespace DravaVia.Tests
             var pex = (double[,])Prive.Lire(f, "Pex");
             Assert.Equal(90, pex[1, 7]);
             Assert.Equal(2, pex[1, 2]);
+        }
+
+        [Fact]
+        public void BarreDecaleePuisTourneeGardeSonDecalageSeul()
+        {
+            var f = Poutre();
+            Bouton(f, "Button155_Click");
+            ClicMarque(f, 996, 1);
+            // An offset of 50 (the level beam rises by 50), then only the rotation changed: the
+            // rise is undone and the offset goes along the turned axis.
+            ((NumericUpDown)Prive.Lire(f, "NumericUpDown62")).Value = 50;
+            Bouton(f, "Button150_Click");
+            var pex = (double[,])Prive.Lire(f, "Pex");
+            Assert.Equal(50, pex[1, 17]);
+            ((NumericUpDown)Prive.Lire(f, "NumericUpDown33")).Value = 90;
+            Bouton(f, "Button150_Click");
+            Assert.Equal(new double[] { 0, 0 }, new[] { pex[1, 17], pex[1, 20] }.Select(z => Math.Round(z, 6)));
         }
 
         [Fact]
