@@ -159,6 +159,14 @@ namespace DravaVia.Tests
         public void SerieDeTolesEntreDeuxPoints() => Assert.Equal(6, (int)Prive.Lire(Toles(), "TOL1"));
 
         [Fact]
+        public void EnleverDerniereSArreteAuDebutDeLaSerie()
+        {
+            var f = Toles();
+            for (int k = 0; k < 7; k++) Bouton(f, "Button170_Click");
+            Assert.Equal(0, (int)Prive.Lire(f, "TOL1"));
+        }
+
+        [Fact]
         public void PositionDUneToleReelleSaisieDansSonPanneau()
         {
             var f = Toles();
