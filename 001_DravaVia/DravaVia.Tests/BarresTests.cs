@@ -159,6 +159,16 @@ namespace DravaVia.Tests
         public void SerieDeTolesEntreDeuxPoints() => Assert.Equal(6, (int)Prive.Lire(Toles(), "TOL1"));
 
         [Fact]
+        public void PositionDUnPlanACreerAnnulee()
+        {
+            var f = Fenetre();
+            Prive.Ecrire(f, "typdess", "LONG");
+            ((RadioButton)Prive.Lire(f, "RadioButton87")).Checked = true;
+            Bouton(f, "Button218_Click");
+            Assert.Equal("NCALEPI", Prive.Lire(f, "TypSaisie"));
+        }
+
+        [Fact]
         public void EnleverDerniereSArreteAuDebutDeLaSerie()
         {
             var f = Toles();
