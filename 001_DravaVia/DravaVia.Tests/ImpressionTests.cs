@@ -150,6 +150,21 @@ namespace DravaVia.Tests
         }
 
         [Fact]
+        public void ColisDeVingtPlansAuPlus()
+        {
+            var f = Ouvre();
+            for (int k = 1; k <= 21; k++) C<double[,]>(f, "Bd")[k, 1] = 1;
+            Prive.Ecrire(f, "Ncalepi", 21);
+            Clic(f, "Button210_Click");
+            for (int k = 1; k <= 21; k++)
+            {
+                C<NumericUpDown>(f, "NumericUpDown45").Value = k;
+                Prive.Appel(f, "NumericUpDown45_KeyPress", f, new KeyPressEventArgs('\r'));
+            }
+            Assert.Equal(20.0, C<double[,]>(f, "Lot")[1, 20]);
+        }
+
+        [Fact]
         public void FicheAccessoire()
         {
             var f = Ouvre();
