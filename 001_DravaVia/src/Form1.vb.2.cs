@@ -1442,9 +1442,10 @@ namespace DravaVia
                         bool2 = Macro[26] == -1.0;
                         if (!bool2)
                             break;
-                        // Stepping back only works after at least one intermediate purlin. Only
-                        // the most recent spacing (Macro[29]) is given back to the remaining and
-                        // running lengths.
+                        // Stepping back only works after at least one intermediate purlin. The
+                        // most recent spacing (Macro[29]) is given back to the remaining and
+                        // running lengths, and the spacing before it, from the stations in
+                        // Macro2, becomes the most recent.
                         bool1 = Macro[24] > 0.0;
                         if (bool1)
                         {
@@ -1453,6 +1454,7 @@ namespace DravaVia
                             Macro21 = Macro21 - 1.0;
                             Macro[25] = Macro[25] + Macro[29];
                             Macro[27] = Macro[27] - Macro[29];
+                            Macro[29] = Macro2[Convert.ToInt32(System.Math.Round(Macro21))] - Macro2[Macro21 > 11.0 ? Convert.ToInt32(System.Math.Round(Macro21 - 1.0)) : 1];
                             regenere();
                         }
                     }
