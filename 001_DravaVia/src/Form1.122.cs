@@ -887,11 +887,14 @@ namespace DravaVia
                                         {
                                             Pex1 = checked((int)Math.Round(Pex1 - Macro[28]));
                                             Macro[24] = Macro[24] - 1d;
+                                            Macro21 -= 1d;
                                             // The undo restores the count, the remaining space and
                                             // the running distance using Macro[29], the last step
-                                            // entered.
+                                            // entered, then takes the step before it from the
+                                            // stations in Macro2.
                                             Macro[25] = Macro[25] + Macro[29];
                                             Macro[27] = Macro[27] - Macro[29];
+                                            Macro[29] = Macro2[checked((int)Math.Round(Macro21))] - Macro2[Macro21 > 11d ? checked((int)Math.Round(Macro21 - 1d)) : 1];
                                             regenere();
                                         }
                                     }
