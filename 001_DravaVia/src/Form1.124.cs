@@ -272,7 +272,7 @@ namespace DravaVia
 							}
 							this.Macro[9] = Module1.MsInput;
 						}
-						while (this.Macro[9] > 30.0);
+						while (this.Macro[9] > 30.0 | this.Macro[9] < 0.0);
 						if (this.Macro[9] != 0.0)
 						{
 							do
