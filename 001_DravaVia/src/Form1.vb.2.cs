@@ -362,7 +362,7 @@ namespace DravaVia
                     Macro[9] = Module1.MsInput;
                     // At most 30 bays. Zero means a single frame, which also turns off crane
                     // runways and ends the wizard after the frame stage.
-                    bool1 = Macro[9] > 30.0;
+                    bool1 = Macro[9] > 30.0 | Macro[9] < 0.0;
                     if (!bool1)
                         break;
                 }
