@@ -1,6 +1,7 @@
 using System;
 using System.Linq;
 using System.Reflection;
+using System.Text.RegularExpressions;
 using System.Windows.Forms;
 using Xunit;
 
@@ -82,6 +83,23 @@ namespace DravaVia.Tests
             foreach (var n in new[] { (12000.0, 10000.0, 0.0), (12000.0, 0.0, 0.0), (12000.0, 10000.0, zNord), (12000.0, 0.0, 5000.0), (12000.0, 5000.0, zMilieu) })
                 Assert.Contains(n, noeuds);
             Assert.StartsWith("TRAVERSES  IPE 300", (string)Prive.Lire(f, "QdoMacro"));
+        }
+
+        // -2 bays is asked again. Intermediate purlins 1000 and 2000, both taken back with -1,
+        // then 1500: each prompt tells the length left.
+        [Theory]
+        [InlineData("MenuItem61_Click")]
+        [InlineData("MenuItem62_Click")]
+        [InlineData("MenuItem68_Click")]
+        public void TraveesNegativesRedemandeesEtPannesEffacees(string menu)
+        {
+            var f = Demarre();
+            var vues = Reponses.Pendant(() => Prive.Appel(f, menu, f, EventArgs.Empty), new (string, object)[] { ("NOMBRE de TRAVEES", -2.0),
+                ("PANNES ?", 1), ("Code profil PANNES", 11.0), ("PANNE HAUTE", 200.0), ("PANNE BASSE", 200.0), ("intermédiaire", 1000.0),
+                ("intermédiaire", 2000.0), ("intermédiaire", -1.0), ("intermédiaire", -1.0), ("intermédiaire", 1500.0), ("intermédiaire", 0.0),
+                ("côté SUD", 5000.0), ("côté NORD", 6000.0) }.Concat(Et(("AXES", 2), ("MASSIFS", 2))).ToArray());
+            var reste = vues.Where(q => q.Contains("intermédiaire")).Select(q => double.Parse(Regex.Match(q, "il reste (\\S+) mm").Groups[1].Value)).ToArray();
+            Assert.Equal(new[] { 0, 1000, 3000, 1000, 0, 1500.0 }, reste.Select(r => Math.Round(reste[0] - r, 1)));
         }
 
         // A click on the marker of bar n, as the drawing's click handler takes it.
