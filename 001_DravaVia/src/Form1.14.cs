@@ -761,8 +761,8 @@ namespace DravaVia
                 int b = Polyg1;
                 while (Ni1 <= b)
                 {
-                    // The first 9 slots of each 70-slot polygon are skipped. Then 20 X, Y, Z
-                    // triples follow, and one trailing slot: 9 + 60 + 1 = 70.
+                    // Nq starts on the count, the first of 10 header slots of each 70-slot
+                    // polygon. Then 20 X, Y, Z triples follow: 10 + 60 = 70.
                     Nq = Nq + 9;
                     i = 1;
                     do

@@ -862,9 +862,9 @@ namespace DravaVia
                     FaitDeplz = Deplz;
                 }
                 // Polygons are only moved in move mode, never copied. The record layout in Polyg
-                // is read as: a vertex count q at Nq, 9 header slots, then exactly 20 vertex slots
-                // of 3 values each, whatever q is, then one trailing slot. That makes each record
-                // 1 + 9 + 60 + 1 = 71 values. Only the first q vertices are tested.
+                // is read as: a vertex count q at Nq, 9 more header slots, then exactly 20 vertex
+                // slots of 3 values each, whatever q is. That makes each record 1 + 9 + 60 = 70
+                // values. Only the first q vertices are tested.
                 if (Deplacopie == 0)
                 {
                     Nq = 1;
