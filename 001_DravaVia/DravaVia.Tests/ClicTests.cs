@@ -133,6 +133,29 @@ namespace DravaVia.Tests
         }
 
         [Fact]
+        public void DeplacementParFenetreDeDeuxPolygones()
+        {
+            var f = Fenetre();
+            Ligne(f, 1000, 1000, 0, 2000, 1000, 0);
+            // Two triangles on the line: records of 70 values, count, colour, 8 free values, the points.
+            var pg = (double[])Prive.Lire(f, "Polyg");
+            for (int k = 0; k < 2; k++)
+            {
+                pg[k * 70 + 1] = 3; pg[k * 70 + 2] = 7;
+                for (int v = 0; v < 3; v++) { pg[k * 70 + 11 + 3 * v] = 1200 + 300 * v; pg[k * 70 + 12 + 3 * v] = 1000; }
+            }
+            Prive.Ecrire(f, "Polyg1", 2);
+            Prive.Appel(f, "regenere");
+            Point a = Pixel(f, 1000, 1000, 0), b = Pixel(f, 2000, 1000, 0);
+            Bouton(f, "Button102_Click");
+            Clic(f, new Point(a.X - 10, a.Y + 10));
+            Clic(f, new Point(b.X + 10, b.Y - 10));
+            ((NumericUpDown)Prive.Lire(f, "NumericUpDown3")).Value = 3000;
+            Prive.Appel(f, "NumericUpDown5_KeyPress", f, new KeyPressEventArgs('\r'));
+            Assert.Equal(new double[] { 4200, 4500, 4800 }, new[] { pg[81], pg[84], pg[87] });
+        }
+
+        [Fact]
         public void PointsStationLaserUnParUn()
         {
             var f = Fenetre();
