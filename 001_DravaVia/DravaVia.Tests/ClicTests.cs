@@ -156,6 +156,27 @@ namespace DravaVia.Tests
         }
 
         [Fact]
+        public void PlanDeCotationDuMilieuRaccourci()
+        {
+            var f = Fenetre();
+            Ligne(f, 1000, 1000, 0, 4000, 2000, 0);
+            Point a = Pixel(f, 1000, 1000, 0), b = Pixel(f, 4000, 2000, 0);
+            Action<int> cote = d => { Bouton(f, "Button116_Click"); Clic(f, a); Clic(f, b); Clic(f, new Point(a.X, a.Y + d)); };
+            // Plane 1 with two dimensions (40 values), plane 2 with one.
+            Bouton(f, "Button122_Click"); cote(60); cote(90); Bouton(f, "Button127_Click");
+            Bouton(f, "Button122_Click"); cote(120); Bouton(f, "Button127_Click");
+            var mat = (double[])Prive.Lire(f, "MatCo3");
+            var plan2 = mat.Skip(42).Take(21).ToArray();
+            // Plane 1 attached again, its second dimension erased, stored again.
+            Prive.Ecrire(f, "Plancot", 1);
+            Prive.Appel(f, "liCo3s");
+            Prive.Ecrire(f, "Nco3s", 20);
+            Bouton(f, "Button127_Click");
+            Assert.Equal(20, mat[1]);
+            Assert.Equal(plan2, mat.Skip(22).Take(21));
+        }
+
+        [Fact]
         public void PointsStationLaserUnParUn()
         {
             var f = Fenetre();
