@@ -177,6 +177,19 @@ namespace DravaVia.Tests
         }
 
         [Fact]
+        public void DeuxLignesCroiseesCoupeesGardentLeurEpaisseur()
+        {
+            var f = Fenetre();
+            Ligne(f, 0, 0, 0, 2000, 2000, 0);
+            Ligne(f, 0, 2000, 0, 2000, 0, 0);
+            int n = (int)Prive.Lire(f, "epu1");
+            Epu(f)[n, 9] = 2;
+            Bouton(f, "Button106_Click");
+            Assert.Equal(n + 2, Prive.Lire(f, "epu1"));
+            Assert.Equal(new double[] { 1000, 1000, 2000, 0, 2 }, new[] { 1, 2, 4, 5, 9 }.Select(j => Math.Round(Epu(f)[n + 2, j], 3)));
+        }
+
+        [Fact]
         public void PointsStationLaserUnParUn()
         {
             var f = Fenetre();
