@@ -30,22 +30,20 @@ namespace DravaVia
 				// A new delegate is built on each call. Removal still works because delegates
 				// compare equal when they have the same target and method.
 				EventHandler eventHandler = this.Button305_Click;
-				bool flag = this._Button305 != null;
 				// A null field here means the control was never assigned or was cleared. There is
 				// nothing to detach, and skipping the step avoids a NullReferenceException.
-				if (flag)
+				if (this._Button305 != null)
 				{
 					this._Button305.Click -= eventHandler;
 				}
 				// The field must be stored before the attach step, so that a later reassignment
 				// detaches from this control and not from the previous one.
 				this._Button305 = value;
-				flag = (this._Button305 != null);
 				// Assigning null is allowed. It leaves the old control detached and nothing
 				// attached, so its Click no longer reaches Button305_Click. Reassigning the same
 				// instance removes and then re-adds the handler, which leaves exactly one
 				// subscription.
-				if (flag)
+				if (this._Button305 != null)
 				{
 					this._Button305.Click += eventHandler;
 				}
@@ -95,14 +93,12 @@ namespace DravaVia
             set
 			{
 				EventHandler eventHandler = this.Button308_Click;
-				bool flag = this._Button308 != null;
-				if (flag)
+				if (this._Button308 != null)
 				{
 					this._Button308.Click -= eventHandler;
 				}
 				this._Button308 = value;
-				flag = (this._Button308 != null);
-				if (flag)
+				if (this._Button308 != null)
 				{
 					this._Button308.Click += eventHandler;
 				}
@@ -120,14 +116,12 @@ namespace DravaVia
             set
 			{
 				EventHandler eventHandler = this.Button309_Click;
-				bool flag = this._Button309 != null;
-				if (flag)
+				if (this._Button309 != null)
 				{
 					this._Button309.Click -= eventHandler;
 				}
 				this._Button309 = value;
-				flag = (this._Button309 != null);
-				if (flag)
+				if (this._Button309 != null)
 				{
 					this._Button309.Click += eventHandler;
 				}
@@ -145,14 +139,12 @@ namespace DravaVia
             set
 			{
 				EventHandler eventHandler = this.Button310_Click;
-				bool flag = this._Button310 != null;
-				if (flag)
+				if (this._Button310 != null)
 				{
 					this._Button310.Click -= eventHandler;
 				}
 				this._Button310 = value;
-				flag = (this._Button310 != null);
-				if (flag)
+				if (this._Button310 != null)
 				{
 					this._Button310.Click += eventHandler;
 				}
@@ -170,14 +162,12 @@ namespace DravaVia
             set
 			{
 				EventHandler eventHandler = this.Button311_Click;
-				bool flag = this._Button311 != null;
-				if (flag)
+				if (this._Button311 != null)
 				{
 					this._Button311.Click -= eventHandler;
 				}
 				this._Button311 = value;
-				flag = (this._Button311 != null);
-				if (flag)
+				if (this._Button311 != null)
 				{
 					this._Button311.Click += eventHandler;
 				}
@@ -230,14 +220,12 @@ namespace DravaVia
 				// sees each character before the box accepts it. The swap rules are the same:
 				// detach from the old box, store, then attach to the new one.
 				KeyPressEventHandler keyPressEventHandler = this.TextBox17_KeyPress;
-				bool flag = this._TextBox17 != null;
-				if (flag)
+				if (this._TextBox17 != null)
 				{
 					this._TextBox17.KeyPress -= keyPressEventHandler;
 				}
 				this._TextBox17 = value;
-				flag = (this._TextBox17 != null);
-				if (flag)
+				if (this._TextBox17 != null)
 				{
 					this._TextBox17.KeyPress += keyPressEventHandler;
 				}
@@ -301,14 +289,12 @@ namespace DravaVia
             set
 			{
 				EventHandler eventHandler = this.Button306_Click;
-				bool flag = this._Button306 != null;
-				if (flag)
+				if (this._Button306 != null)
 				{
 					this._Button306.Click -= eventHandler;
 				}
 				this._Button306 = value;
-				flag = (this._Button306 != null);
-				if (flag)
+				if (this._Button306 != null)
 				{
 					this._Button306.Click += eventHandler;
 				}
@@ -340,14 +326,12 @@ namespace DravaVia
             set
 			{
 				EventHandler eventHandler = this.Button307_Click;
-				bool flag = this._Button307 != null;
-				if (flag)
+				if (this._Button307 != null)
 				{
 					this._Button307.Click -= eventHandler;
 				}
 				this._Button307 = value;
-				flag = (this._Button307 != null);
-				if (flag)
+				if (this._Button307 != null)
 				{
 					this._Button307.Click += eventHandler;
 				}
@@ -365,14 +349,12 @@ namespace DravaVia
             set
 			{
 				EventHandler eventHandler = this.Button312_Click;
-				bool flag = this._Button312 != null;
-				if (flag)
+				if (this._Button312 != null)
 				{
 					this._Button312.Click -= eventHandler;
 				}
 				this._Button312 = value;
-				flag = (this._Button312 != null);
-				if (flag)
+				if (this._Button312 != null)
 				{
 					this._Button312.Click += eventHandler;
 				}
@@ -390,14 +372,12 @@ namespace DravaVia
             set
 			{
 				EventHandler eventHandler = this.Button314_Click;
-				bool flag = this._Button314 != null;
-				if (flag)
+				if (this._Button314 != null)
 				{
 					this._Button314.Click -= eventHandler;
 				}
 				this._Button314 = value;
-				flag = (this._Button314 != null);
-				if (flag)
+				if (this._Button314 != null)
 				{
 					this._Button314.Click += eventHandler;
 				}
@@ -447,14 +427,12 @@ namespace DravaVia
             set
 			{
 				EventHandler eventHandler = this.Button315_Click;
-				bool flag = this._Button315 != null;
-				if (flag)
+				if (this._Button315 != null)
 				{
 					this._Button315.Click -= eventHandler;
 				}
 				this._Button315 = value;
-				flag = (this._Button315 != null);
-				if (flag)
+				if (this._Button315 != null)
 				{
 					this._Button315.Click += eventHandler;
 				}
@@ -486,14 +464,12 @@ namespace DravaVia
             set
 			{
 				EventHandler eventHandler = this.Button316_Click;
-				bool flag = this._Button316 != null;
-				if (flag)
+				if (this._Button316 != null)
 				{
 					this._Button316.Click -= eventHandler;
 				}
 				this._Button316 = value;
-				flag = (this._Button316 != null);
-				if (flag)
+				if (this._Button316 != null)
 				{
 					this._Button316.Click += eventHandler;
 				}
@@ -511,14 +487,12 @@ namespace DravaVia
             set
 			{
 				EventHandler eventHandler = this.Button317_Click;
-				bool flag = this._Button317 != null;
-				if (flag)
+				if (this._Button317 != null)
 				{
 					this._Button317.Click -= eventHandler;
 				}
 				this._Button317 = value;
-				flag = (this._Button317 != null);
-				if (flag)
+				if (this._Button317 != null)
 				{
 					this._Button317.Click += eventHandler;
 				}
@@ -536,14 +510,12 @@ namespace DravaVia
             set
 			{
 				EventHandler eventHandler = this.Button319_Click;
-				bool flag = this._Button319 != null;
-				if (flag)
+				if (this._Button319 != null)
 				{
 					this._Button319.Click -= eventHandler;
 				}
 				this._Button319 = value;
-				flag = (this._Button319 != null);
-				if (flag)
+				if (this._Button319 != null)
 				{
 					this._Button319.Click += eventHandler;
 				}
@@ -608,14 +580,12 @@ namespace DravaVia
 				// This numeric input is wired on KeyPress, not ValueChanged. Changing the value
 				// with the arrows or the mouse wheel does not reach NumericUpDown95_KeyPress.
 				KeyPressEventHandler keyPressEventHandler = this.NumericUpDown95_KeyPress;
-				bool flag = this._NumericUpDown95 != null;
-				if (flag)
+				if (this._NumericUpDown95 != null)
 				{
 					this._NumericUpDown95.KeyPress -= keyPressEventHandler;
 				}
 				this._NumericUpDown95 = value;
-				flag = (this._NumericUpDown95 != null);
-				if (flag)
+				if (this._NumericUpDown95 != null)
 				{
 					this._NumericUpDown95.KeyPress += keyPressEventHandler;
 				}
@@ -636,14 +606,12 @@ namespace DravaVia
 				// changes that come from the spin buttons do not pass through
 				// NumericUpDown96_KeyPress.
 				KeyPressEventHandler keyPressEventHandler = this.NumericUpDown96_KeyPress;
-				bool flag = this._NumericUpDown96 != null;
-				if (flag)
+				if (this._NumericUpDown96 != null)
 				{
 					this._NumericUpDown96.KeyPress -= keyPressEventHandler;
 				}
 				this._NumericUpDown96 = value;
-				flag = (this._NumericUpDown96 != null);
-				if (flag)
+				if (this._NumericUpDown96 != null)
 				{
 					this._NumericUpDown96.KeyPress += keyPressEventHandler;
 				}
@@ -675,14 +643,12 @@ namespace DravaVia
             set
 			{
 				EventHandler eventHandler = this.Button318_Click;
-				bool flag = this._Button318 != null;
-				if (flag)
+				if (this._Button318 != null)
 				{
 					this._Button318.Click -= eventHandler;
 				}
 				this._Button318 = value;
-				flag = (this._Button318 != null);
-				if (flag)
+				if (this._Button318 != null)
 				{
 					this._Button318.Click += eventHandler;
 				}
@@ -700,14 +666,12 @@ namespace DravaVia
             set
 			{
 				EventHandler eventHandler = this.Button320_Click;
-				bool flag = this._Button320 != null;
-				if (flag)
+				if (this._Button320 != null)
 				{
 					this._Button320.Click -= eventHandler;
 				}
 				this._Button320 = value;
-				flag = (this._Button320 != null);
-				if (flag)
+				if (this._Button320 != null)
 				{
 					this._Button320.Click += eventHandler;
 				}
@@ -739,14 +703,12 @@ namespace DravaVia
             set
 			{
 				EventHandler eventHandler = this.Button321_Click;
-				bool flag = this._Button321 != null;
-				if (flag)
+				if (this._Button321 != null)
 				{
 					this._Button321.Click -= eventHandler;
 				}
 				this._Button321 = value;
-				flag = (this._Button321 != null);
-				if (flag)
+				if (this._Button321 != null)
 				{
 					this._Button321.Click += eventHandler;
 				}
@@ -772,14 +734,12 @@ namespace DravaVia
 				// most one PrintDocument6_PrintPage subscription, so a page is not drawn twice per
 				// PrintPage event.
 				PrintPageEventHandler printPageEventHandler = this.PrintDocument6_PrintPage;
-				bool flag = this._PrintDocument6 != null;
-				if (flag)
+				if (this._PrintDocument6 != null)
 				{
 					this._PrintDocument6.PrintPage -= printPageEventHandler;
 				}
 				this._PrintDocument6 = value;
-				flag = (this._PrintDocument6 != null);
-				if (flag)
+				if (this._PrintDocument6 != null)
 				{
 					this._PrintDocument6.PrintPage += printPageEventHandler;
 				}
@@ -797,14 +757,12 @@ namespace DravaVia
             set
 			{
 				EventHandler eventHandler = this.Button323_Click;
-				bool flag = this._Button323 != null;
-				if (flag)
+				if (this._Button323 != null)
 				{
 					this._Button323.Click -= eventHandler;
 				}
 				this._Button323 = value;
-				flag = (this._Button323 != null);
-				if (flag)
+				if (this._Button323 != null)
 				{
 					this._Button323.Click += eventHandler;
 				}
@@ -822,14 +780,12 @@ namespace DravaVia
             set
 			{
 				EventHandler eventHandler = this.Button324_Click;
-				bool flag = this._Button324 != null;
-				if (flag)
+				if (this._Button324 != null)
 				{
 					this._Button324.Click -= eventHandler;
 				}
 				this._Button324 = value;
-				flag = (this._Button324 != null);
-				if (flag)
+				if (this._Button324 != null)
 				{
 					this._Button324.Click += eventHandler;
 				}
@@ -849,14 +805,12 @@ namespace DravaVia
 				// The rules for PrintDocument6 apply here too. Only the document currently held in
 				// this field draws through PrintDocument7_PrintPage.
 				PrintPageEventHandler printPageEventHandler = this.PrintDocument7_PrintPage;
-				bool flag = this._PrintDocument7 != null;
-				if (flag)
+				if (this._PrintDocument7 != null)
 				{
 					this._PrintDocument7.PrintPage -= printPageEventHandler;
 				}
 				this._PrintDocument7 = value;
-				flag = (this._PrintDocument7 != null);
-				if (flag)
+				if (this._PrintDocument7 != null)
 				{
 					this._PrintDocument7.PrintPage += printPageEventHandler;
 				}
@@ -930,14 +884,12 @@ namespace DravaVia
             set
 			{
 				EventHandler eventHandler = this.Button327_Click;
-				bool flag = this._Button327 != null;
-				if (flag)
+				if (this._Button327 != null)
 				{
 					this._Button327.Click -= eventHandler;
 				}
 				this._Button327 = value;
-				flag = (this._Button327 != null);
-				if (flag)
+				if (this._Button327 != null)
 				{
 					this._Button327.Click += eventHandler;
 				}
@@ -955,14 +907,12 @@ namespace DravaVia
             set
 			{
 				EventHandler eventHandler = this.Button325_Click;
-				bool flag = this._Button325 != null;
-				if (flag)
+				if (this._Button325 != null)
 				{
 					this._Button325.Click -= eventHandler;
 				}
 				this._Button325 = value;
-				flag = (this._Button325 != null);
-				if (flag)
+				if (this._Button325 != null)
 				{
 					this._Button325.Click += eventHandler;
 				}
@@ -983,14 +933,12 @@ namespace DravaVia
 				// unchecked. Within one group, a single click can raise it on two buttons: the one
 				// losing the check and the one gaining it.
 				EventHandler eventHandler = this.RadioButton112_CheckedChanged;
-				bool flag = this._RadioButton112 != null;
-				if (flag)
+				if (this._RadioButton112 != null)
 				{
 					this._RadioButton112.CheckedChanged -= eventHandler;
 				}
 				this._RadioButton112 = value;
-				flag = (this._RadioButton112 != null);
-				if (flag)
+				if (this._RadioButton112 != null)
 				{
 					this._RadioButton112.CheckedChanged += eventHandler;
 				}
@@ -1008,14 +956,12 @@ namespace DravaVia
             set
 			{
 				EventHandler eventHandler = this.RadioButton113_CheckedChanged;
-				bool flag = this._RadioButton113 != null;
-				if (flag)
+				if (this._RadioButton113 != null)
 				{
 					this._RadioButton113.CheckedChanged -= eventHandler;
 				}
 				this._RadioButton113 = value;
-				flag = (this._RadioButton113 != null);
-				if (flag)
+				if (this._RadioButton113 != null)
 				{
 					this._RadioButton113.CheckedChanged += eventHandler;
 				}
@@ -1081,14 +1027,12 @@ namespace DravaVia
 				// This pair is wired like RadioButton112 and RadioButton113. Each button has its
 				// own handler, and one selection change can call both handlers in turn.
 				EventHandler eventHandler = this.RadioButton114_CheckedChanged;
-				bool flag = this._RadioButton114 != null;
-				if (flag)
+				if (this._RadioButton114 != null)
 				{
 					this._RadioButton114.CheckedChanged -= eventHandler;
 				}
 				this._RadioButton114 = value;
-				flag = (this._RadioButton114 != null);
-				if (flag)
+				if (this._RadioButton114 != null)
 				{
 					this._RadioButton114.CheckedChanged += eventHandler;
 				}
@@ -1106,14 +1050,12 @@ namespace DravaVia
             set
 			{
 				EventHandler eventHandler = this.RadioButton115_CheckedChanged;
-				bool flag = this._RadioButton115 != null;
-				if (flag)
+				if (this._RadioButton115 != null)
 				{
 					this._RadioButton115.CheckedChanged -= eventHandler;
 				}
 				this._RadioButton115 = value;
-				flag = (this._RadioButton115 != null);
-				if (flag)
+				if (this._RadioButton115 != null)
 				{
 					this._RadioButton115.CheckedChanged += eventHandler;
 				}
@@ -1176,14 +1118,12 @@ namespace DravaVia
 				// handler of the button that lost the check and the handler of the button that
 				// gained it.
 				EventHandler eventHandler = this.RadioButton116_CheckedChanged;
-				bool flag = this._RadioButton116 != null;
-				if (flag)
+				if (this._RadioButton116 != null)
 				{
 					this._RadioButton116.CheckedChanged -= eventHandler;
 				}
 				this._RadioButton116 = value;
-				flag = (this._RadioButton116 != null);
-				if (flag)
+				if (this._RadioButton116 != null)
 				{
 					this._RadioButton116.CheckedChanged += eventHandler;
 				}
@@ -1201,14 +1141,12 @@ namespace DravaVia
             set
 			{
 				EventHandler eventHandler = this.RadioButton117_CheckedChanged;
-				bool flag = this._RadioButton117 != null;
-				if (flag)
+				if (this._RadioButton117 != null)
 				{
 					this._RadioButton117.CheckedChanged -= eventHandler;
 				}
 				this._RadioButton117 = value;
-				flag = (this._RadioButton117 != null);
-				if (flag)
+				if (this._RadioButton117 != null)
 				{
 					this._RadioButton117.CheckedChanged += eventHandler;
 				}
@@ -1226,14 +1164,12 @@ namespace DravaVia
             set
 			{
 				EventHandler eventHandler = this.RadioButton118_CheckedChanged;
-				bool flag = this._RadioButton118 != null;
-				if (flag)
+				if (this._RadioButton118 != null)
 				{
 					this._RadioButton118.CheckedChanged -= eventHandler;
 				}
 				this._RadioButton118 = value;
-				flag = (this._RadioButton118 != null);
-				if (flag)
+				if (this._RadioButton118 != null)
 				{
 					this._RadioButton118.CheckedChanged += eventHandler;
 				}
