@@ -217,16 +217,14 @@ namespace DravaVia
             // R4 is the Euler critical stress, π²·Mela/Elan².
             R4 = Math.PI * Math.PI * Mela / Math.Pow(Elan, 2d);
             R1 = CR1[(int)Math.Round(Cara), 12];
-            var case17 = TypCal == 2;
-            if (case17)
+            if (TypCal == 2)
                 Ec3_intermed1();
             int loopTo = B1i * 2 * C2i;
             // Leaves j at the first row of Mef that belongs to bar Nbj2. The following loop reads
             // the C2i*2 rows starting there. If no row matches, j ends one past loopTo.
             for (j = 1; j <= loopTo; j++)
             {
-                var case18 = Mef[j, 1] == Nbj2;
-                if (case18)
+                if (Mef[j, 1] == Nbj2)
                     break;
             }
 
@@ -243,8 +241,7 @@ namespace DravaVia
             for (jj = 1; jj <= loopTo1; jj++)
             {
                 Ntotisi = 0;
-                var case19 = Mef[(int)Math.Round((double)(j - 1 + jj)), 4] > 0;
-                if (case19)
+                if (Mef[(int)Math.Round((double)(j - 1 + jj)), 4] > 0)
                 {
                     K1 = 1;
                     R3 = Math.Abs(Mef[(int)Math.Round((double)(j - 1 + jj)), 4]) / (Se * 100);
@@ -252,8 +249,7 @@ namespace DravaVia
                 else
                 {
                     Enormal = Math.Abs(Mef[(int)Math.Round((double)(j - 1 + jj)), 4]);
-                    var case20 = Enormal > Ned;
-                    if (case20)
+                    if (Enormal > Ned)
                         Ned = Enormal;
                     R3 = Enormal / (Se * 100);
                     M = R4 / R3;
@@ -324,8 +320,7 @@ namespace DravaVia
                 }
 
                 Ntotisi = K1 * R3;
-                var case27 = Typetableau == 8;
-                if (case27)
+                if (Typetableau == 8)
                 {
                     // For Typetableau 8, the bending stress R2 from Mef column 8 is added with the
                     // factor K2: 1 in tension, otherwise (M+0.25)/(M-1.3). For example, M=2 gives
@@ -335,8 +330,7 @@ namespace DravaVia
                     K2 = 0;
                     if (R2 != 0d)
                     {
-                        var case29 = Mef[(int)Math.Round((double)(j - 1 + jj)), 4] > 0;
-                        if (case29)
+                        if (Mef[(int)Math.Round((double)(j - 1 + jj)), 4] > 0)
                         {
                             K2 = 1;
                         }
@@ -353,14 +347,12 @@ namespace DravaVia
 
                 // Only the case with the largest combined stress keeps its K1, R3, K2 and R2 for
                 // display. If no case gives a value above zero, Qqk1..Qqr2 stay at 0.
-                var case30 = Ntotisi > Nflambe;
-                if (case30)
+                if (Ntotisi > Nflambe)
                 {
                     Nflambe = Ntotisi;
                     Qqk1 = K1;
                     Qqr3 = R3;
-                    var case31 = Typetableau == 8;
-                    if (case31)
+                    if (Typetableau == 8)
                     {
                         Qqk2 = K2;
                         Qqr2 = R2;
