@@ -21,8 +21,7 @@ namespace DravaVia
 			e.Graphics.ResetClip();
 			e.Graphics.DrawLine(new Pen(Color.Black, 1f), 0, 0, 20, 0);
 			e.Graphics.DrawLine(new Pen(Color.Black, 1f), 0, 0, 0, 8);
-			bool flag = Typecartouche == 1 & PassCompo == 0d;
-			if (flag)
+			if (Typecartouche == 1 & PassCompo == 0d)
 			{
 				int margin = 2;
 				posicaX = (int)Math.Round(posicaX * mmToPrint);
@@ -49,8 +48,7 @@ namespace DravaVia
 				e.Graphics.DrawString(" " + Module1.Tnom1, new Font("Arial", 10f), Brushes.Black, (float)BWgene, (float)(BWeleve + margin));
 				e.Graphics.DrawString(" " + Module1.Tville1, new Font("Arial", 10f), Brushes.Black, (float)BWgene, (float)BYdate);
 				e.Graphics.DrawString(" " + Module1.Tref[1], new Font("Arial", 10f), Brushes.Black, (float)BWprof, (float)(BWeleve + margin * 5));
-				bool flag2 = Operators.CompareString(Module1.Tdate1, "", false) == 0;
-				if (flag2)
+				if (Operators.CompareString(Module1.Tdate1, "", false) == 0)
 				{
 					DateTime printDate = DateTime.Now;
 					e.Graphics.DrawString(" Le " + Conversions.ToString(printDate), new Font("Arial", 10f), Brushes.Black, (float)BWecole, (float)(BWeleve + margin));
@@ -59,14 +57,12 @@ namespace DravaVia
 				{
 					e.Graphics.DrawString(" Le " + Module1.Tdate1, new Font("Arial", 10f), Brushes.Black, (float)BWecole, (float)(BWeleve + margin));
 				}
-				bool flag3 = Operators.CompareString(typdess, "3D", false) != 0;
-				if (flag3)
+				if (Operators.CompareString(typdess, "3D", false) != 0)
 				{
 					q = Math.Round(100.0 / EchSous1, 1);
 					e.Graphics.DrawString(" Ech. 1/" + Conversions.ToString(EchSous1) + "  (" + Conversions.ToString(q) + " cm/m )   -  " + FormatPrint, new Font("Arial", 10f), Brushes.Black, (float)BWecole, (float)(BYdate + margin));
 				}
-				bool flag4 = Operators.CompareString(Noplan, null, false) == 0;
-				if (flag4)
+				if (Operators.CompareString(Noplan, null, false) == 0)
 				{
 					Qdo = Module1.Taff1;
 				}
@@ -101,8 +97,7 @@ namespace DravaVia
 					ProjectData.ClearProjectError();
 				}
 			}
-			bool flag5 = ImprCompo == 1d;
-			if (flag5)
+			if (ImprCompo == 1d)
 			{
 				PassCompo = 0d;
 				Icompo = 0;
@@ -111,8 +106,7 @@ namespace DravaVia
 			{
 				if (ImprCompo == 1d)
 				{
-					bool flag6 = Icompo == NmemCo;
-					if (flag6)
+					if (Icompo == NmemCo)
 					{
 						PassCompo = 0d;
 						return;
@@ -134,75 +128,64 @@ namespace DravaVia
 				rapixL = rapix;
 				rapixT = rapix;
 				rapixS = rapix;
-				bool flag7 = Operators.CompareString(typdess, "PLAN", false) == 0;
-				if (flag7)
+				if (Operators.CompareString(typdess, "PLAN", false) == 0)
 				{
 					XgmmP = XgmmP;
 					XdmmP = Xtotmm + XgmmP;
 					YhmmP = YhmmP;
 					YbmmP = YhmmP - Xtotmm * ((double)Module1.Ytotpix / (double)Module1.Xtotpix);
 				}
-				bool flag8 = Operators.CompareString(typdess, "QQ", false) == 0;
-				if (flag8)
+				if (Operators.CompareString(typdess, "QQ", false) == 0)
 				{
 					XgmmQ = XgmmQ;
 					XdmmQ = Xtotmm + XgmmQ;
 					YhmmQ = YhmmQ;
 					YbmmQ = YhmmQ - Xtotmm * ((double)Module1.Ytotpix / (double)Module1.Xtotpix);
 				}
-				bool flag9 = Operators.CompareString(typdess, "LONG", false) == 0;
-				if (flag9)
+				if (Operators.CompareString(typdess, "LONG", false) == 0)
 				{
 					XgmmL = XgmmL;
 					XdmmL = Xtotmm + XgmmL;
 					YhmmL = YhmmL;
 					YbmmL = YhmmL - Xtotmm * ((double)Module1.Ytotpix / (double)Module1.Xtotpix);
 				}
-				bool flag10 = Operators.CompareString(typdess, "TRANS", false) == 0;
-				if (flag10)
+				if (Operators.CompareString(typdess, "TRANS", false) == 0)
 				{
 					XgmmT = XgmmT;
 					XdmmT = Xtotmm + XgmmT;
 					YhmmT = YhmmT;
 					YbmmT = YhmmT - Xtotmm * ((double)Module1.Ytotpix / (double)Module1.Xtotpix);
 				}
-				bool flag11 = Operators.CompareString(typdess, "3D", false) == 0;
-				if (flag11)
+				if (Operators.CompareString(typdess, "3D", false) == 0)
 				{
 					XgmmS = XgmmS;
 					XdmmS = Xtotmm + XgmmS;
 					YhmmS = YhmmS;
 					YbmmS = YhmmS - Xtotmm * ((double)Module1.Ytotpix / (double)Module1.Xtotpix);
 				}
-				bool flag12 = Cliping == 1;
-				if (flag12)
+				if (Cliping == 1)
 				{
-					bool flag13 = Operators.CompareString(typdess, "PLAN", false) == 0;
-					if (flag13)
+					if (Operators.CompareString(typdess, "PLAN", false) == 0)
 					{
 						cliX1i = (int)Math.Round(-XgmmP * rapix + cliX1mm * rapix);
 						cliY1i = (int)Math.Round(YhmmP * rapix - cliY1mm * rapix);
 					}
-					bool flag14 = Operators.CompareString(typdess, "LONG", false) == 0;
-					if (flag14)
+					if (Operators.CompareString(typdess, "LONG", false) == 0)
 					{
 						cliX1i = (int)Math.Round(-XgmmL * rapix + cliX1mm * rapix);
 						cliY1i = (int)Math.Round(YhmmL * rapix - cliY1mm * rapix);
 					}
-					bool flag15 = Operators.CompareString(typdess, "TRANS", false) == 0;
-					if (flag15)
+					if (Operators.CompareString(typdess, "TRANS", false) == 0)
 					{
 						cliX1i = (int)Math.Round(-XgmmT * rapix + cliX1mm * rapix);
 						cliY1i = (int)Math.Round(YhmmT * rapix - cliY1mm * rapix);
 					}
-					bool flag16 = Operators.CompareString(typdess, "3D", false) == 0;
-					if (flag16)
+					if (Operators.CompareString(typdess, "3D", false) == 0)
 					{
 						cliX1i = (int)Math.Round(-XgmmS * rapix + cliX1mm * rapix);
 						cliY1i = (int)Math.Round(YhmmS * rapix - cliY1mm * rapix);
 					}
-					bool flag17 = Operators.CompareString(typdess, "QQ", false) == 0;
-					if (flag17)
+					if (Operators.CompareString(typdess, "QQ", false) == 0)
 					{
 						cliX1i = (int)Math.Round(-XgmmQ * rapix + cliX1mm * rapix);
 						cliY1i = (int)Math.Round(YhmmQ * rapix - cliY1mm * rapix);
@@ -221,8 +204,7 @@ namespace DravaVia
 				LigneC1 = 0.0;
 				IPolyg1 = 0;
 				LigneS1 = 0.0;
-				bool flag18 = GrillePrint == 1;
-				if (flag18)
+				if (GrillePrint == 1)
 				{
 					grille();
 				}
@@ -238,15 +220,13 @@ namespace DravaVia
 					TypeLigne = LigneP[i, 6];
 					EpLigne = LigneP[i, 7];
 					Style1Cote = (int)Math.Round(LigneP[i, 8]);
-					bool flag19 = EpLigne == 1d;
-					if (flag19)
+					if (EpLigne == 1d)
 					{
 						EpLigne = 0.5;
 					}
 					else
 					{
-						bool flag20 = EpLigne == 2d;
-						if (flag20)
+						if (EpLigne == 2d)
 						{
 							EpLigne = 1.5;
 						}
@@ -254,8 +234,7 @@ namespace DravaVia
 					rb1 = (int)Math.Round(rgbstand[coul, 1]);
 					rb2 = (int)Math.Round(rgbstand[coul, 2]);
 					rb3 = (int)Math.Round(rgbstand[coul, 3]);
-					bool flag21 = PrintCouleur == 1d;
-					if (flag21)
+					if (PrintCouleur == 1d)
 					{
 						myPen = new Pen(Color.FromArgb(rb1, rb2, rb3), (float)EpLigne);
 					}
@@ -264,21 +243,18 @@ namespace DravaVia
 						myPen = new Pen(Color.Black, (float)EpLigne);
 					}
 					myPen.DashStyle = global::System.Drawing.Drawing2D.DashStyle.Solid;
-					bool flag22 = TypeLigne == 2d;
-					if (flag22)
+					if (TypeLigne == 2d)
 					{
 						myPen.DashPattern = TraitMixte;
 					}
 					e.Graphics.DrawLine(myPen, x1p, y1p, x2p, y2p);
-					bool flag23 = Style1Cote == 1;
-					if (flag23)
+					if (Style1Cote == 1)
 					{
 						TailleS10 = TailleS1;
 						TailleS10 = (int)Math.Round((double)TailleS10 * ZoomTxt * ZoomTxt2 * RatioBase);
 						xp = (int)Math.Round((double)x1p - (double)TailleS10 / 2.0);
 						yp = (int)Math.Round((double)y1p - (double)TailleS10 / 2.0);
-						bool flag24 = TailleS10 < 1;
-						if (flag24)
+						if (TailleS10 < 1)
 						{
 							TailleS10 = 1;
 						}
@@ -288,8 +264,7 @@ namespace DravaVia
 						e.Graphics.DrawArc(myPen, xp, yp, TailleS10, TailleS10, 0, 360);
 					}
 				}
-				bool flag25 = IPolyg1 != 0;
-				if (flag25)
+				if (IPolyg1 != 0)
 				{
 					Nq = 0;
 					Npointi = 0;
@@ -314,8 +289,7 @@ namespace DravaVia
 						rb1 = (int)Math.Round(rgbstand[coul, 1]);
 						rb2 = (int)Math.Round(rgbstand[coul, 2]);
 						rb3 = (int)Math.Round(rgbstand[coul, 3]);
-						bool flag26 = !CheckBox25.Checked;
-						if (flag26)
+						if (!CheckBox25.Checked)
 						{
 							PlumeFill = new SolidBrush(Color.FromArgb(rb1, rb2, rb3));
 						}
@@ -323,14 +297,12 @@ namespace DravaVia
 						{
 							PlumeFill = new SolidBrush(Color.White);
 						}
-						bool flag27 = coulBarre != 0;
-						if (flag27)
+						if (coulBarre != 0)
 						{
 							rb1 = (int)Math.Round(rgbstand[coulBarre, 1]);
 							rb2 = (int)Math.Round(rgbstand[coulBarre, 2]);
 							rb3 = (int)Math.Round(rgbstand[coulBarre, 3]);
-							bool flag28 = PrintCouleur == 1d;
-							if (flag28)
+							if (PrintCouleur == 1d)
 							{
 								PlumeBarre = new Pen(Color.FromArgb(rb1, rb2, rb3), 1f);
 							}
@@ -344,8 +316,7 @@ namespace DravaVia
 								PlumeBarre = new Pen(Color.Black, 0.5f);
 							}
 						}
-						bool flag29 = PrintCouleur == 1d;
-						if (flag29)
+						if (PrintCouleur == 1d)
 						{
 							PlumeEdge = new Pen(Color.FromArgb(rb1, rb2, rb3), 1f);
 						}
@@ -353,8 +324,7 @@ namespace DravaVia
 						{
 							PlumeEdge = new Pen(Color.Black, 0.7f);
 						}
-						bool flag30 = FillEdge == 1;
-						if (flag30)
+						if (FillEdge == 1)
 						{
 							int lastEdge = Pg3d1 - 1;
 							for (i = 1; i <= lastEdge; i++)
@@ -748,8 +718,7 @@ namespace DravaVia
 								break;
 							}
 							}
-							bool flag31 = coulBarre != 0;
-							if (flag31)
+							if (coulBarre != 0)
 							{
 								int lastBar = Pg3d1 - 1;
 								for (i = 1; i <= lastBar; i++)
@@ -759,8 +728,7 @@ namespace DravaVia
 									x2p = (int)Math.Round(py[i + 1, 1]);
 									y2p = (int)Math.Round(py[i + 1, 2]);
 									e.Graphics.DrawLine(PlumeBarre, x1p, y1p, x2p, y2p);
-									bool flag32 = FullPex == 1 & Operators.CompareString(typdess, "3D", false) != 0 & PointiNON == 0 & PasPointi == 0 & Npointi < 29900;
-									if (flag32)
+									if (FullPex == 1 & Operators.CompareString(typdess, "3D", false) != 0 & PointiNON == 0 & PasPointi == 0 & Npointi < 29900)
 									{
 										Npointi++;
 										Pointi[Npointi, 1] = (double)x1p;
@@ -775,8 +743,7 @@ namespace DravaVia
 								x2p = (int)Math.Round(py[1, 1]);
 								y2p = (int)Math.Round(py[1, 2]);
 								e.Graphics.DrawLine(PlumeBarre, x1p, y1p, x2p, y2p);
-								bool flag33 = FullPex == 1 & Operators.CompareString(typdess, "3D", false) != 0 & PointiNON == 0 & PasPointi == 0 & Npointi < 29900;
-								if (flag33)
+								if (FullPex == 1 & Operators.CompareString(typdess, "3D", false) != 0 & PointiNON == 0 & PasPointi == 0 & Npointi < 29900)
 								{
 									Npointi++;
 									Pointi[Npointi, 1] = (double)x1p;
@@ -792,8 +759,7 @@ namespace DravaVia
 				int lastThickLine = (int)Math.Round(LigneP1);
 				for (i = 1; i <= lastThickLine; i++)
 				{
-					bool flag34 = LigneP[i, 9] != 0d;
-					if (flag34)
+					if (LigneP[i, 9] != 0d)
 					{
 						coul = (int)Math.Round(LigneP[i, 1]);
 						x1p = (int)Math.Round(LigneP[i, 2]);
@@ -802,21 +768,18 @@ namespace DravaVia
 						y2p = (int)Math.Round(LigneP[i, 5]);
 						TypeLigne = LigneP[i, 6];
 						EpLigne = LigneP[i, 7];
-						bool flag35 = LigneP[i, 9] == 1d;
-						if (flag35)
+						if (LigneP[i, 9] == 1d)
 						{
 							EpLigne = 0.5;
 						}
-						bool flag36 = LigneP[i, 9] == 2d;
-						if (flag36)
+						if (LigneP[i, 9] == 2d)
 						{
 							EpLigne = 1.5;
 						}
 						rb1 = (int)Math.Round(rgbstand[coul, 1]);
 						rb2 = (int)Math.Round(rgbstand[coul, 2]);
 						rb3 = (int)Math.Round(rgbstand[coul, 3]);
-						bool flag37 = PrintCouleur == 1d;
-						if (flag37)
+						if (PrintCouleur == 1d)
 						{
 							myPen = new Pen(Color.FromArgb(rb1, rb2, rb3), (float)EpLigne);
 						}
@@ -825,16 +788,14 @@ namespace DravaVia
 							myPen = new Pen(Color.Black, (float)EpLigne);
 						}
 						myPen.DashStyle = global::System.Drawing.Drawing2D.DashStyle.Solid;
-						bool flag38 = TypeLigne == 2d;
-						if (flag38)
+						if (TypeLigne == 2d)
 						{
 							myPen.DashPattern = TraitMixte;
 						}
 						e.Graphics.DrawLine(myPen, x1p, y1p, x2p, y2p);
 					}
 				}
-				bool flag39 = Npointi != 0 & PasPointi == 0;
-				if (flag39)
+				if (Npointi != 0 & PasPointi == 0)
 				{
 					Npointi2 = 0;
 					int lastHidden = Npointi;
@@ -844,8 +805,7 @@ namespace DravaVia
 						rb1 = (int)Math.Round(rgbstand[(int)Math.Round(q), 1]);
 						rb2 = (int)Math.Round(rgbstand[(int)Math.Round(q), 2]);
 						rb3 = (int)Math.Round(rgbstand[(int)Math.Round(q), 3]);
-						bool flag40 = PrintCouleur == 1d;
-						if (flag40)
+						if (PrintCouleur == 1d)
 						{
 							myPen = new Pen(Color.FromArgb(rb1, rb2, rb3), 0.5f);
 						}
@@ -862,8 +822,7 @@ namespace DravaVia
 						bool alreadyDrawn = false;
 						for (jj = 1; jj <= lastStored; jj++)
 						{
-							bool flag41 = x1p == Pointi2[jj, 3] & y1p == Pointi2[jj, 4] & x2p == Pointi2[jj, 1] & y2p == Pointi2[jj, 2];
-							if (flag41)
+							if (x1p == Pointi2[jj, 3] & y1p == Pointi2[jj, 4] & x2p == Pointi2[jj, 1] & y2p == Pointi2[jj, 2])
 							{
 								alreadyDrawn = true;
 								break;
@@ -883,8 +842,7 @@ namespace DravaVia
 				int lastAxisLine = (int)Math.Round(LigneP1);
 				for (i = 1; i <= lastAxisLine; i++)
 				{
-					bool flag42 = LigneP[i, 6] == 2d;
-					if (flag42)
+					if (LigneP[i, 6] == 2d)
 					{
 						coul = (int)Math.Round(LigneP[i, 1]);
 						x1p = (int)Math.Round(LigneP[i, 2]);
@@ -894,15 +852,13 @@ namespace DravaVia
 						TypeLigne = LigneP[i, 6];
 						EpLigne = LigneP[i, 7];
 						Style1Cote = (int)Math.Round(LigneP[i, 8]);
-						bool flag43 = EpLigne == 1d;
-						if (flag43)
+						if (EpLigne == 1d)
 						{
 							EpLigne = 0.5;
 						}
 						else
 						{
-							bool flag44 = EpLigne == 2d;
-							if (flag44)
+							if (EpLigne == 2d)
 							{
 								EpLigne = 1.5;
 							}
@@ -910,8 +866,7 @@ namespace DravaVia
 						rb1 = (int)Math.Round(rgbstand[coul, 1]);
 						rb2 = (int)Math.Round(rgbstand[coul, 2]);
 						rb3 = (int)Math.Round(rgbstand[coul, 3]);
-						bool flag45 = PrintCouleur == 1d;
-						if (flag45)
+						if (PrintCouleur == 1d)
 						{
 							myPen = new Pen(Color.FromArgb(rb1, rb2, rb3), (float)EpLigne);
 						}
@@ -920,21 +875,18 @@ namespace DravaVia
 							myPen = new Pen(Color.Black, (float)EpLigne);
 						}
 						myPen.DashStyle = global::System.Drawing.Drawing2D.DashStyle.Solid;
-						bool flag46 = TypeLigne == 2d;
-						if (flag46)
+						if (TypeLigne == 2d)
 						{
 							myPen.DashPattern = TraitMixte;
 						}
 						e.Graphics.DrawLine(myPen, x1p, y1p, x2p, y2p);
-						bool flag47 = Style1Cote == 1;
-						if (flag47)
+						if (Style1Cote == 1)
 						{
 							TailleS10 = TailleS1;
 							TailleS10 = (int)Math.Round((double)TailleS10 * ZoomTxt * ZoomTxt2 * RatioBase);
 							xp = (int)Math.Round((double)x1p - (double)TailleS10 / 2.0);
 							yp = (int)Math.Round((double)y1p - (double)TailleS10 / 2.0);
-							bool flag48 = TailleS10 < 1;
-							if (flag48)
+							if (TailleS10 < 1)
 							{
 								TailleS10 = 1;
 							}
@@ -954,8 +906,7 @@ namespace DravaVia
 					LgCotedo = LigneC[i, 4];
 					Csize = Conversions.ToInteger(LigneC[i, 5]);
 					Csize = (int)Math.Round((double)Csize * RatioEcri * RatioImprime);
-					bool flag49 = Csize < 1;
-					if (flag49)
+					if (Csize < 1)
 					{
 						Csize = 1;
 					}
@@ -965,15 +916,13 @@ namespace DravaVia
 					rb2 = (int)Math.Round(rgbstand[coul, 2]);
 					rb3 = (int)Math.Round(rgbstand[coul, 3]);
 					StringFormat stringFormat = new StringFormat();
-					bool flag50 = Lorg == 9 | Lorg == 30;
-					if (flag50)
+					if (Lorg == 9 | Lorg == 30)
 					{
 						stringFormat.FormatFlags = StringFormatFlags.DirectionRightToLeft;
 					}
 					SolidBrush textBrush = new SolidBrush(Color.FromArgb(rb1, rb2, rb3));
 					SolidBrush haloBrush = new SolidBrush(Color.White);
-					bool flag51 = PrintCouleur == 1d;
-					if (flag51)
+					if (PrintCouleur == 1d)
 					{
 						textBrush = new SolidBrush(Color.FromArgb(rb1, rb2, rb3));
 					}
@@ -982,8 +931,7 @@ namespace DravaVia
 						textBrush = new SolidBrush(Color.Black);
 					}
 					string fontName;
-					bool flag52 = Conversions.ToDouble(LigneC[i, 10]) == 1d;
-					if (flag52)
+					if (Conversions.ToDouble(LigneC[i, 10]) == 1d)
 					{
 						fontName = "Courier New";
 					}
@@ -1009,15 +957,13 @@ namespace DravaVia
 					e.Graphics.DrawString(LgCotedo, textFont, textBrush, 0f, 0f, stringFormat);
 					e.Graphics.RotateTransform((float)(-Ldir));
 					e.Graphics.TranslateTransform((float)(0 - xpmLorg), (float)(0 - ypmLorg));
-					bool flag53 = Conversions.ToDouble(LigneC[i, 8]) == 1d;
-					if (flag53)
+					if (Conversions.ToDouble(LigneC[i, 8]) == 1d)
 					{
 						myPen = new Pen(Color.FromArgb(rb1, rb2, rb3), 1f);
 						TailleS10 = (int)Math.Round((double)Csize * 2.2);
 						xp = (int)Math.Round((double)xpm - (double)Csize * 1.05);
 						yp = (int)Math.Round((double)ypm - (double)Csize * 1.1);
-						bool flag54 = TailleS10 < 1;
-						if (flag54)
+						if (TailleS10 < 1)
 						{
 							TailleS10 = 1;
 						}
