@@ -457,8 +457,7 @@ namespace DravaVia
             // The analysis tables are translated only once loads have been applied or the model
             // was edited beforehand. This covers 10 tables with 50 entries each. Column 1 equal to
             // 1 marks an entry as in use.
-            bool flag1 = this.ChaFait == 1 | this.ModiAvantCha == 1 | this.ModiAvantCha == 2;
-            if (flag1)
+            if (this.ChaFait == 1 | this.ModiAvantCha == 1 | this.ModiAvantCha == 2)
             {
                 this.Ftab1 = 1.0;
                 double num;
@@ -471,13 +470,11 @@ namespace DravaVia
                         {
                             this.q = this.Ana[checked((int)Math.Round(this.Ftab1)), this.j, 2];
                             // For these kinds, column 5 holds a single node number.
-                            flag1 = this.q == -1.0 | this.q == 1.0 | this.q == 2.0 | this.q == 5.0 | this.q == 2.0;
-                            if (flag1)
+                            if (this.q == -1.0 | this.q == 1.0 | this.q == 2.0 | this.q == 5.0 | this.q == 2.0)
                                 this.Ana[checked((int)Math.Round(this.Ftab1)), this.j, 5] = this.Rn11[checked((int)Math.Round(this.Ana[checked((int)Math.Round(this.Ftab1)), this.j, 5]))];
-                            flag1 = this.q == 7.0;
                             // For kind 7, columns 13 to 22 hold node lists and kind 15 uses
                             // columns 13 to 20. A zero marks an empty slot and is left as zero.
-                            if (flag1)
+                            if (this.q == 7.0)
                             {
                                 this.jj = 13;
                                 int end14;
@@ -491,8 +488,7 @@ namespace DravaVia
                                 while (this.jj <= end14);
                             }
 
-                            flag1 = this.q == 15.0;
-                            if (flag1)
+                            if (this.q == 15.0)
                             {
                                 this.jj = 13;
                                 int end15;
@@ -509,8 +505,7 @@ namespace DravaVia
                             // Kinds 8, 9 and 17 keep two nodes, in columns 13 and 14. These are
                             // translated without the zero test, so both must hold valid node
                             // numbers.
-                            flag1 = this.q == 8.0 | this.q == 9.0 | this.q == 17.0;
-                            if (flag1)
+                            if (this.q == 8.0 | this.q == 9.0 | this.q == 17.0)
                             {
                                 this.jj = 13;
                                 int end17;
@@ -581,8 +576,7 @@ namespace DravaVia
             }
 
             // The load references are remapped only when loads exist.
-            flag1 = this.ChaFait == 1;
-            if (!flag1)
+            if (!(this.ChaFait == 1))
                 return;
 
             // The loop steps by 6 in total, because the body adds 5 and the header adds 1. It
@@ -592,8 +586,7 @@ namespace DravaVia
             int end16 = checked(this.C4i * 6);
             for (this.j = 0; this.j <= end16; this.j = checked(this.j + 1))
             {
-                flag1 = this.CH1[checked(this.j + 2)] == 1.0 | this.CH1[checked(this.j + 2)] == 2.0 | this.CH1[checked(this.j + 2)] == 3.0;
-                if (flag1)
+                if (this.CH1[checked(this.j + 2)] == 1.0 | this.CH1[checked(this.j + 2)] == 2.0 | this.CH1[checked(this.j + 2)] == 3.0)
                     this.CH1[checked(this.j + 3)] = this.Rn11[checked((int)Math.Round(this.CH1[checked(this.j + 3)]))];
                 this.j = checked(this.j + 5);
             }
