@@ -37,8 +37,7 @@ namespace DravaVia
 				My.MyProject.Forms.MyMsgBox.ShowDialog();
 				// A result of 0 means the box was closed without pressing a button, so it counts
 				// the same as "Non".
-				bool flag = Module1.MsBtResu == 2 || Module1.MsBtResu == 0;
-				if (flag)
+				if (Module1.MsBtResu == 2 || Module1.MsBtResu == 0)
 				{
 					this.PictureBox68.Visible = false;
 				}
