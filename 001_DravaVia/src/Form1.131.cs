@@ -865,19 +865,15 @@ namespace DravaVia
 			Codeforme2 = Codeforme1;
             // A purlin whose slope angle Agd is negative uses the mirrored shape: 4 becomes 3 and
             // 7 becomes 8.
-            bool Wext = Codeforme1 == 4;
-            if (Wext)
+            if (Codeforme1 == 4)
             {
-                bool zzyy = Agd < 0;
-                if (zzyy)
+                if (Agd < 0)
 				    Codeforme2 = 3;
             }
            
-            bool Wext2 = Codeforme1 == 7;	
-			if (Wext2)
+			if (Codeforme1 == 7)
             {
-                bool zzyy1 = Agd < 0;
-                if (zzyy1)
+                if (Agd < 0)
 				    Codeforme2 = 8;
             }
 			
@@ -896,8 +892,7 @@ namespace DravaVia
 			// par l'intrusion d'un arrondi(2) , les points extrèmes sont plus fidèle
 			Pex[Pex1, 19] = Math.Round(y10, 2);
 			Pex[Pex1, 20] = Math.Round(z10, 2);
-            bool zzyy2 = DecaPex != 0;
-			if (zzyy2)
+			if (DecaPex != 0)
 			{
 				Agpex = Pex[Pex1, 7];
 				Qdiff = DecaPex;
