@@ -16,11 +16,9 @@ namespace DravaVia
 		/// </summary>
 		private void Button226_Click(object sender, EventArgs e)
 		{
-			bool flag = this.CacheCoul == 0;
-			if (flag)
+			if (this.CacheCoul == 0)
 			{
-				bool flag2 = this.VoitCoul != 0;
-				if (flag2)
+				if (this.VoitCoul != 0)
 				{
 					this.VoitCoul = 0;
 					this.regenere();
@@ -46,11 +44,9 @@ namespace DravaVia
 		/// </summary>
 		private void Button227_Click(object sender, EventArgs e)
 		{
-			bool flag = this.VoitCoul == 0;
-			if (flag)
+			if (this.VoitCoul == 0)
 			{
-				bool flag2 = this.CacheCoul != 0;
-				if (flag2)
+				if (this.CacheCoul != 0)
 				{
 					this.CacheCoul = 0;
 					this.regenere();
@@ -75,13 +71,11 @@ namespace DravaVia
 		/// </summary>
 		private void Button61_Click(object sender, EventArgs e)
 		{
-			bool flag = this.zoomF8 != 0.0;
-			if (flag)
+			if (this.zoomF8 != 0.0)
 			{
 				this.EffaceZoomF();
 			}
-			flag = this.PanelTranche == 0;
-			if (flag)
+			if (this.PanelTranche == 0)
 			{
 				this.Button61_bis();
 				this.Panel5.Visible = true;
@@ -107,8 +101,7 @@ namespace DravaVia
 			this.GroupBox10.Visible = false;
 			this.GroupBox11.Visible = false;
 			this.GroupBox12.Visible = false;
-			bool flag = Operators.CompareString(typdess, "3D", false) == 0;
-			if (flag)
+			if (Operators.CompareString(typdess, "3D", false) == 0)
 			{
 				this.GroupBox10.Visible = true;
 				this.GroupBox11.Visible = true;
@@ -119,8 +112,7 @@ namespace DravaVia
 				this.NumericUpDown13.Value = new decimal(this.Longhaut3D);
 				this.NumericUpDown14.Value = new decimal(this.Largau3D);
 				this.NumericUpDown16.Value = new decimal(this.Lardroi3D);
-				flag = this.TrancheV3D == 1;
-				if (flag)
+				if (this.TrancheV3D == 1)
 				{
 					// The Désactiver button is made visible only when its slice is active.
 					// Otherwise its visibility is left as it was.
@@ -131,8 +123,7 @@ namespace DravaVia
 				{
 					this.Button67.Text = "Activer";
 				}
-				flag = this.TrancheH3D == 1;
-				if (flag)
+				if (this.TrancheH3D == 1)
 				{
 					this.Button70.Text = "Desactiver";
 					this.Button70.Visible = true;
@@ -141,8 +132,7 @@ namespace DravaVia
 				{
 					this.Button70.Text = "Activer";
 				}
-				flag = this.TrancheT3D == 1;
-				if (flag)
+				if (this.TrancheT3D == 1)
 				{
 					this.Button73.Text = "Desactiver";
 					this.Button73.Visible = true;
@@ -152,14 +142,12 @@ namespace DravaVia
 					this.Button73.Text = "Activer";
 				}
 			}
-			flag = Operators.CompareString(typdess, "PLAN", false) == 0;
-			if (flag)
+			if (Operators.CompareString(typdess, "PLAN", false) == 0)
 			{
 				this.GroupBox10.Visible = true;
 				this.NumericUpDown10.Value = new decimal(this.Niveaub);
 				this.NumericUpDown11.Value = new decimal(this.Niveauh);
-				flag = this.TrancheV == 1;
-				if (flag)
+				if (this.TrancheV == 1)
 				{
 					this.Button67.Text = "Desactiver";
 					this.Button67.Visible = true;
@@ -169,14 +157,12 @@ namespace DravaVia
 					this.Button67.Text = "Activer";
 				}
 			}
-			flag = Operators.CompareString(typdess, "LONG", false) == 0;
-			if (flag)
+			if (Operators.CompareString(typdess, "LONG", false) == 0)
 			{
 				this.GroupBox11.Visible = true;
 				this.NumericUpDown12.Value = new decimal(this.Longbas);
 				this.NumericUpDown13.Value = new decimal(this.Longhaut);
-				flag = this.TrancheH == 1;
-				if (flag)
+				if (this.TrancheH == 1)
 				{
 					this.Button70.Text = "Desactiver";
 					this.Button70.Visible = true;
@@ -186,14 +172,12 @@ namespace DravaVia
 					this.Button70.Text = "Activer";
 				}
 			}
-			flag = Operators.CompareString(typdess, "TRANS", false) == 0;
-			if (flag)
+			if (Operators.CompareString(typdess, "TRANS", false) == 0)
 			{
 				this.GroupBox12.Visible = true;
 				this.NumericUpDown14.Value = new decimal(this.Largau);
 				this.NumericUpDown16.Value = new decimal(this.Lardroi);
-				flag = this.TrancheT == 1;
-				if (flag)
+				if (this.TrancheT == 1)
 				{
 					this.Button73.Text = "Desactiver";
 					this.Button73.Visible = true;
@@ -218,11 +202,9 @@ namespace DravaVia
 		private void Ntranche_sub()
 		{
 			this.StatusBarPanel2.Text = "";
-			bool flag = Operators.CompareString(typdess, "PLAN", false) == 0;
-			if (flag)
+			if (Operators.CompareString(typdess, "PLAN", false) == 0)
 			{
-				flag = this.TrancheV == 1;
-				if (flag)
+				if (this.TrancheV == 1)
 				{
 					this.StatusBarPanel2.Text = string.Concat(new string[]
 					{
@@ -233,11 +215,9 @@ namespace DravaVia
 					});
 				}
 			}
-			flag = Operators.CompareString(typdess, "LONG", false) == 0;
-			if (flag)
+			if (Operators.CompareString(typdess, "LONG", false) == 0)
 			{
-				flag = this.TrancheH == 1;
-				if (flag)
+				if (this.TrancheH == 1)
 				{
 					this.StatusBarPanel2.Text = string.Concat(new string[]
 					{
@@ -249,11 +229,9 @@ namespace DravaVia
 					});
 				}
 			}
-			flag = Operators.CompareString(typdess, "TRANS", false) == 0;
-			if (flag)
+			if (Operators.CompareString(typdess, "TRANS", false) == 0)
 			{
-				flag = this.TrancheT == 1;
-				if (flag)
+				if (this.TrancheT == 1)
 				{
 					this.StatusBarPanel2.Text = string.Concat(new string[]
 					{
@@ -265,12 +243,10 @@ namespace DravaVia
 					});
 				}
 			}
-			flag = Operators.CompareString(typdess, "3D", false) == 0;
-			if (flag)
+			if (Operators.CompareString(typdess, "3D", false) == 0)
 			{
 				this.NomTranche = "";
-				flag = this.TrancheV3D == 1;
-				if (flag)
+				if (this.TrancheV3D == 1)
 				{
 					this.NomTranche = string.Concat(new string[]
 					{
@@ -281,8 +257,7 @@ namespace DravaVia
 						Conversions.ToString(this.Niveauh3D)
 					});
 				}
-				flag = this.TrancheH3D == 1;
-				if (flag)
+				if (this.TrancheH3D == 1)
 				{
 					this.NomTranche = string.Concat(new string[]
 					{
@@ -293,8 +268,7 @@ namespace DravaVia
 						Conversions.ToString(this.Longhaut3D)
 					});
 				}
-				flag = this.TrancheT3D == 1;
-				if (flag)
+				if (this.TrancheT3D == 1)
 				{
 					this.NomTranche = string.Concat(new string[]
 					{
@@ -324,11 +298,9 @@ namespace DravaVia
 		/// </summary>
 		private void Button67_Click(object sender, EventArgs e)
 		{
-			bool flag = Operators.CompareString(typdess, "PLAN", false) == 0;
-			if (flag)
+			if (Operators.CompareString(typdess, "PLAN", false) == 0)
 			{
-				flag = this.TrancheV == 1;
-				if (flag)
+				if (this.TrancheV == 1)
 				{
 					this.TrancheV = 0;
 					this.Button67.Text = "Activer";
@@ -341,8 +313,7 @@ namespace DravaVia
 			}
 			else
 			{
-				flag = this.TrancheV3D == 1;
-				if (flag)
+				if (this.TrancheV3D == 1)
 				{
 					this.TrancheV3D = 0;
 					this.Button67.Text = "Activer";
@@ -363,11 +334,9 @@ namespace DravaVia
 		/// </summary>
 		private void Button70_Click(object sender, EventArgs e)
 		{
-			bool flag = Operators.CompareString(typdess, "LONG", false) == 0;
-			if (flag)
+			if (Operators.CompareString(typdess, "LONG", false) == 0)
 			{
-				flag = this.TrancheH == 1;
-				if (flag)
+				if (this.TrancheH == 1)
 				{
 					this.TrancheH = 0;
 					this.Button70.Text = "Activer";
@@ -380,8 +349,7 @@ namespace DravaVia
 			}
 			else
 			{
-				flag = this.TrancheH3D == 1;
-				if (flag)
+				if (this.TrancheH3D == 1)
 				{
 					this.TrancheH3D = 0;
 					this.Button70.Text = "Activer";
@@ -401,11 +369,9 @@ namespace DravaVia
 		/// </summary>
 		private void Button73_Click(object sender, EventArgs e)
 		{
-			bool flag = Operators.CompareString(typdess, "TRANS", false) == 0;
-			if (flag)
+			if (Operators.CompareString(typdess, "TRANS", false) == 0)
 			{
-				flag = this.TrancheT == 1;
-				if (flag)
+				if (this.TrancheT == 1)
 				{
 					this.TrancheT = 0;
 					this.Button73.Text = "Activer";
@@ -418,8 +384,7 @@ namespace DravaVia
 			}
 			else
 			{
-				flag = this.TrancheT3D == 1;
-				if (flag)
+				if (this.TrancheT3D == 1)
 				{
 					this.TrancheT3D = 0;
 					this.Button73.Text = "Activer";
@@ -575,8 +540,7 @@ namespace DravaVia
 			Hoeil = Convert.ToInt32(this.NumericUpDown68.Value);
 			Aoeil = Convert.ToInt32(this.NumericUpDown69.Value);
 			Rott = Convert.ToInt32(this.NumericUpDown70.Value);
-			bool flag = this.conique == 1 & Operators.CompareString(typdess, "3D", false) == 0;
-			if (flag)
+			if (this.conique == 1 & Operators.CompareString(typdess, "3D", false) == 0)
 			{
 				this.B28();
 			}
@@ -589,8 +553,7 @@ namespace DravaVia
 		/// </summary>
 		private void NumericUpDown67_KeyPress(object sender, KeyPressEventArgs e)
 		{
-			bool flag = Strings.Asc(e.KeyChar) == 13;
-			if (flag)
+			if (Strings.Asc(e.KeyChar) == 13)
 			{
 				this.NumericUpDown68.Focus();
 				this.NumericUpDown68.Select(0, 10);
@@ -599,8 +562,7 @@ namespace DravaVia
 
 		private void NumericUpDown68_KeyPress(object sender, KeyPressEventArgs e)
 		{
-			bool flag = Strings.Asc(e.KeyChar) == 13;
-			if (flag)
+			if (Strings.Asc(e.KeyChar) == 13)
 			{
 				this.NumericUpDown69.Focus();
 				this.NumericUpDown69.Select(0, 10);
@@ -609,8 +571,7 @@ namespace DravaVia
 
 		private void NumericUpDown69_KeyPress(object sender, KeyPressEventArgs e)
 		{
-			bool flag = Strings.Asc(e.KeyChar) == 13;
-			if (flag)
+			if (Strings.Asc(e.KeyChar) == 13)
 			{
 				this.NumericUpDown70.Focus();
 				this.NumericUpDown70.Select(0, 10);
@@ -619,8 +580,7 @@ namespace DravaVia
 
 		private void NumericUpDown70_KeyPress(object sender, KeyPressEventArgs e)
 		{
-			bool flag = Strings.Asc(e.KeyChar) == 13;
-			if (flag)
+			if (Strings.Asc(e.KeyChar) == 13)
 			{
 				this.Button245.Focus();
 			}
@@ -628,8 +588,7 @@ namespace DravaVia
 
 		private void Button74_Click(object sender, EventArgs e)
 		{
-			bool flag = this.PanelParam == 0;
-			if (flag)
+			if (this.PanelParam == 0)
 			{
 				this.Panel6.Visible = true;
 				this.PanelParam = 1;
@@ -978,8 +937,7 @@ namespace DravaVia
 			PrintDialog printDialog = new PrintDialog();
 			printDialog.Document = this.PrintDocument8;
 			DialogResult dialogResult = printDialog.ShowDialog();
-			bool flag = dialogResult == DialogResult.OK;
-			if (flag)
+			if (dialogResult == DialogResult.OK)
 			{
 				this.PrintDocument8.DefaultPageSettings.Landscape = false;
 				this.PrintDocument8.Print();
@@ -1032,8 +990,7 @@ namespace DravaVia
 			// capped at 630. Otherwise the height follows the screen ratio, e.g. 1050 × 0.5 = 525
 			// for a 1000×500 screen.
 			this.q = (double)Module1.Ytotpix / (double)Module1.Xtotpix;
-			bool flag = this.q > 0.7;
-			if (flag)
+			if (this.q > 0.7)
 			{
 				this.y1p = 630;
 			}
@@ -1056,14 +1013,12 @@ namespace DravaVia
 		/// </summary>
 		private void Button76_Click(object sender, EventArgs e)
 		{
-			bool flag = this.zoomF8 != 0.0;
-			if (flag)
+			if (this.zoomF8 != 0.0)
 			{
 				this.EffaceZoomF();
 			}
 			Ncompo = 0.0;
-			flag = (this.MemImprime == 1.0 && this.Cadre == 0.0 && this.MemVueImpr != 0.0);
-			if (flag)
+			if (this.MemImprime == 1.0 && this.Cadre == 0.0 && this.MemVueImpr != 0.0)
 			{
 				this.StockEcranOri();
 				this.efface();
@@ -1080,13 +1035,11 @@ namespace DravaVia
 			}
 			else
 			{
-				flag = (this.PanelPrint == 0);
-				if (flag)
+				if (this.PanelPrint == 0)
 				{
 					this.Panel7.Visible = true;
 					this.PanelPrint = 1;
-					flag = (this.MemImprime == 0.0 && this.Cadre == 0.0);
-					if (flag)
+					if (this.MemImprime == 0.0 && this.Cadre == 0.0)
 					{
 						this.Button77.Enabled = false;
 						this.Button422.Enabled = false;
@@ -1301,8 +1254,7 @@ namespace DravaVia
 			bool @checked = this.RadioButton19.Checked;
 			if (@checked)
 			{
-				bool flag = Module1.OKbase == 0;
-				if (flag)
+				if (Module1.OKbase == 0)
 				{
 					Interaction.MsgBox("Format A2 à A0 uniquement avec version 'Atomcad PRO' !", MsgBoxStyle.Critical, "ATOMCAD :");
 					this.RadioButton6.Checked = true;
@@ -1320,8 +1272,7 @@ namespace DravaVia
 			bool @checked = this.RadioButton20.Checked;
 			if (@checked)
 			{
-				bool flag = Module1.OKbase == 0;
-				if (flag)
+				if (Module1.OKbase == 0)
 				{
 					Interaction.MsgBox("Format A2 à A0 uniquement avec version 'Atomcad PRO !", MsgBoxStyle.Critical, "ATOMCAD :");
 					this.RadioButton6.Checked = true;
@@ -1339,8 +1290,7 @@ namespace DravaVia
 			bool @checked = this.RadioButton21.Checked;
 			if (@checked)
 			{
-				bool flag = Module1.OKbase == 0;
-				if (flag)
+				if (Module1.OKbase == 0)
 				{
 					Interaction.MsgBox("Format A2 à A0 uniquement avec version 'Atomcad PRO !", MsgBoxStyle.Critical, "ATOMCAD :");
 					this.RadioButton6.Checked = true;
