@@ -594,56 +594,44 @@ namespace DravaVia
 							if (condition)
 								continue;
 						}
-						var condition1 = TriPex[Itrip, 3] == 4d | TriPex[Itrip, 3] == 6d;
-						if (condition1)
+						if (TriPex[Itrip, 3] == 4d | TriPex[Itrip, 3] == 6d)
 						{
-							var condition2 = q == 36d | q == 48d;
-							if (condition2)
+							if (q == 36d | q == 48d)
 								continue;
 						}
-						var condition3 = TriPex[Itrip, (int)Math.Round(q)] < DepG;
-						if (condition3)
+						if (TriPex[Itrip, (int)Math.Round(q)] < DepG)
 							DepG = TriPex[Itrip, (int)Math.Round(q)];
 					}
 					else
 					{
-						var condition4 = TriPex[Itrip, 3] == 3d | TriPex[Itrip, 3] == 5d;
-						if (condition4)
+						if (TriPex[Itrip, 3] == 3d | TriPex[Itrip, 3] == 5d)
 						{
-							var condition5 = q == 30d | q == 42d;
-							if (condition5)
+							if (q == 30d | q == 42d)
 								continue;
 						}
-						var condition6 = TriPex[Itrip, 3] == 4d | TriPex[Itrip, 3] == 6d;
-						if (condition6)
+						if (TriPex[Itrip, 3] == 4d | TriPex[Itrip, 3] == 6d)
 						{
-							var condition7 = q == 33d | q == 45d;
-							if (condition7)
+							if (q == 33d | q == 45d)
 								continue;
 						}
-						var condition8 = TriPex[Itrip, (int)Math.Round(q)] - TriPex[Itrip, 18] > DepD;
-						if (condition8)
+						if (TriPex[Itrip, (int)Math.Round(q)] - TriPex[Itrip, 18] > DepD)
 							DepD = TriPex[Itrip, (int)Math.Round(q)] - TriPex[Itrip, 18];
 					}
 				}
 				// Type 9 uses extra point triples from column 55 on. This test reads row Itrip.
-				var condition9 = TriPex[Itrip, 3] == 9d;
-				if (condition9)
+				if (TriPex[Itrip, 3] == 9d)
 				{
 					q = 55d;
 					do
 					{
-						var condition10 = q == 55d | q == 61d | q == 67d | q == 73d;
-						if (condition10)
+						if (q == 55d | q == 61d | q == 67d | q == 73d)
 						{
-							var condition11 = TriPex[Itrip, (int)Math.Round(q)] < DepG;
-							if (condition11)
+							if (TriPex[Itrip, (int)Math.Round(q)] < DepG)
 								DepG = TriPex[Itrip, (int)Math.Round(q)];
 						}
 						else
 						{
-							var condition12 = TriPex[Itrip, (int)Math.Round(q)] - TriPex[Itrip, 18] > DepD;
-							if (condition12)
+							if (TriPex[Itrip, (int)Math.Round(q)] - TriPex[Itrip, 18] > DepD)
 								DepD = TriPex[Itrip, (int)Math.Round(q)] - TriPex[Itrip, 18];
 						}
 						q += 3d;
@@ -654,11 +642,9 @@ namespace DravaVia
 				DepD = Math.Round(DepD, 1);
 				// Only an overhang past the bar (DepG < 0 or DepD > 0) moves the extension lines
 				// outward. At 1/10, DepG = -50 moves xDimLeft 20 px left.
-				var condition13 = DepG < 0d;
-				if (condition13)
+				if (DepG < 0d)
 					xDimLeft = (int)Math.Round(xLeft + DepG / EchTra * pixelsPerMm);
-				var condition14 = DepD > 0d;
-				if (condition14)
+				if (DepD > 0d)
 					xDimRight = (int)Math.Round(xRight + DepD / EchTra * pixelsPerMm);
 				myPen = new Pen(Color.Black, 0.5f);
 				myPen.DashPattern = TraitMixte;
@@ -675,8 +661,7 @@ namespace DravaVia
 				// A non-zero cut angle at the start adds a tick at the set-back BGIdeb from the
 				// dimension end. It also prints the angle, slope and set-back vertically beside
 				// it.
-				var condition15 = GIdeb2 != 0d;
-				if (condition15)
+				if (GIdeb2 != 0d)
 				{
 					xp = (int)Math.Round(xDimLeft + Math.Abs(BGIdeb / EchTra) * pixelsPerMm);
 					e.Graphics.DrawArc(thickPen, xp - dotRadius, yElevationDim - dotRadius, dotSize, dotSize, 0, 360);
@@ -686,8 +671,7 @@ namespace DravaVia
 					e.Graphics.DrawString("Pente " + Conversions.ToString(GIpenDeb) + " %", smallFont, Brushes.Black, x1p - 28, yElevation, vertical);
 					e.Graphics.DrawString(Conversions.ToString(Math.Abs(BGIdeb)), smallFont, Brushes.Black, x1p - 2, yElevationDim - 10, rightToLeft);
 				}
-				var condition16 = GIfin2 != 0d;
-				if (condition16)
+				if (GIfin2 != 0d)
 				{
 					xp = (int)Math.Round(xDimRight - Math.Abs(BGIfin / EchTra) * pixelsPerMm);
 					e.Graphics.DrawArc(thickPen, xp - dotRadius, yElevationDim - dotRadius, dotSize, dotSize, 0, 360);
@@ -700,11 +684,9 @@ namespace DravaVia
 				// The middle dimension is the overall length (column 96) minus both end set-backs.
 				// It is recomputed separately for elevation (BGI*) and plan (BPI*).
 				Lg = TriPex[Itrip, 96];
-				var condition17 = BGIdeb != 0d;
-				if (condition17)
+				if (BGIdeb != 0d)
 					Lg -= Math.Abs(BGIdeb);
-				var condition18 = BGIfin != 0d;
-				if (condition18)
+				if (BGIfin != 0d)
 					Lg -= Math.Abs(BGIfin);
 				e.Graphics.DrawString(Conversions.ToString(Math.Round(Lg, 1)), smallFont, Brushes.Black, xCenter + 4, yElevationDim - 10);
 				e.Graphics.DrawLine(thinPen, xDimLeft, yPlanDim, xDimRight, yPlanDim);
@@ -712,8 +694,7 @@ namespace DravaVia
 				e.Graphics.DrawLine(thinPen, xDimLeft, yPlanDim - tickDown, xDimLeft, yPlanDim + tickUp);
 				e.Graphics.DrawArc(thickPen, xDimRight - dotRadius, yPlanDim - dotRadius, dotSize, dotSize, 0, 360);
 				e.Graphics.DrawLine(thinPen, xDimRight, yPlanDim - tickDown, xDimRight, yPlanDim + tickUp);
-				var condition19 = PIdeb2 != 0d;
-				if (condition19)
+				if (PIdeb2 != 0d)
 				{
 					xp = (int)Math.Round(xDimLeft + Math.Abs(BPIdeb / EchTra) * pixelsPerMm);
 					e.Graphics.DrawArc(thickPen, xp - dotRadius, yPlanDim - dotRadius, dotSize, dotSize, 0, 360);
@@ -723,8 +704,7 @@ namespace DravaVia
 					e.Graphics.DrawString("Pente " + Conversions.ToString(PIpenDeb) + " %", smallFont, Brushes.Black, x1p - 28, yPlan - 35, vertical);
 					e.Graphics.DrawString(Conversions.ToString(Math.Abs(BPIdeb)), smallFont, Brushes.Black, x1p - 2, yPlanDim - 10, rightToLeft);
 				}
-				var condition20 = PIfin2 != 0d;
-				if (condition20)
+				if (PIfin2 != 0d)
 				{
 					xp = (int)Math.Round(xDimRight - Math.Abs(BPIfin / EchTra) * pixelsPerMm);
 					e.Graphics.DrawArc(thickPen, xp - dotRadius, yPlanDim - dotRadius, dotSize, dotSize, 0, 360);
@@ -735,15 +715,12 @@ namespace DravaVia
 					e.Graphics.DrawString(Conversions.ToString(Math.Abs(BPIfin)), smallFont, Brushes.Black, x2p + 2, yPlanDim - 10);
 				}
 				Lg = TriPex[Itrip, 96];
-				var condition21 = BPIdeb != 0d;
-				if (condition21)
+				if (BPIdeb != 0d)
 					Lg -= Math.Abs(BPIdeb);
-				var condition22 = BPIfin != 0d;
-				if (condition22)
+				if (BPIfin != 0d)
 					Lg -= Math.Abs(BPIfin);
 				e.Graphics.DrawString(Conversions.ToString(Math.Round(Lg, 1)), smallFont, Brushes.Black, xCenter + 4, yPlanDim - 10);
-				var condition23 = FaireClip == 1;
-				if (!condition23)
+				if (!(FaireClip == 1))
 					break;
 				// Second pass, state 2. The clip moves to the right of the page centre and xLeft
 				// shifts so that the bar's right end lands on xRight. The right half then shows
@@ -761,8 +738,7 @@ namespace DravaVia
 			}
 			// Pairs of dash-dot lines either side of xCenter mark the break between the halves.
 			// ResetClip comes first, or the clip would hide them.
-			var condition24 = FaireClip == 2;
-			if (condition24)
+			if (FaireClip == 2)
 			{
 				e.Graphics.ResetClip();
 				myPen = new Pen(Color.Black, 0.5f);
