@@ -157,14 +157,12 @@ namespace DravaVia
 			else
 			{
 				this.Reponse = Interaction.MsgBox("CONFIRMER cette opération :", MsgBoxStyle.YesNo, " Efface TOUS les calculs ISICAL :");
-				bool flag2 = this.Reponse == MsgBoxResult.Yes;
-				if (flag2)
+				if (this.Reponse == MsgBoxResult.Yes)
 				{
 					// Erasing everything needs two Yes answers in a row; a No at either step
 					// abandons the operation. It is also refused while a calculation is open.
 					this.Reponse = Interaction.MsgBox("CONFIRMER UNE NOUVELLE FOI cette opération :", MsgBoxStyle.YesNo, " Efface TOUS les calculs ISICAL :");
-					bool flag3 = this.Reponse == MsgBoxResult.Yes;
-					if (flag3)
+					if (this.Reponse == MsgBoxResult.Yes)
 					{
 						this.IsicalEnCours = 0;
 						this.ModeIsi = "";
@@ -812,8 +810,7 @@ namespace DravaVia
 					// Both the free edition (OKbase 0) and the trial (OKbase 2 with OKisical 0)
 					// cap nodes at LIMITnoeud; the check is >= because the insertion would add one
 					// node.
-					bool flag2 = this.N1i >= Module1.LIMITnoeud;
-					if (flag2)
+					if (this.N1i >= Module1.LIMITnoeud)
 					{
 						Interaction.MsgBox(Conversions.ToString(Module1.LIMITnoeud) + "  Noeuds maxi pour version STANDARD", MsgBoxStyle.OkOnly, "Atomcad");
 						return;
@@ -822,8 +819,7 @@ namespace DravaVia
 				flag = (Module1.OKbase == 2 & Module1.OKisical == 0);
 				if (flag)
 				{
-					bool flag2 = this.N1i >= Module1.LIMITnoeud;
-					if (flag2)
+					if (this.N1i >= Module1.LIMITnoeud)
 					{
 						Interaction.MsgBox(Conversions.ToString(Module1.LIMITnoeud) + "  Noeuds maxi pour ISICAL à l'essai", MsgBoxStyle.OkOnly, "Atomcad");
 						return;
