@@ -202,14 +202,11 @@ namespace DravaVia
         {
             // If the current case matches none of the names tested, muNeige keeps whatever value
             // it held before.
-            bool bool3 = Ccdo[Ncc] == "N1vers." | Ccdo[Ncc] == "N1verAc" | Ccdo[Ncc] == "N2vers." | Ccdo[Ncc] == "N2verAc" | Ccdo[Ncc] == "NMvers." | Ccdo[Ncc] == "NMverAn" | Ccdo[Ncc] == "NMvAnAc";
-            if (bool3)
+            if (Ccdo[Ncc] == "N1vers." | Ccdo[Ncc] == "N1verAc" | Ccdo[Ncc] == "N2vers." | Ccdo[Ncc] == "N2verAc" | Ccdo[Ncc] == "NMvers." | Ccdo[Ncc] == "NMverAn" | Ccdo[Ncc] == "NMvAnAc")
                 muNeige = mu1G;
-            bool3 = Ccdo[Ncc] == "N2verVg";
-            if (bool3)
+            if (Ccdo[Ncc] == "N2verVg")
                 muNeige = Math.Round(mu1G / 2, 2);
-            bool3 = Ccdo[Ncc] == "N2verVd";
-            if (bool3)
+            if (Ccdo[Ncc] == "N2verVd")
                 muNeige = mu1G;
             Label287.Text = "Coeff. mu1 ou mu2 = " + muNeige;
             Label289.Text = "";
@@ -217,15 +214,12 @@ namespace DravaVia
 
         private void Button454_Click(object eventSender,EventArgs eventArgs)
         {
-            bool bool3 = Ccdo[Ncc] == "N2vers." | Ccdo[Ncc] == "N2verAc" | Ccdo[Ncc] == "NMvers." | Ccdo[Ncc] == "NMverAn" | Ccdo[Ncc] == "NMvAnAc";
-            if (bool3)
+            if (Ccdo[Ncc] == "N2vers." | Ccdo[Ncc] == "N2verAc" | Ccdo[Ncc] == "NMvers." | Ccdo[Ncc] == "NMverAn" | Ccdo[Ncc] == "NMvAnAc")
                 muNeige = mu1D;
-            bool3 = Ccdo[Ncc] == "N2verVg";
-            if (bool3)
+            if (Ccdo[Ncc] == "N2verVg")
                 muNeige = mu1D;
-            bool3 = Ccdo[Ncc] == "N2verVd";
             // Mirror of Button453: here N2verVd takes half of mu1D, and N2verVg takes it whole.
-            if (bool3)
+            if (Ccdo[Ncc] == "N2verVd")
                 muNeige = Math.Round(mu1D / 2, 2);
             Label287.Text = "Coeff. mu1 ou mu2 = " + muNeige;
             Label289.Text = "";
