@@ -23,8 +23,7 @@ namespace DravaVia
 			// Rtolesens picks which end moves. A value of 1 moves the start corners (10-12 and
 			// 19-21) and 2 moves the end corners (13-15 and 16-18). Any other value leaves the
 			// sheet unchanged.
-			bool flag = this.Rtolesens == 1;
-			if (flag)
+			if (this.Rtolesens == 1)
 			{
 				this.Tol[this.Nq, 10] = this.Tol[this.Nq, 10] + (this.Tol[this.Nq, 13] - this.Tol[this.Nq, 10]) * this.Rapptol;
 				this.Tol[this.Nq, 11] = this.Tol[this.Nq, 11] + (this.Tol[this.Nq, 14] - this.Tol[this.Nq, 11]) * this.Rapptol;
@@ -36,8 +35,7 @@ namespace DravaVia
 				this.Tol[this.Nq, 20] = this.Tol[this.Nq, 20] + (this.Tol[this.Nq, 17] - this.Tol[this.Nq, 20]) * this.Rapptol;
 				this.Tol[this.Nq, 21] = this.Tol[this.Nq, 21] + (this.Tol[this.Nq, 18] - this.Tol[this.Nq, 21]) * this.Rapptol;
 			}
-			flag = this.Rtolesens == 2;
-			if (flag)
+			if (this.Rtolesens == 2)
 			{
 				this.Tol[this.Nq, 13] = this.Tol[this.Nq, 13] - (this.Tol[this.Nq, 13] - this.Tol[this.Nq, 10]) * this.Rapptol;
 				this.Tol[this.Nq, 14] = this.Tol[this.Nq, 14] - (this.Tol[this.Nq, 14] - this.Tol[this.Nq, 11]) * this.Rapptol;
@@ -60,8 +58,7 @@ namespace DravaVia
 			// points, rounded to 0.1. If all three share Y, the plan is type 1 (longitudinal). If
 			// all three share X, it is type 2 (transversal). Otherwise it is type 3. B3d1 must be
 			// at least 2.
-			bool flag = Math.Round(this.B3d[1, 2], 1) == Math.Round(this.B3d[2, 2], 1) & Math.Round(this.B3d[1, 2], 1) == Math.Round(this.B3d[checked(this.B3d1 - 1), 2], 1);
-			if (flag)
+			if (Math.Round(this.B3d[1, 2], 1) == Math.Round(this.B3d[2, 2], 1) & Math.Round(this.B3d[1, 2], 1) == Math.Round(this.B3d[checked(this.B3d1 - 1), 2], 1))
 			{
 				this.Bd[this.NOcalepi, 2] = 1.0;
 				// Pgp is cleared for types 1 and 2, so columns 12-17 are written only for type 3
@@ -70,8 +67,7 @@ namespace DravaVia
 			}
 			else
 			{
-				flag = (Math.Round(this.B3d[1, 1], 1) == Math.Round(this.B3d[2, 1], 1) & Math.Round(this.B3d[1, 1], 1) == Math.Round(this.B3d[checked(this.B3d1 - 1), 1], 1));
-				if (flag)
+				if (Math.Round(this.B3d[1, 1], 1) == Math.Round(this.B3d[2, 1], 1) & Math.Round(this.B3d[1, 1], 1) == Math.Round(this.B3d[checked(this.B3d1 - 1), 1], 1))
 				{
 					this.Bd[this.NOcalepi, 2] = 2.0;
 					this.Pgp = 0;
@@ -118,8 +114,7 @@ namespace DravaVia
 				this.j = checked(this.j + 12);
 				this.i = checked(this.i + 1);
 			}
-			flag = (this.Pgp != 0);
-			if (flag)
+			if (this.Pgp != 0)
 			{
 				this.Bd[this.NOcalepi, 11] = (double)this.Pgp;
 				this.Bd[this.NOcalepi, 12] = this.Pgp1x;
@@ -139,11 +134,9 @@ namespace DravaVia
 		{
 			// A zero in column 1 marks a deleted plan. Its data is not reloaded, and the warning
 			// appears only when SelecPlan is 0.
-			bool flag = this.Bd[this.NOcalepi, 1] == 0.0;
-			if (flag)
+			if (this.Bd[this.NOcalepi, 1] == 0.0)
 			{
-				bool flag2 = this.SelecPlan == 0;
-				if (flag2)
+				if (this.SelecPlan == 0)
 				{
 					Interaction.MsgBox("Ce plan N° " + Conversions.ToString(this.NOcalepi) + " à été supprimé !", MsgBoxStyle.OkOnly, "Dorvivel");
 				}
@@ -153,35 +146,29 @@ namespace DravaVia
 				// Side values 0 to 4 each select one radio button. Any other value leaves the
 				// current selection as it is.
 				this.CoteCalepi = checked((int)Math.Round(this.Bd[this.NOcalepi, 3]));
-				bool flag2 = this.CoteCalepi == 1;
-				if (flag2)
+				if (this.CoteCalepi == 1)
 				{
 					this.RadioButton85.Checked = true;
 				}
-				flag2 = (this.CoteCalepi == 2);
-				if (flag2)
+				if (this.CoteCalepi == 2)
 				{
 					this.RadioButton84.Checked = true;
 				}
-				flag2 = (this.CoteCalepi == 3);
-				if (flag2)
+				if (this.CoteCalepi == 3)
 				{
 					this.RadioButton82.Checked = true;
 				}
-				flag2 = (this.CoteCalepi == 4);
-				if (flag2)
+				if (this.CoteCalepi == 4)
 				{
 					this.RadioButton83.Checked = true;
 				}
-				flag2 = (this.CoteCalepi == 0);
-				if (flag2)
+				if (this.CoteCalepi == 0)
 				{
 					this.RadioButton86.Checked = true;
 				}
 				this.CoulInt = checked((int)Math.Round(this.Bd[this.NOcalepi, 4]));
 				// A stored colour of 0 falls back to entry 251 of rgbstand.
-				flag2 = (this.CoulInt == 0);
-				if (flag2)
+				if (this.CoulInt == 0)
 				{
 					this.CoulInt = 251;
 				}
@@ -224,8 +211,7 @@ namespace DravaVia
 					this.j = checked(this.j + 12);
 					this.i = checked(this.i + 1);
 				}
-				flag2 = (this.Bd[this.NOcalepi, 11] != 0.0);
-				if (flag2)
+				if (this.Bd[this.NOcalepi, 11] != 0.0)
 				{
 					this.Pgp = checked((int)Math.Round(this.Bd[this.NOcalepi, 11]));
 					this.Pgp1x = this.Bd[this.NOcalepi, 12];
@@ -422,8 +408,7 @@ namespace DravaVia
 				// All three coordinates must differ from the foot point Xx, Yy, Zz before the
 				// first saved point is used as the third vertex. Otherwise the second saved point
 				// is used.
-				bool flag = !(this.x1sos == this.Xx) & !(this.y1sos == this.Yy) & !(this.z1sos == this.Zz);
-				if (flag)
+				if (!(this.x1sos == this.Xx) & !(this.y1sos == this.Yy) & !(this.z1sos == this.Zz))
 				{
 					this.x3 = this.x1sos;
 					this.y3 = this.y1sos;
@@ -437,8 +422,7 @@ namespace DravaVia
 				}
 				this.Triangle_3d();
 				this.A = Math.Abs(this.A);
-				flag = (Math.Round(this.A, 1) == 90.0);
-				if (flag)
+				if (Math.Round(this.A, 1) == 90.0)
 				{
 					break;
 				}
@@ -448,8 +432,7 @@ namespace DravaVia
 				this.x2 = this.x1sos;
 				this.y2 = this.y1sos;
 				this.z2 = this.z1sos;
-				flag = (this.q < 4.0);
-				if (flag)
+				if (this.q < 4.0)
 				{
 					this.q += 1.0;
 				}
@@ -466,33 +449,27 @@ namespace DravaVia
 		{
 			checked
 			{
-				bool flag = this.MenuPanel22 == 4;
-				if (flag)
+				if (this.MenuPanel22 == 4)
 				{
-					bool flag2 = Module1.OKbase == 0;
-					if (flag2)
+					if (Module1.OKbase == 0)
 					{
 						// The sheet count limit applies only when OKbase is 0.
-						flag = (this.TOL1 >= Module1.LIMITtole);
-						if (flag)
+						if (this.TOL1 >= Module1.LIMITtole)
 						{
 							Interaction.MsgBox(Conversions.ToString(Module1.LIMITtole) + " tôles maxi pour version STANDARD", MsgBoxStyle.OkOnly, "Calepinage");
 							return;
 						}
 					}
 					this.Panel22.Visible = false;
-					flag2 = (this.Bd[this.NOcalepi, 2] == 1.0);
-					if (flag2)
+					if (this.Bd[this.NOcalepi, 2] == 1.0)
 					{
 						this.Qdo = "longitudinal";
 					}
-					flag2 = (this.Bd[this.NOcalepi, 2] == 2.0);
-					if (flag2)
+					if (this.Bd[this.NOcalepi, 2] == 2.0)
 					{
 						this.Qdo = "transversal";
 					}
-					flag2 = (this.Bd[this.NOcalepi, 2] == 3.0);
-					if (flag2)
+					if (this.Bd[this.NOcalepi, 2] == 3.0)
 					{
 						this.Qdo = "quelconque";
 					}
@@ -506,12 +483,10 @@ namespace DravaVia
 						// Column 1 of a Tol row holds the plan number and column 2 holds the
 						// profile index. The first sheet found on this plan sets the preselected
 						// profile.
-						flag2 = (this.Tol[this.i, 1] == (double)this.NOcalepi);
-						if (flag2)
+						if (this.Tol[this.i, 1] == (double)this.NOcalepi)
 						{
 							this.Ntoles++;
-							flag2 = (this.IndexCB2 == 0);
-							if (flag2)
+							if (this.IndexCB2 == 0)
 							{
 								this.IndexCB2 = (int)Math.Round(this.Tol[this.i, 2]);
 							}
@@ -521,8 +496,7 @@ namespace DravaVia
 					this.Label61.Text = " Saisie tôle N° " + Conversions.ToString(this.Ntoles + 1);
 					this.statusRB63a66();
 					this.Reponse = Interaction.MsgBox("On cache les couleurs ?", MsgBoxStyle.YesNo, "Plan de calepinage :");
-					flag2 = (this.Reponse == MsgBoxResult.Yes);
-					if (flag2)
+					if (this.Reponse == MsgBoxResult.Yes)
 					{
 						this.PasEnCoul = 1.0;
 					}
@@ -551,8 +525,7 @@ namespace DravaVia
 					this.GroupBox50.Enabled = false;
 					this.Button482.Enabled = false;
 					this.Button510.Visible = false;
-					flag = (this.Bito1 == 0);
-					if (flag)
+					if (this.Bito1 == 0)
 					{
 						this.ComboBox2.Visible = false;
 						this.TextBox4.Text = "Nom du profil ...";
@@ -595,8 +568,7 @@ namespace DravaVia
 			this.TextBox4.Text = this.ComboBox2.Items[this.IndexCB2].ToString();
 			// Bitolu[0] is read even for index 0, and then the fields are reset just below.
 			this.NumericUpDown35.Value = (decimal)this.Bitolu[this.IndexCB2];
-			bool flag = this.IndexCB2 == 0;
-			if (flag)
+			if (this.IndexCB2 == 0)
 			{
 				this.TextBox4.Text = "Nom du profil ...";
 				this.NumericUpDown35.Value = 0m;
@@ -609,11 +581,9 @@ namespace DravaVia
 			int num = Strings.Asc(e.KeyChar);
 			checked
 			{
-				bool flag = num == 13;
-				if (flag)
+				if (num == 13)
 				{
-					bool flag2 = this.IndexCB2 == 0;
-					if (flag2)
+					if (this.IndexCB2 == 0)
 					{
 						this.TextBox4.Text = "Nom du profil ...";
 						this.TextBox4.Enabled = true;
@@ -636,8 +606,7 @@ namespace DravaVia
 						this.Lgtole = (int)Math.Round(this.Bitolu[this.IndexCB2]);
 						this.GroupBox48.Enabled = true;
 						// Profiles narrower than 600 force RadioButton64.
-						flag2 = (decimal.Compare(this.NumericUpDown35.Value, 600m) < 0);
-						if (flag2)
+						if (decimal.Compare(this.NumericUpDown35.Value, 600m) < 0)
 						{
 							this.RadioButton64.Checked = true;
 						}
@@ -654,13 +623,11 @@ namespace DravaVia
 			int num = Strings.Asc(e.KeyChar);
 			checked
 			{
-				bool flag = num == 13;
-				if (flag)
+				if (num == 13)
 				{
 					// The comparison is case-sensitive, so a name that differs only in case counts
 					// as a new name.
-					bool flag2 = Operators.CompareString(this.TextBox4.Text, "Nom du profil ...", false) == 0;
-					if (flag2)
+					if (Operators.CompareString(this.TextBox4.Text, "Nom du profil ...", false) == 0)
 					{
 						Interaction.MsgBox("Donner un nom autre que 'Nom du profil ...' !", MsgBoxStyle.OkOnly, "Calepinage");
 						this.TextBox4.Focus();
@@ -672,8 +639,7 @@ namespace DravaVia
 						this.j = 1;
 						while (this.j <= num2)
 						{
-							flag2 = (Operators.CompareString(this.Qdo, this.Bitodo[this.j], false) == 0);
-							if (flag2)
+							if (Operators.CompareString(this.Qdo, this.Bitodo[this.j], false) == 0)
 							{
 								Interaction.MsgBox("Ce profil existe déjà dans la liste... donner un autre nom !", MsgBoxStyle.OkOnly, "Calepinage");
 								this.TextBox4.Focus();
@@ -683,8 +649,7 @@ namespace DravaVia
 						}
 						// If the width box is disabled, an existing profile is being renamed in
 						// place at IndexCB2.
-						flag2 = this.NumericUpDown35.Enabled;
-						if (flag2)
+						if (this.NumericUpDown35.Enabled)
 						{
 							this.NumericUpDown35.Focus();
 							this.NumericUpDown35.Select(0, 10);
@@ -692,8 +657,7 @@ namespace DravaVia
 						else
 						{
 							this.Bitodo[this.IndexCB2] = this.TextBox4.Text;
-							flag2 = (this.Bd[this.NOcalepi, 2] == 3.0);
-							if (flag2)
+							if (this.Bd[this.NOcalepi, 2] == 3.0)
 							{
 								this.Button173.Focus();
 							}
@@ -713,13 +677,11 @@ namespace DravaVia
 			int num = Strings.Asc(e.KeyChar);
 			checked
 			{
-				bool flag = num == 13;
-				if (flag)
+				if (num == 13)
 				{
 					// The width must be at least 100. The message says "> 100", but exactly 100 is
 					// accepted.
-					bool flag2 = decimal.Compare(this.NumericUpDown35.Value, 100m) < 0;
-					if (flag2)
+					if (decimal.Compare(this.NumericUpDown35.Value, 100m) < 0)
 					{
 						Interaction.MsgBox("Donner une largeur utile > 100 mm !", MsgBoxStyle.OkOnly, "Calepinage");
 						this.NumericUpDown35.Focus();
@@ -749,8 +711,7 @@ namespace DravaVia
 						}
 						this.ComboBox2.SelectedIndex = this.IndexCB2;
 						this.ComboBox2.Visible = true;
-						flag2 = (decimal.Compare(this.NumericUpDown35.Value, 600m) < 0);
-						if (flag2)
+						if (decimal.Compare(this.NumericUpDown35.Value, 600m) < 0)
 						{
 							this.RadioButton64.Checked = true;
 						}
@@ -767,8 +728,7 @@ namespace DravaVia
 			this.GroupBox51.Enabled = true;
 			this.GroupBox50.Enabled = true;
 			this.Button166.Enabled = true;
-			bool flag = this.Bd[this.NOcalepi, 2] == 3.0;
-			if (flag)
+			if (this.Bd[this.NOcalepi, 2] == 3.0)
 			{
 				this.Button173.Focus();
 			}
@@ -797,8 +757,7 @@ namespace DravaVia
 					this.i = 1;
 					while (this.i <= num)
 					{
-						bool flag = this.Tol[this.i, 1] == (double)this.NOcalepi;
-						if (flag)
+						if (this.Tol[this.i, 1] == (double)this.NOcalepi)
 						{
 							this.t10 = Math.Round(this.Tol[this.i, 10], 0);
 							this.t11 = Math.Round(this.Tol[this.i, 11], 0);
@@ -816,8 +775,7 @@ namespace DravaVia
 							this.j = this.i + 1;
 							while (this.j <= num2)
 							{
-								flag = (this.Tol[this.j, 1] == (double)this.NOcalepi);
-								if (flag)
+								if (this.Tol[this.j, 1] == (double)this.NOcalepi)
 								{
 									this.u10 = Math.Round(this.Tol[this.j, 10], 0);
 									this.u11 = Math.Round(this.Tol[this.j, 11], 0);
@@ -831,8 +789,7 @@ namespace DravaVia
 									this.u19 = Math.Round(this.Tol[this.j, 19], 0);
 									this.u20 = Math.Round(this.Tol[this.j, 20], 0);
 									this.u21 = Math.Round(this.Tol[this.j, 21], 0);
-									flag = (this.t10 == this.u10 & this.t11 == this.u11 & this.t12 == this.u12 & this.t13 == this.u13 & this.t14 == this.u14 & this.t15 == this.u15 & this.t16 == this.u16 & this.t17 == this.u17 & this.t18 == this.u18 & this.t19 == this.u19 & this.t20 == this.u20 & this.t21 == this.u21);
-									if (flag)
+									if (this.t10 == this.u10 & this.t11 == this.u11 & this.t12 == this.u12 & this.t13 == this.u13 & this.t14 == this.u14 & this.t15 == this.u15 & this.t16 == this.u16 & this.t17 == this.u17 & this.t18 == this.u18 & this.t19 == this.u19 & this.t20 == this.u20 & this.t21 == this.u21)
 									{
 										// Later rows move up one place across 70 columns, so every
 										// Tol row must use at most 70 columns.
@@ -871,15 +828,13 @@ namespace DravaVia
 				while (supprime);
 			}
 			this.regenere();
-			bool flag2 = this.q == 1.0;
-			if (flag2)
+			if (this.q == 1.0)
 			{
 				Interaction.MsgBox("Le programme à supprimé des tôles superposées !", MsgBoxStyle.OkOnly, "Calepinage");
 			}
 			// The view is redrawn a second time with colours turned back on when they were hidden
 			// for entry.
-			flag2 = (this.PasEnCoul == 1.0);
-			if (flag2)
+			if (this.PasEnCoul == 1.0)
 			{
 				this.PasEnCoul = 0.0;
 				this.regenere();
