@@ -85,8 +85,7 @@ namespace DravaVia
 			bool flag = disposing;
 			if (flag)
 			{
-				bool flag2 = this.components != null;
-				if (flag2)
+				if (this.components != null)
 				{
 					this.components.Dispose();
 				}
