@@ -137,7 +137,7 @@ namespace DravaVia
                      }
                      // Each Polyg block is 9 header slots, then 20 vertices of x, y, z, then 1
                      // trailing slot, so the stride is 70. Starting from Nq = 1, the first block's
-                     // vertices fill 11..70 and the second block's start at 81.
+                     // vertices fill 11..70 and the second block starts at 71.
                      Nq = 1;
                      Ni1 = 1;
                      num7 = Polyg1;
