@@ -16,7 +16,7 @@ namespace DravaVia.Tests
             o.GetType().GetMethod(nom, Tous, null, Array.ConvertAll(args, a => a.GetType()), null).Invoke(o, args);
 
         public static object Lire(object o, string nom) =>
-            (object)o.GetType().GetField(nom, Tous) is FieldInfo f ? f.GetValue(o) : o.GetType().GetProperty(nom, Tous).GetValue(o);
+            o.GetType().GetField(nom, Tous) is FieldInfo f ? f.GetValue(o) : o.GetType().GetProperty(nom, Tous).GetValue(o);
 
         public static void Ecrire(object o, string nom, object v)
         {
