@@ -420,8 +420,7 @@ namespace DravaVia
                 // Conversion.Val reads the leading number of the string and gives 0 when there is
                 // none. When Hypodo[22] = 12 and Hypodo[21] = 8, Cext = 1.5. When 22 is not the
                 // larger, Cext is 0.
-                bool b = Conversion.Val(Module1.Hypodo[22]) > Conversion.Val(Module1.Hypodo[21]);
-                if (b)
+                if (Conversion.Val(Module1.Hypodo[22]) > Conversion.Val(Module1.Hypodo[21]))
                 {
                     Cext = Conversion.Val(Module1.Hypodo[22]) / Conversion.Val(Module1.Hypodo[21]);
                     Cext = Math.Round(Cext, 2);
