@@ -36,16 +36,13 @@ namespace DravaVia
         private void TextBox2_KeyPress(System.Object sender, System.Windows.Forms.KeyPressEventArgs e)
         {
             int keyCode;
-            bool test = RadioButton30.Checked;
-            if (test)
+            if (RadioButton30.Checked)
                 regechaque = 1;
-            test = RadioButton29.Checked;
-            if (test)
+            if (RadioButton29.Checked)
                 regechaque = 0;
 
             keyCode = Strings.Asc(e.KeyChar);
-            test = (keyCode == 13);
-            if (test)
+            if (keyCode == 13)
             {
                 // Enter is ignored when whsyb equals ntot - 2, and no parameter is updated.
                 if (whsyb == checked(ntot - 2))
@@ -400,8 +397,7 @@ namespace DravaVia
 
         private void Button239_Click(System.Object sender, System.EventArgs e)
         {
-            bool isChecked = RadioButton67.Checked;
-            if (isChecked)
+            if (RadioButton67.Checked)
                 DxfPlanEleva = 0;
             else
             {
@@ -410,14 +406,11 @@ namespace DravaVia
 
             DxfMini = Conversions.ToInteger(NumericUpDown56.Value);
             oteTekla = Conversions.ToInteger(NumericUpDown60.Value);
-            isChecked = RadioButton69.Checked;
-            if (isChecked)
+            if (RadioButton69.Checked)
                 StyleTekla = 1;
-            isChecked = RadioButton70.Checked;
-            if (isChecked)
+            if (RadioButton70.Checked)
                 StyleTekla = 0;
-            isChecked = CheckBox21.Checked;
-            if (isChecked)
+            if (CheckBox21.Checked)
                 CorniTekla = 1;
             else
             {
