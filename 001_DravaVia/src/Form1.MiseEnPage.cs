@@ -114,8 +114,8 @@ namespace DravaVia
             Xtotpixsos = Module1.Xtotpix;
             Ytotpixsos = Module1.Ytotpix;
             // The on-screen width and height are saved just above, before they are replaced with
-            // the fixed 990 × 700 page grid. Keep that order: the saved values are the only copy
-            // of the screen size.
+            // the fixed 990 × 700 page grid. Keep that order: the print takes its scale from the
+            // saved values (leaving the layout restores the screen from LiEcranOri).
             Module1.Xtotpix = 990;
             Module1.Ytotpix = 700;
             RatioEcri = 1;
