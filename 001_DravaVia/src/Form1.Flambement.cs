@@ -339,8 +339,6 @@ namespace DravaVia
                             K2 = (M + 0.25) / (M - 1.3);
                         }
 
-                        // K1, and M when the row is in tension, still hold values from an earlier
-                        // iteration or an earlier call.
                         Ntotisi += K2 * R2;
                     }
                 }
