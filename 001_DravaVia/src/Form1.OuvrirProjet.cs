@@ -135,7 +135,6 @@ public partial class  Form1: System.Windows.Forms.Form{
 		}
 		
 		// A non-numeric count is read as zero points.
-		epu1 = 0;
 		try{
 			epu1 = Convert.ToInt32( Qdo);
 		} catch( Exception){
