@@ -612,15 +612,13 @@ suite:
 suite1:
 		Next
 
-		' k is an Integer, so each maximum is rounded before being stored, using banker's
-		' rounding. Example: 7.6 gives 8 and 2.5 gives 2, so largetot can be slightly below the
-		' true extent.
-		k = Math.Max(Math.Abs(largx), Math.Abs(largx1))
-		largetot = k
-		k = Math.Max(Math.Abs(largy), Math.Abs(largy0))
-		If largetot < k Then largetot = k
-		k = Math.Max(Math.Abs(largz), Math.Abs(largz1))
-		If largetot < k Then largetot = k
+		' largetot is the largest coordinate, in absolute value, on any axis.
+		dj = Math.Max(Math.Abs(largx), Math.Abs(largx1))
+		largetot = dj
+		dj = Math.Max(Math.Abs(largy), Math.Abs(largy0))
+		If largetot < dj Then largetot = dj
+		dj = Math.Max(Math.Abs(largz), Math.Abs(largz1))
+		If largetot < dj Then largetot = dj
 
 
 	End Sub
