@@ -58,11 +58,11 @@ Partial Public Class Form1
 SUITE:
         ' Each point is put midway by index between two points already placed, then projected to
         ' radius op. Example: nseg = 17 gives 9, then 5, 3, 2.
-        nrarc = (ndarc + naarc) / 2
+        nrarc = (ndarc + naarc) \ 2
         Call f258865(fait1, c3d, ndarc, naarc, x1, y1, z1, x2, y2, z2, agx, agz, agd, nrarc, op, s1)
         Do While nrarc - ndarc > 1
             naarc = nrarc
-            nrarc = (ndarc + naarc) / 2
+            nrarc = (ndarc + naarc) \ 2
             Call f258865(fait1, c3d, ndarc, naarc, x1, y1, z1, x2, y2, z2, agx, agz, agd, nrarc, op, s1)
         Loop
         ' This finds the first point not yet placed, bisects between the point before it and the
