@@ -107,6 +107,7 @@ Partial Public Class Form1
         Dim zt As Double
         Dim temp1 As Double
         Dim temp2 As Double
+        Dim trlast As Boolean
 
         Const pi As Double = 3.141592653589793
 
@@ -306,7 +307,8 @@ yq:             For i0 = 1 To Lpa1
 oga:
                 ' On tr, px = -1 takes the frame centre from the last point set, so the operands
                 ' skip every mirror and rotation.
-                If strtempo = "tr" And px = -1 Then GoTo traite
+                trlast = (strtempo = "tr" And px = -1)
+                If trlast Then GoTo traite
                 If strtempo = "pr" Then GoTo traite
                 ' Mirroring covers only these keywords. pg and pn vertices are rotated below but
                 ' never mirrored here.
@@ -792,7 +794,7 @@ y0b:
             If strtempo = "tr" Then
 
                 ' px = -1 takes the frame centre from the last point set, for example by po.
-                If px = -1 Then
+                If trlast Then
                     tmpx = xp : tmpy = yp : tmpz = zp
                 Else
                     tmpx = p23x + px * grandissement : tmpy = p23y + py * grandissement : tmpz = p23z + pz * grandissement
