@@ -51,6 +51,7 @@ Partial Public Class Form1
 			dlargimage = 1
 		End If
 		Dim Ind, dimp As Integer
+		Dim trlast As Boolean
 		Dim Vertex(), view1, dj As Double
 		Dim pl, ot, cd, wid As Double
 		Dim pa() As String
@@ -281,7 +282,8 @@ tpa3:
 j4:
 						' "tr" with -1 reuses the current point as the centre, so no mirroring or
 						' rotation is applied.
-						If champ7 = "tr" And Axx = -1 Then GoTo suite
+						trlast = (champ7 = "tr" And Axx = -1)
+						If trlast Then GoTo suite
 						If champ7 = "pr" Then GoTo suite
 						' Mirroring covers these commands only. "pg" coordinates are rotated but
 						' never mirrored.
@@ -549,7 +551,7 @@ suite:
 					End If
 
 					If champ7 = "tr" Then
-						If Axx = -1 Then
+						If trlast Then
 							dax = Gx
 							day = Gy
 							daz = Gz
