@@ -55,6 +55,17 @@ Public Class Form1Tests
         Return texte
     End Function
 
+    ' The second end of each segment of poutres.txt, as "-x y z".
+    Private Shared Function Fins() As List(Of String)
+        Dim l() As String = File.ReadAllLines(Path.Combine(Module1.dossinstal, "poutres.txt"))
+        Dim i As Integer = 23
+        Dim liste As New List(Of String)
+        While i < l.Length
+            If l(i) = "5" Then liste.Add(l(i + 9) & " " & l(i + 11) & " " & l(i + 10)) : i += 12 Else i += 8
+        End While
+        Return liste
+    End Function
+
     ' Runs action, answering each dialog it opens with the button of the next caption.
     Private Shared Sub Repondre(ByVal action As Action, ByVal ParamArray boutons() As String)
         Dim n As Integer = 0
@@ -184,13 +195,28 @@ Public Class Form1Tests
     Public Sub Export_3D_ecrit_les_segments()
         Using f As Form1 = Fenetre(Cadre)
             f.MenuItem13.PerformClick()
-            Dim l() As String = File.ReadAllLines(Path.Combine(Module1.dossinstal, "poutres.txt"))
-            Dim i As Integer = 23
-            Dim fins As New List(Of String)
-            While i < l.Length
-                If l(i) = "5" Then fins.Add(l(i + 9) & " " & l(i + 11) & " " & l(i + 10)) : i += 12 Else i += 8
-            End While
-            Assert.Equal({"-1000 0 0", "-1000 " & CStr(2 * Module1.TableauDeStruct(2).hauteur) & " 0", "-1000 " & CStr(2 * Module1.TableauDeStruct(2).hauteur) & " 0"}, fins)
+            Assert.Equal({"-1000 0 0", "-1000 " & CStr(2 * Module1.TableauDeStruct(2).hauteur) & " 0", "-1000 " & CStr(2 * Module1.TableauDeStruct(2).hauteur) & " 0"}, Fins())
+        End Using
+    End Sub
+
+    ' With the X mirror on, tr 1 0 0 is mirrored to -1, which is still a centre and not "the last
+    ' point". The id after the frame starts from its last corner, and sets the extent.
+    <Fact>
+    Public Sub Export_3D_miroir_X_centre_le_cadre_tr_sur_ses_coordonnees()
+        Dim texte As String = "mo" & vbLf & "500" & vbLf & "500" & vbLf & "0" & vbLf & "0" & vbLf & vbLf &
+            "tr" & vbLf & "1" & vbLf & "0" & vbLf & "0" & vbLf & "0" & vbLf & vbLf &
+            "t1" & vbLf & "100" & vbLf & "0" & vbLf & "0" & vbLf & "0" & vbLf & vbLf &
+            "t2" & vbLf & "0" & vbLf & "100" & vbLf & "0" & vbLf & "0" & vbLf & vbLf &
+            "id" & vbLf & "0" & vbLf & "0" & vbLf & "0" & vbLf & "0" & vbLf
+        Using f As Form1 = Fenetre(texte)
+            Module1.symetrieX3D = True
+            Try
+                f.MenuItem13.PerformClick()
+            Finally
+                Module1.symetrieX3D = False
+            End Try
+            Assert.Equal({"1 100 0", "-99 0 0", "1 -100 0", "101 0 0", "101 0 0"}, Fins())
+            Assert.Equal("106", File.ReadAllLines(Path.Combine(Module1.dossinstal, "poutres.txt"))(3))
         End Using
     End Sub
 
