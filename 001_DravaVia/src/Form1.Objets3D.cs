@@ -71,6 +71,7 @@ namespace DravaVia
 
             // Boucle sur les tokens
             int syb1local = syb1; // borne évaluée une seule fois
+            bool trlast = false;
             // Each command takes five tokens, a two-letter keyword then four arguments, and the
             // loop jumps four tokens ahead after reading them. The bound is copied once, so the
             // jumps inside the loop cannot move it.
@@ -338,7 +339,8 @@ namespace DravaVia
                                     // "tr" with -1 reuses the current point, which has already
                                     // been converted, and "pr" gets its arguments as they are, so
                                     // neither is mirrored or rotated.
-                                    if (!((psdo == "tr" && ps1 == -1) || psdo == "pr"))
+                                    trlast = psdo == "tr" && ps1 == -1;
+                                    if (!(trlast || psdo == "pr"))
                                     {
                                         // symétries
                                         if (psdo == "im" || psdo == "id" || psdo == "mo" || psdo == "dr" || psdo == "tr" || psdo == "t1" || psdo == "t2")
@@ -991,7 +993,7 @@ namespace DravaVia
                             {
                                 // -1 centres the frame on the current point. Otherwise the centre
                                 // is placed from the origin.
-                                if (ps1 == -1)
+                                if (trlast)
                                 {
                                     trxx = Sx;
                                     tryy = Sy;
