@@ -533,16 +533,16 @@ namespace DravaVia
             bool reprise = true;
             while (reprise)
             {
-                // The bisection index is fractional; callers round it, so with ndarc = 1 and naarc
-                // = 17 the first point lands in slot 9.
-                nrarc = (ndarc + naarc) / 2;
+                // The bisection index is rounded down, so with ndarc = 1 and naarc = 17 the first
+                // point lands in slot 9.
+                nrarc = Conversion.Int((ndarc + naarc) / 2);
                 f258865();
                 // Keep halving toward ndarc until neighbouring slots are reached, so each level's
                 // midpoint is built from two points that already exist.
                 while ((nrarc - ndarc > 1))
                 {
                     naarc = nrarc;
-                    nrarc = (ndarc + naarc) / 2;
+                    nrarc = Conversion.Int((ndarc + naarc) / 2);
                     f258865();
                 }
 
