@@ -53,7 +53,8 @@ namespace DravaVia
                 if (CR1[checked((int)Math.Round(NoBa)), 7] == 2.0)
                 {
                     // Member-defined section: column 16 is height, 17 width, 18 flange thickness,
-                    // 19 web thickness.
+                    // 19 web thickness. It is named PRS, so it is classed as a welded I section.
+                    NomProfil = "PRS";
                     hEc3 = CR1[(int)Math.Round(NoBa), 16];
                     bEc3 = CR1[(int)Math.Round(NoBa), 17];
                     twEc3 = CR1[(int)Math.Round(NoBa), 19];
