@@ -194,6 +194,21 @@ namespace DravaVia.Tests
         }
 
         [Fact]
+        public void NouveauSansDossierBackEnregistreLAffaireSousSonNom()
+        {
+            var f = Modele();
+            Prive.Ecrire(f, "IlyaDesModifs", 1);
+            Prive.Ecrire(f, "chemin", d + "\\Affaires\\Essai.dv3");
+            // A file named Back stops the folder: both messages, then save yes, in the dialog as preset.
+            Directory.Delete(d + "/Back");
+            File.WriteAllText(d + "/Back", "");
+            Repondre(DialogResult.OK, DialogResult.OK, DialogResult.Yes, "");
+            Menu(f, 3);
+            Assert.Equal("Atomcad", File.ReadLines(d + "/Affaires/Essai.dv3").First());
+            ToutRepondu();
+        }
+
+        [Fact]
         public void AnnulerApresNouveauRendLeModele()
         {
             var f = Modele();

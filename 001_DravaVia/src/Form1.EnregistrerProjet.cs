@@ -207,9 +207,18 @@ namespace DravaVia
                 }
             }
 
-            // Runs even when the Back folder could not be created. In that case the StreamWriter
-            // constructor throws and chemin is left pointing at the backup path.
-            this.StockeDansChemin();
+            // Runs even when the Back folder could not be created. A backup that cannot be written
+            // is told as the save's copy is, and chemin goes back to the project's path either way.
+            try
+            {
+                this.StockeDansChemin();
+            }
+            catch (System.Exception ex4)
+            {
+                Microsoft.VisualBasic.CompilerServices.ProjectData.SetProjectError(ex4);
+                Microsoft.VisualBasic.Interaction.MsgBox("Il faut des droits ADMINISTRATEUR pour sauvegarder dans le dossier '......\\Back'", Microsoft.VisualBasic.MsgBoxStyle.OkOnly, "Atomcad");
+                Microsoft.VisualBasic.CompilerServices.ProjectData.ClearProjectError();
+            }
             this.chemin = this.cheminBack;
         }
 
