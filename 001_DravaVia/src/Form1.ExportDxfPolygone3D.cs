@@ -226,9 +226,9 @@ namespace DravaVia
         {
           (object) " 10"
         }, (string[]) null, (Type[]) null, (bool[]) null, true);
-        // Rows 1 to 3 of poly are the first three corners, and columns 1, 2 and 3 are x, y and z.
-        // The array must reach index 3 in both dimensions, or 4 in the first dimension for a
-        // four-cornered face. Index 0 is never read.
+        // Rows 1 to 3 of poly are the first three corners, and columns 1 and 2 are x and y; the
+        // boundary of the fill takes no z. The array must reach index 3 in the first dimension,
+        // or 4 for a four-cornered face. Index 0 is never read.
         objArray = new object[1]
         {
           (object) this.poly[1, 1]
@@ -251,21 +251,11 @@ namespace DravaVia
         NewLateBinding.LateCall(sr3, (Type) null, "Writeline", Arguments1, (string[]) null, (Type[]) null, CopyBack, true);
         if (CopyBack[0])
           this.poly[1, 2] = (double) Conversions.ChangeType(RuntimeHelpers.GetObjectValue(objArray[0]), typeof (double));
+        // Each corner is one 10/20 pair, as a polyline boundary's vertices are, in drawing
+        // order. Reordering them changes the outline of the fill.
         NewLateBinding.LateCall(sr3, (Type) null, "Writeline", new object[1]
         {
-          (object) " 30"
-        }, (string[]) null, (Type[]) null, (bool[]) null, true);
-        objArray = new object[1]{ (object) this.poly[1, 3] };
-        object[] Arguments2 = objArray;
-        CopyBack = new bool[1]{ true };
-        NewLateBinding.LateCall(sr3, (Type) null, "Writeline", Arguments2, (string[]) null, (Type[]) null, CopyBack, true);
-        if (CopyBack[0])
-          this.poly[1, 3] = (double) Conversions.ChangeType(RuntimeHelpers.GetObjectValue(objArray[0]), typeof (double));
-        // The corners use codes 10/20/30, 11/21/31, 12/22/32 and 13/23/33, one set per corner in
-        // drawing order. Reordering them changes the outline of the fill.
-        NewLateBinding.LateCall(sr3, (Type) null, "Writeline", new object[1]
-        {
-          (object) " 11"
+          (object) " 10"
         }, (string[]) null, (Type[]) null, (bool[]) null, true);
         objArray = new object[1]{ (object) this.poly[2, 1] };
         object[] Arguments3 = objArray;
@@ -275,7 +265,7 @@ namespace DravaVia
           this.poly[2, 1] = (double) Conversions.ChangeType(RuntimeHelpers.GetObjectValue(objArray[0]), typeof (double));
         NewLateBinding.LateCall(sr3, (Type) null, "Writeline", new object[1]
         {
-          (object) " 21"
+          (object) " 20"
         }, (string[]) null, (Type[]) null, (bool[]) null, true);
         objArray = new object[1]{ (object) this.poly[2, 2] };
         object[] Arguments4 = objArray;
@@ -285,17 +275,7 @@ namespace DravaVia
           this.poly[2, 2] = (double) Conversions.ChangeType(RuntimeHelpers.GetObjectValue(objArray[0]), typeof (double));
         NewLateBinding.LateCall(sr3, (Type) null, "Writeline", new object[1]
         {
-          (object) " 31"
-        }, (string[]) null, (Type[]) null, (bool[]) null, true);
-        objArray = new object[1]{ (object) this.poly[2, 3] };
-        object[] Arguments5 = objArray;
-        CopyBack = new bool[1]{ true };
-        NewLateBinding.LateCall(sr3, (Type) null, "Writeline", Arguments5, (string[]) null, (Type[]) null, CopyBack, true);
-        if (CopyBack[0])
-          this.poly[2, 3] = (double) Conversions.ChangeType(RuntimeHelpers.GetObjectValue(objArray[0]), typeof (double));
-        NewLateBinding.LateCall(sr3, (Type) null, "Writeline", new object[1]
-        {
-          (object) " 12"
+          (object) " 10"
         }, (string[]) null, (Type[]) null, (bool[]) null, true);
         objArray = new object[1]{ (object) this.poly[3, 1] };
         object[] Arguments6 = objArray;
@@ -305,7 +285,7 @@ namespace DravaVia
           this.poly[3, 1] = (double) Conversions.ChangeType(RuntimeHelpers.GetObjectValue(objArray[0]), typeof (double));
         NewLateBinding.LateCall(sr3, (Type) null, "Writeline", new object[1]
         {
-          (object) " 22"
+          (object) " 20"
         }, (string[]) null, (Type[]) null, (bool[]) null, true);
         objArray = new object[1]{ (object) this.poly[3, 2] };
         object[] Arguments7 = objArray;
@@ -313,23 +293,13 @@ namespace DravaVia
         NewLateBinding.LateCall(sr3, (Type) null, "Writeline", Arguments7, (string[]) null, (Type[]) null, CopyBack, true);
         if (CopyBack[0])
           this.poly[3, 2] = (double) Conversions.ChangeType(RuntimeHelpers.GetObjectValue(objArray[0]), typeof (double));
-        NewLateBinding.LateCall(sr3, (Type) null, "Writeline", new object[1]
-        {
-          (object) " 32"
-        }, (string[]) null, (Type[]) null, (bool[]) null, true);
-        objArray = new object[1]{ (object) this.poly[3, 3] };
-        object[] Arguments8 = objArray;
-        CopyBack = new bool[1]{ true };
-        NewLateBinding.LateCall(sr3, (Type) null, "Writeline", Arguments8, (string[]) null, (Type[]) null, CopyBack, true);
-        if (CopyBack[0])
-          this.poly[3, 3] = (double) Conversions.ChangeType(RuntimeHelpers.GetObjectValue(objArray[0]), typeof (double));
         // Only exactly 4 adds a fourth corner. Any npoly other than 3 or 4 still gets three
         // corners here, while group 93 reports npoly.
         if (this.npoly == 4)
         {
           NewLateBinding.LateCall(sr3, (Type) null, "Writeline", new object[1]
           {
-            (object) " 13"
+            (object) " 10"
           }, (string[]) null, (Type[]) null, (bool[]) null, true);
           objArray = new object[1]{ (object) this.poly[4, 1] };
           object[] Arguments9 = objArray;
@@ -339,7 +309,7 @@ namespace DravaVia
             this.poly[4, 1] = (double) Conversions.ChangeType(RuntimeHelpers.GetObjectValue(objArray[0]), typeof (double));
           NewLateBinding.LateCall(sr3, (Type) null, "Writeline", new object[1]
           {
-            (object) " 23"
+            (object) " 20"
           }, (string[]) null, (Type[]) null, (bool[]) null, true);
           objArray = new object[1]{ (object) this.poly[4, 2] };
           object[] Arguments10 = objArray;
@@ -347,20 +317,10 @@ namespace DravaVia
           NewLateBinding.LateCall(sr3, (Type) null, "Writeline", Arguments10, (string[]) null, (Type[]) null, CopyBack, true);
           if (CopyBack[0])
             this.poly[4, 2] = (double) Conversions.ChangeType(RuntimeHelpers.GetObjectValue(objArray[0]), typeof (double));
-          NewLateBinding.LateCall(sr3, (Type) null, "Writeline", new object[1]
-          {
-            (object) " 33"
-          }, (string[]) null, (Type[]) null, (bool[]) null, true);
-          objArray = new object[1]{ (object) this.poly[4, 3] };
-          object[] Arguments11 = objArray;
-          CopyBack = new bool[1]{ true };
-          NewLateBinding.LateCall(sr3, (Type) null, "Writeline", Arguments11, (string[]) null, (Type[]) null, CopyBack, true);
-          if (CopyBack[0])
-            this.poly[4, 3] = (double) Conversions.ChangeType(RuntimeHelpers.GetObjectValue(objArray[0]), typeof (double));
         }
       }
-      // No source objects are linked to the boundary. Style and pattern-type values follow, and a
-      // single seed-point count of 1 is written with no seed coordinates after it.
+      // No source objects are linked to the boundary. Style and pattern-type values follow, then
+      // a single seed point at the origin.
       NewLateBinding.LateCall(sr3, (Type) null, "Writeline", new object[1]
       {
         (object) " 97"
@@ -392,6 +352,22 @@ namespace DravaVia
       NewLateBinding.LateCall(sr3, (Type) null, "Writeline", new object[1]
       {
         (object) "        1"
+      }, (string[]) null, (Type[]) null, (bool[]) null, true);
+      NewLateBinding.LateCall(sr3, (Type) null, "Writeline", new object[1]
+      {
+        (object) " 10"
+      }, (string[]) null, (Type[]) null, (bool[]) null, true);
+      NewLateBinding.LateCall(sr3, (Type) null, "Writeline", new object[1]
+      {
+        (object) "0.0"
+      }, (string[]) null, (Type[]) null, (bool[]) null, true);
+      NewLateBinding.LateCall(sr3, (Type) null, "Writeline", new object[1]
+      {
+        (object) " 20"
+      }, (string[]) null, (Type[]) null, (bool[]) null, true);
+      NewLateBinding.LateCall(sr3, (Type) null, "Writeline", new object[1]
+      {
+        (object) "0.0"
       }, (string[]) null, (Type[]) null, (bool[]) null, true);
     }
   }
