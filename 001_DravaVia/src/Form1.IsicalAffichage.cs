@@ -118,7 +118,8 @@ namespace DravaVia
 		/// <summary>
 		/// Copies grid C30 into the flat array Ce when y &gt; 0, or back from Ce into C30
 		/// otherwise, row by row. It uses columns 1 to K1i+C1i, starting at Ce index
-		/// N2i*(K1i+C1i)+1, so each block N2i sits in its own slot.
+		/// N2i*(K1i+C1i)+1: Ce holds whole rows one after another and N2i is the number of rows
+		/// before the block, so blocks that share rows share their cells.
 		/// </summary>
 		private void f1464(object N3i, object K1i, object C30, object N2i, object Ce)
 				{
@@ -129,8 +130,8 @@ namespace DravaVia
 						x = Conversions.ToDouble(Operators.SubtractObject(K1i, 3));
 					}
 
-					// Example: N2i = 2, K1i = 4, C1i = 1 gives a start of 2*5+1 = 11, and block 2
-					// takes Ce[11] onward.
+					// Example: N2i = 2, K1i = 4, C1i = 1 gives a start of 2*5+1 = 11, and the block's
+					// first row, the third of Ce, takes Ce[11] onward.
 					ii = Conversions.ToInteger(Operators.AddObject(Operators.MultiplyObject(N2i, Operators.AddObject(K1i, C1i)), 1));
 	
 					// x is rounded to the nearest integer. A count of 0 or less copies nothing.
