@@ -207,7 +207,7 @@ Partial Public Class Form1
                 ' cmparse is the character offset of the next line's start: each line adds its
                 ' length plus one for the line break. Lines "pa" then "12" give 3, then 6.
                 cmparse = cmparse + ligne.Length + 1
-                ligne = RichTextBox1.Lines(compte) : compte = compte + 1
+                ligne = If(compte < RichTextBox1.Lines.Length, RichTextBox1.Lines(compte), "") : compte = compte + 1
                 mo = ligne
                 If mo.Length <> Nothing Then
                     If mo.Chars(mo.Length - 1) = " " Then
@@ -215,7 +215,7 @@ Partial Public Class Form1
                     End If
                 End If
                 cmparse = cmparse + ligne.Length + 1
-                ligne = RichTextBox1.Lines(compte)
+                If compte < RichTextBox1.Lines.Length Then ligne = RichTextBox1.Lines(compte) Else ligne = ""
                 compte = compte + 1
                 dr = ligne
                 If dr.Length <> Nothing Then
@@ -228,7 +228,7 @@ Partial Public Class Form1
                     End If
                 End If
                 cmparse = cmparse + ligne.Length + 1
-                ligne = RichTextBox1.Lines(compte)
+                If compte < RichTextBox1.Lines.Length Then ligne = RichTextBox1.Lines(compte) Else ligne = ""
                 compte = compte + 1
                 im = ligne
                 If im.Length <> Nothing Then
@@ -241,7 +241,7 @@ Partial Public Class Form1
                     End If
                 End If
                 cmparse = cmparse + ligne.Length + 1
-                ligne = RichTextBox1.Lines(compte)
+                If compte < RichTextBox1.Lines.Length Then ligne = RichTextBox1.Lines(compte) Else ligne = ""
                 compte = compte + 1
                 id = ligne
                 If id.Length <> Nothing Then

@@ -126,6 +126,10 @@ Public Class Form1Tests
             Assert.Equal(11, f.ListView1.Items.Count)
             Assert.True(File.Exists(Path.Combine(Module1.dossinstal, "poutres.txt")))
         End Using
+        ' A last group cut to four lines, with nothing after it, is reported on its missing line.
+        Using f As Form1 = Fenetre(Cadre.Remove(Cadre.Length - 3))
+            Assert.Equal("Il manque la 5ème ligne du groupe en ligne n°65", Message(Sub() f.Button1.PerformClick()))
+        End Using
     End Sub
 
     <Fact>
