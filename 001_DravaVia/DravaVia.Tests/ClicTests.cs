@@ -255,6 +255,22 @@ namespace DravaVia.Tests
         }
 
         [Fact]
+        public void AngleDeDeuxPlansAuPiedEnBoutDeCharniere()
+        {
+            var f = Fenetre();
+            // Horizontal hinge A B; the feet of C and D both fall exactly at B.
+            Ligne(f, 0, 0, 0, 2000, 0, 0);
+            Ligne(f, 2000, 0, 0, 2000, 1500, 0);
+            Ligne(f, 2000, 0, 0, 2000, -900, 1200);
+            Bouton(f, "Button9_Click");
+            Clic(f, Pixel(f, 0, 0, 0));
+            Clic(f, Pixel(f, 2000, 0, 0));
+            Clic(f, Pixel(f, 2000, 1500, 0));
+            Clic(f, Pixel(f, 2000, -900, 1200));
+            Assert.Equal(" ANGLE des 2 PLANS = 126.9 °", ((StatusBarPanel)Prive.Lire(f, "StatusBarPanel2")).Text);
+        }
+
+        [Fact]
         public void PremierPlanDeCotationParOK()
         {
             var f = Fenetre();

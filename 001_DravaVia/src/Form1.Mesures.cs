@@ -353,10 +353,9 @@ namespace DravaVia
 													y2 = Yy;
 													z2 = Zz;
 													// The third corner is taken from A unless the foot
-													// matches A. Because this uses & on all three
-													// coordinates, the test falls back to B whenever any
-													// single coordinate equals the foot's.
-													if (Xa != Xx & Ya != Yy & Za != Zz) {
+													// matches A on all three coordinates, in which case
+													// it is taken from B.
+													if (Xa != Xx | Ya != Yy | Za != Zz) {
 														x3 = Xa;
 														y3 = Ya;
 														z3 = Za;
@@ -412,7 +411,7 @@ namespace DravaVia
 													x2 = Xx;
 													y2 = Yy;
 													z2 = Zz;
-													if (Xa != Xx & Ya != Yy & Za != Zz) {
+													if (Xa != Xx | Ya != Yy | Za != Zz) {
 														x3 = Xa;
 														y3 = Ya;
 														z3 = Za;
